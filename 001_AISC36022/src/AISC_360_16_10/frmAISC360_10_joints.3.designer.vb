@@ -1,0 +1,71 @@
+Namespace AISC_360_16_10
+Partial Class frmAISC360_10_joints
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents txtIn_17 As System.Windows.Forms.TextBox
+    Public WithEvents txtIn_18 As System.Windows.Forms.TextBox
+    Public WithEvents txtIn_26 As System.Windows.Forms.TextBox
+    Public WithEvents txtIn_36 As System.Windows.Forms.TextBox
+    Public WithEvents txtIn_gap As System.Windows.Forms.TextBox
+    Public WithEvents txtIn_olap As System.Windows.Forms.TextBox
+    Public WithEvents lblGen_0 As System.Windows.Forms.Label
+    Public WithEvents lblGen_1 As System.Windows.Forms.Label
+    Public WithEvents lblGen_2 As System.Windows.Forms.Label
+    Public WithEvents lblGen_3 As System.Windows.Forms.Label
+    Public WithEvents lblBrace3 As System.Windows.Forms.Label
+    Public WithEvents lblGen_6 As System.Windows.Forms.Label
+    Public WithEvents lblGen_7 As System.Windows.Forms.Label
+    Public WithEvents lblGen_8 As System.Windows.Forms.Label
+    Public WithEvents lblBrace1 As System.Windows.Forms.Label
+    Public WithEvents lblBrace2 As System.Windows.Forms.Label
+    Public WithEvents lblGen_4 As System.Windows.Forms.Label
+    Public WithEvents lblGen_99 As System.Windows.Forms.Label
+    Public WithEvents lbl_gap As System.Windows.Forms.Label
+    Public WithEvents lbl_olap As System.Windows.Forms.Label
+    Public WithEvents Frame5 As System.Windows.Forms.GroupBox
+    Public WithEvents lblRes_45 As System.Windows.Forms.Label
+    Public WithEvents lblRes_44 As System.Windows.Forms.Label
+    Public WithEvents lblRes_43 As System.Windows.Forms.Label
+    Public WithEvents lblRes_42 As System.Windows.Forms.Label
+    Public WithEvents lblRes_41 As System.Windows.Forms.Label
+    Public WithEvents lblRes_40 As System.Windows.Forms.Label
+    Public WithEvents lblRes_34 As System.Windows.Forms.Label
+    Public WithEvents lblRes_33 As System.Windows.Forms.Label
+    Public WithEvents lblRes_32 As System.Windows.Forms.Label
+    Public WithEvents lblRes_31 As System.Windows.Forms.Label
+    Public WithEvents lblRes_30 As System.Windows.Forms.Label
+    Public WithEvents lblRes_24 As System.Windows.Forms.Label
+    Public WithEvents lblRes_23 As System.Windows.Forms.Label
+    Public WithEvents lblRes_22 As System.Windows.Forms.Label
+    Public WithEvents lblRes_21 As System.Windows.Forms.Label
+    Public WithEvents lblRes_20 As System.Windows.Forms.Label
+    Public WithEvents lblRes_14 As System.Windows.Forms.Label
+    Public WithEvents lblRes_13 As System.Windows.Forms.Label
+    Public WithEvents lblRes_12 As System.Windows.Forms.Label
+    Public WithEvents lblRes_11 As System.Windows.Forms.Label
+    Public WithEvents lblRes_10 As System.Windows.Forms.Label
+    Public WithEvents lblOut_10 As System.Windows.Forms.Label
+    Public WithEvents lblOut_0 As System.Windows.Forms.Label
+    Public WithEvents lblOut_1 As System.Windows.Forms.Label
+    Public WithEvents lblOut_2 As System.Windows.Forms.Label
+    Public WithEvents lblOut_3 As System.Windows.Forms.Label
+    Public WithEvents lblOut_4 As System.Windows.Forms.Label
+    Public WithEvents lblOut_5 As System.Windows.Forms.Label
+    Public WithEvents lblOut_6 As System.Windows.Forms.Label
+    Public WithEvents lblOut_7 As System.Windows.Forms.Label
+    Public WithEvents lblOut_8 As System.Windows.Forms.Label
+    Public WithEvents lblOut_9 As System.Windows.Forms.Label
+    Public WithEvents lblPassFail_0 As System.Windows.Forms.Label
+    Public WithEvents lblPassFail_1 As System.Windows.Forms.Label
+    Public WithEvents lblPassFail_2 As System.Windows.Forms.Label
+    Public WithEvents lblPassFail_3 As System.Windows.Forms.Label
+    Public WithEvents lblPassFail_4 As System.Windows.Forms.Label
+    Public WithEvents cmdViewCalcDetails As System.Windows.Forms.Button
+    Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+    Public WithEvents optSectionRHS As System.Windows.Forms.RadioButton
+    Public WithEvents optSectionCHS As System.Windows.Forms.RadioButton
+    Public WithEvents picPlot As System.Windows.Forms.PictureBox
+    Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Public WithEvents optJoint_4 As System.Windows.Forms.RadioButton
+End Class
+End Namespace

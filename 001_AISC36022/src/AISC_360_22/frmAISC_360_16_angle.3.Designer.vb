@@ -1,0 +1,73 @@
+Namespace AISC_360_22
+Partial Class frmAISC_360_16_angle
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents lblGrade As System.Windows.Forms.Label
+    Public WithEvents lblSection As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents lstSections As System.Windows.Forms.ListBox
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents cmdRun As System.Windows.Forms.Button
+    Public WithEvents txtUserData_2 As System.Windows.Forms.TextBox
+    Public WithEvents txtUserData_1 As System.Windows.Forms.TextBox
+    Public WithEvents txtUserData_0 As System.Windows.Forms.TextBox
+    Public WithEvents lblAngle_2 As System.Windows.Forms.Label
+    Public WithEvents lblAngle_1 As System.Windows.Forms.Label
+    Public WithEvents lblAngle_0 As System.Windows.Forms.Label
+    Friend WithEvents dlgOpen As System.Windows.Forms.OpenFileDialog
+    Public WithEvents lblGen_4 As System.Windows.Forms.Label
+    Public WithEvents txtFvv_Y As System.Windows.Forms.TextBox
+    Public WithEvents lblShear2 As System.Windows.Forms.Label
+    Public WithEvents lblResults_Fvy As System.Windows.Forms.Label
+    Public WithEvents lblPassFail_Fvy As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFileM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblShowFy As System.Windows.Forms.Label
+    Friend WithEvents cboSection As System.Windows.Forms.ComboBox
+    Public WithEvents lblOut_32 As System.Windows.Forms.Label
+    Public WithEvents lblOut_33 As System.Windows.Forms.Label
+    Public WithEvents lblOut_34 As System.Windows.Forms.Label
+    Public WithEvents lblOut_35 As System.Windows.Forms.Label
+    Public WithEvents lblOut_36 As System.Windows.Forms.Label
+    Public WithEvents lblOut_37 As System.Windows.Forms.Label
+    Public WithEvents lblOut_38 As System.Windows.Forms.Label
+    Public WithEvents lblChapter_H_3 As System.Windows.Forms.Label
+    Public WithEvents lblPassFail_12 As System.Windows.Forms.Label
+    Public WithEvents lblPassFail_13 As System.Windows.Forms.Label
+    Public WithEvents lblOut_20 As System.Windows.Forms.Label
+    Public WithEvents lblOut_21 As System.Windows.Forms.Label
+    Public WithEvents lblOut_22 As System.Windows.Forms.Label
+    Public WithEvents lblOut_23 As System.Windows.Forms.Label
+    Public WithEvents lblOut_24 As System.Windows.Forms.Label
+    Public WithEvents lblOut_25 As System.Windows.Forms.Label
+    Public WithEvents lblOut_26 As System.Windows.Forms.Label
+    Public WithEvents lblChapter_H_2 As System.Windows.Forms.Label
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrintOutput As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrintPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optE5_b As System.Windows.Forms.RadioButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents optE5_a As System.Windows.Forms.RadioButton
+    Friend WithEvents optE5_other As System.Windows.Forms.RadioButton
+    Friend WithEvents txtMessages As System.Windows.Forms.TextBox
+    Friend WithEvents lblTorsion As System.Windows.Forms.Label
+    Friend WithEvents txtTorsion As System.Windows.Forms.TextBox
+    Friend WithEvents fraF10_2_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents dlgSave As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents mnuFileSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuRecentFiles As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents optDesignMethodLRFD As System.Windows.Forms.RadioButton
+End Class
+End Namespace

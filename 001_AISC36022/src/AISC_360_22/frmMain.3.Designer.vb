@@ -1,0 +1,3414 @@
+Namespace AISC_360_22
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.fraSingleSymBendingC = New System.Windows.Forms.GroupBox()
+        Me.optBendingFlange_1 = New System.Windows.Forms.RadioButton()
+        Me.optBendingFlange_0 = New System.Windows.Forms.RadioButton()
+        Me.txt_Fy = New System.Windows.Forms.TextBox()
+        Me.txtInput_4 = New System.Windows.Forms.TextBox()
+        Me.txtInput_5 = New System.Windows.Forms.TextBox()
+        Me.lblStressRatio2 = New System.Windows.Forms.Label()
+        Me.lblStressRatio3 = New System.Windows.Forms.Label()
+        Me.chkAppx8_Use = New System.Windows.Forms.CheckBox()
+        Me.txt_KzL = New System.Windows.Forms.TextBox()
+        Me.lbl_KzL = New System.Windows.Forms.Label()
+        Me.txtMz_Torsion = New System.Windows.Forms.TextBox()
+        Me.txtG5_Lv = New System.Windows.Forms.TextBox()
+        Me.lblG5_Lv = New System.Windows.Forms.Label()
+        Me.txtInput_3 = New System.Windows.Forms.TextBox()
+        Me.lbl_LTB_L = New System.Windows.Forms.Label()
+        Me.MainMenu1 = New System.Windows.Forms.MenuStrip()
+        Me.mnuFileM = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuOpen = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSave = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnufileExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnuMRU = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFactors = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuprintM = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuPrint = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuPrintPreview = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTorsionUBChannel = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnu_calc = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuWebCrippling = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAngleSection = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTeeSection = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuChaptK_joints = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAPIjoints = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuConvert = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuBoltPryingForces = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHelpM = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem()
+        Me._mnuHelp_2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnuHelpAbout = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Frame5 = New System.Windows.Forms.GroupBox()
+        Me.lbl_add_data_8 = New System.Windows.Forms.Label()
+        Me.lblStressRatio1 = New System.Windows.Forms.Label()
+        Me.lblYieldRatioMin = New System.Windows.Forms.Label()
+        Me.fraInPlaneMoment = New System.Windows.Forms.GroupBox()
+        Me.optIPmoment_0 = New System.Windows.Forms.RadioButton()
+        Me.optIPmoment_1 = New System.Windows.Forms.RadioButton()
+        Me.lblYieldRatioMax = New System.Windows.Forms.Label()
+        Me.lblPhiOmega_4 = New System.Windows.Forms.Label()
+        Me.lblPhiOmega_3 = New System.Windows.Forms.Label()
+        Me.lblPhiOmega_2 = New System.Windows.Forms.Label()
+        Me.lblPhiOmega_1 = New System.Windows.Forms.Label()
+        Me.lblPhiOmega_0 = New System.Windows.Forms.Label()
+        Me.lblMemberStresses_5 = New System.Windows.Forms.Label()
+        Me.lblGeneral_24 = New System.Windows.Forms.Label()
+        Me.lblGeneral_25 = New System.Windows.Forms.Label()
+        Me.lblGeneral_26 = New System.Windows.Forms.Label()
+        Me.lblGeneral_27 = New System.Windows.Forms.Label()
+        Me.lblGeneral_28 = New System.Windows.Forms.Label()
+        Me.lblGeneral_29 = New System.Windows.Forms.Label()
+        Me.lbl_Mx = New System.Windows.Forms.Label()
+        Me.lbl_Pt_dat = New System.Windows.Forms.Label()
+        Me.lbl_Pt = New System.Windows.Forms.Label()
+        Me.lbl_Pv_dat = New System.Windows.Forms.Label()
+        Me.lbl_My_dat = New System.Windows.Forms.Label()
+        Me.lbl_Mx_dat = New System.Windows.Forms.Label()
+        Me.lbl_Py_dat = New System.Windows.Forms.Label()
+        Me.lbl_Px_dat = New System.Windows.Forms.Label()
+        Me.lbl_Pv = New System.Windows.Forms.Label()
+        Me.lbl_My = New System.Windows.Forms.Label()
+        Me.lbl_Py = New System.Windows.Forms.Label()
+        Me.lbl_Px = New System.Windows.Forms.Label()
+        Me.lbl_axial_SL = New System.Windows.Forms.Label()
+        Me.lblCapacities = New System.Windows.Forms.Label()
+        Me.lblGen_22 = New System.Windows.Forms.Label()
+        Me.lbl_add_data_1 = New System.Windows.Forms.Label()
+        Me.lbl_add_data_2 = New System.Windows.Forms.Label()
+        Me.lbl_add_data_3 = New System.Windows.Forms.Label()
+        Me.lbl_add_data_4 = New System.Windows.Forms.Label()
+        Me.lbl_add_data_5 = New System.Windows.Forms.Label()
+        Me.lbl_add_data_6 = New System.Windows.Forms.Label()
+        Me.lbl_add_data_7 = New System.Windows.Forms.Label()
+        Me.lblYieldRatioShear = New System.Windows.Forms.Label()
+        Me.lblMemberStresses_0 = New System.Windows.Forms.Label()
+        Me.lblMemberStresses_1 = New System.Windows.Forms.Label()
+        Me.lblMemberStresses_2 = New System.Windows.Forms.Label()
+        Me.lblMemberStresses_3 = New System.Windows.Forms.Label()
+        Me.lblMemberStresses_4 = New System.Windows.Forms.Label()
+        Me.dlgOpen = New System.Windows.Forms.OpenFileDialog()
+        Me.dlgSave = New System.Windows.Forms.SaveFileDialog()
+        Me.Frame4 = New System.Windows.Forms.GroupBox()
+        Me.lbl_res_4 = New System.Windows.Forms.Label()
+        Me.lbl_res_5 = New System.Windows.Forms.Label()
+        Me.lbl_res_7 = New System.Windows.Forms.Label()
+        Me.lbl_res_8 = New System.Windows.Forms.Label()
+        Me.lbl_res_9 = New System.Windows.Forms.Label()
+        Me.lbl_res_10 = New System.Windows.Forms.Label()
+        Me.lbl_res_1 = New System.Windows.Forms.Label()
+        Me.lbl_res_2 = New System.Windows.Forms.Label()
+        Me.lbl_res_3 = New System.Windows.Forms.Label()
+        Me.lbl_res_6 = New System.Windows.Forms.Label()
+        Me.lbl_res_11 = New System.Windows.Forms.Label()
+        Me.lbl_res_13 = New System.Windows.Forms.Label()
+        Me.lbl_res_12 = New System.Windows.Forms.Label()
+        Me.lbl_res_14 = New System.Windows.Forms.Label()
+        Me.lblShear_3 = New System.Windows.Forms.Label()
+        Me.lblShear_0 = New System.Windows.Forms.Label()
+        Me.lblShear_1 = New System.Windows.Forms.Label()
+        Me.lblShear_2 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_20 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_21 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_22 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_23 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_24 = New System.Windows.Forms.Label()
+        Me.lblPass_Fail_5 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_4 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_3 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_2 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_1 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_0 = New System.Windows.Forms.Label()
+        Me.txtInput_1 = New System.Windows.Forms.TextBox()
+        Me.lblPass_Fail_4 = New System.Windows.Forms.Label()
+        Me.lblPass_Fail_3 = New System.Windows.Forms.Label()
+        Me.txtInput_2 = New System.Windows.Forms.TextBox()
+        Me.lblPass_Fail_1 = New System.Windows.Forms.Label()
+        Me.lblPass_Fail_2 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_9 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_8 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_7 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_6 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_5 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_14 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_13 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_12 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_11 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_10 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_19 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_18 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_17 = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_16 = New System.Windows.Forms.Label()
+        Me.lblCmx = New System.Windows.Forms.Label()
+        Me.lblCodeCheck_15 = New System.Windows.Forms.Label()
+        Me.lblCmy = New System.Windows.Forms.Label()
+        Me.lblPass_Fail_0 = New System.Windows.Forms.Label()
+        Me.fraMessages = New System.Windows.Forms.GroupBox()
+        Me.lstErrors = New System.Windows.Forms.ListBox()
+        Me.lstWarnings = New System.Windows.Forms.ListBox()
+        Me.lbl_lstErrors = New System.Windows.Forms.Label()
+        Me.Lbl_LstWarnings = New System.Windows.Forms.Label()
+        Me.cmdMoreData = New System.Windows.Forms.Button()
+        Me.Frame3 = New System.Windows.Forms.GroupBox()
+        Me.cmdShape_reverse = New System.Windows.Forms.Button()
+        Me.cmdShape_All = New System.Windows.Forms.Button()
+        Me.cmdShape_CHS = New System.Windows.Forms.Button()
+        Me.cmdShape_RHS = New System.Windows.Forms.Button()
+        Me.cmdShape_C = New System.Windows.Forms.Button()
+        Me.cmdShape_I = New System.Windows.Forms.Button()
+        Me.lblsection = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_13 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_12 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_15 = New System.Windows.Forms.Label()
+        Me.lblGeneral_21 = New System.Windows.Forms.Label()
+        Me.lblGeneral_20 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_0 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_10 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_6 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_7 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_8 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_9 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_5 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_1 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_2 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_3 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_4 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_16 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_17 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_11 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_14 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_18 = New System.Windows.Forms.Label()
+        Me.cmdViewSection = New System.Windows.Forms.Button()
+        Me.cmdDisplaySectProps = New System.Windows.Forms.Button()
+        Me.fraRolledWelded = New System.Windows.Forms.Panel()
+        Me.optManufacture_0 = New System.Windows.Forms.RadioButton()
+        Me.optManufacture_1 = New System.Windows.Forms.RadioButton()
+        Me.lstSections = New System.Windows.Forms.ListBox()
+        Me.cmdUserSection = New System.Windows.Forms.Button()
+        Me.Combo_sect = New System.Windows.Forms.ComboBox()
+        Me._lblLine_5 = New System.Windows.Forms.Label()
+        Me._lblLine_4 = New System.Windows.Forms.Label()
+        Me.Lbl_sec_data_19 = New System.Windows.Forms.Label()
+        Me.Label26 = New System.Windows.Forms.Label()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.lblGrade = New System.Windows.Forms.Label()
+        Me.Label30 = New System.Windows.Forms.Label()
+        Me.lbl_Fy = New System.Windows.Forms.Label()
+        Me.Frame1 = New System.Windows.Forms.GroupBox()
+        Me.cmdGetCb = New System.Windows.Forms.Button()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.optSpec_2 = New System.Windows.Forms.RadioButton()
+        Me.optSpec_1 = New System.Windows.Forms.RadioButton()
+        Me.lblMz_Torsion = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.cmdContinuousBeam = New System.Windows.Forms.Button()
+        Me.lbl_KyL = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.lbl_KxL = New System.Windows.Forms.Label()
+        Me.lblPhiNonstandard = New System.Windows.Forms.Label()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.optDesignASD = New System.Windows.Forms.RadioButton()
+        Me.optDesignLRFD = New System.Windows.Forms.RadioButton()
+        Me.lblGeneral_7 = New System.Windows.Forms.Label()
+        Me.imgShape_2 = New System.Windows.Forms.PictureBox()
+        Me.cmdBatchAnalysis = New System.Windows.Forms.Button()
+        Me.imgShape_3 = New System.Windows.Forms.PictureBox()
+        Me.lstSteel = New System.Windows.Forms.ListBox()
+        Me.imgShape_1 = New System.Windows.Forms.PictureBox()
+        Me.optUnits_1 = New System.Windows.Forms.RadioButton()
+        Me.imgShape_0 = New System.Windows.Forms.PictureBox()
+        Me.optUnits_0 = New System.Windows.Forms.RadioButton()
+        Me.cmdReset = New System.Windows.Forms.Button()
+        Me.txtInput_0 = New System.Windows.Forms.TextBox()
+        Me.lstSteelGrade = New System.Windows.Forms.ListBox()
+        Me.txtInput_7 = New System.Windows.Forms.TextBox()
+        Me.txtInput_8 = New System.Windows.Forms.TextBox()
+        Me.txtInput_9 = New System.Windows.Forms.TextBox()
+        Me.txtInput_10 = New System.Windows.Forms.TextBox()
+        Me.cmd_calc_loads = New System.Windows.Forms.Button()
+        Me._lblLine_3 = New System.Windows.Forms.Label()
+        Me._lblLine_2 = New System.Windows.Forms.Label()
+        Me._lblLine_1 = New System.Windows.Forms.Label()
+        Me._lblLine_0 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.lblGeneral_0 = New System.Windows.Forms.Label()
+        Me._lblGeneral_3 = New System.Windows.Forms.Label()
+        Me._lblGeneral_4 = New System.Windows.Forms.Label()
+        Me._lblGeneral_11 = New System.Windows.Forms.Label()
+        Me.lblGeneral_12 = New System.Windows.Forms.Label()
+        Me.lblGeneral_14 = New System.Windows.Forms.Label()
+        Me.lblGeneral_15 = New System.Windows.Forms.Label()
+        Me.lblGeneral_13 = New System.Windows.Forms.Label()
+        Me.lblGeneral_16 = New System.Windows.Forms.Label()
+        Me._lblGeneral_1 = New System.Windows.Forms.Label()
+        Me.lbl_Fy_set = New System.Windows.Forms.Label()
+        Me.dlgPrint = New System.Windows.Forms.PrintDialog()
+        Me.dlgPrintPreview = New System.Windows.Forms.PrintPreviewDialog()
+        Me.SectionsImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.fraSingleSymBendingC.SuspendLayout()
+        Me.MainMenu1.SuspendLayout()
+        Me.Frame5.SuspendLayout()
+        Me.fraInPlaneMoment.SuspendLayout()
+        Me.Frame4.SuspendLayout()
+        Me.fraMessages.SuspendLayout()
+        Me.Frame3.SuspendLayout()
+        Me.fraRolledWelded.SuspendLayout()
+        Me.Frame1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.imgShape_2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgShape_3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgShape_1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgShape_0, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ToolTip1
+        '
+        Me.ToolTip1.AutoPopDelay = 15000
+        Me.ToolTip1.InitialDelay = 500
+        Me.ToolTip1.ReshowDelay = 100
+        '
+        'fraSingleSymBendingC
+        '
+        Me.fraSingleSymBendingC.BackColor = System.Drawing.SystemColors.Control
+        Me.fraSingleSymBendingC.Controls.Add(Me.optBendingFlange_1)
+        Me.fraSingleSymBendingC.Controls.Add(Me.optBendingFlange_0)
+        Me.fraSingleSymBendingC.Enabled = False
+        Me.fraSingleSymBendingC.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.fraSingleSymBendingC.Location = New System.Drawing.Point(6, 527)
+        Me.fraSingleSymBendingC.Name = "fraSingleSymBendingC"
+        Me.fraSingleSymBendingC.Padding = New System.Windows.Forms.Padding(0)
+        Me.fraSingleSymBendingC.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.fraSingleSymBendingC.Size = New System.Drawing.Size(196, 34)
+        Me.fraSingleSymBendingC.TabIndex = 173
+        Me.fraSingleSymBendingC.TabStop = False
+        Me.fraSingleSymBendingC.Text = "Compression flange in bending"
+        Me.ToolTip1.SetToolTip(Me.fraSingleSymBendingC, "Select the flange that is in bending compression.")
+        '
+        'optBendingFlange_1
+        '
+        Me.optBendingFlange_1.BackColor = System.Drawing.SystemColors.Control
+        Me.optBendingFlange_1.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.optBendingFlange_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optBendingFlange_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optBendingFlange_1.Location = New System.Drawing.Point(114, 15)
+        Me.optBendingFlange_1.Name = "optBendingFlange_1"
+        Me.optBendingFlange_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optBendingFlange_1.Size = New System.Drawing.Size(64, 16)
+        Me.optBendingFlange_1.TabIndex = 175
+        Me.optBendingFlange_1.TabStop = True
+        Me.optBendingFlange_1.Text = "Bottom"
+        Me.optBendingFlange_1.UseVisualStyleBackColor = False
+        '
+        'optBendingFlange_0
+        '
+        Me.optBendingFlange_0.BackColor = System.Drawing.SystemColors.Control
+        Me.optBendingFlange_0.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.optBendingFlange_0.Checked = True
+        Me.optBendingFlange_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optBendingFlange_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optBendingFlange_0.Location = New System.Drawing.Point(18, 15)
+        Me.optBendingFlange_0.Name = "optBendingFlange_0"
+        Me.optBendingFlange_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optBendingFlange_0.Size = New System.Drawing.Size(52, 17)
+        Me.optBendingFlange_0.TabIndex = 174
+        Me.optBendingFlange_0.TabStop = True
+        Me.optBendingFlange_0.Text = "Top"
+        Me.optBendingFlange_0.UseVisualStyleBackColor = False
+        '
+        'txt_Fy
+        '
+        Me.txt_Fy.AcceptsReturn = True
+        Me.txt_Fy.BackColor = System.Drawing.SystemColors.Window
+        Me.txt_Fy.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txt_Fy.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txt_Fy.Location = New System.Drawing.Point(134, 205)
+        Me.txt_Fy.MaxLength = 0
+        Me.txt_Fy.Name = "txt_Fy"
+        Me.txt_Fy.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txt_Fy.Size = New System.Drawing.Size(66, 20)
+        Me.txt_Fy.TabIndex = 17
+        Me.txt_Fy.Text = " "
+        Me.ToolTip1.SetToolTip(Me.txt_Fy, " To use a specific value of Fy, click on the input box then enter Fy """)
+        '
+        'txtInput_4
+        '
+        Me.txtInput_4.AcceptsReturn = True
+        Me.txtInput_4.BackColor = System.Drawing.Color.White
+        Me.txtInput_4.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_4.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_4.Location = New System.Drawing.Point(135, 359)
+        Me.txtInput_4.MaxLength = 0
+        Me.txtInput_4.Name = "txtInput_4"
+        Me.txtInput_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_4.Size = New System.Drawing.Size(67, 20)
+        Me.txtInput_4.TabIndex = 4
+        Me.txtInput_4.Text = " "
+        Me.ToolTip1.SetToolTip(Me.txtInput_4, "Column buckling length = Kx.Lx")
+        '
+        'txtInput_5
+        '
+        Me.txtInput_5.AcceptsReturn = True
+        Me.txtInput_5.BackColor = System.Drawing.Color.White
+        Me.txtInput_5.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_5.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_5.Location = New System.Drawing.Point(135, 380)
+        Me.txtInput_5.MaxLength = 0
+        Me.txtInput_5.Name = "txtInput_5"
+        Me.txtInput_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_5.Size = New System.Drawing.Size(67, 20)
+        Me.txtInput_5.TabIndex = 5
+        Me.txtInput_5.Text = " "
+        Me.ToolTip1.SetToolTip(Me.txtInput_5, "Column buckling length = Ky.Ly")
+        '
+        'lblStressRatio2
+        '
+        Me.lblStressRatio2.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblStressRatio2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblStressRatio2.Location = New System.Drawing.Point(145, 273)
+        Me.lblStressRatio2.Name = "lblStressRatio2"
+        Me.lblStressRatio2.Size = New System.Drawing.Size(12, 12)
+        Me.lblStressRatio2.TabIndex = 227
+        Me.ToolTip1.SetToolTip(Me.lblStressRatio2, "A warning check on the ratio f/Fy.")
+        '
+        'lblStressRatio3
+        '
+        Me.lblStressRatio3.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblStressRatio3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblStressRatio3.Location = New System.Drawing.Point(145, 289)
+        Me.lblStressRatio3.Name = "lblStressRatio3"
+        Me.lblStressRatio3.Size = New System.Drawing.Size(12, 12)
+        Me.lblStressRatio3.TabIndex = 228
+        Me.ToolTip1.SetToolTip(Me.lblStressRatio3, "A warning check on the ratio f/Fy.")
+        '
+        'chkAppx8_Use
+        '
+        Me.chkAppx8_Use.AutoSize = True
+        Me.chkAppx8_Use.Location = New System.Drawing.Point(18, 383)
+        Me.chkAppx8_Use.Name = "chkAppx8_Use"
+        Me.chkAppx8_Use.Size = New System.Drawing.Size(101, 17)
+        Me.chkAppx8_Use.TabIndex = 69
+        Me.chkAppx8_Use.Text = "Use Appendix 8"
+        Me.ToolTip1.SetToolTip(Me.chkAppx8_Use, "Use Appendix 8.2.1 to apply B1 to Mrx, Mry for compression members." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Appendix 8.2" & _
+                ".1 should be used when Mrx, Mry are derived from a first order analysis.")
+        Me.chkAppx8_Use.UseVisualStyleBackColor = True
+        Me.chkAppx8_Use.Visible = False
+        '
+        'txt_KzL
+        '
+        Me.txt_KzL.AcceptsReturn = True
+        Me.txt_KzL.BackColor = System.Drawing.Color.White
+        Me.txt_KzL.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txt_KzL.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txt_KzL.Location = New System.Drawing.Point(135, 401)
+        Me.txt_KzL.MaxLength = 0
+        Me.txt_KzL.Name = "txt_KzL"
+        Me.txt_KzL.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txt_KzL.Size = New System.Drawing.Size(67, 20)
+        Me.txt_KzL.TabIndex = 6
+        Me.txt_KzL.Text = " "
+        Me.ToolTip1.SetToolTip(Me.txt_KzL, "Column Torsion length. Double click to use the Lb value")
+        '
+        'lbl_KzL
+        '
+        Me.lbl_KzL.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_KzL.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_KzL.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_KzL.Location = New System.Drawing.Point(7, 404)
+        Me.lbl_KzL.Name = "lbl_KzL"
+        Me.lbl_KzL.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_KzL.Size = New System.Drawing.Size(121, 17)
+        Me.lbl_KzL.TabIndex = 190
+        Me.lbl_KzL.Text = "Lc.z  col z-z (E4.)"
+        Me.ToolTip1.SetToolTip(Me.lbl_KzL, "Column Torsion length. Double click to use the Lb value")
+        '
+        'txtMz_Torsion
+        '
+        Me.txtMz_Torsion.AcceptsReturn = True
+        Me.txtMz_Torsion.BackColor = System.Drawing.Color.White
+        Me.txtMz_Torsion.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtMz_Torsion.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtMz_Torsion.Location = New System.Drawing.Point(139, 649)
+        Me.txtMz_Torsion.MaxLength = 0
+        Me.txtMz_Torsion.Name = "txtMz_Torsion"
+        Me.txtMz_Torsion.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtMz_Torsion.Size = New System.Drawing.Size(63, 20)
+        Me.txtMz_Torsion.TabIndex = 11
+        Me.txtMz_Torsion.Text = " "
+        Me.ToolTip1.SetToolTip(Me.txtMz_Torsion, "This is only available for HSS, RHS/CHS sections")
+        '
+        'txtG5_Lv
+        '
+        Me.txtG5_Lv.AcceptsReturn = True
+        Me.txtG5_Lv.BackColor = System.Drawing.Color.White
+        Me.txtG5_Lv.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtG5_Lv.Location = New System.Drawing.Point(134, 424)
+        Me.txtG5_Lv.MaxLength = 0
+        Me.txtG5_Lv.Name = "txtG5_Lv"
+        Me.txtG5_Lv.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtG5_Lv.Size = New System.Drawing.Size(67, 20)
+        Me.txtG5_Lv.TabIndex = 7
+        Me.txtG5_Lv.Text = " "
+        Me.ToolTip1.SetToolTip(Me.txtG5_Lv, "Column Torsion length. Double click to use the Lb value")
+        '
+        'lblG5_Lv
+        '
+        Me.lblG5_Lv.BackColor = System.Drawing.SystemColors.Control
+        Me.lblG5_Lv.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblG5_Lv.Location = New System.Drawing.Point(6, 427)
+        Me.lblG5_Lv.Name = "lblG5_Lv"
+        Me.lblG5_Lv.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblG5_Lv.Size = New System.Drawing.Size(121, 16)
+        Me.lblG5_Lv.TabIndex = 196
+        Me.lblG5_Lv.Text = "Lv    G5 (G5-2a)"
+        Me.ToolTip1.SetToolTip(Me.lblG5_Lv, "Column Torsion length. Double click to use the Lb value")
+        '
+        'txtInput_3
+        '
+        Me.txtInput_3.AcceptsReturn = True
+        Me.txtInput_3.BackColor = System.Drawing.Color.White
+        Me.txtInput_3.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_3.Location = New System.Drawing.Point(135, 338)
+        Me.txtInput_3.MaxLength = 0
+        Me.txtInput_3.Name = "txtInput_3"
+        Me.txtInput_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_3.Size = New System.Drawing.Size(67, 20)
+        Me.txtInput_3.TabIndex = 3
+        Me.txtInput_3.Text = " "
+        '
+        'lbl_LTB_L
+        '
+        Me.lbl_LTB_L.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_LTB_L.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_LTB_L.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_LTB_L.Location = New System.Drawing.Point(8, 341)
+        Me.lbl_LTB_L.Name = "lbl_LTB_L"
+        Me.lbl_LTB_L.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_LTB_L.Size = New System.Drawing.Size(113, 17)
+        Me.lbl_LTB_L.TabIndex = 28
+        Me.lbl_LTB_L.Text = "Lb    LTB (F.)"
+        '
+        'MainMenu1
+        '
+        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFileM, Me.mnuFactors, Me.mnuprintM, Me.mnuTorsionUBChannel, Me.mnu_calc, Me.mnuWebCrippling, Me.mnuAngleSection, Me.mnuTeeSection, Me.mnuChaptK_joints, Me.mnuAPIjoints, Me.mnuConvert, Me.mnuBoltPryingForces, Me.mnuHelpM})
+        Me.MainMenu1.Location = New System.Drawing.Point(0, 0)
+        Me.MainMenu1.Name = "MainMenu1"
+        Me.MainMenu1.Size = New System.Drawing.Size(862, 24)
+        Me.MainMenu1.TabIndex = 68
+        '
+        'mnuFileM
+        '
+        Me.mnuFileM.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuOpen, Me.mnuSave, Me.ToolStripMenuItem1, Me.mnufileExit, Me.ToolStripMenuItem2, Me.mnuMRU})
+        Me.mnuFileM.Name = "mnuFileM"
+        Me.mnuFileM.Size = New System.Drawing.Size(37, 20)
+        Me.mnuFileM.Text = "File"
+        '
+        'mnuOpen
+        '
+        Me.mnuOpen.Image = CType(resources.GetObject("mnuOpen.Image"), System.Drawing.Image)
+        Me.mnuOpen.Name = "mnuOpen"
+        Me.mnuOpen.Size = New System.Drawing.Size(160, 22)
+        Me.mnuOpen.Text = "Open input data"
+        '
+        'mnuSave
+        '
+        Me.mnuSave.Image = CType(resources.GetObject("mnuSave.Image"), System.Drawing.Image)
+        Me.mnuSave.Name = "mnuSave"
+        Me.mnuSave.Size = New System.Drawing.Size(160, 22)
+        Me.mnuSave.Text = "Save input data"
+        '
+        'ToolStripMenuItem1
+        '
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(157, 6)
+        '
+        'mnufileExit
+        '
+        Me.mnufileExit.Name = "mnufileExit"
+        Me.mnufileExit.Size = New System.Drawing.Size(160, 22)
+        Me.mnufileExit.Text = "Exit"
+        '
+        'ToolStripMenuItem2
+        '
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(157, 6)
+        '
+        'mnuMRU
+        '
+        Me.mnuMRU.Name = "mnuMRU"
+        Me.mnuMRU.Size = New System.Drawing.Size(160, 22)
+        Me.mnuMRU.Text = "Previous files..."
+        '
+        'mnuFactors
+        '
+        Me.mnuFactors.Name = "mnuFactors"
+        Me.mnuFactors.Size = New System.Drawing.Size(55, 20)
+        Me.mnuFactors.Text = "Set Phi"
+        '
+        'mnuprintM
+        '
+        Me.mnuprintM.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuPrint, Me.mnuPrintPreview})
+        Me.mnuprintM.Name = "mnuprintM"
+        Me.mnuprintM.Size = New System.Drawing.Size(83, 20)
+        Me.mnuprintM.Text = "Print output"
+        '
+        'mnuPrint
+        '
+        Me.mnuPrint.Image = CType(resources.GetObject("mnuPrint.Image"), System.Drawing.Image)
+        Me.mnuPrint.Name = "mnuPrint"
+        Me.mnuPrint.Size = New System.Drawing.Size(180, 22)
+        Me.mnuPrint.Text = "Print"
+        '
+        'mnuPrintPreview
+        '
+        Me.mnuPrintPreview.Image = CType(resources.GetObject("mnuPrintPreview.Image"), System.Drawing.Image)
+        Me.mnuPrintPreview.Name = "mnuPrintPreview"
+        Me.mnuPrintPreview.Size = New System.Drawing.Size(180, 22)
+        Me.mnuPrintPreview.Text = "Print preview"
+        '
+        'mnuTorsionUBChannel
+        '
+        Me.mnuTorsionUBChannel.Name = "mnuTorsionUBChannel"
+        Me.mnuTorsionUBChannel.Size = New System.Drawing.Size(96, 20)
+        Me.mnuTorsionUBChannel.Text = "Torsion to DG9"
+        '
+        'mnu_calc
+        '
+        Me.mnu_calc.Name = "mnu_calc"
+        Me.mnu_calc.Size = New System.Drawing.Size(73, 20)
+        Me.mnu_calc.Text = "Calculator"
+        '
+        'mnuWebCrippling
+        '
+        Me.mnuWebCrippling.Name = "mnuWebCrippling"
+        Me.mnuWebCrippling.Size = New System.Drawing.Size(104, 20)
+        Me.mnuWebCrippling.Text = "Web loads (J10.)"
+        '
+        'mnuAngleSection
+        '
+        Me.mnuAngleSection.Name = "mnuAngleSection"
+        Me.mnuAngleSection.Size = New System.Drawing.Size(83, 20)
+        Me.mnuAngleSection.Text = "Single angle"
+        '
+        'mnuTeeSection
+        '
+        Me.mnuTeeSection.Name = "mnuTeeSection"
+        Me.mnuTeeSection.Size = New System.Drawing.Size(77, 20)
+        Me.mnuTeeSection.Text = "Tee section"
+        '
+        'mnuChaptK_joints
+        '
+        Me.mnuChaptK_joints.Name = "mnuChaptK_joints"
+        Me.mnuChaptK_joints.Size = New System.Drawing.Size(96, 20)
+        Me.mnuChaptK_joints.Text = "Chapt. K joints"
+        '
+        'mnuAPIjoints
+        '
+        Me.mnuAPIjoints.Name = "mnuAPIjoints"
+        Me.mnuAPIjoints.Size = New System.Drawing.Size(69, 20)
+        Me.mnuAPIjoints.Text = "API joints"
+        Me.mnuAPIjoints.Visible = False
+        '
+        'mnuConvert
+        '
+        Me.mnuConvert.Name = "mnuConvert"
+        Me.mnuConvert.Size = New System.Drawing.Size(90, 20)
+        Me.mnuConvert.Text = "Convert units"
+        Me.mnuConvert.Visible = False
+        '
+        'mnuBoltPryingForces
+        '
+        Me.mnuBoltPryingForces.Name = "mnuBoltPryingForces"
+        Me.mnuBoltPryingForces.Size = New System.Drawing.Size(112, 20)
+        Me.mnuBoltPryingForces.Text = "Bolt prying forces"
+        '
+        'mnuHelpM
+        '
+        Me.mnuHelpM.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelp, Me._mnuHelp_2, Me.mnuHelpAbout})
+        Me.mnuHelpM.Name = "mnuHelpM"
+        Me.mnuHelpM.Size = New System.Drawing.Size(44, 20)
+        Me.mnuHelpM.Text = "Help"
+        '
+        'mnuHelp
+        '
+        Me.mnuHelp.Image = CType(resources.GetObject("mnuHelp.Image"), System.Drawing.Image)
+        Me.mnuHelp.Name = "mnuHelp"
+        Me.mnuHelp.Size = New System.Drawing.Size(122, 22)
+        Me.mnuHelp.Text = "Contents"
+        '
+        '_mnuHelp_2
+        '
+        Me._mnuHelp_2.Name = "_mnuHelp_2"
+        Me._mnuHelp_2.Size = New System.Drawing.Size(119, 6)
+        '
+        'mnuHelpAbout
+        '
+        Me.mnuHelpAbout.Name = "mnuHelpAbout"
+        Me.mnuHelpAbout.Size = New System.Drawing.Size(122, 22)
+        Me.mnuHelpAbout.Text = "About"
+        '
+        'Frame5
+        '
+        Me.Frame5.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame5.Controls.Add(Me.lbl_add_data_8)
+        Me.Frame5.Controls.Add(Me.lblStressRatio3)
+        Me.Frame5.Controls.Add(Me.lblStressRatio2)
+        Me.Frame5.Controls.Add(Me.lblStressRatio1)
+        Me.Frame5.Controls.Add(Me.lblYieldRatioMin)
+        Me.Frame5.Controls.Add(Me.fraInPlaneMoment)
+        Me.Frame5.Controls.Add(Me.lblYieldRatioMax)
+        Me.Frame5.Controls.Add(Me.lblPhiOmega_4)
+        Me.Frame5.Controls.Add(Me.lblPhiOmega_3)
+        Me.Frame5.Controls.Add(Me.lblPhiOmega_2)
+        Me.Frame5.Controls.Add(Me.lblPhiOmega_1)
+        Me.Frame5.Controls.Add(Me.lblPhiOmega_0)
+        Me.Frame5.Controls.Add(Me.lblMemberStresses_5)
+        Me.Frame5.Controls.Add(Me.lblGeneral_24)
+        Me.Frame5.Controls.Add(Me.lblGeneral_25)
+        Me.Frame5.Controls.Add(Me.lblGeneral_26)
+        Me.Frame5.Controls.Add(Me.lblGeneral_27)
+        Me.Frame5.Controls.Add(Me.lblGeneral_28)
+        Me.Frame5.Controls.Add(Me.lblGeneral_29)
+        Me.Frame5.Controls.Add(Me.lbl_Mx)
+        Me.Frame5.Controls.Add(Me.lbl_Pt_dat)
+        Me.Frame5.Controls.Add(Me.lbl_Pt)
+        Me.Frame5.Controls.Add(Me.lbl_Pv_dat)
+        Me.Frame5.Controls.Add(Me.lbl_My_dat)
+        Me.Frame5.Controls.Add(Me.lbl_Mx_dat)
+        Me.Frame5.Controls.Add(Me.lbl_Py_dat)
+        Me.Frame5.Controls.Add(Me.lbl_Px_dat)
+        Me.Frame5.Controls.Add(Me.lbl_Pv)
+        Me.Frame5.Controls.Add(Me.lbl_My)
+        Me.Frame5.Controls.Add(Me.lbl_Py)
+        Me.Frame5.Controls.Add(Me.lbl_Px)
+        Me.Frame5.Controls.Add(Me.lbl_axial_SL)
+        Me.Frame5.Controls.Add(Me.lblCapacities)
+        Me.Frame5.Controls.Add(Me.lblGen_22)
+        Me.Frame5.Controls.Add(Me.lbl_add_data_1)
+        Me.Frame5.Controls.Add(Me.lbl_add_data_2)
+        Me.Frame5.Controls.Add(Me.lbl_add_data_3)
+        Me.Frame5.Controls.Add(Me.lbl_add_data_4)
+        Me.Frame5.Controls.Add(Me.lbl_add_data_5)
+        Me.Frame5.Controls.Add(Me.lbl_add_data_6)
+        Me.Frame5.Controls.Add(Me.lbl_add_data_7)
+        Me.Frame5.Controls.Add(Me.lblYieldRatioShear)
+        Me.Frame5.Controls.Add(Me.lblMemberStresses_0)
+        Me.Frame5.Controls.Add(Me.lblMemberStresses_1)
+        Me.Frame5.Controls.Add(Me.lblMemberStresses_2)
+        Me.Frame5.Controls.Add(Me.lblMemberStresses_3)
+        Me.Frame5.Controls.Add(Me.lblMemberStresses_4)
+        Me.Frame5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame5.Location = New System.Drawing.Point(659, 27)
+        Me.Frame5.Name = "Frame5"
+        Me.Frame5.Padding = New System.Windows.Forms.Padding(0)
+        Me.Frame5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Frame5.Size = New System.Drawing.Size(198, 705)
+        Me.Frame5.TabIndex = 67
+        Me.Frame5.TabStop = False
+        Me.Frame5.Text = "Additional results"
+        '
+        'lbl_add_data_8
+        '
+        Me.lbl_add_data_8.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_add_data_8.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_add_data_8.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_add_data_8.Location = New System.Drawing.Point(7, 147)
+        Me.lbl_add_data_8.Name = "lbl_add_data_8"
+        Me.lbl_add_data_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_add_data_8.Size = New System.Drawing.Size(146, 17)
+        Me.lbl_add_data_8.TabIndex = 229
+        Me.lbl_add_data_8.Text = "Additional data"
+        '
+        'lblStressRatio1
+        '
+        Me.lblStressRatio1.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblStressRatio1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblStressRatio1.Location = New System.Drawing.Point(145, 259)
+        Me.lblStressRatio1.Name = "lblStressRatio1"
+        Me.lblStressRatio1.Size = New System.Drawing.Size(12, 12)
+        Me.lblStressRatio1.TabIndex = 226
+        '
+        'lblYieldRatioMin
+        '
+        Me.lblYieldRatioMin.BackColor = System.Drawing.SystemColors.Control
+        Me.lblYieldRatioMin.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblYieldRatioMin.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblYieldRatioMin.Location = New System.Drawing.Point(7, 273)
+        Me.lblYieldRatioMin.Name = "lblYieldRatioMin"
+        Me.lblYieldRatioMin.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblYieldRatioMin.Size = New System.Drawing.Size(134, 13)
+        Me.lblYieldRatioMin.TabIndex = 225
+        Me.lblYieldRatioMin.Text = " "
+        '
+        'fraInPlaneMoment
+        '
+        Me.fraInPlaneMoment.BackColor = System.Drawing.SystemColors.Control
+        Me.fraInPlaneMoment.Controls.Add(Me.optIPmoment_0)
+        Me.fraInPlaneMoment.Controls.Add(Me.optIPmoment_1)
+        Me.fraInPlaneMoment.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.fraInPlaneMoment.Location = New System.Drawing.Point(88, 209)
+        Me.fraInPlaneMoment.Name = "fraInPlaneMoment"
+        Me.fraInPlaneMoment.Padding = New System.Windows.Forms.Padding(0)
+        Me.fraInPlaneMoment.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.fraInPlaneMoment.Size = New System.Drawing.Size(55, 37)
+        Me.fraInPlaneMoment.TabIndex = 12
+        Me.fraInPlaneMoment.TabStop = False
+        Me.fraInPlaneMoment.Text = "Moment in plane of frame (Chapt. C)"
+        Me.fraInPlaneMoment.Visible = False
+        '
+        'optIPmoment_0
+        '
+        Me.optIPmoment_0.BackColor = System.Drawing.SystemColors.Control
+        Me.optIPmoment_0.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.optIPmoment_0.Checked = True
+        Me.optIPmoment_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optIPmoment_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optIPmoment_0.Location = New System.Drawing.Point(48, 15)
+        Me.optIPmoment_0.Name = "optIPmoment_0"
+        Me.optIPmoment_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optIPmoment_0.Size = New System.Drawing.Size(44, 15)
+        Me.optIPmoment_0.TabIndex = 14
+        Me.optIPmoment_0.TabStop = True
+        Me.optIPmoment_0.Text = "Mx"
+        Me.optIPmoment_0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.optIPmoment_0.UseVisualStyleBackColor = False
+        '
+        'optIPmoment_1
+        '
+        Me.optIPmoment_1.BackColor = System.Drawing.SystemColors.Control
+        Me.optIPmoment_1.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.optIPmoment_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optIPmoment_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optIPmoment_1.Location = New System.Drawing.Point(142, 14)
+        Me.optIPmoment_1.Name = "optIPmoment_1"
+        Me.optIPmoment_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optIPmoment_1.Size = New System.Drawing.Size(41, 18)
+        Me.optIPmoment_1.TabIndex = 13
+        Me.optIPmoment_1.TabStop = True
+        Me.optIPmoment_1.Text = "My"
+        Me.optIPmoment_1.UseVisualStyleBackColor = False
+        '
+        'lblYieldRatioMax
+        '
+        Me.lblYieldRatioMax.BackColor = System.Drawing.SystemColors.Control
+        Me.lblYieldRatioMax.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblYieldRatioMax.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblYieldRatioMax.Location = New System.Drawing.Point(7, 258)
+        Me.lblYieldRatioMax.Name = "lblYieldRatioMax"
+        Me.lblYieldRatioMax.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblYieldRatioMax.Size = New System.Drawing.Size(132, 13)
+        Me.lblYieldRatioMax.TabIndex = 224
+        Me.lblYieldRatioMax.Text = " "
+        '
+        'lblPhiOmega_4
+        '
+        Me.lblPhiOmega_4.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPhiOmega_4.Location = New System.Drawing.Point(84, 384)
+        Me.lblPhiOmega_4.Name = "lblPhiOmega_4"
+        Me.lblPhiOmega_4.Size = New System.Drawing.Size(59, 14)
+        Me.lblPhiOmega_4.TabIndex = 223
+        '
+        'lblPhiOmega_3
+        '
+        Me.lblPhiOmega_3.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPhiOmega_3.Location = New System.Drawing.Point(10, 384)
+        Me.lblPhiOmega_3.Name = "lblPhiOmega_3"
+        Me.lblPhiOmega_3.Size = New System.Drawing.Size(59, 14)
+        Me.lblPhiOmega_3.TabIndex = 222
+        '
+        'lblPhiOmega_2
+        '
+        Me.lblPhiOmega_2.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPhiOmega_2.Location = New System.Drawing.Point(85, 367)
+        Me.lblPhiOmega_2.Name = "lblPhiOmega_2"
+        Me.lblPhiOmega_2.Size = New System.Drawing.Size(58, 14)
+        Me.lblPhiOmega_2.TabIndex = 221
+        '
+        'lblPhiOmega_1
+        '
+        Me.lblPhiOmega_1.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPhiOmega_1.Location = New System.Drawing.Point(10, 367)
+        Me.lblPhiOmega_1.Name = "lblPhiOmega_1"
+        Me.lblPhiOmega_1.Size = New System.Drawing.Size(58, 14)
+        Me.lblPhiOmega_1.TabIndex = 220
+        '
+        'lblPhiOmega_0
+        '
+        Me.lblPhiOmega_0.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPhiOmega_0.Location = New System.Drawing.Point(10, 350)
+        Me.lblPhiOmega_0.Name = "lblPhiOmega_0"
+        Me.lblPhiOmega_0.Size = New System.Drawing.Size(119, 14)
+        Me.lblPhiOmega_0.TabIndex = 219
+        '
+        'lblMemberStresses_5
+        '
+        Me.lblMemberStresses_5.BackColor = System.Drawing.SystemColors.Control
+        Me.lblMemberStresses_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblMemberStresses_5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblMemberStresses_5.Location = New System.Drawing.Point(7, 242)
+        Me.lblMemberStresses_5.Name = "lblMemberStresses_5"
+        Me.lblMemberStresses_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblMemberStresses_5.Size = New System.Drawing.Size(139, 13)
+        Me.lblMemberStresses_5.TabIndex = 218
+        Me.lblMemberStresses_5.Text = " "
+        '
+        'lblGeneral_24
+        '
+        Me.lblGeneral_24.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_24.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_24.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_24.Location = New System.Drawing.Point(124, 487)
+        Me.lblGeneral_24.Name = "lblGeneral_24"
+        Me.lblGeneral_24.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_24.Size = New System.Drawing.Size(28, 16)
+        Me.lblGeneral_24.TabIndex = 217
+        Me.lblGeneral_24.Text = "kN"
+        '
+        'lblGeneral_25
+        '
+        Me.lblGeneral_25.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_25.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_25.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_25.Location = New System.Drawing.Point(124, 505)
+        Me.lblGeneral_25.Name = "lblGeneral_25"
+        Me.lblGeneral_25.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_25.Size = New System.Drawing.Size(28, 16)
+        Me.lblGeneral_25.TabIndex = 216
+        Me.lblGeneral_25.Text = "kN"
+        '
+        'lblGeneral_26
+        '
+        Me.lblGeneral_26.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_26.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_26.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_26.Location = New System.Drawing.Point(124, 523)
+        Me.lblGeneral_26.Name = "lblGeneral_26"
+        Me.lblGeneral_26.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_26.Size = New System.Drawing.Size(28, 16)
+        Me.lblGeneral_26.TabIndex = 215
+        Me.lblGeneral_26.Text = "kN"
+        '
+        'lblGeneral_27
+        '
+        Me.lblGeneral_27.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_27.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_27.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_27.Location = New System.Drawing.Point(124, 547)
+        Me.lblGeneral_27.Name = "lblGeneral_27"
+        Me.lblGeneral_27.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_27.Size = New System.Drawing.Size(34, 16)
+        Me.lblGeneral_27.TabIndex = 214
+        Me.lblGeneral_27.Text = "kN-m"
+        '
+        'lblGeneral_28
+        '
+        Me.lblGeneral_28.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_28.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_28.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_28.Location = New System.Drawing.Point(124, 565)
+        Me.lblGeneral_28.Name = "lblGeneral_28"
+        Me.lblGeneral_28.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_28.Size = New System.Drawing.Size(34, 16)
+        Me.lblGeneral_28.TabIndex = 213
+        Me.lblGeneral_28.Text = "kN-m"
+        '
+        'lblGeneral_29
+        '
+        Me.lblGeneral_29.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_29.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_29.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_29.Location = New System.Drawing.Point(124, 586)
+        Me.lblGeneral_29.Name = "lblGeneral_29"
+        Me.lblGeneral_29.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_29.Size = New System.Drawing.Size(28, 16)
+        Me.lblGeneral_29.TabIndex = 212
+        Me.lblGeneral_29.Text = "kN"
+        '
+        'lbl_Mx
+        '
+        Me.lbl_Mx.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Mx.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Mx.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Mx.Location = New System.Drawing.Point(7, 547)
+        Me.lbl_Mx.Name = "lbl_Mx"
+        Me.lbl_Mx.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Mx.Size = New System.Drawing.Size(43, 19)
+        Me.lbl_Mx.TabIndex = 211
+        Me.lbl_Mx.Text = "Mx"
+        '
+        'lbl_Pt_dat
+        '
+        Me.lbl_Pt_dat.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Pt_dat.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Pt_dat.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Pt_dat.Location = New System.Drawing.Point(55, 523)
+        Me.lbl_Pt_dat.Name = "lbl_Pt_dat"
+        Me.lbl_Pt_dat.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Pt_dat.Size = New System.Drawing.Size(64, 16)
+        Me.lbl_Pt_dat.TabIndex = 210
+        Me.lbl_Pt_dat.Text = " "
+        Me.lbl_Pt_dat.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lbl_Pt
+        '
+        Me.lbl_Pt.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Pt.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Pt.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Pt.Location = New System.Drawing.Point(7, 523)
+        Me.lbl_Pt.Name = "lbl_Pt"
+        Me.lbl_Pt.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Pt.Size = New System.Drawing.Size(43, 19)
+        Me.lbl_Pt.TabIndex = 209
+        Me.lbl_Pt.Text = "Pten."
+        '
+        'lbl_Pv_dat
+        '
+        Me.lbl_Pv_dat.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Pv_dat.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Pv_dat.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Pv_dat.Location = New System.Drawing.Point(55, 586)
+        Me.lbl_Pv_dat.Name = "lbl_Pv_dat"
+        Me.lbl_Pv_dat.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Pv_dat.Size = New System.Drawing.Size(64, 16)
+        Me.lbl_Pv_dat.TabIndex = 208
+        Me.lbl_Pv_dat.Text = " "
+        Me.lbl_Pv_dat.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lbl_My_dat
+        '
+        Me.lbl_My_dat.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_My_dat.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_My_dat.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_My_dat.Location = New System.Drawing.Point(55, 565)
+        Me.lbl_My_dat.Name = "lbl_My_dat"
+        Me.lbl_My_dat.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_My_dat.Size = New System.Drawing.Size(64, 16)
+        Me.lbl_My_dat.TabIndex = 207
+        Me.lbl_My_dat.Text = " "
+        Me.lbl_My_dat.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lbl_Mx_dat
+        '
+        Me.lbl_Mx_dat.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Mx_dat.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Mx_dat.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Mx_dat.Location = New System.Drawing.Point(55, 547)
+        Me.lbl_Mx_dat.Name = "lbl_Mx_dat"
+        Me.lbl_Mx_dat.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Mx_dat.Size = New System.Drawing.Size(64, 16)
+        Me.lbl_Mx_dat.TabIndex = 206
+        Me.lbl_Mx_dat.Text = " "
+        Me.lbl_Mx_dat.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lbl_Py_dat
+        '
+        Me.lbl_Py_dat.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Py_dat.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Py_dat.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Py_dat.Location = New System.Drawing.Point(55, 505)
+        Me.lbl_Py_dat.Name = "lbl_Py_dat"
+        Me.lbl_Py_dat.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Py_dat.Size = New System.Drawing.Size(64, 16)
+        Me.lbl_Py_dat.TabIndex = 205
+        Me.lbl_Py_dat.Text = " "
+        Me.lbl_Py_dat.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lbl_Px_dat
+        '
+        Me.lbl_Px_dat.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Px_dat.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Px_dat.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Px_dat.Location = New System.Drawing.Point(55, 487)
+        Me.lbl_Px_dat.Name = "lbl_Px_dat"
+        Me.lbl_Px_dat.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Px_dat.Size = New System.Drawing.Size(64, 16)
+        Me.lbl_Px_dat.TabIndex = 204
+        Me.lbl_Px_dat.Text = " "
+        Me.lbl_Px_dat.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lbl_Pv
+        '
+        Me.lbl_Pv.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Pv.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Pv.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Pv.Location = New System.Drawing.Point(7, 586)
+        Me.lbl_Pv.Name = "lbl_Pv"
+        Me.lbl_Pv.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Pv.Size = New System.Drawing.Size(43, 19)
+        Me.lbl_Pv.TabIndex = 203
+        Me.lbl_Pv.Text = "Pv (y)"
+        '
+        'lbl_My
+        '
+        Me.lbl_My.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_My.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_My.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_My.Location = New System.Drawing.Point(7, 565)
+        Me.lbl_My.Name = "lbl_My"
+        Me.lbl_My.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_My.Size = New System.Drawing.Size(43, 19)
+        Me.lbl_My.TabIndex = 202
+        Me.lbl_My.Text = "Mb(y) "
+        '
+        'lbl_Py
+        '
+        Me.lbl_Py.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Py.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Py.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Py.Location = New System.Drawing.Point(7, 505)
+        Me.lbl_Py.Name = "lbl_Py"
+        Me.lbl_Py.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Py.Size = New System.Drawing.Size(58, 16)
+        Me.lbl_Py.TabIndex = 201
+        Me.lbl_Py.Text = "Pc(y)"
+        '
+        'lbl_Px
+        '
+        Me.lbl_Px.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Px.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Px.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Px.Location = New System.Drawing.Point(7, 487)
+        Me.lbl_Px.Name = "lbl_Px"
+        Me.lbl_Px.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Px.Size = New System.Drawing.Size(58, 16)
+        Me.lbl_Px.TabIndex = 200
+        Me.lbl_Px.Text = "Pc(x)  "
+        '
+        'lbl_axial_SL
+        '
+        Me.lbl_axial_SL.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_axial_SL.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_axial_SL.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lbl_axial_SL.Location = New System.Drawing.Point(8, 307)
+        Me.lbl_axial_SL.Name = "lbl_axial_SL"
+        Me.lbl_axial_SL.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_axial_SL.Size = New System.Drawing.Size(139, 40)
+        Me.lbl_axial_SL.TabIndex = 199
+        Me.lbl_axial_SL.Text = " "
+        '
+        'lblCapacities
+        '
+        Me.lblCapacities.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCapacities.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCapacities.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblCapacities.Location = New System.Drawing.Point(7, 457)
+        Me.lblCapacities.Name = "lblCapacities"
+        Me.lblCapacities.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCapacities.Size = New System.Drawing.Size(113, 17)
+        Me.lblCapacities.TabIndex = 198
+        Me.lblCapacities.Text = "Member safe loads"
+        '
+        'lblGen_22
+        '
+        Me.lblGen_22.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGen_22.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGen_22.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGen_22.Location = New System.Drawing.Point(7, 473)
+        Me.lblGen_22.Name = "lblGen_22"
+        Me.lblGen_22.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGen_22.Size = New System.Drawing.Size(136, 17)
+        Me.lblGen_22.TabIndex = 197
+        Me.lblGen_22.Text = "( Taken individually )"
+        '
+        'lbl_add_data_1
+        '
+        Me.lbl_add_data_1.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_add_data_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_add_data_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_add_data_1.Location = New System.Drawing.Point(7, 18)
+        Me.lbl_add_data_1.Name = "lbl_add_data_1"
+        Me.lbl_add_data_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_add_data_1.Size = New System.Drawing.Size(129, 14)
+        Me.lbl_add_data_1.TabIndex = 196
+        Me.lbl_add_data_1.Text = "Additional data"
+        '
+        'lbl_add_data_2
+        '
+        Me.lbl_add_data_2.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_add_data_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_add_data_2.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_add_data_2.Location = New System.Drawing.Point(7, 36)
+        Me.lbl_add_data_2.Name = "lbl_add_data_2"
+        Me.lbl_add_data_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_add_data_2.Size = New System.Drawing.Size(129, 17)
+        Me.lbl_add_data_2.TabIndex = 195
+        Me.lbl_add_data_2.Text = "Additional data"
+        '
+        'lbl_add_data_3
+        '
+        Me.lbl_add_data_3.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_add_data_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_add_data_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_add_data_3.Location = New System.Drawing.Point(7, 54)
+        Me.lbl_add_data_3.Name = "lbl_add_data_3"
+        Me.lbl_add_data_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_add_data_3.Size = New System.Drawing.Size(129, 17)
+        Me.lbl_add_data_3.TabIndex = 194
+        Me.lbl_add_data_3.Text = "Additional data"
+        '
+        'lbl_add_data_4
+        '
+        Me.lbl_add_data_4.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_add_data_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_add_data_4.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_add_data_4.Location = New System.Drawing.Point(7, 72)
+        Me.lbl_add_data_4.Name = "lbl_add_data_4"
+        Me.lbl_add_data_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_add_data_4.Size = New System.Drawing.Size(129, 17)
+        Me.lbl_add_data_4.TabIndex = 193
+        Me.lbl_add_data_4.Text = "Additional data"
+        '
+        'lbl_add_data_5
+        '
+        Me.lbl_add_data_5.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_add_data_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_add_data_5.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_add_data_5.Location = New System.Drawing.Point(7, 90)
+        Me.lbl_add_data_5.Name = "lbl_add_data_5"
+        Me.lbl_add_data_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_add_data_5.Size = New System.Drawing.Size(129, 17)
+        Me.lbl_add_data_5.TabIndex = 192
+        Me.lbl_add_data_5.Text = "Additional data"
+        '
+        'lbl_add_data_6
+        '
+        Me.lbl_add_data_6.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_add_data_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_add_data_6.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_add_data_6.Location = New System.Drawing.Point(7, 111)
+        Me.lbl_add_data_6.Name = "lbl_add_data_6"
+        Me.lbl_add_data_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_add_data_6.Size = New System.Drawing.Size(164, 17)
+        Me.lbl_add_data_6.TabIndex = 191
+        Me.lbl_add_data_6.Text = "Additional data"
+        '
+        'lbl_add_data_7
+        '
+        Me.lbl_add_data_7.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_add_data_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_add_data_7.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_add_data_7.Location = New System.Drawing.Point(7, 129)
+        Me.lbl_add_data_7.Name = "lbl_add_data_7"
+        Me.lbl_add_data_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_add_data_7.Size = New System.Drawing.Size(147, 17)
+        Me.lbl_add_data_7.TabIndex = 190
+        Me.lbl_add_data_7.Text = "Additional data"
+        '
+        'lblYieldRatioShear
+        '
+        Me.lblYieldRatioShear.BackColor = System.Drawing.SystemColors.Control
+        Me.lblYieldRatioShear.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblYieldRatioShear.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblYieldRatioShear.Location = New System.Drawing.Point(7, 288)
+        Me.lblYieldRatioShear.Name = "lblYieldRatioShear"
+        Me.lblYieldRatioShear.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblYieldRatioShear.Size = New System.Drawing.Size(129, 13)
+        Me.lblYieldRatioShear.TabIndex = 189
+        Me.lblYieldRatioShear.Text = "Additional data"
+        '
+        'lblMemberStresses_0
+        '
+        Me.lblMemberStresses_0.BackColor = System.Drawing.SystemColors.Control
+        Me.lblMemberStresses_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblMemberStresses_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblMemberStresses_0.Location = New System.Drawing.Point(7, 165)
+        Me.lblMemberStresses_0.Name = "lblMemberStresses_0"
+        Me.lblMemberStresses_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblMemberStresses_0.Size = New System.Drawing.Size(133, 16)
+        Me.lblMemberStresses_0.TabIndex = 188
+        Me.lblMemberStresses_0.Text = "Section stresses "
+        '
+        'lblMemberStresses_1
+        '
+        Me.lblMemberStresses_1.BackColor = System.Drawing.SystemColors.Control
+        Me.lblMemberStresses_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblMemberStresses_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblMemberStresses_1.Location = New System.Drawing.Point(7, 182)
+        Me.lblMemberStresses_1.Name = "lblMemberStresses_1"
+        Me.lblMemberStresses_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblMemberStresses_1.Size = New System.Drawing.Size(139, 13)
+        Me.lblMemberStresses_1.TabIndex = 187
+        Me.lblMemberStresses_1.Text = " "
+        '
+        'lblMemberStresses_2
+        '
+        Me.lblMemberStresses_2.BackColor = System.Drawing.SystemColors.Control
+        Me.lblMemberStresses_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblMemberStresses_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblMemberStresses_2.Location = New System.Drawing.Point(7, 197)
+        Me.lblMemberStresses_2.Name = "lblMemberStresses_2"
+        Me.lblMemberStresses_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblMemberStresses_2.Size = New System.Drawing.Size(139, 13)
+        Me.lblMemberStresses_2.TabIndex = 186
+        Me.lblMemberStresses_2.Text = " "
+        '
+        'lblMemberStresses_3
+        '
+        Me.lblMemberStresses_3.BackColor = System.Drawing.SystemColors.Control
+        Me.lblMemberStresses_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblMemberStresses_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblMemberStresses_3.Location = New System.Drawing.Point(7, 212)
+        Me.lblMemberStresses_3.Name = "lblMemberStresses_3"
+        Me.lblMemberStresses_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblMemberStresses_3.Size = New System.Drawing.Size(139, 13)
+        Me.lblMemberStresses_3.TabIndex = 185
+        Me.lblMemberStresses_3.Text = " "
+        '
+        'lblMemberStresses_4
+        '
+        Me.lblMemberStresses_4.BackColor = System.Drawing.SystemColors.Control
+        Me.lblMemberStresses_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblMemberStresses_4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblMemberStresses_4.Location = New System.Drawing.Point(7, 227)
+        Me.lblMemberStresses_4.Name = "lblMemberStresses_4"
+        Me.lblMemberStresses_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblMemberStresses_4.Size = New System.Drawing.Size(139, 13)
+        Me.lblMemberStresses_4.TabIndex = 184
+        Me.lblMemberStresses_4.Text = " "
+        '
+        'Frame4
+        '
+        Me.Frame4.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame4.Controls.Add(Me.lbl_res_4)
+        Me.Frame4.Controls.Add(Me.lbl_res_5)
+        Me.Frame4.Controls.Add(Me.lbl_res_7)
+        Me.Frame4.Controls.Add(Me.lbl_res_8)
+        Me.Frame4.Controls.Add(Me.lbl_res_9)
+        Me.Frame4.Controls.Add(Me.lbl_res_10)
+        Me.Frame4.Controls.Add(Me.chkAppx8_Use)
+        Me.Frame4.Controls.Add(Me.lbl_res_1)
+        Me.Frame4.Controls.Add(Me.lbl_res_2)
+        Me.Frame4.Controls.Add(Me.lbl_res_3)
+        Me.Frame4.Controls.Add(Me.lbl_res_6)
+        Me.Frame4.Controls.Add(Me.lbl_res_11)
+        Me.Frame4.Controls.Add(Me.lbl_res_13)
+        Me.Frame4.Controls.Add(Me.lbl_res_12)
+        Me.Frame4.Controls.Add(Me.lbl_res_14)
+        Me.Frame4.Controls.Add(Me.lblShear_3)
+        Me.Frame4.Controls.Add(Me.lblShear_0)
+        Me.Frame4.Controls.Add(Me.lblShear_1)
+        Me.Frame4.Controls.Add(Me.lblShear_2)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_20)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_21)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_22)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_23)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_24)
+        Me.Frame4.Controls.Add(Me.lblPass_Fail_5)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_4)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_3)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_2)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_1)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_0)
+        Me.Frame4.Controls.Add(Me.txtInput_1)
+        Me.Frame4.Controls.Add(Me.lblPass_Fail_4)
+        Me.Frame4.Controls.Add(Me.lblPass_Fail_3)
+        Me.Frame4.Controls.Add(Me.txtInput_2)
+        Me.Frame4.Controls.Add(Me.lblPass_Fail_1)
+        Me.Frame4.Controls.Add(Me.lblPass_Fail_2)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_9)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_8)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_7)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_6)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_5)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_14)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_13)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_12)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_11)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_10)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_19)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_18)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_17)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_16)
+        Me.Frame4.Controls.Add(Me.lblCmx)
+        Me.Frame4.Controls.Add(Me.lblCodeCheck_15)
+        Me.Frame4.Controls.Add(Me.lblCmy)
+        Me.Frame4.Controls.Add(Me.lblPass_Fail_0)
+        Me.Frame4.Controls.Add(Me.fraMessages)
+        Me.Frame4.Controls.Add(Me.cmdMoreData)
+        Me.Frame4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame4.Location = New System.Drawing.Point(425, 27)
+        Me.Frame4.Name = "Frame4"
+        Me.Frame4.Padding = New System.Windows.Forms.Padding(0)
+        Me.Frame4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Frame4.Size = New System.Drawing.Size(234, 705)
+        Me.Frame4.TabIndex = 64
+        Me.Frame4.TabStop = False
+        Me.Frame4.Text = "Code check results "
+        '
+        'lbl_res_4
+        '
+        Me.lbl_res_4.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_4.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_4.Location = New System.Drawing.Point(117, 82)
+        Me.lbl_res_4.Name = "lbl_res_4"
+        Me.lbl_res_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_4.Size = New System.Drawing.Size(43, 19)
+        Me.lbl_res_4.TabIndex = 253
+        Me.lbl_res_4.Text = "Fb(y-y)"
+        '
+        'lbl_res_5
+        '
+        Me.lbl_res_5.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_5.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_5.Location = New System.Drawing.Point(159, 82)
+        Me.lbl_res_5.Name = "lbl_res_5"
+        Me.lbl_res_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_5.Size = New System.Drawing.Size(49, 19)
+        Me.lbl_res_5.TabIndex = 252
+        Me.lbl_res_5.Text = "Label50"
+        '
+        'lbl_res_7
+        '
+        Me.lbl_res_7.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_7.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_7.Location = New System.Drawing.Point(6, 122)
+        Me.lbl_res_7.Name = "lbl_res_7"
+        Me.lbl_res_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_7.Size = New System.Drawing.Size(43, 16)
+        Me.lbl_res_7.TabIndex = 251
+        Me.lbl_res_7.Text = "Facx"
+        '
+        'lbl_res_8
+        '
+        Me.lbl_res_8.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_8.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_8.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_8.Location = New System.Drawing.Point(48, 122)
+        Me.lbl_res_8.Name = "lbl_res_8"
+        Me.lbl_res_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_8.Size = New System.Drawing.Size(55, 16)
+        Me.lbl_res_8.TabIndex = 250
+        Me.lbl_res_8.Text = "Label52"
+        '
+        'lbl_res_9
+        '
+        Me.lbl_res_9.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_9.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_9.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_9.Location = New System.Drawing.Point(117, 122)
+        Me.lbl_res_9.Name = "lbl_res_9"
+        Me.lbl_res_9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_9.Size = New System.Drawing.Size(43, 16)
+        Me.lbl_res_9.TabIndex = 249
+        Me.lbl_res_9.Text = "Facy"
+        '
+        'lbl_res_10
+        '
+        Me.lbl_res_10.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_10.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_10.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_10.Location = New System.Drawing.Point(159, 122)
+        Me.lbl_res_10.Name = "lbl_res_10"
+        Me.lbl_res_10.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_10.Size = New System.Drawing.Size(58, 16)
+        Me.lbl_res_10.TabIndex = 248
+        Me.lbl_res_10.Text = "Label54"
+        '
+        'lbl_res_1
+        '
+        Me.lbl_res_1.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_1.Location = New System.Drawing.Point(6, 67)
+        Me.lbl_res_1.Name = "lbl_res_1"
+        Me.lbl_res_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_1.Size = New System.Drawing.Size(202, 16)
+        Me.lbl_res_1.TabIndex = 247
+        Me.lbl_res_1.Text = "Bending  capacity stresses      (MPa)"
+        '
+        'lbl_res_2
+        '
+        Me.lbl_res_2.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_2.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_2.Location = New System.Drawing.Point(6, 82)
+        Me.lbl_res_2.Name = "lbl_res_2"
+        Me.lbl_res_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_2.Size = New System.Drawing.Size(43, 19)
+        Me.lbl_res_2.TabIndex = 246
+        Me.lbl_res_2.Text = "Fb(x-x) "
+        '
+        'lbl_res_3
+        '
+        Me.lbl_res_3.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_3.Location = New System.Drawing.Point(48, 82)
+        Me.lbl_res_3.Name = "lbl_res_3"
+        Me.lbl_res_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_3.Size = New System.Drawing.Size(52, 19)
+        Me.lbl_res_3.TabIndex = 245
+        Me.lbl_res_3.Text = "Label60"
+        '
+        'lbl_res_6
+        '
+        Me.lbl_res_6.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_6.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_6.Location = New System.Drawing.Point(6, 107)
+        Me.lbl_res_6.Name = "lbl_res_6"
+        Me.lbl_res_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_6.Size = New System.Drawing.Size(169, 16)
+        Me.lbl_res_6.TabIndex = 244
+        Me.lbl_res_6.Text = "Axial capacities  (MPa,  kN)"
+        '
+        'lbl_res_11
+        '
+        Me.lbl_res_11.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_11.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_11.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_11.Location = New System.Drawing.Point(6, 137)
+        Me.lbl_res_11.Name = "lbl_res_11"
+        Me.lbl_res_11.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_11.Size = New System.Drawing.Size(43, 19)
+        Me.lbl_res_11.TabIndex = 243
+        Me.lbl_res_11.Text = "phi Pnx"
+        '
+        'lbl_res_13
+        '
+        Me.lbl_res_13.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_13.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_13.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_13.Location = New System.Drawing.Point(117, 137)
+        Me.lbl_res_13.Name = "lbl_res_13"
+        Me.lbl_res_13.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_13.Size = New System.Drawing.Size(43, 19)
+        Me.lbl_res_13.TabIndex = 242
+        Me.lbl_res_13.Text = "phi Pny"
+        '
+        'lbl_res_12
+        '
+        Me.lbl_res_12.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_12.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_12.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_12.Location = New System.Drawing.Point(48, 137)
+        Me.lbl_res_12.Name = "lbl_res_12"
+        Me.lbl_res_12.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_12.Size = New System.Drawing.Size(55, 19)
+        Me.lbl_res_12.TabIndex = 241
+        Me.lbl_res_12.Text = "Label2"
+        '
+        'lbl_res_14
+        '
+        Me.lbl_res_14.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_res_14.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_res_14.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_res_14.Location = New System.Drawing.Point(159, 137)
+        Me.lbl_res_14.Name = "lbl_res_14"
+        Me.lbl_res_14.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_res_14.Size = New System.Drawing.Size(58, 19)
+        Me.lbl_res_14.TabIndex = 240
+        Me.lbl_res_14.Text = "Label2"
+        '
+        'lblShear_3
+        '
+        Me.lblShear_3.BackColor = System.Drawing.SystemColors.Control
+        Me.lblShear_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblShear_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblShear_3.Location = New System.Drawing.Point(141, 37)
+        Me.lblShear_3.Name = "lblShear_3"
+        Me.lblShear_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblShear_3.Size = New System.Drawing.Size(49, 17)
+        Me.lblShear_3.TabIndex = 239
+        Me.lblShear_3.Text = "fv / Fv ="
+        '
+        'lblShear_0
+        '
+        Me.lblShear_0.BackColor = System.Drawing.SystemColors.Control
+        Me.lblShear_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblShear_0.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblShear_0.Location = New System.Drawing.Point(6, 19)
+        Me.lblShear_0.Name = "lblShear_0"
+        Me.lblShear_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblShear_0.Size = New System.Drawing.Size(166, 19)
+        Me.lblShear_0.TabIndex = 238
+        Me.lblShear_0.Text = "Shear.       Fv ="
+        '
+        'lblShear_1
+        '
+        Me.lblShear_1.BackColor = System.Drawing.SystemColors.Control
+        Me.lblShear_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblShear_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblShear_1.Location = New System.Drawing.Point(174, 19)
+        Me.lblShear_1.Name = "lblShear_1"
+        Me.lblShear_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblShear_1.Size = New System.Drawing.Size(46, 19)
+        Me.lblShear_1.TabIndex = 237
+        Me.lblShear_1.Text = " "
+        '
+        'lblShear_2
+        '
+        Me.lblShear_2.BackColor = System.Drawing.SystemColors.Control
+        Me.lblShear_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblShear_2.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblShear_2.Location = New System.Drawing.Point(6, 37)
+        Me.lblShear_2.Name = "lblShear_2"
+        Me.lblShear_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblShear_2.Size = New System.Drawing.Size(127, 19)
+        Me.lblShear_2.TabIndex = 236
+        Me.lblShear_2.Text = " "
+        '
+        'lblCodeCheck_20
+        '
+        Me.lblCodeCheck_20.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_20.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_20.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_20.Location = New System.Drawing.Point(12, 315)
+        Me.lblCodeCheck_20.Name = "lblCodeCheck_20"
+        Me.lblCodeCheck_20.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_20.Size = New System.Drawing.Size(196, 16)
+        Me.lblCodeCheck_20.TabIndex = 235
+        Me.lblCodeCheck_20.Text = "20"
+        '
+        'lblCodeCheck_21
+        '
+        Me.lblCodeCheck_21.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_21.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_21.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_21.Location = New System.Drawing.Point(15, 333)
+        Me.lblCodeCheck_21.Name = "lblCodeCheck_21"
+        Me.lblCodeCheck_21.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_21.Size = New System.Drawing.Size(43, 16)
+        Me.lblCodeCheck_21.TabIndex = 234
+        Me.lblCodeCheck_21.Text = "21"
+        Me.lblCodeCheck_21.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lblCodeCheck_22
+        '
+        Me.lblCodeCheck_22.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_22.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_22.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_22.Location = New System.Drawing.Point(69, 333)
+        Me.lblCodeCheck_22.Name = "lblCodeCheck_22"
+        Me.lblCodeCheck_22.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_22.Size = New System.Drawing.Size(28, 16)
+        Me.lblCodeCheck_22.TabIndex = 233
+        Me.lblCodeCheck_22.Text = "22"
+        '
+        'lblCodeCheck_23
+        '
+        Me.lblCodeCheck_23.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_23.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_23.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_23.Location = New System.Drawing.Point(117, 333)
+        Me.lblCodeCheck_23.Name = "lblCodeCheck_23"
+        Me.lblCodeCheck_23.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_23.Size = New System.Drawing.Size(31, 16)
+        Me.lblCodeCheck_23.TabIndex = 232
+        Me.lblCodeCheck_23.Text = "23"
+        '
+        'lblCodeCheck_24
+        '
+        Me.lblCodeCheck_24.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_24.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_24.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_24.Location = New System.Drawing.Point(165, 333)
+        Me.lblCodeCheck_24.Name = "lblCodeCheck_24"
+        Me.lblCodeCheck_24.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_24.Size = New System.Drawing.Size(28, 16)
+        Me.lblCodeCheck_24.TabIndex = 231
+        Me.lblCodeCheck_24.Text = "24"
+        '
+        'lblPass_Fail_5
+        '
+        Me.lblPass_Fail_5.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPass_Fail_5.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblPass_Fail_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPass_Fail_5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPass_Fail_5.ForeColor = System.Drawing.Color.White
+        Me.lblPass_Fail_5.Location = New System.Drawing.Point(204, 333)
+        Me.lblPass_Fail_5.Name = "lblPass_Fail_5"
+        Me.lblPass_Fail_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPass_Fail_5.Size = New System.Drawing.Size(16, 16)
+        Me.lblPass_Fail_5.TabIndex = 230
+        Me.lblPass_Fail_5.Text = "5"
+        Me.lblPass_Fail_5.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lblCodeCheck_4
+        '
+        Me.lblCodeCheck_4.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_4.Location = New System.Drawing.Point(165, 177)
+        Me.lblCodeCheck_4.Name = "lblCodeCheck_4"
+        Me.lblCodeCheck_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_4.Size = New System.Drawing.Size(28, 16)
+        Me.lblCodeCheck_4.TabIndex = 229
+        Me.lblCodeCheck_4.Text = "4"
+        '
+        'lblCodeCheck_3
+        '
+        Me.lblCodeCheck_3.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_3.Location = New System.Drawing.Point(123, 177)
+        Me.lblCodeCheck_3.Name = "lblCodeCheck_3"
+        Me.lblCodeCheck_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_3.Size = New System.Drawing.Size(37, 16)
+        Me.lblCodeCheck_3.TabIndex = 228
+        Me.lblCodeCheck_3.Text = "3"
+        '
+        'lblCodeCheck_2
+        '
+        Me.lblCodeCheck_2.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_2.Location = New System.Drawing.Point(75, 177)
+        Me.lblCodeCheck_2.Name = "lblCodeCheck_2"
+        Me.lblCodeCheck_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_2.Size = New System.Drawing.Size(37, 16)
+        Me.lblCodeCheck_2.TabIndex = 227
+        Me.lblCodeCheck_2.Text = "2"
+        '
+        'lblCodeCheck_1
+        '
+        Me.lblCodeCheck_1.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_1.Location = New System.Drawing.Point(15, 177)
+        Me.lblCodeCheck_1.Name = "lblCodeCheck_1"
+        Me.lblCodeCheck_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_1.Size = New System.Drawing.Size(52, 16)
+        Me.lblCodeCheck_1.TabIndex = 226
+        Me.lblCodeCheck_1.Text = "1"
+        '
+        'lblCodeCheck_0
+        '
+        Me.lblCodeCheck_0.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_0.Location = New System.Drawing.Point(9, 159)
+        Me.lblCodeCheck_0.Name = "lblCodeCheck_0"
+        Me.lblCodeCheck_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_0.Size = New System.Drawing.Size(196, 16)
+        Me.lblCodeCheck_0.TabIndex = 225
+        Me.lblCodeCheck_0.Text = "0"
+        '
+        'txtInput_1
+        '
+        Me.txtInput_1.AcceptsReturn = True
+        Me.txtInput_1.BackColor = System.Drawing.Color.White
+        Me.txtInput_1.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_1.Enabled = False
+        Me.txtInput_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_1.Location = New System.Drawing.Point(55, 402)
+        Me.txtInput_1.MaxLength = 0
+        Me.txtInput_1.Name = "txtInput_1"
+        Me.txtInput_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_1.Size = New System.Drawing.Size(33, 20)
+        Me.txtInput_1.TabIndex = 2
+        Me.txtInput_1.Text = "mmx"
+        Me.txtInput_1.Visible = False
+        '
+        'lblPass_Fail_4
+        '
+        Me.lblPass_Fail_4.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPass_Fail_4.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblPass_Fail_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPass_Fail_4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPass_Fail_4.ForeColor = System.Drawing.Color.White
+        Me.lblPass_Fail_4.Location = New System.Drawing.Point(204, 294)
+        Me.lblPass_Fail_4.Name = "lblPass_Fail_4"
+        Me.lblPass_Fail_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPass_Fail_4.Size = New System.Drawing.Size(16, 16)
+        Me.lblPass_Fail_4.TabIndex = 224
+        Me.lblPass_Fail_4.Text = "4"
+        Me.lblPass_Fail_4.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lblPass_Fail_3
+        '
+        Me.lblPass_Fail_3.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPass_Fail_3.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblPass_Fail_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPass_Fail_3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPass_Fail_3.ForeColor = System.Drawing.Color.White
+        Me.lblPass_Fail_3.Location = New System.Drawing.Point(204, 255)
+        Me.lblPass_Fail_3.Name = "lblPass_Fail_3"
+        Me.lblPass_Fail_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPass_Fail_3.Size = New System.Drawing.Size(16, 16)
+        Me.lblPass_Fail_3.TabIndex = 223
+        Me.lblPass_Fail_3.Text = "3"
+        Me.lblPass_Fail_3.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'txtInput_2
+        '
+        Me.txtInput_2.AcceptsReturn = True
+        Me.txtInput_2.BackColor = System.Drawing.Color.White
+        Me.txtInput_2.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_2.Enabled = False
+        Me.txtInput_2.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_2.Location = New System.Drawing.Point(155, 402)
+        Me.txtInput_2.MaxLength = 0
+        Me.txtInput_2.Name = "txtInput_2"
+        Me.txtInput_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_2.Size = New System.Drawing.Size(33, 20)
+        Me.txtInput_2.TabIndex = 3
+        Me.txtInput_2.Text = "mmy"
+        Me.txtInput_2.Visible = False
+        '
+        'lblPass_Fail_1
+        '
+        Me.lblPass_Fail_1.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPass_Fail_1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblPass_Fail_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPass_Fail_1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPass_Fail_1.ForeColor = System.Drawing.Color.White
+        Me.lblPass_Fail_1.Location = New System.Drawing.Point(204, 177)
+        Me.lblPass_Fail_1.Name = "lblPass_Fail_1"
+        Me.lblPass_Fail_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPass_Fail_1.Size = New System.Drawing.Size(16, 16)
+        Me.lblPass_Fail_1.TabIndex = 222
+        Me.lblPass_Fail_1.Text = "1"
+        Me.lblPass_Fail_1.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lblPass_Fail_2
+        '
+        Me.lblPass_Fail_2.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPass_Fail_2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblPass_Fail_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPass_Fail_2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPass_Fail_2.ForeColor = System.Drawing.Color.White
+        Me.lblPass_Fail_2.Location = New System.Drawing.Point(204, 216)
+        Me.lblPass_Fail_2.Name = "lblPass_Fail_2"
+        Me.lblPass_Fail_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPass_Fail_2.Size = New System.Drawing.Size(16, 16)
+        Me.lblPass_Fail_2.TabIndex = 221
+        Me.lblPass_Fail_2.Text = "2"
+        Me.lblPass_Fail_2.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lblCodeCheck_9
+        '
+        Me.lblCodeCheck_9.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_9.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_9.Location = New System.Drawing.Point(165, 216)
+        Me.lblCodeCheck_9.Name = "lblCodeCheck_9"
+        Me.lblCodeCheck_9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_9.Size = New System.Drawing.Size(28, 16)
+        Me.lblCodeCheck_9.TabIndex = 220
+        Me.lblCodeCheck_9.Text = "9"
+        '
+        'lblCodeCheck_8
+        '
+        Me.lblCodeCheck_8.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_8.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_8.Location = New System.Drawing.Point(123, 216)
+        Me.lblCodeCheck_8.Name = "lblCodeCheck_8"
+        Me.lblCodeCheck_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_8.Size = New System.Drawing.Size(37, 16)
+        Me.lblCodeCheck_8.TabIndex = 219
+        Me.lblCodeCheck_8.Text = "8"
+        '
+        'lblCodeCheck_7
+        '
+        Me.lblCodeCheck_7.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_7.Location = New System.Drawing.Point(75, 216)
+        Me.lblCodeCheck_7.Name = "lblCodeCheck_7"
+        Me.lblCodeCheck_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_7.Size = New System.Drawing.Size(37, 16)
+        Me.lblCodeCheck_7.TabIndex = 218
+        Me.lblCodeCheck_7.Text = "7"
+        '
+        'lblCodeCheck_6
+        '
+        Me.lblCodeCheck_6.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_6.Location = New System.Drawing.Point(15, 216)
+        Me.lblCodeCheck_6.Name = "lblCodeCheck_6"
+        Me.lblCodeCheck_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_6.Size = New System.Drawing.Size(55, 16)
+        Me.lblCodeCheck_6.TabIndex = 217
+        Me.lblCodeCheck_6.Text = "6"
+        '
+        'lblCodeCheck_5
+        '
+        Me.lblCodeCheck_5.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_5.Location = New System.Drawing.Point(9, 198)
+        Me.lblCodeCheck_5.Name = "lblCodeCheck_5"
+        Me.lblCodeCheck_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_5.Size = New System.Drawing.Size(196, 16)
+        Me.lblCodeCheck_5.TabIndex = 216
+        Me.lblCodeCheck_5.Text = "5"
+        '
+        'lblCodeCheck_14
+        '
+        Me.lblCodeCheck_14.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_14.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_14.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_14.Location = New System.Drawing.Point(165, 255)
+        Me.lblCodeCheck_14.Name = "lblCodeCheck_14"
+        Me.lblCodeCheck_14.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_14.Size = New System.Drawing.Size(28, 16)
+        Me.lblCodeCheck_14.TabIndex = 215
+        Me.lblCodeCheck_14.Text = "14"
+        '
+        'lblCodeCheck_13
+        '
+        Me.lblCodeCheck_13.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_13.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_13.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_13.Location = New System.Drawing.Point(123, 255)
+        Me.lblCodeCheck_13.Name = "lblCodeCheck_13"
+        Me.lblCodeCheck_13.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_13.Size = New System.Drawing.Size(37, 16)
+        Me.lblCodeCheck_13.TabIndex = 214
+        Me.lblCodeCheck_13.Text = "13"
+        '
+        'lblCodeCheck_12
+        '
+        Me.lblCodeCheck_12.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_12.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_12.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_12.Location = New System.Drawing.Point(75, 255)
+        Me.lblCodeCheck_12.Name = "lblCodeCheck_12"
+        Me.lblCodeCheck_12.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_12.Size = New System.Drawing.Size(37, 16)
+        Me.lblCodeCheck_12.TabIndex = 213
+        Me.lblCodeCheck_12.Text = "12"
+        '
+        'lblCodeCheck_11
+        '
+        Me.lblCodeCheck_11.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_11.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_11.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_11.Location = New System.Drawing.Point(15, 255)
+        Me.lblCodeCheck_11.Name = "lblCodeCheck_11"
+        Me.lblCodeCheck_11.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_11.Size = New System.Drawing.Size(58, 16)
+        Me.lblCodeCheck_11.TabIndex = 212
+        Me.lblCodeCheck_11.Text = "11"
+        '
+        'lblCodeCheck_10
+        '
+        Me.lblCodeCheck_10.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_10.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_10.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_10.Location = New System.Drawing.Point(9, 237)
+        Me.lblCodeCheck_10.Name = "lblCodeCheck_10"
+        Me.lblCodeCheck_10.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_10.Size = New System.Drawing.Size(196, 16)
+        Me.lblCodeCheck_10.TabIndex = 211
+        Me.lblCodeCheck_10.Text = "10"
+        '
+        'lblCodeCheck_19
+        '
+        Me.lblCodeCheck_19.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_19.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_19.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_19.Location = New System.Drawing.Point(165, 294)
+        Me.lblCodeCheck_19.Name = "lblCodeCheck_19"
+        Me.lblCodeCheck_19.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_19.Size = New System.Drawing.Size(28, 16)
+        Me.lblCodeCheck_19.TabIndex = 210
+        Me.lblCodeCheck_19.Text = "19"
+        '
+        'lblCodeCheck_18
+        '
+        Me.lblCodeCheck_18.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_18.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_18.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_18.Location = New System.Drawing.Point(123, 294)
+        Me.lblCodeCheck_18.Name = "lblCodeCheck_18"
+        Me.lblCodeCheck_18.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_18.Size = New System.Drawing.Size(37, 16)
+        Me.lblCodeCheck_18.TabIndex = 209
+        Me.lblCodeCheck_18.Text = "18"
+        '
+        'lblCodeCheck_17
+        '
+        Me.lblCodeCheck_17.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_17.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_17.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_17.Location = New System.Drawing.Point(75, 294)
+        Me.lblCodeCheck_17.Name = "lblCodeCheck_17"
+        Me.lblCodeCheck_17.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_17.Size = New System.Drawing.Size(37, 16)
+        Me.lblCodeCheck_17.TabIndex = 208
+        Me.lblCodeCheck_17.Text = "17"
+        '
+        'lblCodeCheck_16
+        '
+        Me.lblCodeCheck_16.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_16.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_16.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_16.Location = New System.Drawing.Point(15, 294)
+        Me.lblCodeCheck_16.Name = "lblCodeCheck_16"
+        Me.lblCodeCheck_16.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_16.Size = New System.Drawing.Size(58, 16)
+        Me.lblCodeCheck_16.TabIndex = 207
+        Me.lblCodeCheck_16.Text = "16"
+        '
+        'lblCmx
+        '
+        Me.lblCmx.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCmx.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCmx.Enabled = False
+        Me.lblCmx.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblCmx.Location = New System.Drawing.Point(21, 405)
+        Me.lblCmx.Name = "lblCmx"
+        Me.lblCmx.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCmx.Size = New System.Drawing.Size(28, 14)
+        Me.lblCmx.TabIndex = 31
+        Me.lblCmx.Text = "Cmx"
+        Me.lblCmx.Visible = False
+        '
+        'lblCodeCheck_15
+        '
+        Me.lblCodeCheck_15.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCodeCheck_15.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCodeCheck_15.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblCodeCheck_15.Location = New System.Drawing.Point(9, 276)
+        Me.lblCodeCheck_15.Name = "lblCodeCheck_15"
+        Me.lblCodeCheck_15.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCodeCheck_15.Size = New System.Drawing.Size(196, 16)
+        Me.lblCodeCheck_15.TabIndex = 206
+        Me.lblCodeCheck_15.Text = "15"
+        '
+        'lblCmy
+        '
+        Me.lblCmy.BackColor = System.Drawing.SystemColors.Control
+        Me.lblCmy.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblCmy.Enabled = False
+        Me.lblCmy.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblCmy.Location = New System.Drawing.Point(120, 405)
+        Me.lblCmy.Name = "lblCmy"
+        Me.lblCmy.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblCmy.Size = New System.Drawing.Size(29, 13)
+        Me.lblCmy.TabIndex = 30
+        Me.lblCmy.Text = "Cmy"
+        Me.lblCmy.Visible = False
+        '
+        'lblPass_Fail_0
+        '
+        Me.lblPass_Fail_0.BackColor = System.Drawing.SystemColors.Control
+        Me.lblPass_Fail_0.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblPass_Fail_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPass_Fail_0.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPass_Fail_0.ForeColor = System.Drawing.Color.White
+        Me.lblPass_Fail_0.Location = New System.Drawing.Point(204, 39)
+        Me.lblPass_Fail_0.Name = "lblPass_Fail_0"
+        Me.lblPass_Fail_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPass_Fail_0.Size = New System.Drawing.Size(16, 16)
+        Me.lblPass_Fail_0.TabIndex = 205
+        Me.lblPass_Fail_0.Text = " "
+        Me.lblPass_Fail_0.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'fraMessages
+        '
+        Me.fraMessages.BackColor = System.Drawing.SystemColors.Control
+        Me.fraMessages.Controls.Add(Me.lstErrors)
+        Me.fraMessages.Controls.Add(Me.lstWarnings)
+        Me.fraMessages.Controls.Add(Me.lbl_lstErrors)
+        Me.fraMessages.Controls.Add(Me.Lbl_LstWarnings)
+        Me.fraMessages.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.fraMessages.Location = New System.Drawing.Point(7, 484)
+        Me.fraMessages.Name = "fraMessages"
+        Me.fraMessages.Padding = New System.Windows.Forms.Padding(0)
+        Me.fraMessages.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.fraMessages.Size = New System.Drawing.Size(211, 176)
+        Me.fraMessages.TabIndex = 124
+        Me.fraMessages.TabStop = False
+        Me.fraMessages.Text = "Messages"
+        '
+        'lstErrors
+        '
+        Me.lstErrors.BackColor = System.Drawing.Color.White
+        Me.lstErrors.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lstErrors.ForeColor = System.Drawing.Color.White
+        Me.lstErrors.Location = New System.Drawing.Point(3, 36)
+        Me.lstErrors.Name = "lstErrors"
+        Me.lstErrors.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lstErrors.Size = New System.Drawing.Size(202, 30)
+        Me.lstErrors.TabIndex = 126
+        '
+        'lstWarnings
+        '
+        Me.lstWarnings.BackColor = System.Drawing.Color.White
+        Me.lstWarnings.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lstWarnings.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lstWarnings.Location = New System.Drawing.Point(3, 96)
+        Me.lstWarnings.Name = "lstWarnings"
+        Me.lstWarnings.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lstWarnings.Size = New System.Drawing.Size(202, 69)
+        Me.lstWarnings.TabIndex = 125
+        '
+        'lbl_lstErrors
+        '
+        Me.lbl_lstErrors.BackColor = System.Drawing.Color.Red
+        Me.lbl_lstErrors.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lbl_lstErrors.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_lstErrors.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_lstErrors.ForeColor = System.Drawing.Color.White
+        Me.lbl_lstErrors.Location = New System.Drawing.Point(3, 21)
+        Me.lbl_lstErrors.Name = "lbl_lstErrors"
+        Me.lbl_lstErrors.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_lstErrors.Size = New System.Drawing.Size(202, 16)
+        Me.lbl_lstErrors.TabIndex = 128
+        Me.lbl_lstErrors.Text = "Errors"
+        Me.lbl_lstErrors.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.lbl_lstErrors.Visible = False
+        '
+        'Lbl_LstWarnings
+        '
+        Me.Lbl_LstWarnings.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_LstWarnings.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Lbl_LstWarnings.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_LstWarnings.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Lbl_LstWarnings.Location = New System.Drawing.Point(3, 78)
+        Me.Lbl_LstWarnings.Name = "Lbl_LstWarnings"
+        Me.Lbl_LstWarnings.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_LstWarnings.Size = New System.Drawing.Size(202, 19)
+        Me.Lbl_LstWarnings.TabIndex = 127
+        Me.Lbl_LstWarnings.Text = "Warnings"
+        Me.Lbl_LstWarnings.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Lbl_LstWarnings.Visible = False
+        '
+        'cmdMoreData
+        '
+        Me.cmdMoreData.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdMoreData.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdMoreData.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdMoreData.Location = New System.Drawing.Point(10, 673)
+        Me.cmdMoreData.Name = "cmdMoreData"
+        Me.cmdMoreData.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdMoreData.Size = New System.Drawing.Size(207, 22)
+        Me.cmdMoreData.TabIndex = 65
+        Me.cmdMoreData.Text = "View calculation details"
+        Me.cmdMoreData.UseVisualStyleBackColor = True
+        '
+        'Frame3
+        '
+        Me.Frame3.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame3.Controls.Add(Me.cmdShape_reverse)
+        Me.Frame3.Controls.Add(Me.cmdShape_All)
+        Me.Frame3.Controls.Add(Me.cmdShape_CHS)
+        Me.Frame3.Controls.Add(Me.cmdShape_RHS)
+        Me.Frame3.Controls.Add(Me.cmdShape_C)
+        Me.Frame3.Controls.Add(Me.cmdShape_I)
+        Me.Frame3.Controls.Add(Me.lblsection)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_13)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_12)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_15)
+        Me.Frame3.Controls.Add(Me.lblGeneral_21)
+        Me.Frame3.Controls.Add(Me.lblGeneral_20)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_0)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_10)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_6)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_7)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_8)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_9)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_5)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_1)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_2)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_3)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_4)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_16)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_17)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_11)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_14)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_18)
+        Me.Frame3.Controls.Add(Me.cmdViewSection)
+        Me.Frame3.Controls.Add(Me.cmdDisplaySectProps)
+        Me.Frame3.Controls.Add(Me.fraRolledWelded)
+        Me.Frame3.Controls.Add(Me.lstSections)
+        Me.Frame3.Controls.Add(Me.cmdUserSection)
+        Me.Frame3.Controls.Add(Me.Combo_sect)
+        Me.Frame3.Controls.Add(Me._lblLine_5)
+        Me.Frame3.Controls.Add(Me._lblLine_4)
+        Me.Frame3.Controls.Add(Me.Lbl_sec_data_19)
+        Me.Frame3.Controls.Add(Me.Label26)
+        Me.Frame3.Controls.Add(Me.Label23)
+        Me.Frame3.Controls.Add(Me.lblGrade)
+        Me.Frame3.Controls.Add(Me.Label30)
+        Me.Frame3.Controls.Add(Me.lbl_Fy)
+        Me.Frame3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame3.Location = New System.Drawing.Point(219, 27)
+        Me.Frame3.Name = "Frame3"
+        Me.Frame3.Padding = New System.Windows.Forms.Padding(0)
+        Me.Frame3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Frame3.Size = New System.Drawing.Size(206, 705)
+        Me.Frame3.TabIndex = 35
+        Me.Frame3.TabStop = False
+        Me.Frame3.Text = "Section data "
+        '
+        'cmdShape_reverse
+        '
+        Me.cmdShape_reverse.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.cmdShape_reverse.Image = CType(resources.GetObject("cmdShape_reverse.Image"), System.Drawing.Image)
+        Me.cmdShape_reverse.Location = New System.Drawing.Point(158, 38)
+        Me.cmdShape_reverse.Name = "cmdShape_reverse"
+        Me.cmdShape_reverse.Size = New System.Drawing.Size(30, 22)
+        Me.cmdShape_reverse.TabIndex = 235
+        Me.cmdShape_reverse.UseVisualStyleBackColor = True
+        '
+        'cmdShape_All
+        '
+        Me.cmdShape_All.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.cmdShape_All.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdShape_All.Location = New System.Drawing.Point(8, 38)
+        Me.cmdShape_All.Name = "cmdShape_All"
+        Me.cmdShape_All.Size = New System.Drawing.Size(30, 22)
+        Me.cmdShape_All.TabIndex = 234
+        Me.cmdShape_All.Text = "All"
+        Me.cmdShape_All.UseVisualStyleBackColor = True
+        '
+        'cmdShape_CHS
+        '
+        Me.cmdShape_CHS.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.cmdShape_CHS.Image = CType(resources.GetObject("cmdShape_CHS.Image"), System.Drawing.Image)
+        Me.cmdShape_CHS.Location = New System.Drawing.Point(128, 38)
+        Me.cmdShape_CHS.Name = "cmdShape_CHS"
+        Me.cmdShape_CHS.Size = New System.Drawing.Size(30, 22)
+        Me.cmdShape_CHS.TabIndex = 232
+        Me.cmdShape_CHS.UseVisualStyleBackColor = True
+        '
+        'cmdShape_RHS
+        '
+        Me.cmdShape_RHS.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.cmdShape_RHS.Image = CType(resources.GetObject("cmdShape_RHS.Image"), System.Drawing.Image)
+        Me.cmdShape_RHS.Location = New System.Drawing.Point(98, 38)
+        Me.cmdShape_RHS.Name = "cmdShape_RHS"
+        Me.cmdShape_RHS.Size = New System.Drawing.Size(30, 22)
+        Me.cmdShape_RHS.TabIndex = 231
+        Me.cmdShape_RHS.UseVisualStyleBackColor = True
+        '
+        'cmdShape_C
+        '
+        Me.cmdShape_C.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.cmdShape_C.Image = CType(resources.GetObject("cmdShape_C.Image"), System.Drawing.Image)
+        Me.cmdShape_C.Location = New System.Drawing.Point(68, 38)
+        Me.cmdShape_C.Name = "cmdShape_C"
+        Me.cmdShape_C.Size = New System.Drawing.Size(30, 22)
+        Me.cmdShape_C.TabIndex = 230
+        Me.cmdShape_C.UseVisualStyleBackColor = True
+        '
+        'cmdShape_I
+        '
+        Me.cmdShape_I.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.cmdShape_I.Image = CType(resources.GetObject("cmdShape_I.Image"), System.Drawing.Image)
+        Me.cmdShape_I.Location = New System.Drawing.Point(38, 38)
+        Me.cmdShape_I.Name = "cmdShape_I"
+        Me.cmdShape_I.Size = New System.Drawing.Size(30, 22)
+        Me.cmdShape_I.TabIndex = 229
+        Me.cmdShape_I.UseVisualStyleBackColor = True
+        '
+        'lblsection
+        '
+        Me.lblsection.BackColor = System.Drawing.SystemColors.Control
+        Me.lblsection.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblsection.ForeColor = System.Drawing.Color.Black
+        Me.lblsection.Location = New System.Drawing.Point(51, 422)
+        Me.lblsection.Name = "lblsection"
+        Me.lblsection.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblsection.Size = New System.Drawing.Size(148, 17)
+        Me.lblsection.TabIndex = 43
+        Me.lblsection.Text = " "
+        Me.lblsection.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Lbl_sec_data_13
+        '
+        Me.Lbl_sec_data_13.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_13.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_13.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_13.Location = New System.Drawing.Point(3, 679)
+        Me.Lbl_sec_data_13.Name = "Lbl_sec_data_13"
+        Me.Lbl_sec_data_13.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_13.Size = New System.Drawing.Size(176, 14)
+        Me.Lbl_sec_data_13.TabIndex = 200
+        Me.Lbl_sec_data_13.Text = "weight"
+        '
+        'Lbl_sec_data_12
+        '
+        Me.Lbl_sec_data_12.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_12.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_12.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_12.Location = New System.Drawing.Point(123, 627)
+        Me.Lbl_sec_data_12.Name = "Lbl_sec_data_12"
+        Me.Lbl_sec_data_12.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_12.Size = New System.Drawing.Size(77, 13)
+        Me.Lbl_sec_data_12.TabIndex = 199
+        Me.Lbl_sec_data_12.Text = "Zy"
+        '
+        'Lbl_sec_data_15
+        '
+        Me.Lbl_sec_data_15.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_15.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_15.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_15.Location = New System.Drawing.Point(126, 657)
+        Me.Lbl_sec_data_15.Name = "Lbl_sec_data_15"
+        Me.Lbl_sec_data_15.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_15.Size = New System.Drawing.Size(74, 14)
+        Me.Lbl_sec_data_15.TabIndex = 198
+        Me.Lbl_sec_data_15.Text = "Sy"
+        '
+        'lblGeneral_21
+        '
+        Me.lblGeneral_21.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_21.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_21.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_21.Location = New System.Drawing.Point(3, 658)
+        Me.lblGeneral_21.Name = "lblGeneral_21"
+        Me.lblGeneral_21.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_21.Size = New System.Drawing.Size(30, 14)
+        Me.lblGeneral_21.TabIndex = 197
+        Me.lblGeneral_21.Text = "Plast."
+        '
+        'lblGeneral_20
+        '
+        Me.lblGeneral_20.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_20.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_20.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_20.Location = New System.Drawing.Point(3, 627)
+        Me.lblGeneral_20.Name = "lblGeneral_20"
+        Me.lblGeneral_20.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_20.Size = New System.Drawing.Size(33, 11)
+        Me.lblGeneral_20.TabIndex = 196
+        Me.lblGeneral_20.Text = "Elast."
+        '
+        'Lbl_sec_data_0
+        '
+        Me.Lbl_sec_data_0.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_0.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_0.Location = New System.Drawing.Point(3, 612)
+        Me.Lbl_sec_data_0.Name = "Lbl_sec_data_0"
+        Me.Lbl_sec_data_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_0.Size = New System.Drawing.Size(174, 14)
+        Me.Lbl_sec_data_0.TabIndex = 195
+        Me.Lbl_sec_data_0.Text = "Moduli         x-x                        y-y"
+        '
+        'Lbl_sec_data_10
+        '
+        Me.Lbl_sec_data_10.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_10.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_10.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_10.Location = New System.Drawing.Point(111, 550)
+        Me.Lbl_sec_data_10.Name = "Lbl_sec_data_10"
+        Me.Lbl_sec_data_10.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_10.Size = New System.Drawing.Size(57, 14)
+        Me.Lbl_sec_data_10.TabIndex = 194
+        Me.Lbl_sec_data_10.Text = "rt"
+        '
+        'Lbl_sec_data_6
+        '
+        Me.Lbl_sec_data_6.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_6.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_6.Location = New System.Drawing.Point(6, 569)
+        Me.Lbl_sec_data_6.Name = "Lbl_sec_data_6"
+        Me.Lbl_sec_data_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_6.Size = New System.Drawing.Size(84, 14)
+        Me.Lbl_sec_data_6.TabIndex = 193
+        Me.Lbl_sec_data_6.Text = "Ix"
+        '
+        'Lbl_sec_data_7
+        '
+        Me.Lbl_sec_data_7.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_7.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_7.Location = New System.Drawing.Point(111, 569)
+        Me.Lbl_sec_data_7.Name = "Lbl_sec_data_7"
+        Me.Lbl_sec_data_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_7.Size = New System.Drawing.Size(86, 14)
+        Me.Lbl_sec_data_7.TabIndex = 192
+        Me.Lbl_sec_data_7.Text = "Iy"
+        '
+        'Lbl_sec_data_8
+        '
+        Me.Lbl_sec_data_8.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_8.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_8.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_8.Location = New System.Drawing.Point(6, 587)
+        Me.Lbl_sec_data_8.Name = "Lbl_sec_data_8"
+        Me.Lbl_sec_data_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_8.Size = New System.Drawing.Size(69, 14)
+        Me.Lbl_sec_data_8.TabIndex = 191
+        Me.Lbl_sec_data_8.Text = "rx"
+        '
+        'Lbl_sec_data_9
+        '
+        Me.Lbl_sec_data_9.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_9.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_9.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_9.Location = New System.Drawing.Point(111, 588)
+        Me.Lbl_sec_data_9.Name = "Lbl_sec_data_9"
+        Me.Lbl_sec_data_9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_9.Size = New System.Drawing.Size(69, 14)
+        Me.Lbl_sec_data_9.TabIndex = 190
+        Me.Lbl_sec_data_9.Text = "ry"
+        '
+        'Lbl_sec_data_5
+        '
+        Me.Lbl_sec_data_5.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_5.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_5.Location = New System.Drawing.Point(6, 550)
+        Me.Lbl_sec_data_5.Name = "Lbl_sec_data_5"
+        Me.Lbl_sec_data_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_5.Size = New System.Drawing.Size(96, 14)
+        Me.Lbl_sec_data_5.TabIndex = 189
+        Me.Lbl_sec_data_5.Text = "area"
+        '
+        'Lbl_sec_data_1
+        '
+        Me.Lbl_sec_data_1.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_1.Location = New System.Drawing.Point(6, 501)
+        Me.Lbl_sec_data_1.Name = "Lbl_sec_data_1"
+        Me.Lbl_sec_data_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_1.Size = New System.Drawing.Size(90, 14)
+        Me.Lbl_sec_data_1.TabIndex = 188
+        Me.Lbl_sec_data_1.Text = "D"
+        '
+        'Lbl_sec_data_2
+        '
+        Me.Lbl_sec_data_2.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_2.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_2.Location = New System.Drawing.Point(6, 518)
+        Me.Lbl_sec_data_2.Name = "Lbl_sec_data_2"
+        Me.Lbl_sec_data_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_2.Size = New System.Drawing.Size(90, 14)
+        Me.Lbl_sec_data_2.TabIndex = 187
+        Me.Lbl_sec_data_2.Text = "B1"
+        '
+        'Lbl_sec_data_3
+        '
+        Me.Lbl_sec_data_3.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_3.Location = New System.Drawing.Point(111, 518)
+        Me.Lbl_sec_data_3.Name = "Lbl_sec_data_3"
+        Me.Lbl_sec_data_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_3.Size = New System.Drawing.Size(83, 14)
+        Me.Lbl_sec_data_3.TabIndex = 186
+        Me.Lbl_sec_data_3.Text = "Tf1"
+        '
+        'Lbl_sec_data_4
+        '
+        Me.Lbl_sec_data_4.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_4.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_4.Location = New System.Drawing.Point(111, 501)
+        Me.Lbl_sec_data_4.Name = "Lbl_sec_data_4"
+        Me.Lbl_sec_data_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_4.Size = New System.Drawing.Size(81, 14)
+        Me.Lbl_sec_data_4.TabIndex = 185
+        Me.Lbl_sec_data_4.Text = "tw"
+        '
+        'Lbl_sec_data_16
+        '
+        Me.Lbl_sec_data_16.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_16.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_16.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_16.Location = New System.Drawing.Point(6, 534)
+        Me.Lbl_sec_data_16.Name = "Lbl_sec_data_16"
+        Me.Lbl_sec_data_16.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_16.Size = New System.Drawing.Size(83, 14)
+        Me.Lbl_sec_data_16.TabIndex = 184
+        Me.Lbl_sec_data_16.Text = "B2"
+        '
+        'Lbl_sec_data_17
+        '
+        Me.Lbl_sec_data_17.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_17.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_17.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_17.Location = New System.Drawing.Point(111, 534)
+        Me.Lbl_sec_data_17.Name = "Lbl_sec_data_17"
+        Me.Lbl_sec_data_17.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_17.Size = New System.Drawing.Size(84, 14)
+        Me.Lbl_sec_data_17.TabIndex = 183
+        Me.Lbl_sec_data_17.Text = "T2"
+        '
+        'Lbl_sec_data_11
+        '
+        Me.Lbl_sec_data_11.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_11.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_11.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_11.Location = New System.Drawing.Point(36, 627)
+        Me.Lbl_sec_data_11.Name = "Lbl_sec_data_11"
+        Me.Lbl_sec_data_11.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_11.Size = New System.Drawing.Size(74, 13)
+        Me.Lbl_sec_data_11.TabIndex = 182
+        Me.Lbl_sec_data_11.Text = "Zx"
+        '
+        'Lbl_sec_data_14
+        '
+        Me.Lbl_sec_data_14.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_14.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_14.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_14.Location = New System.Drawing.Point(36, 657)
+        Me.Lbl_sec_data_14.Name = "Lbl_sec_data_14"
+        Me.Lbl_sec_data_14.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_14.Size = New System.Drawing.Size(74, 14)
+        Me.Lbl_sec_data_14.TabIndex = 181
+        Me.Lbl_sec_data_14.Text = "Sx"
+        '
+        'Lbl_sec_data_18
+        '
+        Me.Lbl_sec_data_18.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_18.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_18.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_18.Location = New System.Drawing.Point(36, 642)
+        Me.Lbl_sec_data_18.Name = "Lbl_sec_data_18"
+        Me.Lbl_sec_data_18.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_18.Size = New System.Drawing.Size(74, 13)
+        Me.Lbl_sec_data_18.TabIndex = 180
+        Me.Lbl_sec_data_18.Text = "Zx"
+        '
+        'cmdViewSection
+        '
+        Me.cmdViewSection.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdViewSection.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdViewSection.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdViewSection.Location = New System.Drawing.Point(156, 470)
+        Me.cmdViewSection.Name = "cmdViewSection"
+        Me.cmdViewSection.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdViewSection.Size = New System.Drawing.Size(39, 22)
+        Me.cmdViewSection.TabIndex = 179
+        Me.cmdViewSection.Text = "View"
+        Me.cmdViewSection.UseVisualStyleBackColor = True
+        '
+        'cmdDisplaySectProps
+        '
+        Me.cmdDisplaySectProps.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdDisplaySectProps.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdDisplaySectProps.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdDisplaySectProps.Location = New System.Drawing.Point(119, 473)
+        Me.cmdDisplaySectProps.Name = "cmdDisplaySectProps"
+        Me.cmdDisplaySectProps.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdDisplaySectProps.Size = New System.Drawing.Size(16, 16)
+        Me.cmdDisplaySectProps.TabIndex = 156
+        Me.cmdDisplaySectProps.UseVisualStyleBackColor = False
+        Me.cmdDisplaySectProps.Visible = False
+        '
+        'fraRolledWelded
+        '
+        Me.fraRolledWelded.BackColor = System.Drawing.SystemColors.Control
+        Me.fraRolledWelded.Controls.Add(Me.optManufacture_0)
+        Me.fraRolledWelded.Controls.Add(Me.optManufacture_1)
+        Me.fraRolledWelded.Cursor = System.Windows.Forms.Cursors.Default
+        Me.fraRolledWelded.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.fraRolledWelded.Location = New System.Drawing.Point(20, 359)
+        Me.fraRolledWelded.Name = "fraRolledWelded"
+        Me.fraRolledWelded.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.fraRolledWelded.Size = New System.Drawing.Size(160, 18)
+        Me.fraRolledWelded.TabIndex = 129
+        Me.fraRolledWelded.Text = "Section type"
+        '
+        'optManufacture_0
+        '
+        Me.optManufacture_0.BackColor = System.Drawing.SystemColors.Control
+        Me.optManufacture_0.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.optManufacture_0.Checked = True
+        Me.optManufacture_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optManufacture_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optManufacture_0.Location = New System.Drawing.Point(6, 2)
+        Me.optManufacture_0.Name = "optManufacture_0"
+        Me.optManufacture_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optManufacture_0.Size = New System.Drawing.Size(61, 15)
+        Me.optManufacture_0.TabIndex = 131
+        Me.optManufacture_0.TabStop = True
+        Me.optManufacture_0.Text = "Rolled"
+        Me.optManufacture_0.UseVisualStyleBackColor = False
+        '
+        'optManufacture_1
+        '
+        Me.optManufacture_1.BackColor = System.Drawing.SystemColors.Control
+        Me.optManufacture_1.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.optManufacture_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optManufacture_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optManufacture_1.Location = New System.Drawing.Point(90, 2)
+        Me.optManufacture_1.Name = "optManufacture_1"
+        Me.optManufacture_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optManufacture_1.Size = New System.Drawing.Size(68, 15)
+        Me.optManufacture_1.TabIndex = 130
+        Me.optManufacture_1.TabStop = True
+        Me.optManufacture_1.Text = "Welded"
+        Me.optManufacture_1.UseVisualStyleBackColor = False
+        '
+        'lstSections
+        '
+        Me.lstSections.BackColor = System.Drawing.Color.White
+        Me.lstSections.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lstSections.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lstSections.Location = New System.Drawing.Point(8, 60)
+        Me.lstSections.Name = "lstSections"
+        Me.lstSections.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lstSections.Size = New System.Drawing.Size(180, 290)
+        Me.lstSections.TabIndex = 38
+        '
+        'cmdUserSection
+        '
+        Me.cmdUserSection.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdUserSection.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdUserSection.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdUserSection.Location = New System.Drawing.Point(15, 383)
+        Me.cmdUserSection.Name = "cmdUserSection"
+        Me.cmdUserSection.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdUserSection.Size = New System.Drawing.Size(173, 22)
+        Me.cmdUserSection.TabIndex = 37
+        Me.cmdUserSection.Text = "Input section data directly"
+        Me.cmdUserSection.UseVisualStyleBackColor = True
+        '
+        'Combo_sect
+        '
+        Me.Combo_sect.BackColor = System.Drawing.SystemColors.Control
+        Me.Combo_sect.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Combo_sect.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Combo_sect.Location = New System.Drawing.Point(8, 17)
+        Me.Combo_sect.Name = "Combo_sect"
+        Me.Combo_sect.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Combo_sect.Size = New System.Drawing.Size(182, 21)
+        Me.Combo_sect.TabIndex = 36
+        Me.Combo_sect.Text = "British"
+        '
+        '_lblLine_5
+        '
+        Me._lblLine_5.BackColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_5.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me._lblLine_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblLine_5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._lblLine_5.Location = New System.Drawing.Point(6, 461)
+        Me._lblLine_5.Name = "_lblLine_5"
+        Me._lblLine_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblLine_5.Size = New System.Drawing.Size(193, 2)
+        Me._lblLine_5.TabIndex = 172
+        Me._lblLine_5.Text = "Label2"
+        '
+        '_lblLine_4
+        '
+        Me._lblLine_4.BackColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_4.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me._lblLine_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblLine_4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._lblLine_4.Location = New System.Drawing.Point(6, 414)
+        Me._lblLine_4.Name = "_lblLine_4"
+        Me._lblLine_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblLine_4.Size = New System.Drawing.Size(193, 2)
+        Me._lblLine_4.TabIndex = 171
+        Me._lblLine_4.Text = "Label2"
+        '
+        'Lbl_sec_data_19
+        '
+        Me.Lbl_sec_data_19.BackColor = System.Drawing.SystemColors.Control
+        Me.Lbl_sec_data_19.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbl_sec_data_19.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Lbl_sec_data_19.Location = New System.Drawing.Point(9, 473)
+        Me.Lbl_sec_data_19.Name = "Lbl_sec_data_19"
+        Me.Lbl_sec_data_19.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbl_sec_data_19.Size = New System.Drawing.Size(81, 14)
+        Me.Lbl_sec_data_19.TabIndex = 45
+        Me.Lbl_sec_data_19.Text = "Properties"
+        '
+        'Label26
+        '
+        Me.Label26.BackColor = System.Drawing.SystemColors.Control
+        Me.Label26.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label26.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label26.Location = New System.Drawing.Point(7, 422)
+        Me.Label26.Name = "Label26"
+        Me.Label26.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label26.Size = New System.Drawing.Size(48, 17)
+        Me.Label26.TabIndex = 44
+        Me.Label26.Text = "Section"
+        Me.Label26.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label23
+        '
+        Me.Label23.BackColor = System.Drawing.SystemColors.Control
+        Me.Label23.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label23.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label23.Location = New System.Drawing.Point(7, 442)
+        Me.Label23.Name = "Label23"
+        Me.Label23.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label23.Size = New System.Drawing.Size(36, 17)
+        Me.Label23.TabIndex = 42
+        Me.Label23.Text = "Grade"
+        Me.Label23.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblGrade
+        '
+        Me.lblGrade.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGrade.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGrade.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGrade.Location = New System.Drawing.Point(48, 442)
+        Me.lblGrade.Name = "lblGrade"
+        Me.lblGrade.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGrade.Size = New System.Drawing.Size(54, 17)
+        Me.lblGrade.TabIndex = 41
+        Me.lblGrade.Text = " "
+        Me.lblGrade.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label30
+        '
+        Me.Label30.BackColor = System.Drawing.SystemColors.Control
+        Me.Label30.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label30.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label30.Location = New System.Drawing.Point(116, 442)
+        Me.Label30.Name = "Label30"
+        Me.Label30.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label30.Size = New System.Drawing.Size(21, 17)
+        Me.Label30.TabIndex = 40
+        Me.Label30.Text = "Fy"
+        Me.Label30.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lbl_Fy
+        '
+        Me.lbl_Fy.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Fy.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Fy.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Fy.Location = New System.Drawing.Point(140, 442)
+        Me.lbl_Fy.Name = "lbl_Fy"
+        Me.lbl_Fy.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Fy.Size = New System.Drawing.Size(52, 17)
+        Me.lbl_Fy.TabIndex = 39
+        Me.lbl_Fy.Text = " "
+        Me.lbl_Fy.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Frame1
+        '
+        Me.Frame1.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame1.Controls.Add(Me.txtG5_Lv)
+        Me.Frame1.Controls.Add(Me.lblG5_Lv)
+        Me.Frame1.Controls.Add(Me.cmdGetCb)
+        Me.Frame1.Controls.Add(Me.Label6)
+        Me.Frame1.Controls.Add(Me.Panel2)
+        Me.Frame1.Controls.Add(Me.txtMz_Torsion)
+        Me.Frame1.Controls.Add(Me.lblMz_Torsion)
+        Me.Frame1.Controls.Add(Me.txt_KzL)
+        Me.Frame1.Controls.Add(Me.txtInput_4)
+        Me.Frame1.Controls.Add(Me.Label4)
+        Me.Frame1.Controls.Add(Me.lbl_KzL)
+        Me.Frame1.Controls.Add(Me.cmdContinuousBeam)
+        Me.Frame1.Controls.Add(Me.lbl_KyL)
+        Me.Frame1.Controls.Add(Me.Label2)
+        Me.Frame1.Controls.Add(Me.lbl_KxL)
+        Me.Frame1.Controls.Add(Me.lblPhiNonstandard)
+        Me.Frame1.Controls.Add(Me.lbl_LTB_L)
+        Me.Frame1.Controls.Add(Me.Panel1)
+        Me.Frame1.Controls.Add(Me.lblGeneral_7)
+        Me.Frame1.Controls.Add(Me.fraSingleSymBendingC)
+        Me.Frame1.Controls.Add(Me.imgShape_2)
+        Me.Frame1.Controls.Add(Me.cmdBatchAnalysis)
+        Me.Frame1.Controls.Add(Me.imgShape_3)
+        Me.Frame1.Controls.Add(Me.lstSteel)
+        Me.Frame1.Controls.Add(Me.imgShape_1)
+        Me.Frame1.Controls.Add(Me.optUnits_1)
+        Me.Frame1.Controls.Add(Me.imgShape_0)
+        Me.Frame1.Controls.Add(Me.optUnits_0)
+        Me.Frame1.Controls.Add(Me.cmdReset)
+        Me.Frame1.Controls.Add(Me.txtInput_0)
+        Me.Frame1.Controls.Add(Me.txtInput_5)
+        Me.Frame1.Controls.Add(Me.txtInput_3)
+        Me.Frame1.Controls.Add(Me.lstSteelGrade)
+        Me.Frame1.Controls.Add(Me.txtInput_7)
+        Me.Frame1.Controls.Add(Me.txtInput_8)
+        Me.Frame1.Controls.Add(Me.txtInput_9)
+        Me.Frame1.Controls.Add(Me.txtInput_10)
+        Me.Frame1.Controls.Add(Me.txt_Fy)
+        Me.Frame1.Controls.Add(Me.cmd_calc_loads)
+        Me.Frame1.Controls.Add(Me._lblLine_3)
+        Me.Frame1.Controls.Add(Me._lblLine_2)
+        Me.Frame1.Controls.Add(Me._lblLine_1)
+        Me.Frame1.Controls.Add(Me._lblLine_0)
+        Me.Frame1.Controls.Add(Me.Label1)
+        Me.Frame1.Controls.Add(Me.lblGeneral_0)
+        Me.Frame1.Controls.Add(Me._lblGeneral_3)
+        Me.Frame1.Controls.Add(Me._lblGeneral_4)
+        Me.Frame1.Controls.Add(Me._lblGeneral_11)
+        Me.Frame1.Controls.Add(Me.lblGeneral_12)
+        Me.Frame1.Controls.Add(Me.lblGeneral_14)
+        Me.Frame1.Controls.Add(Me.lblGeneral_15)
+        Me.Frame1.Controls.Add(Me.lblGeneral_13)
+        Me.Frame1.Controls.Add(Me.lblGeneral_16)
+        Me.Frame1.Controls.Add(Me._lblGeneral_1)
+        Me.Frame1.Controls.Add(Me.lbl_Fy_set)
+        Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame1.Location = New System.Drawing.Point(3, 27)
+        Me.Frame1.Name = "Frame1"
+        Me.Frame1.Padding = New System.Windows.Forms.Padding(0)
+        Me.Frame1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Frame1.Size = New System.Drawing.Size(217, 705)
+        Me.Frame1.TabIndex = 11
+        Me.Frame1.TabStop = False
+        Me.Frame1.Text = "General data "
+        '
+        'cmdGetCb
+        '
+        Me.cmdGetCb.Location = New System.Drawing.Point(105, 261)
+        Me.cmdGetCb.Name = "cmdGetCb"
+        Me.cmdGetCb.Size = New System.Drawing.Size(40, 22)
+        Me.cmdGetCb.TabIndex = 2
+        Me.cmdGetCb.Text = "Cb"
+        Me.cmdGetCb.UseVisualStyleBackColor = True
+        '
+        'Label6
+        '
+        Me.Label6.BackColor = System.Drawing.SystemColors.ButtonShadow
+        Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label6.ForeColor = System.Drawing.SystemColors.ButtonShadow
+        Me.Label6.Location = New System.Drawing.Point(7, 51)
+        Me.Label6.Name = "Label6"
+        Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label6.Size = New System.Drawing.Size(202, 2)
+        Me.Label6.TabIndex = 193
+        Me.Label6.Text = "Label6"
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Label5)
+        Me.Panel2.Controls.Add(Me.optSpec_2)
+        Me.Panel2.Controls.Add(Me.optSpec_1)
+        Me.Panel2.Location = New System.Drawing.Point(1, 18)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(206, 28)
+        Me.Panel2.TabIndex = 192
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(3, 5)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(68, 13)
+        Me.Label5.TabIndex = 2
+        Me.Label5.Text = "Specification"
+        '
+        'optSpec_2
+        '
+        Me.optSpec_2.Location = New System.Drawing.Point(145, 3)
+        Me.optSpec_2.Name = "optSpec_2"
+        Me.optSpec_2.Size = New System.Drawing.Size(58, 17)
+        Me.optSpec_2.TabIndex = 1
+        Me.optSpec_2.TabStop = True
+        Me.optSpec_2.Text = "360-16"
+        Me.optSpec_2.UseVisualStyleBackColor = True
+        '
+        'optSpec_1
+        '
+        Me.optSpec_1.Location = New System.Drawing.Point(75, 3)
+        Me.optSpec_1.Name = "optSpec_1"
+        Me.optSpec_1.Size = New System.Drawing.Size(58, 17)
+        Me.optSpec_1.TabIndex = 0
+        Me.optSpec_1.Text = "360-22"
+        Me.optSpec_1.UseVisualStyleBackColor = True
+        '
+        'lblMz_Torsion
+        '
+        Me.lblMz_Torsion.BackColor = System.Drawing.SystemColors.Control
+        Me.lblMz_Torsion.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblMz_Torsion.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblMz_Torsion.Location = New System.Drawing.Point(6, 652)
+        Me.lblMz_Torsion.Name = "lblMz_Torsion"
+        Me.lblMz_Torsion.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblMz_Torsion.Size = New System.Drawing.Size(122, 13)
+        Me.lblMz_Torsion.TabIndex = 191
+        Me.lblMz_Torsion.Text = "Torsion     Mz   kN-m"
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(10, 484)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(99, 13)
+        Me.Label4.TabIndex = 188
+        Me.Label4.Text = "Beam analysis"
+        '
+        'cmdContinuousBeam
+        '
+        Me.cmdContinuousBeam.Location = New System.Drawing.Point(65, 499)
+        Me.cmdContinuousBeam.Name = "cmdContinuousBeam"
+        Me.cmdContinuousBeam.Size = New System.Drawing.Size(44, 22)
+        Me.cmdContinuousBeam.TabIndex = 187
+        Me.cmdContinuousBeam.Text = "Multi"
+        Me.cmdContinuousBeam.UseVisualStyleBackColor = True
+        '
+        'lbl_KyL
+        '
+        Me.lbl_KyL.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_KyL.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_KyL.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_KyL.Location = New System.Drawing.Point(8, 383)
+        Me.lbl_KyL.Name = "lbl_KyL"
+        Me.lbl_KyL.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_KyL.Size = New System.Drawing.Size(121, 17)
+        Me.lbl_KyL.TabIndex = 26
+        Me.lbl_KyL.Text = "Lc.y  col y-y buckling"
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.SystemColors.ButtonShadow
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ButtonShadow
+        Me.Label2.Location = New System.Drawing.Point(5, 91)
+        Me.Label2.Name = "Label2"
+        Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label2.Size = New System.Drawing.Size(207, 2)
+        Me.Label2.TabIndex = 186
+        Me.Label2.Text = "Label2"
+        '
+        'lbl_KxL
+        '
+        Me.lbl_KxL.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_KxL.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_KxL.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_KxL.Location = New System.Drawing.Point(8, 362)
+        Me.lbl_KxL.Name = "lbl_KxL"
+        Me.lbl_KxL.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_KxL.Size = New System.Drawing.Size(121, 17)
+        Me.lbl_KxL.TabIndex = 27
+        Me.lbl_KxL.Text = "Lc.x  col x-x buckling"
+        '
+        'lblPhiNonstandard
+        '
+        Me.lblPhiNonstandard.BackColor = System.Drawing.Color.Yellow
+        Me.lblPhiNonstandard.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPhiNonstandard.Location = New System.Drawing.Point(133, 461)
+        Me.lblPhiNonstandard.Name = "lblPhiNonstandard"
+        Me.lblPhiNonstandard.Size = New System.Drawing.Size(68, 16)
+        Me.lblPhiNonstandard.TabIndex = 0
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.Label3)
+        Me.Panel1.Controls.Add(Me.optDesignASD)
+        Me.Panel1.Controls.Add(Me.optDesignLRFD)
+        Me.Panel1.Location = New System.Drawing.Point(1, 54)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(206, 29)
+        Me.Panel1.TabIndex = 3
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(3, 8)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(43, 13)
+        Me.Label3.TabIndex = 3
+        Me.Label3.Text = "Method"
+        '
+        'optDesignASD
+        '
+        Me.optDesignASD.Location = New System.Drawing.Point(145, 6)
+        Me.optDesignASD.Name = "optDesignASD"
+        Me.optDesignASD.Size = New System.Drawing.Size(47, 17)
+        Me.optDesignASD.TabIndex = 1
+        Me.optDesignASD.Text = "ASD"
+        Me.optDesignASD.UseVisualStyleBackColor = True
+        '
+        'optDesignLRFD
+        '
+        Me.optDesignLRFD.Checked = True
+        Me.optDesignLRFD.Location = New System.Drawing.Point(75, 6)
+        Me.optDesignLRFD.Name = "optDesignLRFD"
+        Me.optDesignLRFD.Size = New System.Drawing.Size(53, 17)
+        Me.optDesignLRFD.TabIndex = 0
+        Me.optDesignLRFD.TabStop = True
+        Me.optDesignLRFD.Text = "LRFD"
+        Me.optDesignLRFD.UseVisualStyleBackColor = True
+        '
+        'lblGeneral_7
+        '
+        Me.lblGeneral_7.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_7.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_7.Location = New System.Drawing.Point(2, 310)
+        Me.lblGeneral_7.Name = "lblGeneral_7"
+        Me.lblGeneral_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_7.Size = New System.Drawing.Size(120, 17)
+        Me.lblGeneral_7.TabIndex = 29
+        Me.lblGeneral_7.Text = "Effective lengths (mm)"
+        '
+        'imgShape_2
+        '
+        Me.imgShape_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.imgShape_2.Image = CType(resources.GetObject("imgShape_2.Image"), System.Drawing.Image)
+        Me.imgShape_2.Location = New System.Drawing.Point(127, 303)
+        Me.imgShape_2.Name = "imgShape_2"
+        Me.imgShape_2.Size = New System.Drawing.Size(32, 24)
+        Me.imgShape_2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.imgShape_2.TabIndex = 185
+        Me.imgShape_2.TabStop = False
+        '
+        'cmdBatchAnalysis
+        '
+        Me.cmdBatchAnalysis.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdBatchAnalysis.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdBatchAnalysis.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdBatchAnalysis.Location = New System.Drawing.Point(123, 499)
+        Me.cmdBatchAnalysis.Name = "cmdBatchAnalysis"
+        Me.cmdBatchAnalysis.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdBatchAnalysis.Size = New System.Drawing.Size(79, 22)
+        Me.cmdBatchAnalysis.TabIndex = 180
+        Me.cmdBatchAnalysis.Text = "Combinations"
+        Me.cmdBatchAnalysis.UseVisualStyleBackColor = True
+        '
+        'imgShape_3
+        '
+        Me.imgShape_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.imgShape_3.Image = CType(resources.GetObject("imgShape_3.Image"), System.Drawing.Image)
+        Me.imgShape_3.Location = New System.Drawing.Point(127, 303)
+        Me.imgShape_3.Name = "imgShape_3"
+        Me.imgShape_3.Size = New System.Drawing.Size(30, 24)
+        Me.imgShape_3.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.imgShape_3.TabIndex = 184
+        Me.imgShape_3.TabStop = False
+        '
+        'lstSteel
+        '
+        Me.lstSteel.BackColor = System.Drawing.SystemColors.Window
+        Me.lstSteel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lstSteel.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lstSteel.Location = New System.Drawing.Point(62, 151)
+        Me.lstSteel.Name = "lstSteel"
+        Me.lstSteel.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lstSteel.Size = New System.Drawing.Size(70, 43)
+        Me.lstSteel.TabIndex = 0
+        '
+        'imgShape_1
+        '
+        Me.imgShape_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.imgShape_1.Image = CType(resources.GetObject("imgShape_1.Image"), System.Drawing.Image)
+        Me.imgShape_1.Location = New System.Drawing.Point(127, 303)
+        Me.imgShape_1.Name = "imgShape_1"
+        Me.imgShape_1.Size = New System.Drawing.Size(30, 24)
+        Me.imgShape_1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.imgShape_1.TabIndex = 183
+        Me.imgShape_1.TabStop = False
+        '
+        'optUnits_1
+        '
+        Me.optUnits_1.BackColor = System.Drawing.SystemColors.Control
+        Me.optUnits_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optUnits_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optUnits_1.Location = New System.Drawing.Point(75, 120)
+        Me.optUnits_1.Name = "optUnits_1"
+        Me.optUnits_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optUnits_1.Size = New System.Drawing.Size(139, 17)
+        Me.optUnits_1.TabIndex = 159
+        Me.optUnits_1.TabStop = True
+        Me.optUnits_1.Text = "SI (mm, MPa, kN, kNm)"
+        Me.optUnits_1.UseVisualStyleBackColor = False
+        '
+        'imgShape_0
+        '
+        Me.imgShape_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.imgShape_0.Image = CType(resources.GetObject("imgShape_0.Image"), System.Drawing.Image)
+        Me.imgShape_0.Location = New System.Drawing.Point(127, 303)
+        Me.imgShape_0.Name = "imgShape_0"
+        Me.imgShape_0.Size = New System.Drawing.Size(30, 24)
+        Me.imgShape_0.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.imgShape_0.TabIndex = 182
+        Me.imgShape_0.TabStop = False
+        '
+        'optUnits_0
+        '
+        Me.optUnits_0.BackColor = System.Drawing.SystemColors.Control
+        Me.optUnits_0.Checked = True
+        Me.optUnits_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.optUnits_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optUnits_0.Location = New System.Drawing.Point(75, 100)
+        Me.optUnits_0.Name = "optUnits_0"
+        Me.optUnits_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.optUnits_0.Size = New System.Drawing.Size(130, 17)
+        Me.optUnits_0.TabIndex = 158
+        Me.optUnits_0.TabStop = True
+        Me.optUnits_0.Text = "US (kips, ksi, feet)"
+        Me.optUnits_0.UseVisualStyleBackColor = False
+        '
+        'cmdReset
+        '
+        Me.cmdReset.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdReset.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdReset.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdReset.Location = New System.Drawing.Point(163, 305)
+        Me.cmdReset.Name = "cmdReset"
+        Me.cmdReset.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdReset.Size = New System.Drawing.Size(39, 20)
+        Me.cmdReset.TabIndex = 15
+        Me.cmdReset.Text = "Clear"
+        Me.cmdReset.UseVisualStyleBackColor = True
+        '
+        'txtInput_0
+        '
+        Me.txtInput_0.AcceptsReturn = True
+        Me.txtInput_0.BackColor = System.Drawing.Color.White
+        Me.txtInput_0.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_0.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_0.Location = New System.Drawing.Point(61, 262)
+        Me.txtInput_0.MaxLength = 0
+        Me.txtInput_0.Name = "txtInput_0"
+        Me.txtInput_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_0.Size = New System.Drawing.Size(33, 20)
+        Me.txtInput_0.TabIndex = 1
+        Me.txtInput_0.Text = "txtn"
+        Me.txtInput_0.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'lstSteelGrade
+        '
+        Me.lstSteelGrade.BackColor = System.Drawing.Color.White
+        Me.lstSteelGrade.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lstSteelGrade.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lstSteelGrade.Location = New System.Drawing.Point(135, 151)
+        Me.lstSteelGrade.Name = "lstSteelGrade"
+        Me.lstSteelGrade.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lstSteelGrade.Size = New System.Drawing.Size(67, 43)
+        Me.lstSteelGrade.TabIndex = 0
+        '
+        'txtInput_7
+        '
+        Me.txtInput_7.AcceptsReturn = True
+        Me.txtInput_7.BackColor = System.Drawing.Color.White
+        Me.txtInput_7.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_7.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_7.Location = New System.Drawing.Point(139, 573)
+        Me.txtInput_7.MaxLength = 0
+        Me.txtInput_7.Name = "txtInput_7"
+        Me.txtInput_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_7.Size = New System.Drawing.Size(63, 20)
+        Me.txtInput_7.TabIndex = 8
+        Me.txtInput_7.Text = " "
+        '
+        'txtInput_8
+        '
+        Me.txtInput_8.AcceptsReturn = True
+        Me.txtInput_8.BackColor = System.Drawing.Color.White
+        Me.txtInput_8.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_8.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_8.Location = New System.Drawing.Point(139, 603)
+        Me.txtInput_8.MaxLength = 0
+        Me.txtInput_8.Name = "txtInput_8"
+        Me.txtInput_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_8.Size = New System.Drawing.Size(63, 20)
+        Me.txtInput_8.TabIndex = 9
+        Me.txtInput_8.Text = " "
+        '
+        'txtInput_9
+        '
+        Me.txtInput_9.AcceptsReturn = True
+        Me.txtInput_9.BackColor = System.Drawing.Color.White
+        Me.txtInput_9.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_9.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_9.Location = New System.Drawing.Point(139, 626)
+        Me.txtInput_9.MaxLength = 0
+        Me.txtInput_9.Name = "txtInput_9"
+        Me.txtInput_9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_9.Size = New System.Drawing.Size(63, 20)
+        Me.txtInput_9.TabIndex = 10
+        Me.txtInput_9.Text = " "
+        '
+        'txtInput_10
+        '
+        Me.txtInput_10.AcceptsReturn = True
+        Me.txtInput_10.BackColor = System.Drawing.Color.White
+        Me.txtInput_10.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtInput_10.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtInput_10.Location = New System.Drawing.Point(139, 672)
+        Me.txtInput_10.MaxLength = 0
+        Me.txtInput_10.Name = "txtInput_10"
+        Me.txtInput_10.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtInput_10.Size = New System.Drawing.Size(63, 20)
+        Me.txtInput_10.TabIndex = 12
+        Me.txtInput_10.Text = " "
+        '
+        'cmd_calc_loads
+        '
+        Me.cmd_calc_loads.BackColor = System.Drawing.SystemColors.Control
+        Me.cmd_calc_loads.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmd_calc_loads.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmd_calc_loads.Location = New System.Drawing.Point(10, 499)
+        Me.cmd_calc_loads.Name = "cmd_calc_loads"
+        Me.cmd_calc_loads.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmd_calc_loads.Size = New System.Drawing.Size(45, 22)
+        Me.cmd_calc_loads.TabIndex = 16
+        Me.cmd_calc_loads.Text = "Single"
+        Me.cmd_calc_loads.UseVisualStyleBackColor = True
+        '
+        '_lblLine_3
+        '
+        Me._lblLine_3.BackColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_3.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me._lblLine_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblLine_3.ForeColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_3.Location = New System.Drawing.Point(5, 290)
+        Me._lblLine_3.Name = "_lblLine_3"
+        Me._lblLine_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblLine_3.Size = New System.Drawing.Size(207, 2)
+        Me._lblLine_3.TabIndex = 170
+        Me._lblLine_3.Text = "Label2"
+        '
+        '_lblLine_2
+        '
+        Me._lblLine_2.BackColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me._lblLine_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblLine_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._lblLine_2.Location = New System.Drawing.Point(5, 450)
+        Me._lblLine_2.Name = "_lblLine_2"
+        Me._lblLine_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblLine_2.Size = New System.Drawing.Size(207, 2)
+        Me._lblLine_2.TabIndex = 169
+        Me._lblLine_2.Text = "Label2"
+        '
+        '_lblLine_1
+        '
+        Me._lblLine_1.BackColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me._lblLine_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblLine_1.ForeColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_1.Location = New System.Drawing.Point(5, 230)
+        Me._lblLine_1.Name = "_lblLine_1"
+        Me._lblLine_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblLine_1.Size = New System.Drawing.Size(207, 2)
+        Me._lblLine_1.TabIndex = 168
+        Me._lblLine_1.Text = "Label2"
+        '
+        '_lblLine_0
+        '
+        Me._lblLine_0.BackColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_0.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me._lblLine_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblLine_0.ForeColor = System.Drawing.SystemColors.ButtonShadow
+        Me._lblLine_0.Location = New System.Drawing.Point(5, 140)
+        Me._lblLine_0.Name = "_lblLine_0"
+        Me._lblLine_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblLine_0.Size = New System.Drawing.Size(207, 2)
+        Me._lblLine_0.TabIndex = 167
+        Me._lblLine_0.Text = "Label2"
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(3, 102)
+        Me.Label1.Name = "Label1"
+        Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1.Size = New System.Drawing.Size(37, 16)
+        Me.Label1.TabIndex = 157
+        Me.Label1.Text = "Units"
+        '
+        'lblGeneral_0
+        '
+        Me.lblGeneral_0.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_0.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_0.Location = New System.Drawing.Point(3, 160)
+        Me.lblGeneral_0.Name = "lblGeneral_0"
+        Me.lblGeneral_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_0.Size = New System.Drawing.Size(66, 17)
+        Me.lblGeneral_0.TabIndex = 34
+        Me.lblGeneral_0.Text = "Steel grade  "
+        '
+        '_lblGeneral_3
+        '
+        Me._lblGeneral_3.BackColor = System.Drawing.SystemColors.Control
+        Me._lblGeneral_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblGeneral_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me._lblGeneral_3.Location = New System.Drawing.Point(4, 242)
+        Me._lblGeneral_3.Name = "_lblGeneral_3"
+        Me._lblGeneral_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblGeneral_3.Size = New System.Drawing.Size(103, 17)
+        Me._lblGeneral_3.TabIndex = 33
+        Me._lblGeneral_3.Text = "Moment modifiers"
+        '
+        '_lblGeneral_4
+        '
+        Me._lblGeneral_4.BackColor = System.Drawing.SystemColors.Control
+        Me._lblGeneral_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblGeneral_4.ForeColor = System.Drawing.SystemColors.WindowText
+        Me._lblGeneral_4.Location = New System.Drawing.Point(9, 265)
+        Me._lblGeneral_4.Name = "_lblGeneral_4"
+        Me._lblGeneral_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblGeneral_4.Size = New System.Drawing.Size(51, 14)
+        Me._lblGeneral_4.TabIndex = 32
+        Me._lblGeneral_4.Text = "Cb (F1.)"
+        '
+        '_lblGeneral_11
+        '
+        Me._lblGeneral_11.BackColor = System.Drawing.SystemColors.Control
+        Me._lblGeneral_11.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblGeneral_11.ForeColor = System.Drawing.SystemColors.WindowText
+        Me._lblGeneral_11.Location = New System.Drawing.Point(2, 462)
+        Me._lblGeneral_11.Name = "_lblGeneral_11"
+        Me._lblGeneral_11.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblGeneral_11.Size = New System.Drawing.Size(123, 15)
+        Me._lblGeneral_11.TabIndex = 25
+        Me._lblGeneral_11.Text = "Design loads (LRFD)"
+        '
+        'lblGeneral_12
+        '
+        Me.lblGeneral_12.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_12.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_12.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_12.Location = New System.Drawing.Point(6, 566)
+        Me.lblGeneral_12.Name = "lblGeneral_12"
+        Me.lblGeneral_12.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_12.Size = New System.Drawing.Size(103, 17)
+        Me.lblGeneral_12.TabIndex = 24
+        Me.lblGeneral_12.Text = "Axial load      Pu    kN"
+        '
+        'lblGeneral_14
+        '
+        Me.lblGeneral_14.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_14.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_14.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_14.Location = New System.Drawing.Point(6, 606)
+        Me.lblGeneral_14.Name = "lblGeneral_14"
+        Me.lblGeneral_14.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_14.Size = New System.Drawing.Size(122, 13)
+        Me.lblGeneral_14.TabIndex = 23
+        Me.lblGeneral_14.Text = "Moment    Mx   kN-m"
+        '
+        'lblGeneral_15
+        '
+        Me.lblGeneral_15.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_15.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_15.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_15.Location = New System.Drawing.Point(6, 629)
+        Me.lblGeneral_15.Name = "lblGeneral_15"
+        Me.lblGeneral_15.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_15.Size = New System.Drawing.Size(122, 13)
+        Me.lblGeneral_15.TabIndex = 22
+        Me.lblGeneral_15.Text = "Moment    My   kN-m"
+        '
+        'lblGeneral_13
+        '
+        Me.lblGeneral_13.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_13.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_13.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_13.Location = New System.Drawing.Point(6, 582)
+        Me.lblGeneral_13.Name = "lblGeneral_13"
+        Me.lblGeneral_13.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_13.Size = New System.Drawing.Size(103, 16)
+        Me.lblGeneral_13.TabIndex = 21
+        Me.lblGeneral_13.Text = "(compression is +ve)"
+        '
+        'lblGeneral_16
+        '
+        Me.lblGeneral_16.BackColor = System.Drawing.SystemColors.Control
+        Me.lblGeneral_16.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblGeneral_16.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblGeneral_16.Location = New System.Drawing.Point(6, 672)
+        Me.lblGeneral_16.Name = "lblGeneral_16"
+        Me.lblGeneral_16.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblGeneral_16.Size = New System.Drawing.Size(125, 27)
+        Me.lblGeneral_16.TabIndex = 20
+        Me.lblGeneral_16.Text = "Shear (y)   Vu     kN    (vector sum for tubulars)"
+        '
+        '_lblGeneral_1
+        '
+        Me._lblGeneral_1.BackColor = System.Drawing.SystemColors.Control
+        Me._lblGeneral_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblGeneral_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me._lblGeneral_1.Location = New System.Drawing.Point(10, 184)
+        Me._lblGeneral_1.Name = "_lblGeneral_1"
+        Me._lblGeneral_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblGeneral_1.Size = New System.Drawing.Size(25, 13)
+        Me._lblGeneral_1.TabIndex = 19
+        Me._lblGeneral_1.Text = "OR"
+        '
+        'lbl_Fy_set
+        '
+        Me.lbl_Fy_set.BackColor = System.Drawing.SystemColors.Control
+        Me.lbl_Fy_set.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lbl_Fy_set.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lbl_Fy_set.Location = New System.Drawing.Point(3, 208)
+        Me.lbl_Fy_set.Name = "lbl_Fy_set"
+        Me.lbl_Fy_set.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lbl_Fy_set.Size = New System.Drawing.Size(137, 17)
+        Me.lbl_Fy_set.TabIndex = 18
+        Me.lbl_Fy_set.Text = "Specify Fy yourself  (units)"
+        '
+        'dlgPrint
+        '
+        Me.dlgPrint.UseEXDialog = True
+        '
+        'dlgPrintPreview
+        '
+        Me.dlgPrintPreview.AutoScrollMargin = New System.Drawing.Size(0, 0)
+        Me.dlgPrintPreview.AutoScrollMinSize = New System.Drawing.Size(0, 0)
+        Me.dlgPrintPreview.ClientSize = New System.Drawing.Size(400, 300)
+        Me.dlgPrintPreview.Enabled = True
+        Me.dlgPrintPreview.Icon = CType(resources.GetObject("dlgPrintPreview.Icon"), System.Drawing.Icon)
+        Me.dlgPrintPreview.Name = "PrintPreviewDialog1"
+        Me.dlgPrintPreview.Visible = False
+        '
+        'SectionsImageList1
+        '
+        Me.SectionsImageList1.ImageStream = CType(resources.GetObject("SectionsImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.SectionsImageList1.TransparentColor = System.Drawing.Color.Transparent
+        Me.SectionsImageList1.Images.SetKeyName(0, "Shape_I_15x15.png")
+        Me.SectionsImageList1.Images.SetKeyName(1, "Shape_C_15x15.png")
+        Me.SectionsImageList1.Images.SetKeyName(2, "Shape_RHS__15x15.png")
+        Me.SectionsImageList1.Images.SetKeyName(3, "Shape_CHS_13x13.png")
+        '
+        'frmMain
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoSize = True
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.ClientSize = New System.Drawing.Size(862, 751)
+        Me.Controls.Add(Me.Frame5)
+        Me.Controls.Add(Me.Frame4)
+        Me.Controls.Add(Me.Frame3)
+        Me.Controls.Add(Me.Frame1)
+        Me.Controls.Add(Me.MainMenu1)
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(38, 40)
+        Me.Name = "frmMain"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.fraSingleSymBendingC.ResumeLayout(False)
+        Me.MainMenu1.ResumeLayout(False)
+        Me.MainMenu1.PerformLayout()
+        Me.Frame5.ResumeLayout(False)
+        Me.fraInPlaneMoment.ResumeLayout(False)
+        Me.Frame4.ResumeLayout(False)
+        Me.Frame4.PerformLayout()
+        Me.fraMessages.ResumeLayout(False)
+        Me.Frame3.ResumeLayout(False)
+        Me.fraRolledWelded.ResumeLayout(False)
+        Me.Frame1.ResumeLayout(False)
+        Me.Frame1.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        CType(Me.imgShape_2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgShape_3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgShape_1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgShape_0, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,72 @@
+Namespace AISC_360_22
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents lblCodeCheck_22 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_23 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_24 As System.Windows.Forms.Label
+    Public WithEvents lblPass_Fail_5 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_4 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_3 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_2 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_1 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_0 As System.Windows.Forms.Label
+    Public WithEvents lblPass_Fail_4 As System.Windows.Forms.Label
+    Public WithEvents lblPass_Fail_3 As System.Windows.Forms.Label
+    Public WithEvents lblPass_Fail_1 As System.Windows.Forms.Label
+    Public WithEvents lblPass_Fail_2 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_9 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_8 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_7 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_6 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_5 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_14 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_13 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_12 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_11 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_10 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_19 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_18 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_17 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_16 As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheck_15 As System.Windows.Forms.Label
+    Public WithEvents lblPass_Fail_0 As System.Windows.Forms.Label
+    Friend WithEvents dlgPrint As System.Windows.Forms.PrintDialog
+    Friend WithEvents dlgPrintPreview As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents lblPhiOmega_4 As System.Windows.Forms.Label
+    Friend WithEvents lblPhiOmega_3 As System.Windows.Forms.Label
+    Friend WithEvents lblPhiOmega_2 As System.Windows.Forms.Label
+    Friend WithEvents lblPhiOmega_1 As System.Windows.Forms.Label
+    Friend WithEvents lblPhiOmega_0 As System.Windows.Forms.Label
+    Friend WithEvents mnuTeeSection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMRU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblStressRatio2 As Label
+    Friend WithEvents lblStressRatio1 As Label
+    Public WithEvents lblYieldRatioMin As Label
+    Public WithEvents lblYieldRatioMax As Label
+    Friend WithEvents lblStressRatio3 As Label
+    Friend WithEvents optDesignASD As RadioButton
+    Friend WithEvents optDesignLRFD As RadioButton
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Label3 As Label
+    Friend WithEvents lblPhiNonstandard As Label
+    Public WithEvents Label2 As Label
+    Friend WithEvents cmdShape_CHS As Button
+    Friend WithEvents cmdShape_RHS As Button
+    Friend WithEvents cmdShape_C As Button
+    Friend WithEvents cmdShape_I As Button
+    Friend WithEvents cmdShape_All As Button
+    Friend WithEvents SectionsImageList1 As ImageList
+    Friend WithEvents cmdShape_reverse As Button
+    Friend WithEvents mnuChaptK_joints As ToolStripMenuItem
+    Friend WithEvents Label4 As Label
+    Friend WithEvents cmdContinuousBeam As Button
+    Public WithEvents lbl_add_data_8 As Label
+    Friend WithEvents chkAppx8_Use As CheckBox
+    Friend WithEvents mnuBoltPryingForces As ToolStripMenuItem
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace AISC_360_22
+Partial Class frmSpanAnalysis
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tabSection As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents txtUserArea As System.Windows.Forms.TextBox
+    Friend WithEvents txtUserIbend As System.Windows.Forms.TextBox
+    Friend WithEvents lbl2D_Ax As System.Windows.Forms.Label
+    Friend WithEvents lbl2D_Ibend As System.Windows.Forms.Label
+    Friend WithEvents cmdApplySections As System.Windows.Forms.Button
+    Friend WithEvents fraSections As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents picLoading As System.Windows.Forms.PictureBox
+    Public WithEvents frame_ec_start As System.Windows.Forms.GroupBox
+    Public WithEvents opt_ec_start_3 As System.Windows.Forms.RadioButton
+    Public WithEvents opt_ec_start_2 As System.Windows.Forms.RadioButton
+    Public WithEvents opt_ec_start_1 As System.Windows.Forms.RadioButton
+    Public WithEvents opt_ec_start_0 As System.Windows.Forms.RadioButton
+    Public WithEvents im_ec_st_s As System.Windows.Forms.PictureBox
+    Public WithEvents im_ec_st_f As System.Windows.Forms.PictureBox
+    Public WithEvents im_ec_st_p As System.Windows.Forms.PictureBox
+    Public WithEvents frame_ec_end As System.Windows.Forms.GroupBox
+    Public WithEvents opt_ec_end_3 As System.Windows.Forms.RadioButton
+    Public WithEvents opt_ec_end_2 As System.Windows.Forms.RadioButton
+    Public WithEvents opt_ec_end_1 As System.Windows.Forms.RadioButton
+    Public WithEvents opt_ec_end_0 As System.Windows.Forms.RadioButton
+    Public WithEvents im_ec_end_s As System.Windows.Forms.PictureBox
+    Public WithEvents im_ec_end_f As System.Windows.Forms.PictureBox
+    Public WithEvents im_ec_end_p As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdRunAnalysis As System.Windows.Forms.Button
+    Friend WithEvents picPlot_SFD As System.Windows.Forms.PictureBox
+    Friend WithEvents picPlot_BMD As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdDeleteSpanLoad As System.Windows.Forms.Button
+    Friend WithEvents cmdDeleteAllSpanLoads As System.Windows.Forms.Button
+    Friend WithEvents lblMaxShear As System.Windows.Forms.Label
+    Friend WithEvents lblMaxM1 As System.Windows.Forms.Label
+    Friend WithEvents lblMaxM2 As System.Windows.Forms.Label
+    Friend WithEvents lblSFD As System.Windows.Forms.Label
+    Friend WithEvents lblBMD As System.Windows.Forms.Label
+    Friend WithEvents hscCursor As System.Windows.Forms.HScrollBar
+    Friend WithEvents picCursor As System.Windows.Forms.PictureBox
+    Friend WithEvents lblBeam As System.Windows.Forms.Label
+    Friend WithEvents lblMomentValue As System.Windows.Forms.Label
+    Friend WithEvents lblShearValue As System.Windows.Forms.Label
+    Friend WithEvents lblDeflectionMax As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lblDefn As System.Windows.Forms.Label
+    Friend WithEvents lblDistance As System.Windows.Forms.Label
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lblDeflection As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents mnuPrintOutput As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrinter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrintPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dlgPrint As System.Windows.Forms.PrintDialog
+    Friend WithEvents dlgPrintPreview As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents cmdUseShearValue As System.Windows.Forms.Button
+    Friend WithEvents cmdUseMomentValue As System.Windows.Forms.Button
+    Friend WithEvents mnuHelpM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblDeflectionDefn As System.Windows.Forms.Label
+End Class
+End Namespace

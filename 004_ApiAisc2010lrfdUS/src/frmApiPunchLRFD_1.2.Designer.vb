@@ -1,0 +1,59 @@
+Partial Class frmApiPunchLRFD_1
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents _mnuHelp_4 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents mnuHelpAbout As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuHelpM As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+	Public WithEvents lbl_brace_f_2 As System.Windows.Forms.Label
+	Public WithEvents lbl_brace_f_1 As System.Windows.Forms.Label
+	Public WithEvents lbl_brace_f_0 As System.Windows.Forms.Label
+	Public WithEvents lbl_stresses_7 As System.Windows.Forms.Label
+	Public WithEvents lbl_stresses_6 As System.Windows.Forms.Label
+	Public WithEvents lbl_stresses_5 As System.Windows.Forms.Label
+	Public WithEvents lbl_stresses_4 As System.Windows.Forms.Label
+	Public WithEvents lbl_chord_f_2 As System.Windows.Forms.Label
+	Public WithEvents lbl_chord_f_1 As System.Windows.Forms.Label
+	Public WithEvents lbl_chord_f_0 As System.Windows.Forms.Label
+	Public WithEvents lbl_stresses_3 As System.Windows.Forms.Label
+	Public WithEvents lbl_stresses_2 As System.Windows.Forms.Label
+	Public WithEvents lbl_stresses_1 As System.Windows.Forms.Label
+	Public WithEvents lbl_stresses_0 As System.Windows.Forms.Label
+	Public WithEvents Frame5 As System.Windows.Forms.GroupBox
+	Public WithEvents txtInput_4 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_5 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_6 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_10 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_11 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_12 As System.Windows.Forms.TextBox
+	Public WithEvents lblUnits_2 As System.Windows.Forms.Label
+	Public WithEvents Label13 As System.Windows.Forms.Label
+	Public WithEvents Label14 As System.Windows.Forms.Label
+	Public WithEvents Label15 As System.Windows.Forms.Label
+	Public WithEvents Label16 As System.Windows.Forms.Label
+	Public WithEvents Label17 As System.Windows.Forms.Label
+	Public WithEvents Label18 As System.Windows.Forms.Label
+	Public WithEvents Label19 As System.Windows.Forms.Label
+	Public WithEvents Label20 As System.Windows.Forms.Label
+	Public WithEvents fraLoads As System.Windows.Forms.GroupBox
+	Public WithEvents txtInput_0 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_1 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_2 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_7 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_8 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_9 As System.Windows.Forms.TextBox
+	Public WithEvents txtInput_3 As System.Windows.Forms.TextBox
+	Public WithEvents lblUnits_1 As System.Windows.Forms.Label
+	Public WithEvents Label1 As System.Windows.Forms.Label
+	Public WithEvents Label2 As System.Windows.Forms.Label
+	Public WithEvents Label3 As System.Windows.Forms.Label
+	Public WithEvents Label4 As System.Windows.Forms.Label
+	Public WithEvents Label5 As System.Windows.Forms.Label
+	Public WithEvents Label6 As System.Windows.Forms.Label
+	Public WithEvents Label7 As System.Windows.Forms.Label
+	Public WithEvents Label8 As System.Windows.Forms.Label
+	Public WithEvents Label22 As System.Windows.Forms.Label
+	Public WithEvents Label28 As System.Windows.Forms.Label
+	Public WithEvents Label37 As System.Windows.Forms.Label
+#End Region 
+End Class

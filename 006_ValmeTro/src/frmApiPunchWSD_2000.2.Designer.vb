@@ -1,0 +1,55 @@
+Partial Class frmApiPunchWSD_2000
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents mnuHelpUTS As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents _mnuHelp_4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuHelpAbout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHelpM As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents optJoint_3 As System.Windows.Forms.RadioButton
+    Public WithEvents optJoint_2 As System.Windows.Forms.RadioButton
+    Public WithEvents optJoint_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optJoint_0 As System.Windows.Forms.RadioButton
+    Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Public WithEvents txtInput_13 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_14 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_15 As System.Windows.Forms.TextBox
+    Public WithEvents optJointconfig_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optJointconfig_0 As System.Windows.Forms.RadioButton
+    Public WithEvents txt_olap_L1 As System.Windows.Forms.TextBox
+    Public WithEvents txt_olap_L2 As System.Windows.Forms.TextBox
+    Public WithEvents cmd_olap As System.Windows.Forms.Button
+    Public WithEvents lbl_olap_L1 As System.Windows.Forms.Label
+    Public WithEvents lbl_olap_L2 As System.Windows.Forms.Label
+    Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Public WithEvents Pic_geom As System.Windows.Forms.PictureBox
+    Public WithEvents lblUnits_0 As System.Windows.Forms.Label
+    Public WithEvents lblgeneral_21 As System.Windows.Forms.Label
+    Public WithEvents lblgeneral_22 As System.Windows.Forms.Label
+    Public WithEvents lblgeneral_23 As System.Windows.Forms.Label
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents Frame6 As System.Windows.Forms.GroupBox
+    Public WithEvents lbl_stresses_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_stresses_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_stresses_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_stresses_3 As System.Windows.Forms.Label
+    Public WithEvents lbl_chord_f_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_chord_f_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_chord_f_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_stresses_4 As System.Windows.Forms.Label
+    Public WithEvents lbl_stresses_5 As System.Windows.Forms.Label
+    Public WithEvents lbl_stresses_6 As System.Windows.Forms.Label
+    Public WithEvents lbl_stresses_7 As System.Windows.Forms.Label
+    Public WithEvents lbl_brace_f_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_brace_f_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_brace_f_2 As System.Windows.Forms.Label
+    Public WithEvents Frame5 As System.Windows.Forms.GroupBox
+    Public WithEvents optUnitsUS As System.Windows.Forms.RadioButton
+    Public WithEvents Frame4 As System.Windows.Forms.GroupBox
+    Public WithEvents txtInput_3 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_9 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_8 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_7 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_2 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_1 As System.Windows.Forms.TextBox
+End Class

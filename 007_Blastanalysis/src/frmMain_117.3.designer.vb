@@ -1,0 +1,54 @@
+Partial Class frmMain_117
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents lblVer103_2 As System.Windows.Forms.Label
+    Public WithEvents lblVer103_3 As System.Windows.Forms.Label
+    Public WithEvents lblVer103_4 As System.Windows.Forms.Label
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents lblVer103_5 As System.Windows.Forms.Label
+    Public WithEvents lblVer103_6 As System.Windows.Forms.Label
+    Public WithEvents lblVer103_7 As System.Windows.Forms.Label
+    Public WithEvents fraVer1_0_3 As System.Windows.Forms.GroupBox
+    Public WithEvents _SSTabBeamDesign_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents cmdCopyBMD As System.Windows.Forms.Button
+    Public WithEvents cmdBMDcaveat As System.Windows.Forms.Button
+    Public WithEvents txtCodeCheckIn_12 As System.Windows.Forms.TextBox
+    Public WithEvents lblCodeCheckReaction2Min As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheckReaction1Min As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheckReaction2Max As System.Windows.Forms.Label
+    Public WithEvents lblCodeCheckReaction1Max As System.Windows.Forms.Label
+    Public WithEvents fracodeCheckReactions As System.Windows.Forms.GroupBox
+    Public WithEvents lstErrors As System.Windows.Forms.ListBox
+    Public WithEvents lstWarnings As System.Windows.Forms.ListBox
+    Public WithEvents lbl_lstErrors As System.Windows.Forms.Label
+    Public WithEvents Lbl_LstWarnings As System.Windows.Forms.Label
+    Public WithEvents fraMessages As System.Windows.Forms.GroupBox
+    Public WithEvents chkAISCphi As System.Windows.Forms.CheckBox
+    Public WithEvents cboCodeToUse As System.Windows.Forms.ComboBox
+    Public WithEvents txtCodeCheckIn_0 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_1 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_2 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_3 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_4 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_5 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_6 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_7 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_8 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_9 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_10 As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeCheckIn_11 As System.Windows.Forms.TextBox
+    Public WithEvents hscBMD As System.Windows.Forms.HScrollBar
+    Public WithEvents picBMDCursor As System.Windows.Forms.PictureBox
+    Public WithEvents picBMD As System.Windows.Forms.PictureBox
+    Public WithEvents lblLineBMD_1 As System.Windows.Forms.Label
+    Public WithEvents lblLineBMD_0 As System.Windows.Forms.Label
+    Public WithEvents lblBMDOut_0 As System.Windows.Forms.Label
+    Public WithEvents lblBMDOut_1 As System.Windows.Forms.Label
+    Public WithEvents lblBMDOut_2 As System.Windows.Forms.Label
+    Public WithEvents _lblBMD_4 As System.Windows.Forms.Label
+    Public WithEvents _lblBMD_5 As System.Windows.Forms.Label
+End Class

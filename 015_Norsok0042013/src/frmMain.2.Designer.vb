@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents CmzInput As System.Windows.Forms.TextBox
+    Public WithEvents CmyInput As System.Windows.Forms.TextBox
+    Public WithEvents CmLtInput As System.Windows.Forms.TextBox
+    Public WithEvents cmdBetaFactors As System.Windows.Forms.Button
+    Public WithEvents C1LtbInput As System.Windows.Forms.TextBox
+    Public WithEvents C2LtbInput As System.Windows.Forms.TextBox
+    Public WithEvents KcLtbInput As System.Windows.Forms.TextBox
+    Public WithEvents _txtInput_14 As System.Windows.Forms.TextBox
+    Public WithEvents LbInput As System.Windows.Forms.TextBox
+    Public WithEvents LcolMajorInput As System.Windows.Forms.TextBox
+    Public WithEvents LcolMinorInput As System.Windows.Forms.TextBox
+    Public WithEvents lstSteelGrade As System.Windows.Forms.ListBox
+    Public WithEvents NsdInput As System.Windows.Forms.TextBox
+    Public WithEvents MysdInput As System.Windows.Forms.TextBox
+    Public WithEvents MzsdInput As System.Windows.Forms.TextBox
+    Public WithEvents VsdInput As System.Windows.Forms.TextBox
+    Public WithEvents txt_Fy As System.Windows.Forms.TextBox
+    Public WithEvents cmdBeamAnalysis As System.Windows.Forms.Button
+    Public WithEvents cmdReset As System.Windows.Forms.Button
+    Public WithEvents _lblLine_2 As System.Windows.Forms.Label
+    Public WithEvents _lblLine_1 As System.Windows.Forms.Label
+    Public WithEvents _lblLine_0 As System.Windows.Forms.Label
+    Public WithEvents imgShape_2 As System.Windows.Forms.PictureBox
+    Public WithEvents imgShape_3 As System.Windows.Forms.PictureBox
+    Public WithEvents imgShape_1 As System.Windows.Forms.PictureBox
+    Public WithEvents imgShape_0 As System.Windows.Forms.PictureBox
+    Public WithEvents lblGeneral_25 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_6 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_5 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_4 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_3 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_16 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_17 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_23 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_24 As System.Windows.Forms.Label
+    Public WithEvents GeneralLabel As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_7 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_8 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_9 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_10 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_12 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_14 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_15 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_2 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_1 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmFrameGeometry
+        Inherits System.Windows.Forms.Form
+
+    Public WithEvents txt_node_3 As System.Windows.Forms.TextBox
+    Public WithEvents txt_node_2 As System.Windows.Forms.TextBox
+    Public WithEvents txt_node_1 As System.Windows.Forms.TextBox
+    Public WithEvents txt_node_0 As System.Windows.Forms.TextBox
+    Public WithEvents txt_input_9 As System.Windows.Forms.TextBox
+    Public WithEvents txt_input_8 As System.Windows.Forms.TextBox
+    Public WithEvents txt_input_7 As System.Windows.Forms.TextBox
+    Public WithEvents txt_input_6 As System.Windows.Forms.TextBox
+    Public WithEvents txt_input_4 As System.Windows.Forms.TextBox
+    Public WithEvents txt_input_2 As System.Windows.Forms.TextBox
+    Public WithEvents lbl_Can_3 As System.Windows.Forms.Label
+    Public WithEvents img_frame_9 As System.Windows.Forms.PictureBox
+    Public WithEvents img_opt_9 As System.Windows.Forms.PictureBox
+    Public WithEvents lbl_warn As System.Windows.Forms.Label
+    Public WithEvents Image2 As System.Windows.Forms.PictureBox
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents img_frame_8 As System.Windows.Forms.PictureBox
+    Public WithEvents img_frame_7 As System.Windows.Forms.PictureBox
+    Public WithEvents img_opt_8 As System.Windows.Forms.PictureBox
+    Public WithEvents img_opt_7 As System.Windows.Forms.PictureBox
+    Public WithEvents lbl_output_5 As System.Windows.Forms.Label
+    Public WithEvents lbl_output_4 As System.Windows.Forms.Label
+    Public WithEvents lbl_output_3 As System.Windows.Forms.Label
+    Public WithEvents lbl_input_10 As System.Windows.Forms.Label
+    Public WithEvents img_frame_6 As System.Windows.Forms.PictureBox
+    Public WithEvents img_frame_5 As System.Windows.Forms.PictureBox
+    Public WithEvents img_opt_6 As System.Windows.Forms.PictureBox
+    Public WithEvents img_opt_5 As System.Windows.Forms.PictureBox
+    Public WithEvents lbl_angles_6 As System.Windows.Forms.Label
+    Public WithEvents lbl_angles_5 As System.Windows.Forms.Label
+    Public WithEvents lbl_Can_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_Can_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_Can_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_node_7 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_2 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_10 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_11 As System.Windows.Forms.Label
+    Public WithEvents img_frame_4 As System.Windows.Forms.PictureBox
+    Public WithEvents img_frame_3 As System.Windows.Forms.PictureBox
+    Public WithEvents img_opt_4 As System.Windows.Forms.PictureBox
+    Public WithEvents img_opt_3 As System.Windows.Forms.PictureBox
+    Public WithEvents lbl_coords_8 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_7 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_6 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_5 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_4 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_3 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_9 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_coords_0 As System.Windows.Forms.Label
+End Class

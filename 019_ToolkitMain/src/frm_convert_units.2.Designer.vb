@@ -1,0 +1,55 @@
+Partial Class frm_convert_units
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents lbl_i_S_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_i_S_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_i_S_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_m_S_3 As System.Windows.Forms.Label
+    Public WithEvents lbl_m_S_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_m_S_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_m_S_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_m_S_4 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Frame3 As GroupBox
+    Public WithEvents _tabConvert_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents opt_V_6 As RadioButton
+    Public WithEvents opt_V_5 As RadioButton
+    Public WithEvents opt_V_4 As RadioButton
+    Public WithEvents opt_V_3 As RadioButton
+    Public WithEvents opt_V_2 As RadioButton
+    Public WithEvents opt_V_1 As RadioButton
+    Public WithEvents opt_V_0 As RadioButton
+    Public WithEvents txt_V As TextBox
+    Public WithEvents lbl_i_V_3 As System.Windows.Forms.Label
+    Public WithEvents lbl_i_V_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_i_V_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_i_V_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_m_V_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_m_V_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_m_V_0 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Frame4 As GroupBox
+    Public WithEvents _tabConvert_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents opt_O_7 As RadioButton
+    Public WithEvents opt_O_6 As RadioButton
+    Public WithEvents opt_O_5 As RadioButton
+    Public WithEvents opt_O_4 As RadioButton
+    Public WithEvents opt_O_3 As RadioButton
+    Public WithEvents opt_O_2 As RadioButton
+    Public WithEvents opt_O_1 As RadioButton
+    Public WithEvents opt_O_0 As RadioButton
+    Public WithEvents txt_O As TextBox
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents lbl_out_O_7 As System.Windows.Forms.Label
+    Public WithEvents lbl_out_O_0 As System.Windows.Forms.Label
+    Public WithEvents lbl_out_O_1 As System.Windows.Forms.Label
+    Public WithEvents lbl_out_O_2 As System.Windows.Forms.Label
+    Public WithEvents lbl_out_O_3 As System.Windows.Forms.Label
+    Public WithEvents lbl_out_O_6 As System.Windows.Forms.Label
+    Public WithEvents lbl_out_O_5 As System.Windows.Forms.Label
+    Public WithEvents lbl_out_O_4 As System.Windows.Forms.Label
+    Public WithEvents Frame6 As GroupBox
+    Public WithEvents _tabConvert_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents tabConvert As TabControl
+End Class

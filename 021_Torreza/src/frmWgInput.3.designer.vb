@@ -1,0 +1,3 @@
+Partial Class frmWgInput
+    Inherits System.Windows.Forms.Form
+End Class
