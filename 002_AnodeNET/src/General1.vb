@@ -67,7 +67,7 @@ Module General1
 
         'Check if a file exists.
         s = Application.StartupPath
-        s = s.Substring(0, s.LastIndexOf("\"))
+        s = s.Substring(0, s.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
         s = fullpathfname
         If (System.IO.File.Exists(s)) Then

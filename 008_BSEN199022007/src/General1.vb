@@ -84,7 +84,7 @@ Module General1
         Dim s As String
         Dim fpath As String
         s = System.Windows.Forms.Application.StartupPath
-        fpath = s.Substring(0, s.LastIndexOf("\"))
+        fpath = s.Substring(0, s.LastIndexOf(IO.Path.DirectorySeparatorChar))
         s = fullpathfname
         If System.IO.File.Exists(s) = True Then
             FileExists = True

@@ -74,7 +74,7 @@ Module General1
         'Determine If file exists. Return True or False.
 
         Dim result As String = System.Windows.Forms.Application.StartupPath()
-        result = result.Substring(0, result.LastIndexOf("\"))
+        result = result.Substring(0, result.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
         Dim FolderName As String = fullpathfname
 

@@ -1,0 +1,68 @@
+Imports System.Reflection
+
+''' <summary>
+''' Test helper: runs a job while a timer answers the modal windows it opens (message boxes, file
+''' dialogs, the program's own dialogs), recording each one's text.
+''' </summary>
+Public Module Ui
+    Public Class Answered
+        Public Result As Object
+        Public ReadOnly Texts As New List(Of String)
+    End Class
+
+    ''' <summary>The repository's bin/ folder, where the programs and their data files are built.</summary>
+    Public ReadOnly Property BinDir As String
+        Get
+            Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+            While d IsNot Nothing AndAlso Not IO.File.Exists(IO.Path.Combine(d.FullName, "Toolkit.sln"))
+                d = d.Parent
+            End While
+            Return IO.Path.Combine(d.FullName, "bin")
+        End Get
+    End Property
+
+    ''' <summary>Runs job; each modal window it opens is answered with answer (or by answerFor).</summary>
+    Public Function Dismissing(job As Func(Of Object), Optional answer As DialogResult = DialogResult.OK,
+                               Optional answerFor As Func(Of Form, DialogResult) = Nothing) As Answered
+        Dim a As New Answered
+        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If f.Modal AndAlso Not before.Contains(f) AndAlso f.Visible Then
+                                       a.Texts.Add(TextOf(f))
+                                       f.DialogResult = If(answerFor Is Nothing, answer, answerFor(f))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            a.Result = job()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return a
+    End Function
+
+    Public Function Dismissing(job As Action, Optional answer As DialogResult = DialogResult.OK) As Answered
+        Return Dismissing(Function()
+                              job()
+                              Return Nothing
+                          End Function, answer)
+    End Function
+
+    ''' <summary>A message box's caption and message (Mono keeps the message in a private field).</summary>
+    Private Function TextOf(f As Form) As String
+        Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim msg = If(field Is Nothing, "", CStr(field.GetValue(f)))
+        Return f.Text & ": " & msg
+    End Function
+
+    ''' <summary>Lets the form's queued events run.</summary>
+    Public Sub Pump()
+        For i = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+End Module
