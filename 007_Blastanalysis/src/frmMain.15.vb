@@ -531,88 +531,88 @@ Partial Friend Class frmMain
 
 #End Region
 
-    Private Sub optLoad_0_CheckedChanged()
+    Private Sub optLoad_0_CheckedChanged() Handles optLoad_0.CheckedChanged
         ' Each loading option passes its own index (0 to 11) to SetLoading.
-        SetLoading(0)
+        If optLoad_0.Checked Then SetLoading(0)
     End Sub
-    Private Sub optLoad_1_CheckedChanged()
-        SetLoading(1)
+    Private Sub optLoad_1_CheckedChanged() Handles optLoad_1.CheckedChanged
+        If optLoad_1.Checked Then SetLoading(1)
     End Sub
-    Private Sub optLoad_2_CheckedChanged()
-        SetLoading(2)
+    Private Sub optLoad_2_CheckedChanged() Handles optLoad_2.CheckedChanged
+        If optLoad_2.Checked Then SetLoading(2)
     End Sub
-    Private Sub optLoad_3_CheckedChanged()
-        SetLoading(3)
+    Private Sub optLoad_3_CheckedChanged() Handles optLoad_3.CheckedChanged
+        If optLoad_3.Checked Then SetLoading(3)
     End Sub
-    Private Sub optLoad_4_CheckedChanged()
-        SetLoading(4)
+    Private Sub optLoad_4_CheckedChanged() Handles optLoad_4.CheckedChanged
+        If optLoad_4.Checked Then SetLoading(4)
     End Sub
-    Private Sub optLoad_5_CheckedChanged()
-        SetLoading(5)
+    Private Sub optLoad_5_CheckedChanged() Handles optLoad_5.CheckedChanged
+        If optLoad_5.Checked Then SetLoading(5)
     End Sub
-    Private Sub optLoad_6_CheckedChanged()
-        SetLoading(6)
+    Private Sub optLoad_6_CheckedChanged() Handles optLoad_6.CheckedChanged
+        If optLoad_6.Checked Then SetLoading(6)
     End Sub
-    Private Sub optLoad_7_CheckedChanged()
-        SetLoading(7)
+    Private Sub optLoad_7_CheckedChanged() Handles optLoad_7.CheckedChanged
+        If optLoad_7.Checked Then SetLoading(7)
     End Sub
-    Private Sub optLoad_8_CheckedChanged()
-        SetLoading(8)
+    Private Sub optLoad_8_CheckedChanged() Handles optLoad_8.CheckedChanged
+        If optLoad_8.Checked Then SetLoading(8)
     End Sub
-    Private Sub optLoad_9_CheckedChanged()
-        SetLoading(9)
+    Private Sub optLoad_9_CheckedChanged() Handles optLoad_9.CheckedChanged
+        If optLoad_9.Checked Then SetLoading(9)
     End Sub
-    Private Sub optLoad_10_CheckedChanged()
-        SetLoading(10)
+    Private Sub optLoad_10_CheckedChanged() Handles optLoad_10.CheckedChanged
+        If optLoad_10.Checked Then SetLoading(10)
     End Sub
-    Private Sub optLoad_11_CheckedChanged()
-        SetLoading(11)
+    Private Sub optLoad_11_CheckedChanged() Handles optLoad_11.CheckedChanged
+        If optLoad_11.Checked Then SetLoading(11)
     End Sub
 
-    Private Sub optMass_0_CheckedChanged()
+    Private Sub optMass_0_CheckedChanged() Handles optMass_0.CheckedChanged
         ' Each mass option passes its own index (0 to 3), cast to Short.
-        SetMassFactors(CShort(0))
+        If optMass_0.Checked Then SetMassFactors(CShort(0))
 
     End Sub
-    Private Sub optMass_1_CheckedChanged()
-        SetMassFactors(CShort(1))
+    Private Sub optMass_1_CheckedChanged() Handles optMass_1.CheckedChanged
+        If optMass_1.Checked Then SetMassFactors(CShort(1))
 
     End Sub
-    Private Sub optMass_2_CheckedChanged()
-        SetMassFactors(CShort(2))
+    Private Sub optMass_2_CheckedChanged() Handles optMass_2.CheckedChanged
+        If optMass_2.Checked Then SetMassFactors(CShort(2))
 
     End Sub
-    Private Sub optMass_3_CheckedChanged()
-        SetMassFactors(CShort(3))
+    Private Sub optMass_3_CheckedChanged() Handles optMass_3.CheckedChanged
+        If optMass_3.Checked Then SetMassFactors(CShort(3))
 
     End Sub
 
-    Private Sub optGravityEffect_0_CheckedChanged()
+    Private Sub optGravityEffect_0_CheckedChanged() Handles optGravityEffect_0.CheckedChanged
         ' Each gravity option passes its own index (0 to 2).
-        Call GravityEffect(0)
+        If optGravityEffect_0.Checked Then Call GravityEffect(0)
     End Sub
 
-    Private Sub optGravityEffect_1_CheckedChanged()
-        Call GravityEffect(1)
+    Private Sub optGravityEffect_1_CheckedChanged() Handles optGravityEffect_1.CheckedChanged
+        If optGravityEffect_1.Checked Then Call GravityEffect(1)
     End Sub
 
-    Private Sub optGravityEffect_2_CheckedChanged()
-        Call GravityEffect(2)
+    Private Sub optGravityEffect_2_CheckedChanged() Handles optGravityEffect_2.CheckedChanged
+        If optGravityEffect_2.Checked Then Call GravityEffect(2)
     End Sub
 
-    Private Sub cmdApplySectionData_0_Click()
+    Private Sub cmdApplySectionData_0_Click() Handles cmdApplySectionData_0.Click
         ' The index tells ApplySectionData which button was pressed.
         ApplySectionData(0)
     End Sub
 
-    Private Sub cmdApplySectionData_1_Click()
+    Private Sub cmdApplySectionData_1_Click() Handles cmdApplySectionData_1.Click
         ApplySectionData(1)
     End Sub
 
-    Private Sub txtStructure_0_Enter()
+    Private Sub txtStructure_0_Enter() Handles txtStructure_0.Enter
         Call General1.Got_focus_txt(txtStructure_0)
     End Sub
-    Private Sub txtStructure_0_Leave()
+    Private Sub txtStructure_0_Leave() Handles txtStructure_0.Leave
         Call General1.Lost_focus_txt(txtStructure_0)
     End Sub
     Private Sub txtStructure_0_KeyPress(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtStructure_0.KeyPress
@@ -624,10 +624,10 @@ Partial Friend Class frmMain
     End Sub
 
 #Region "mBeam input "
-    Private Sub txtStructure_1_Enter()
+    Private Sub txtStructure_1_Enter() Handles txtStructure_1.Enter
         General1.Got_focus_txt(txtStructure_1)
     End Sub
-    Private Sub txtStructure_1_Leave()
+    Private Sub txtStructure_1_Leave() Handles txtStructure_1.Leave
         General1.Lost_focus_txt(txtStructure_1)
     End Sub
     Private Sub txtStructure_1_KeyPress(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtStructure_1.KeyPress
@@ -638,10 +638,10 @@ Partial Friend Class frmMain
     End Sub
 
 
-    Private Sub txtStructure_3_Enter()
+    Private Sub txtStructure_3_Enter() Handles txtStructure_3.Enter
         Call General1.Got_focus_txt(txtStructure_3)
     End Sub
-    Private Sub txtStructure_3_Leave()
+    Private Sub txtStructure_3_Leave() Handles txtStructure_3.Leave
         Call General1.Lost_focus_txt(txtStructure_3)
     End Sub
     Private Sub txtStructure_3_KeyPress(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtStructure_3.KeyPress
@@ -651,10 +651,10 @@ Partial Friend Class frmMain
         Call StructureInput(3)
     End Sub
 
-    Private Sub txtStructure_4_Enter()
+    Private Sub txtStructure_4_Enter() Handles txtStructure_4.Enter
         Call General1.Got_focus_txt(txtStructure_4)
     End Sub
-    Private Sub txtStructure_4_Leave()
+    Private Sub txtStructure_4_Leave() Handles txtStructure_4.Leave
         Call General1.Lost_focus_txt(txtStructure_4)
     End Sub
     Private Sub txtStructure_4_KeyPress(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtStructure_4.KeyPress

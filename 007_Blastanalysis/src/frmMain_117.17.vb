@@ -520,96 +520,96 @@ Partial Public Class frmMain_117
     ''' The option index to load case mapping is fixed here. Reordering the option buttons changes
     ''' which load case each one selects.
     ''' </summary>
-    Private Sub optLoad_0_CheckedChanged()
-        SetLoading(eBeamLoading.IMPULSIVE_C)
+    Private Sub optLoad_0_CheckedChanged() Handles optLoad_0.CheckedChanged
+        If optLoad_0.Checked Then SetLoading(eBeamLoading.IMPULSIVE_C)
     End Sub
 
-    Private Sub optLoad_1_CheckedChanged()
-        SetLoading(eBeamLoading.IMPULSIVE_T)
+    Private Sub optLoad_1_CheckedChanged() Handles optLoad_1.CheckedChanged
+        If optLoad_1.Checked Then SetLoading(eBeamLoading.IMPULSIVE_T)
     End Sub
 
-    Private Sub optLoad_2_CheckedChanged()
-        SetLoading(eBeamLoading.IMPULSIVE)
+    Private Sub optLoad_2_CheckedChanged() Handles optLoad_2.CheckedChanged
+        If optLoad_2.Checked Then SetLoading(eBeamLoading.IMPULSIVE)
     End Sub
 
-    Private Sub optLoad_3_CheckedChanged()
-        SetLoading(eBeamLoading.IMPULSIVE_UDL_2SIDE)
+    Private Sub optLoad_3_CheckedChanged() Handles optLoad_3.CheckedChanged
+        If optLoad_3.Checked Then SetLoading(eBeamLoading.IMPULSIVE_UDL_2SIDE)
     End Sub
 
-    Private Sub optLoad_4_CheckedChanged()
-        SetLoading(eBeamLoading.IMPULSIVE_UDL)
+    Private Sub optLoad_4_CheckedChanged() Handles optLoad_4.CheckedChanged
+        If optLoad_4.Checked Then SetLoading(eBeamLoading.IMPULSIVE_UDL)
     End Sub
 
-    Private Sub optLoad_5_CheckedChanged()
-        SetLoading(eBeamLoading.UDL_STATIC)
+    Private Sub optLoad_5_CheckedChanged() Handles optLoad_5.CheckedChanged
+        If optLoad_5.Checked Then SetLoading(eBeamLoading.UDL_STATIC)
     End Sub
 
-    Private Sub optLoad_6_CheckedChanged()
-        SetLoading(eBeamLoading.CONC_SHOCK_C5)
+    Private Sub optLoad_6_CheckedChanged() Handles optLoad_6.CheckedChanged
+        If optLoad_6.Checked Then SetLoading(eBeamLoading.CONC_SHOCK_C5)
     End Sub
 
-    Private Sub optLoad_7_CheckedChanged()
-        SetLoading(eBeamLoading.SHOCK_TRI_C5)
+    Private Sub optLoad_7_CheckedChanged() Handles optLoad_7.CheckedChanged
+        If optLoad_7.Checked Then SetLoading(eBeamLoading.SHOCK_TRI_C5)
     End Sub
 
-    Private Sub optLoad_8_CheckedChanged()
-        SetLoading(eBeamLoading.CONC_BLAST)
+    Private Sub optLoad_8_CheckedChanged() Handles optLoad_8.CheckedChanged
+        If optLoad_8.Checked Then SetLoading(eBeamLoading.CONC_BLAST)
     End Sub
 
-    Private Sub optLoad_9_CheckedChanged()
-        SetLoading(eBeamLoading.SHOCK_TRI_BLAST)
+    Private Sub optLoad_9_CheckedChanged() Handles optLoad_9.CheckedChanged
+        If optLoad_9.Checked Then SetLoading(eBeamLoading.SHOCK_TRI_BLAST)
     End Sub
 
-    Private Sub optLoad_10_CheckedChanged()
-        SetLoading(eBeamLoading.IMPULSIVE_UDL_INTERNAL)
+    Private Sub optLoad_10_CheckedChanged() Handles optLoad_10.CheckedChanged
+        If optLoad_10.Checked Then SetLoading(eBeamLoading.IMPULSIVE_UDL_INTERNAL)
     End Sub
 
-    Private Sub optLoad_11_CheckedChanged()
-        SetLoading(eBeamLoading.IMPULSIVE_UDL_DETO)
+    Private Sub optLoad_11_CheckedChanged() Handles optLoad_11.CheckedChanged
+        If optLoad_11.Checked Then SetLoading(eBeamLoading.IMPULSIVE_UDL_DETO)
     End Sub
 
-    Private Sub optMass_0_CheckedChanged()
-        SetMassFactors(0)
+    Private Sub optMass_0_CheckedChanged() Handles optMass_0.CheckedChanged
+        If optMass_0.Checked Then SetMassFactors(0)
     End Sub
 
-    Private Sub optMass_1_CheckedChanged()
-        SetMassFactors(1)
+    Private Sub optMass_1_CheckedChanged() Handles optMass_1.CheckedChanged
+        If optMass_1.Checked Then SetMassFactors(1)
     End Sub
 
-    Private Sub optMass_2_CheckedChanged()
-        SetMassFactors(2)
+    Private Sub optMass_2_CheckedChanged() Handles optMass_2.CheckedChanged
+        If optMass_2.Checked Then SetMassFactors(2)
     End Sub
 
-    Private Sub optMass_3_CheckedChanged()
-        SetMassFactors(3)
+    Private Sub optMass_3_CheckedChanged() Handles optMass_3.CheckedChanged
+        If optMass_3.Checked Then SetMassFactors(3)
     End Sub
 
-    Private Sub optGravityEffect_0_CheckedChanged()
-        GravityEffect(0)
+    Private Sub optGravityEffect_0_CheckedChanged() Handles optGravityEffect_0.CheckedChanged
+        If optGravityEffect_0.Checked Then GravityEffect(0)
     End Sub
 
-    Private Sub optGravityEffect_1_CheckedChanged()
-        GravityEffect(1)
+    Private Sub optGravityEffect_1_CheckedChanged() Handles optGravityEffect_1.CheckedChanged
+        If optGravityEffect_1.Checked Then GravityEffect(1)
     End Sub
 
-    Private Sub optGravityEffect_2_CheckedChanged()
-        GravityEffect(2)
+    Private Sub optGravityEffect_2_CheckedChanged() Handles optGravityEffect_2.CheckedChanged
+        If optGravityEffect_2.Checked Then GravityEffect(2)
     End Sub
 
-    Private Sub cmdApplySectionData_0_Click()
+    Private Sub cmdApplySectionData_0_Click() Handles cmdApplySectionData_0.Click
         ApplySectionData(0)
     End Sub
 
-    Private Sub cmdApplySectionData_1_Click()
+    Private Sub cmdApplySectionData_1_Click() Handles cmdApplySectionData_1.Click
         ApplySectionData(1)
     End Sub
 
-    Private Sub txtStructure_0_Enter()
+    Private Sub txtStructure_0_Enter() Handles txtStructure_0.Enter
         Got_focus_txt(txtStructure_0)
 
     End Sub
 
-    Private Sub txtStructure_0_Leave()
+    Private Sub txtStructure_0_Leave() Handles txtStructure_0.Leave
         Lost_focus_txt(txtStructure_0)
 
     End Sub
@@ -627,12 +627,12 @@ Partial Public Class frmMain_117
 
     End Sub
 
-    Private Sub txtStructure_1_Enter()
+    Private Sub txtStructure_1_Enter() Handles txtStructure_1.Enter
         Got_focus_txt(txtStructure_1)
 
     End Sub
 
-    Private Sub txtStructure_1_Leave()
+    Private Sub txtStructure_1_Leave() Handles txtStructure_1.Leave
         Lost_focus_txt(txtStructure_1)
 
     End Sub
@@ -647,12 +647,12 @@ Partial Public Class frmMain_117
 
     End Sub
 
-    Private Sub txtStructure_3_Enter()
+    Private Sub txtStructure_3_Enter() Handles txtStructure_3.Enter
         Got_focus_txt(txtStructure_3)
 
     End Sub
 
-    Private Sub txtStructure_3_Leave()
+    Private Sub txtStructure_3_Leave() Handles txtStructure_3.Leave
         Lost_focus_txt(txtStructure_3)
 
     End Sub
@@ -667,12 +667,12 @@ Partial Public Class frmMain_117
 
     End Sub
 
-    Private Sub txtStructure_4_Enter()
+    Private Sub txtStructure_4_Enter() Handles txtStructure_4.Enter
         Got_focus_txt(txtStructure_4)
 
     End Sub
 
-    Private Sub txtStructure_4_Leave()
+    Private Sub txtStructure_4_Leave() Handles txtStructure_4.Leave
         Lost_focus_txt(txtStructure_4)
 
     End Sub

@@ -12,6 +12,11 @@ Public Class Application
     Public ReadOnly Property Documents As Documents
     Public ReadOnly Property Selection As New Selection(Me)
     Public Property ActiveDocument As Document
+    Public Property ScreenUpdating As Boolean = True
+    Public ReadOnly Property Options As New Options
+
+    Public Sub ScreenRefresh()
+    End Sub
 
     Public Sub New()
         Documents = New Documents(Me)
@@ -61,6 +66,10 @@ Public Class Document
     End Sub
 End Class
 
+Public Class Options
+    Public Property Pagination As Boolean = True
+End Class
+
 Public Class PageSetup
     Public Property Orientation As Integer
 End Class
@@ -107,6 +116,15 @@ Public Class Selection
 
     Public Sub TypeParagraph()
         mApp.Write(vbCrLf)
+    End Sub
+
+    ''' <summary>A break (7 = page break) starts a new page: a form feed in the text file.</summary>
+    Public Sub InsertBreak(Optional ByVal Type As Integer = 7)
+        mApp.Write(vbCrLf & vbFormFeed)
+    End Sub
+
+    Public Sub PasteSpecial()
+        Paste()
     End Sub
 
     ''' <summary>Pastes the clipboard's text; a picture is noted as one.</summary>
@@ -158,6 +176,9 @@ Public Class InlineShapes
     End Sub
     Public Sub AddPicture(ByVal FileName As String)
         mApp.Write("[picture " & Path.GetFileName(FileName) & "]")
+    End Sub
+    Public Sub AddHorizontalLineStandard()
+        mApp.Write(New String("-"c, 60) & vbCrLf)
     End Sub
 End Class
 

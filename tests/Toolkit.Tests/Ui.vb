@@ -59,6 +59,17 @@ Public Module Ui
         Return f.Text & ": " & msg
     End Function
 
+    ''' <summary>Brings the tab pages holding a control to the front, as a user would before using it.</summary>
+    Public Sub Reveal(c As Control)
+        Dim p = c.Parent
+        While p IsNot Nothing
+            Dim page = TryCast(p, TabPage)
+            If page IsNot Nothing Then CType(page.Parent, TabControl).SelectedTab = page
+            p = p.Parent
+        End While
+        Pump()
+    End Sub
+
     ''' <summary>Lets the form's queued events run.</summary>
     Public Sub Pump()
         For i = 1 To 5
