@@ -13,8 +13,7 @@ Public Class LicenceServerTests
     End Function
 
     ''' <summary>Starts the stand-in server on a free port of this machine and waits until it listens.</summary>
-    Friend Shared Function StartServer(ByRef port As Integer) As Process
-        port = FreePort()
+    Private Shared Function StartServer(port As Integer) As Process
         Dim p = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Ui.BinDir, "LicenceServer.exe") & """ " & port) With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
         p.StandardOutput.ReadLine()
@@ -23,7 +22,7 @@ Public Class LicenceServerTests
 
     <Fact>
     Public Sub RegisterIsRefused()
-        Dim port As Integer
+        Dim port = FreePort()
         Using server = StartServer(port)
             Try
                 Dim client As New SecureOnCloudClient.SOCClient("127.0.0.1", port, 1000)
@@ -33,5 +32,39 @@ Public Class LicenceServerTests
                 server.Kill()
             End Try
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' A program started in a folder whose LicenceData.txt points at the licence server is refused
+    ''' by SecurityCheck, and told when the server cannot be reached.
+    ''' </summary>
+    <Fact>
+    Public Sub SecurityCheckWithLicenceDataIsRefused()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "licencedata_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim saved = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Try
+            Dim port = FreePort()
+            IO.File.WriteAllText(IO.Path.Combine(folder, "LicenceData.txt"), "127.0.0.1" & vbCrLf & port & vbCrLf & "1000" & vbCrLf)
+            Dim ok As Boolean = True
+            Using server = StartServer(port)
+                Try
+                    Dim shown = Ui.Dismissing(Sub() Blast_analysis.modSecurityCheck.SecurityCheck(ok))
+                    Assert.False(ok)
+                    Assert.Contains(shown.Texts, Function(t) t.Contains("Activation unsuccessful"))
+                Finally
+                    server.Kill()
+                    server.WaitForExit()
+                End Try
+            End Using
+            ok = True
+            Dim unreachable = Ui.Dismissing(Sub() Blast_analysis.modSecurityCheck.SecurityCheck(ok))
+            Assert.False(ok)
+            Assert.Contains(unreachable.Texts, Function(t) t.Contains("Failed To connect"))
+        Finally
+            Environment.CurrentDirectory = saved
+            IO.Directory.Delete(folder, True)
+        End Try
     End Sub
 End Class

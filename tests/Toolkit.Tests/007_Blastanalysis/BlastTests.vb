@@ -1,0 +1,113 @@
+Imports Xunit
+
+Public Class BlastTests
+    ''' <summary>The main form as the start shows it (its default instance, which the run classes write to), with the data in the current folder.</summary>
+    Private Shared Function StartForm() As Blast_analysis.frmMain
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Dim f = Blast_analysis.My.MyProject.Forms.frmMain
+        f.Show()
+        Ui.Pump()
+        Return f
+    End Function
+
+    Private Shared Sub ApplyLoadHistory(f As Blast_analysis.frmMain, ParamArray tf()() As String)
+        Dim t() = {f.txtLoadT_1, f.txtLoadT_2, f.txtLoadT_3, f.txtLoadT_4, f.txtLoadT_5}
+        Dim fo() = {f.txtLoadF_1, f.txtLoadF_2, f.txtLoadF_3, f.txtLoadF_4, f.txtLoadF_5}
+        For i = 0 To 4
+            t(i).Text = If(i < tf.Length, tf(i)(0), "")
+            fo(i).Text = If(i < tf.Length, tf(i)(1), "")
+        Next
+        f.cmdLoadingHistory.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' An undamped elastic SDOF under a suddenly applied load held much longer than its period
+    ''' reaches twice the static displacement: 2 F/k = 2 x 10 kN / 1e6 N/m = 20 mm.
+    ''' </summary>
+    <Fact>
+    Public Sub UserSdofStepLoadGivesTwiceTheStaticDisplacement()
+        Dim f = StartForm()
+        ApplyLoadHistory(f, {"0", "10"}, {"1", "10"}, {"1.001", "0"})
+        f.optLoad_11.Checked = True
+        f.txtUserSDOF_0.Text = "1000"
+        f.txtUserSDOF_1.Text = "1000000"
+        f.txtUserSDOF_2.Text = "0"
+        f.txtUserSDOF_3.Text = "1000000000"
+        f.txtUserSDOF_4.Text = "-1000000000"
+        f.txtUserSDOF_5.Text = "0.0005"
+        Ui.Dismissing(Sub() f.cmdUserSDOF.PerformClick())
+        Dim maxDisp = f.grdSDOF.Rows.Cast(Of DataGridViewRow)().Max(Function(r) CDbl(r.Cells(4).Value))
+        Assert.InRange(maxDisp, 0.0196, 0.0204)
+        Assert.NotNull(f.picResults_1.Image)
+        f.Close()
+    End Sub
+
+    ''' <summary>A light blast (20 kN triangular pulse) on a pinned 6 m beam of the last listed section.</summary>
+    Private Shared Function RunPinnedBeam() As Blast_analysis.frmMain
+        Dim f = StartForm()
+        ApplyLoadHistory(f, {"0", "0"}, {"0.005", "20"}, {"0.01", "0"})
+        f.optLoad_0.Checked = True
+        f.cmdProceed.PerformClick()
+        f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
+        Ui.Dismissing(Sub() f.cmdApplySectionData_0.PerformClick())
+        f.txtStructure_0.Text = "6000"
+        f.txtStructure_1.Text = "500"
+        f.txtStructure_4.Text = "2"
+        f.optGravityEffect_2.Checked = True
+        Ui.Dismissing(Sub() f.cmdApplyStructureData.PerformClick())
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub PinnedBeamUnderSmallBlastRespondsElastically()
+        Dim f = RunPinnedBeam()
+        Assert.Equal("", f.lblErrorStructure.Text.Trim())
+        Assert.Equal("elastic", f.lblVer103_0.Text)
+        Assert.True(f.grdSDOF.Rows.Count > 10)
+        Assert.NotNull(f.picBMD.Image)
+        Assert.NotNull(f.picResults_0.Image)
+        f.Close()
+    End Sub
+
+    ''' <summary>The AISC check and the ductility check run on the response, and the SDOF report goes to Word.</summary>
+    <Fact>
+    Public Sub CodeAndDuctilityChecksAndWordReport()
+        Dim f = RunPinnedBeam()
+        Ui.Reveal(f.cmdRunCodeCheck)
+        f.cboCodeToUse.SelectedIndex = 0
+        Dim inputs = {f.txtCodeCheckIn_0, f.txtCodeCheckIn_1, f.txtCodeCheckIn_2, f.txtCodeCheckIn_3, f.txtCodeCheckIn_4,
+                      f.txtCodeCheckIn_5, f.txtCodeCheckIn_6, f.txtCodeCheckIn_7, f.txtCodeCheckIn_8, f.txtCodeCheckIn_9}
+        Dim values = {"1", "1", "1", "6000", "6000", "6000", "0", "50000000", "0", "10000"}
+        For i = 0 To 9
+            inputs(i).Text = values(i)
+        Next
+        f.txtCodeCheckIn_12.Text = "275"
+        Ui.Dismissing(Sub() f.cmdRunCodeCheck.PerformClick())
+        Assert.NotEqual("", f.lblCodeOut_0.Text)
+        Ui.Reveal(f.cmdRunDuctility)
+        Ui.Dismissing(Sub() f.cmdRunDuctility.PerformClick())
+        Assert.True(f.mnuPrintDuctility.Enabled)
+        Dim before = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Word_*.txt")
+        Ui.Dismissing(Sub() f.mnuSDOFMSWord.PerformClick())
+        Dim added = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Word_*.txt").Except(before).ToList()
+        Assert.Single(added)
+        Assert.Contains("elastic", IO.File.ReadAllText(added(0)))
+        f.Close()
+    End Sub
+    ''' <summary>The SDOF report printed goes to the PDF printer.</summary>
+    <Fact>
+    Public Sub SdofReportPrintsToPdf()
+        Dim f = RunPinnedBeam()
+        Dim pdfDir = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before = If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf"), New String() {})
+        Ui.Dismissing(Sub() f.mnuSDOFPrint.PerformClick())
+        f.Close()
+        Dim printed As New List(Of String)
+        For i = 1 To 40
+            If IO.Directory.Exists(pdfDir) Then printed = IO.Directory.GetFiles(pdfDir, "*.pdf").Except(before).ToList()
+            If printed.Count > 0 Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotEmpty(printed)
+    End Sub
+End Class
