@@ -84,7 +84,7 @@ Partial Friend Class frm2DLoading
         ' need to save current data to file so we dont lose it
         If gs_StructureFile = "" Then gs_StructureFile = gs_SaveDir & "tk_safe.dat"
         Save_2D_file(gs_SaveDir & "tk_safe.dat")
-        m_MruList.Add("tk_safe.dat")
+        m_MruList.Add(gs_SaveDir & "tk_safe.dat")
 
         ' Lets the form repaint before the analysis runs.
         System.Windows.Forms.Application.DoEvents()
@@ -398,6 +398,7 @@ Partial Friend Class frm2DLoading
         ToolTip1.SetToolTip(cmd_analyse, _
         "Input data will automatically be saved in file:  " & gs_SaveDir & "tk_safe.dat")
 
+        chkSelfWeight.Checked = gAddSelfWeight
         txtSelfWeightInput_0.Text = CStr(gMaterialDensity)
         ' A zero load factor is taken as 1 so the factor checks in AnalyseFrame pass by default.
         ' Material density gets no default, so self weight still needs a density entered.

@@ -397,11 +397,11 @@ Partial Friend Class frm2DLoading
                 End If
                 Select Case Epoint
                     Case 1
-                        Print(liFile, TAB(liCol2X), Format(gDelta_X(SN), "0.000"))
+                        Print(liFile, TAB(liCol2X), Strings.Format(gDelta_X(SN), "0.000"))
                     Case 2
-                        Print(liFile, TAB(liCol2Y), Format(gDelta_Y(SN), "0.000"))
+                        Print(liFile, TAB(liCol2Y), Strings.Format(gDelta_Y(SN), "0.000"))
                     Case 3
-                        PrintLine(liFile, TAB(liCol2Z), Format(gDelta_RZ(SN), "0.000"))
+                        PrintLine(liFile, TAB(liCol2Z), Strings.Format(gDelta_RZ(SN), "0.000"))
                 End Select
             Next Epoint
         Next SN
@@ -477,15 +477,15 @@ Partial Friend Class frm2DLoading
 
             'Print member end moments and forces naked+user start node
             Print(liFile, TAB(3), "MEMBER" & NE & "- NODE" & MB(NE, 1), TAB(29))
-            Print(liFile, Format(CSng(TP(7)), "0.00e+00"), TAB(45))
-            Print(liFile, Format(CSng(TP(8)), "0.00e+00"), TAB(60))
-            Print(liFile, Format(CSng(TP(9)), "0.00e+00"))
+            Print(liFile, Strings.Format(CSng(TP(7)), "0.00e+00"), TAB(45))
+            Print(liFile, Strings.Format(CSng(TP(8)), "0.00e+00"), TAB(60))
+            Print(liFile, Strings.Format(CSng(TP(9)), "0.00e+00"))
             PrintLine(liFile, TAB(3), "(User)" & gcolMembers.Item(NE).Number & "- node" & gcolMembers.Item(NE).startN)
             'Print member end moments and forces naked+user end node
             Print(liFile, TAB(3), "MEMBER" & NE & "- NODE" & MB(NE, 2), TAB(29))
-            Print(liFile, Format(CSng(TP(10)), "0.00e+00"), TAB(45))
-            Print(liFile, Format(CSng(TP(11)), "0.00e+00"), TAB(60))
-            Print(liFile, Format(CSng(TP(12)), "0.00e+00"))
+            Print(liFile, Strings.Format(CSng(TP(10)), "0.00e+00"), TAB(45))
+            Print(liFile, Strings.Format(CSng(TP(11)), "0.00e+00"), TAB(60))
+            Print(liFile, Strings.Format(CSng(TP(12)), "0.00e+00"))
             PrintLine(liFile, TAB(10), "- node" & gcolMembers.Item(NE).endN)
             PrintLine(liFile)
 

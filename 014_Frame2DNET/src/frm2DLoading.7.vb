@@ -312,6 +312,15 @@ Partial Friend Class frm2DLoading
         frmDisplay.Show()
         frmDisplay.BringToFront()
     End Sub
+    ''' <summary>
+    ''' A recent file is opened on the structure screen, which reads structure files.
+    ''' </summary>
+    Private Sub m_MruList_OpenFile(ByVal file_name As String) Handles m_MruList.OpenFile
+        frm2DStructure.Show()
+        frm2DStructure.OpenFile(file_name)
+        Me.Close()
+    End Sub
+
     Private Sub mnuFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileSave.Click
         With dlgSave
             .Title = "Save section data"
@@ -331,30 +340,33 @@ Partial Friend Class frm2DLoading
         ' back at the home directory.
         ChDir(gs_HomeDirectory)
     End Sub
-    Private Sub txtSelfWeightInput_0_TextChanged()
+    Private Sub chkSelfWeight_CheckedChanged() Handles chkSelfWeight.CheckedChanged
+        gAddSelfWeight = chkSelfWeight.Checked
+    End Sub
+    Private Sub txtSelfWeightInput_0_TextChanged() Handles txtSelfWeightInput_0.TextChanged
         ' Val returns 0 for text that does not start with a number, so a blank or bad entry sets
         ' the global to zero.
         gMaterialDensity = Val(txtSelfWeightInput_0.Text)
     End Sub
-    Private Sub txtSelfWeightInput_1_TextChanged()
+    Private Sub txtSelfWeightInput_1_TextChanged() Handles txtSelfWeightInput_1.TextChanged
         gLoadFactor2D_SW = Val(txtSelfWeightInput_1.Text)
     End Sub
-    Private Sub txtGeneralLoadFactor_TextChanged()
+    Private Sub txtGeneralLoadFactor_TextChanged() Handles txtGeneralLoadFactor.TextChanged
         gLoadFactor2D_All = Val(txtGeneralLoadFactor.Text)
     End Sub
-    Private Sub img_memb_load_0_Click()
+    Private Sub img_memb_load_0_Click() Handles img_memb_load_0.Click
         '' add member (concentrated force or moment) load to collection
         NewMemberLoad(0)
     End Sub
-    Private Sub img_memb_load_1_Click()
+    Private Sub img_memb_load_1_Click() Handles img_memb_load_1.Click
         '' add member (Uniform load) to collection
         NewMemberLoad(1)
     End Sub
-    Private Sub img_memb_load_2_Click()
+    Private Sub img_memb_load_2_Click() Handles img_memb_load_2.Click
         '' add member (Trapazoidal load) to collection
         NewMemberLoad(2)
     End Sub
-    Private Sub img_memb_load_3_Click()
+    Private Sub img_memb_load_3_Click() Handles img_memb_load_3.Click
         '' add member (Trig Function load, sin, cos) to collection
         NewMemberLoad(3)
     End Sub

@@ -152,55 +152,55 @@ Partial Class frm2DResults
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 1 Then
-      Call PrintNodes(e, mPageCount)
+      Call PrintNodes(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 2 Then
-      Call PrintMembers(e, mPageCount)
+      Call PrintMembers(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 3 Then
-      Call PrintSupports(e, mPageCount)
+      Call PrintSupports(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 4 Then
-      Call PrintSprings(e, mPageCount)
+      Call PrintSprings(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 5 Then
-      Call PrintNodeLoads(e, mPageCount)
+      Call PrintNodeLoads(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 6 Then
-      Call PrintMemberLoads(e, mPageCount)
+      Call PrintMemberLoads(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 7 Then
-      Call PrintDisplacements(e, mPageCount)
+      Call PrintDisplacements(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 8 Then
-      Call PrintMemberForces(e, mPageCount)
+      Call PrintMemberForces(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True
       End If
     ElseIf mPageNumber = 9 Then
-      Call PrintReactions(e, mPageCount)
+      Call PrintReactions(e, YPos)
       If mPageCount = 0 Then
         mPageNumber = mPageNumber + 1
         e.HasMorePages = True

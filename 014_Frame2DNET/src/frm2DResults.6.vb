@@ -508,7 +508,7 @@ Partial Friend Class frm2DResults
         End If
 
     End Sub
-    Private Sub cmd_zoom_0_Click()
+    Private Sub cmd_zoom_0_Click() Handles cmd_zoom_0.Click
 
         'zoom in
         mScaleFactor = mScaleFactor * 1.05
@@ -520,23 +520,23 @@ Partial Friend Class frm2DResults
         DrawFrame()
 
     End Sub
-    Private Sub cmd_zoom_0_MouseDown()
+    Private Sub cmd_zoom_0_MouseDown() Handles cmd_zoom_0.MouseDown
 
         ' The timer repeats the click while the button is held, and MouseUp stops it.
         Timer0.Enabled = True
 
     End Sub
-    Private Sub cmd_zoom_0_MouseUp()
+    Private Sub cmd_zoom_0_MouseUp() Handles cmd_zoom_0.MouseUp
 
         Timer0.Enabled = False
 
     End Sub
-    Private Sub Timer0_Tick()
+    Private Sub Timer0_Tick() Handles Timer0.Tick
 
         cmd_zoom_0_Click()
 
     End Sub
-    Private Sub cmd_zoom_1_Click()
+    Private Sub cmd_zoom_1_Click() Handles cmd_zoom_1.Click
 
         'zoom out
         mScaleFactor = mScaleFactor * 0.95
@@ -545,110 +545,110 @@ Partial Friend Class frm2DResults
         DrawFrame()
 
     End Sub
-    Private Sub cmd_zoom_1_MouseDown()
+    Private Sub cmd_zoom_1_MouseDown() Handles cmd_zoom_1.MouseDown
 
         Timer1.Enabled = True
 
     End Sub
-    Private Sub cmd_zoom_1_MouseUp()
+    Private Sub cmd_zoom_1_MouseUp() Handles cmd_zoom_1.MouseUp
 
         Timer1.Enabled = False
 
     End Sub
-    Private Sub Timer1_Tick()
+    Private Sub Timer1_Tick() Handles Timer1.Tick
 
         cmd_zoom_1_Click()
 
     End Sub
-    Private Sub cmd_zoom_2_Click()
+    Private Sub cmd_zoom_2_Click() Handles cmd_zoom_2.Click
 
         'move to left
         mOffsetX = mOffsetX - pic_plots.Width * 0.03
         DrawFrame()
 
     End Sub
-    Private Sub cmd_zoom_2_MouseDown()
+    Private Sub cmd_zoom_2_MouseDown() Handles cmd_zoom_2.MouseDown
 
         Timer2.Enabled = True
 
     End Sub
-    Private Sub cmd_zoom_2_MouseUp()
+    Private Sub cmd_zoom_2_MouseUp() Handles cmd_zoom_2.MouseUp
 
         Timer2.Enabled = False
 
     End Sub
-    Private Sub Timer2_Tick()
+    Private Sub Timer2_Tick() Handles Timer2.Tick
 
         cmd_zoom_2_Click()
 
     End Sub
-    Private Sub cmd_zoom_3_Click()
+    Private Sub cmd_zoom_3_Click() Handles cmd_zoom_3.Click
 
         'move to right
         mOffsetX = mOffsetX + pic_plots.Width * 0.03
         DrawFrame()
 
     End Sub
-    Private Sub cmd_zoom_3_MouseDown()
+    Private Sub cmd_zoom_3_MouseDown() Handles cmd_zoom_3.MouseDown
 
         Timer3.Enabled = True
 
     End Sub
-    Private Sub cmd_zoom_3_MouseUp()
+    Private Sub cmd_zoom_3_MouseUp() Handles cmd_zoom_3.MouseUp
 
         Timer3.Enabled = False
 
     End Sub
-    Private Sub Timer3_Tick()
+    Private Sub Timer3_Tick() Handles Timer3.Tick
 
         cmd_zoom_3_Click()
 
     End Sub
-    Private Sub cmd_zoom_4_Click()
+    Private Sub cmd_zoom_4_Click() Handles cmd_zoom_4.Click
 
         'move down
         mOffsetY = mOffsetY - pic_plots.Width * 0.03
         DrawFrame()
 
     End Sub
-    Private Sub cmd_zoom_4_MouseDown()
+    Private Sub cmd_zoom_4_MouseDown() Handles cmd_zoom_4.MouseDown
 
         Timer4.Enabled = True
 
     End Sub
-    Private Sub cmd_zoom_4_MouseUp()
+    Private Sub cmd_zoom_4_MouseUp() Handles cmd_zoom_4.MouseUp
 
         Timer4.Enabled = False
 
     End Sub
-    Private Sub Timer4_Tick()
+    Private Sub Timer4_Tick() Handles Timer4.Tick
 
         cmd_zoom_4_Click()
 
     End Sub
-    Private Sub cmd_zoom_5_Click()
+    Private Sub cmd_zoom_5_Click() Handles cmd_zoom_5.Click
 
         'move up
         mOffsetY = mOffsetY + pic_plots.Width * 0.03
         DrawFrame()
 
     End Sub
-    Private Sub cmd_zoom_5_MouseDown()
+    Private Sub cmd_zoom_5_MouseDown() Handles cmd_zoom_5.MouseDown
 
         Timer5.Enabled = True
 
     End Sub
-    Private Sub cmd_zoom_5_MouseUp()
+    Private Sub cmd_zoom_5_MouseUp() Handles cmd_zoom_5.MouseUp
 
         Timer5.Enabled = False
 
     End Sub
-    Private Sub Timer5_Tick()
+    Private Sub Timer5_Tick() Handles Timer5.Tick
 
         cmd_zoom_5_Click()
 
     End Sub
-    Private Sub cmd_zoom_6_Click()
+    Private Sub cmd_zoom_6_Click() Handles cmd_zoom_6.Click
 
         Dim plot_frac As Single
         ' Same fraction as cmdRedraw, so centring here matches a full redraw.
@@ -659,7 +659,7 @@ Partial Friend Class frm2DResults
         DrawFrame()
 
     End Sub
-    Public Sub cmdRedraw_Click()
+    Public Sub cmdRedraw_Click() Handles cmdRedraw.Click
 
         'recenter and redraw
         Dim plot_frac As Single
@@ -684,61 +684,61 @@ Partial Friend Class frm2DResults
         DrawFrame()
 
     End Sub
-    Private Sub chkMoment_CheckedChanged()
+    Private Sub chkMoment_CheckedChanged() Handles chkMoment.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chkShear_CheckedChanged()
+    Private Sub chkShear_CheckedChanged() Handles chkShear.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chkAxial_CheckedChanged()
+    Private Sub chkAxial_CheckedChanged() Handles chkAxial.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chkDeflections_CheckedChanged()
+    Private Sub chkDeflections_CheckedChanged() Handles chkDeflections.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chkLoads_CheckedChanged()
+    Private Sub chkLoads_CheckedChanged() Handles chkLoads.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chkNodes_CheckedChanged()
+    Private Sub chkNodes_CheckedChanged() Handles chkNodes.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chkMembers_CheckedChanged()
+    Private Sub chkMembers_CheckedChanged() Handles chkMembers.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chkMemberDesc_CheckedChanged()
+    Private Sub chkMemberDesc_CheckedChanged() Handles chkMemberDesc.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chkSupports_CheckedChanged()
+    Private Sub chkSupports_CheckedChanged() Handles chkSupports.CheckedChanged
 
         'redraw frame
         DrawFrame()
 
     End Sub
-    Private Sub chk_plot_values_CheckedChanged()
+    Private Sub chk_plot_values_CheckedChanged() Handles chk_plot_values.CheckedChanged
 
         'redraw frame
         DrawFrame()

@@ -183,5 +183,9 @@ Partial Friend Class frm2DResults
     ''' Same Short range limit as mPageNumber.
     ''' </summary>
     Dim mPageCount As Short 'used to track the number of pages in the document being printed
+    ' Next row of the displacement, member force and reaction tables after a page break.
+    Dim ccpgcount As Short
+    Dim cnpgcount As Short
+    Dim cbpgcount As Short
 
 End Class

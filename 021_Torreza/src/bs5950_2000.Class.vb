@@ -21,7 +21,7 @@ Partial Friend Class cBS5950_2000
     Private Const mE_Young As Integer = 205000      'Young's modulus (N/mm2)
     Private Const mGshear As Integer = 78846        'Shear modulus (N/mm2)
 
-    Public Event InputDataError()
+    Public Event InputDataError As InputDataErrorEventHandler
 
     Private Sub Class_Initialize_Renamed()
         mcErrors = New Collection

@@ -549,4 +549,13 @@ Partial Friend Class frm2DLoading
     Private Sub cmdCurrentApply_Click(sender As Object, e As EventArgs) Handles cmdCurrentApply.Click
 
     End Sub
+
+    ''' <summary>
+    ''' A recent file is opened on the structure screen, which reads structure files.
+    ''' </summary>
+    Private Sub m_MruList_OpenFile(ByVal file_name As String) Handles m_MruList.OpenFile
+        frm2DStructure.Show()
+        frm2DStructure.OpenFile(file_name)
+        Me.Close()
+    End Sub
 End Class

@@ -104,6 +104,8 @@ Partial Friend Class frm2DLoading
             gcolMemberLoads.Add(MemberLoad)
             gcolTorreZas.Add(MemberLoad)
 
+            ' The second part of a flipping load is a load of its own.
+            MemberLoad = New CMemberLoad
             MemberLoad.Memberi = CShort(i)
             MemberLoad.Member = CShort(memb.Number)
             MemberLoad.startNi = CShort(memb.startNi)
@@ -243,6 +245,8 @@ Partial Friend Class frm2DLoading
             gcolMemberLoads.Add(MemberLoad)
             gcolTorreZas.Add(MemberLoad)
 
+            ' The second part of a flipping load is a load of its own.
+            MemberLoad = New CMemberLoad
             MemberLoad.Memberi = CShort(i)
             MemberLoad.Member = CShort(memb.Number)
             MemberLoad.startNi = CShort(memb.startNi)
@@ -355,6 +359,8 @@ Partial Friend Class frm2DLoading
             gcolMemberLoads.Add(MemberLoad)
             gcolTorreZas.Add(MemberLoad)
 
+            ' The second part of a flipping load is a load of its own.
+            MemberLoad = New CMemberLoad
             MemberLoad.Memberi = i
             MemberLoad.Member = CShort(memb.Number)
             MemberLoad.startNi = CShort(memb.startNi)
@@ -563,7 +569,7 @@ Partial Friend Class frm2DLoading
             gs_StructureFile = gs_SaveDir & "wv_safe.dat"
         End If
         Save_2D_file(gs_SaveDir & "tk_safe.dat")
-        m_MruList.Add("wv_safe.dat")
+        m_MruList.Add(gs_SaveDir & "tk_safe.dat")
 
         Application.DoEvents()
 

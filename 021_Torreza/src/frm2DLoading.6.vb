@@ -245,6 +245,8 @@ LABEL9:
             '........
             'now find location of u/d load...
             cut = (((wid * bv) * ((c + (bv / 2)))) + ((wid2 / 2) * bv * ((c + (bv / 3))))) / ((wid * bv) + (wid2 / 2 * bv))
+            ' A load of zero total has no centroid, and adds nothing along the member.
+            If Double.IsNaN(cut) Then cut = L / 2
             'final x & z components (due to a u/d load)
             MLD(i, 12) = (cr * (((wid * bv) + ((wid2 / 2) * bv)) * cut)) / L
             'moment due to torque generated

@@ -143,70 +143,70 @@ Cleanup:
             End If
 
         ElseIf mPageNumber = 1 Then
-            PrintNodes(e, mPageCount)
+            PrintNodes(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 2 Then
-            PrintMembers(e, mPageCount)
+            PrintMembers(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 3 Then
-            PrintSupports(e, mPageCount)
+            PrintSupports(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 4 Then
-            PrintSprings(e, mPageCount)
+            PrintSprings(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 5 Then
-            PrintNodeLoads(e, mPageCount)
+            PrintNodeLoads(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 6 Then
-            PrintTorreZaData(e, mPageCount)
+            PrintTorreZaData(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 7 Then
-            PrintCurrentProfile(e, mPageCount)
+            PrintCurrentProfile(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 8 Then
-            PrintGrowthProfile(e, mPageCount)
+            PrintGrowthProfile(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 9 Then
-            PrintMemberLoads(e, mPageCount)
+            PrintMemberLoads(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 10 Then
-            PrintDisplacements(e, mPageCount)
+            PrintDisplacements(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
@@ -214,14 +214,14 @@ Cleanup:
 
         ElseIf mPageNumber = 11 Then
             ' Print member forces
-            PrintMemberForces(e, mPageCount)
+            PrintMemberForces(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1
             End If
 
         ElseIf mPageNumber = 12 Then
-            PrintReactions(e, mPageCount)
+            PrintReactions(e, YPosition)
             If mPageCount = 0 Then
                 mPageNumber = mPageNumber + 1
                 e.HasMorePages = 1

@@ -626,7 +626,7 @@ Partial Friend Class frm2DResults
     ''' Zooms in by 5% and shifts both offsets by 1% of the picture width. Y is also scaled by
     ''' width, not height. For example, a width of 600 moves each offset by 6.
     ''' </summary>
-    Private Sub cmd_zoom_0_Click()
+    Private Sub cmd_zoom_0_Click() Handles cmd_zoom_0.Click
         mScaleFactor = 1.05 * mScaleFactor
         mOffsetX = mOffsetX - (0.01 * pic_plots.Width)
         mOffsetY = mOffsetY + (0.01 * pic_plots.Width)
@@ -638,15 +638,15 @@ Partial Friend Class frm2DResults
     ''' While the button is held, the timer repeats the click on every tick until MouseUp disables
     ''' it. The same pattern is used for all six zoom and pan buttons.
     ''' </summary>
-    Private Sub cmd_zoom_0_MouseDown()
+    Private Sub cmd_zoom_0_MouseDown() Handles cmd_zoom_0.MouseDown
         Timer0.Enabled = True
     End Sub
 
-    Private Sub cmd_zoom_0_MouseUp()
+    Private Sub cmd_zoom_0_MouseUp() Handles cmd_zoom_0.MouseUp
         Timer0.Enabled = False
     End Sub
 
-    Private Sub Timer0_Tick()
+    Private Sub Timer0_Tick() Handles Timer0.Tick
         cmd_zoom_0_Click()
     End Sub
 
@@ -654,7 +654,7 @@ Partial Friend Class frm2DResults
     ''' Zoom out is not the exact inverse of zoom in: 1.05 × 0.95 = 0.9975, so alternating the two
     ''' slowly shrinks the plot.
     ''' </summary>
-    Private Sub cmd_zoom_1_Click()
+    Private Sub cmd_zoom_1_Click() Handles cmd_zoom_1.Click
         mScaleFactor = 0.95 * mScaleFactor
         mOffsetX = mOffsetX + (0.01 * pic_plots.Width)
         mOffsetY = mOffsetY - (0.01 * pic_plots.Width)
@@ -662,90 +662,90 @@ Partial Friend Class frm2DResults
 
     End Sub
 
-    Private Sub cmd_zoom_1_MouseDown()
+    Private Sub cmd_zoom_1_MouseDown() Handles cmd_zoom_1.MouseDown
         Timer1.Enabled = True
     End Sub
 
-    Private Sub cmd_zoom_1_MouseUp()
+    Private Sub cmd_zoom_1_MouseUp() Handles cmd_zoom_1.MouseUp
         Timer1.Enabled = False
     End Sub
 
-    Private Sub Timer1_Tick()
+    Private Sub Timer1_Tick() Handles Timer1.Tick
         cmd_zoom_1_Click()
     End Sub
 
-    Private Sub cmd_zoom_2_Click()
+    Private Sub cmd_zoom_2_Click() Handles cmd_zoom_2.Click
         ' Pans by 3% of the picture width per click or timer tick.
         mOffsetX = mOffsetX - (0.03 * pic_plots.Width)
         DrawFrame()
     End Sub
 
-    Private Sub cmd_zoom_2_MouseDown()
+    Private Sub cmd_zoom_2_MouseDown() Handles cmd_zoom_2.MouseDown
         Timer2.Enabled = True
     End Sub
 
-    Private Sub cmd_zoom_2_MouseUp()
+    Private Sub cmd_zoom_2_MouseUp() Handles cmd_zoom_2.MouseUp
         Timer2.Enabled = False
     End Sub
 
-    Private Sub Timer2_Tick()
+    Private Sub Timer2_Tick() Handles Timer2.Tick
         cmd_zoom_2_Click()
     End Sub
 
-    Private Sub cmd_zoom_3_Click()
+    Private Sub cmd_zoom_3_Click() Handles cmd_zoom_3.Click
         mOffsetX = mOffsetX + (0.03 * pic_plots.Width)
         DrawFrame()
     End Sub
 
-    Private Sub cmd_zoom_3_MouseDown()
+    Private Sub cmd_zoom_3_MouseDown() Handles cmd_zoom_3.MouseDown
         Timer3.Enabled = True
     End Sub
 
-    Private Sub cmd_zoom_3_MouseUp()
+    Private Sub cmd_zoom_3_MouseUp() Handles cmd_zoom_3.MouseUp
         Timer3.Enabled = False
     End Sub
 
-    Private Sub Timer3_Tick()
+    Private Sub Timer3_Tick() Handles Timer3.Tick
         cmd_zoom_3_Click()
     End Sub
 
-    Private Sub cmd_zoom_4_Click()
+    Private Sub cmd_zoom_4_Click() Handles cmd_zoom_4.Click
         ' Vertical pans also step by a share of the width, so horizontal and vertical steps are
         ' equal in pixels.
         mOffsetY = mOffsetY - (0.03 * pic_plots.Width)
         DrawFrame()
     End Sub
 
-    Private Sub cmd_zoom_4_MouseDown()
+    Private Sub cmd_zoom_4_MouseDown() Handles cmd_zoom_4.MouseDown
         Timer4.Enabled = True
     End Sub
 
-    Private Sub cmd_zoom_4_MouseUp()
+    Private Sub cmd_zoom_4_MouseUp() Handles cmd_zoom_4.MouseUp
         Timer4.Enabled = False
     End Sub
 
-    Private Sub Timer4_Tick()
+    Private Sub Timer4_Tick() Handles Timer4.Tick
         cmd_zoom_4_Click()
     End Sub
 
-    Private Sub cmd_zoom_5_Click()
+    Private Sub cmd_zoom_5_Click() Handles cmd_zoom_5.Click
         mOffsetY = mOffsetY + (0.03 * pic_plots.Width)
         DrawFrame()
     End Sub
 
-    Private Sub cmd_zoom_5_MouseDown()
+    Private Sub cmd_zoom_5_MouseDown() Handles cmd_zoom_5.MouseDown
         Timer5.Enabled = True
     End Sub
 
-    Private Sub cmd_zoom_5_MouseUp()
+    Private Sub cmd_zoom_5_MouseUp() Handles cmd_zoom_5.MouseUp
         Timer5.Enabled = False
     End Sub
 
-    Private Sub Timer5_Tick()
+    Private Sub Timer5_Tick() Handles Timer5.Tick
         cmd_zoom_5_Click()
     End Sub
 
-    Private Sub cmd_zoom_6_Click()
+    Private Sub cmd_zoom_6_Click() Handles cmd_zoom_6.Click
         ' Recomputes the scale and offsets from the picture width and the 0.15 argument, undoing
         ' all zooming and panning.
         GetFramePlottingScale(pic_plots.Width, 0.15, mScaleFactor, mOffsetX, mOffsetY)
@@ -756,7 +756,7 @@ Partial Friend Class frm2DResults
     ''' Refits the scale and clears the ten overlay options before drawing, so the plot returns to
     ''' the bare frame.
     ''' </summary>
-    Public Sub cmdRedraw_Click()
+    Public Sub cmdRedraw_Click() Handles cmdRedraw.Click
         'Scale factor has to be calculated initially in pixels not in inches.
         GetFramePlottingScale(pic_plots.Width, 0.15, mScaleFactor, mOffsetX, mOffsetY)
         chkMoment.Checked = False
@@ -772,43 +772,43 @@ Partial Friend Class frm2DResults
         DrawFrame()
     End Sub
 
-    Private Sub chkMoment_CheckedChanged()
+    Private Sub chkMoment_CheckedChanged() Handles chkMoment.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chkShear_CheckedChanged()
+    Private Sub chkShear_CheckedChanged() Handles chkShear.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chkAxial_CheckedChanged()
+    Private Sub chkAxial_CheckedChanged() Handles chkAxial.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chkDeflections_CheckedChanged()
+    Private Sub chkDeflections_CheckedChanged() Handles chkDeflections.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chkLoads_CheckedChanged()
+    Private Sub chkLoads_CheckedChanged() Handles chkLoads.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chkNodes_CheckedChanged()
+    Private Sub chkNodes_CheckedChanged() Handles chkNodes.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chkMembers_CheckedChanged()
+    Private Sub chkMembers_CheckedChanged() Handles chkMembers.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chkMemberDesc_CheckedChanged()
+    Private Sub chkMemberDesc_CheckedChanged() Handles chkMemberDesc.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chkSupports_CheckedChanged()
+    Private Sub chkSupports_CheckedChanged() Handles chkSupports.CheckedChanged
         DrawFrame()
     End Sub
 
-    Private Sub chk_plot_values_CheckedChanged()
+    Private Sub chk_plot_values_CheckedChanged() Handles chk_plot_values.CheckedChanged
         DrawFrame()
     End Sub
 

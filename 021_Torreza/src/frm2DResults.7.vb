@@ -187,7 +187,4 @@ Partial Friend Class frm2DResults
         DisplayAboutForm((Me), g2DFrameAppName, g2DFrameVersion, g2DFrameVersionDate, g2DFrameAppAboutMessage, g2DRegisteredUser)
     End Sub
 
-    Private Sub chkWaveProfile_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkWaveProfile.CheckedChanged
-
-    End Sub
 End Class

@@ -33,7 +33,7 @@ Partial Friend Class frm2DStructure
                 MsgBoxStyle.Critical)
         End If
     End Sub
-    Private Sub OpenFile(ByVal file_name As String)
+    Friend Sub OpenFile(ByVal file_name As String)
         Dim oops2 As Boolean = False
         Dim do_it As Boolean
         Call Read_file(file_name, do_it, oops2)
@@ -231,7 +231,7 @@ Partial Friend Class frm2DStructure
         End If
     End Sub
 
-    Private Sub cmd_new_structure_Click()
+    Private Sub cmd_new_structure_Click() Handles cmd_new_structure.Click
 
         lblStructureFile_1.Text = ""
         Call SetFormCaptions("")

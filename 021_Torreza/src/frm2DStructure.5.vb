@@ -36,7 +36,7 @@ read_next_member:
         ' Only the first line is tested for the header. It must start with "Filename=" after
         ' leading spaces. On a mismatch the routine returns before any global collection is
         ' replaced, so the model already loaded stays intact.
-        If Not (Left(LTrim(scrap), 9) = "Filename=") Then
+        If Not (Strings.Left(LTrim(scrap), 9) = "Filename=") Then
             WrongFile = True
             FileClose(f)
             MsgBox("File is not compatible with program.", MsgBoxStyle.Critical, "FILE ERROR")
@@ -48,12 +48,14 @@ read_next_member:
             gcolNodes = New Collection
             gcolMembers = New Collection
             gcolAllSupports = New Collection
+            gcolNodeLoads = New Collection
+            gcolMemberLoads = New Collection
 
 ' Lines before NODE are scanned for an optional SW line. Its fields are the flag in columns 5-14,
 ' density in 15-24, the self-weight factor in 25-34 and the overall factor in 35-44. A flag other
 ' than TRUE or FALSE leaves gAddSelfWeight unchanged.
 find_SW: scrap = LineInput(f)
-            If Left(LTrim(scrap), 2) = "SW" Then
+            If Strings.Left(LTrim(scrap), 2) = "SW" Then
                 errstr = LTrim(RTrim(Mid(scrap, 5, 10)))
                 If UCase(errstr) = "TRUE" Then
                     gAddSelfWeight = True
@@ -65,20 +67,20 @@ find_SW: scrap = LineInput(f)
                 gLoadFactor2D_All = Val(Mid(scrap, 35, 10))
             End If
 
-            If Not (UCase(Left(LTrim(scrap), 4)) = "NODE") Then GoTo find_SW
+            If Not (UCase(Strings.Left(LTrim(scrap), 4)) = "NODE") Then GoTo find_SW
 
             'NODES
             nNodes = 0
             ' Each section loop ends when it reads the keyword line of the next section. That
             ' keyword line stays in scrap for the next loop's test, so section order in the file
             ' is fixed. Lines starting with "*" and blank lines are skipped.
-            Do Until UCase(Left(LTrim(scrap), 4)) = "MEMB"
+            Do Until UCase(Strings.Left(LTrim(scrap), 4)) = "MEMB"
 read_NODE:
                 Node = New cNode
                 scrap = LineInput(f)
 
-                If UCase(Left(LTrim(scrap), 4)) = "MEMB" Then GoTo find_members
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 4)) = "MEMB" Then GoTo find_members
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
                     Node.ID = Val(Mid(scrap, 1, 19))
                     Node.X = Val(Mid(scrap, 20, 20))
@@ -100,12 +102,12 @@ find_members:
             ' The line after the MEMB keyword is read and discarded, so it can never hold a
             ' member.
             scrap = LineInput(f)
-            Do Until UCase(Left(scrap, 4)) = "YOUN"
+            Do Until UCase(Strings.Left(scrap, 4)) = "YOUN"
 read_member:
                 Member = New CMember
                 scrap = LineInput(f)
-                If UCase(Left(LTrim(scrap), 4)) = "YOUN" Then GoTo find_supports
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 4)) = "YOUN" Then GoTo find_supports
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
                     ' A member takes seven consecutive lines: this one plus the six continuation
                     ' lines read below, in that order. Comment or blank lines may appear only
@@ -201,10 +203,10 @@ read_member:
             Loop
 
 find_supports:
-            Do Until UCase(Left(scrap, 4)) = "SUPP"
+            Do Until UCase(Strings.Left(scrap, 4)) = "SUPP"
                 scrap = LineInput(f)
-                If UCase(Left(LTrim(scrap), 4)) = "SUPP" Then GoTo find_sw_current
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 4)) = "SUPP" Then GoTo find_sw_current
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
                     ' Under the YOUNG keyword, each data line overwrites gE_Young, so the last one
                     ' counts.
@@ -219,12 +221,12 @@ find_supports:
 
 find_sw_current:
             'SUPPORTS
-            Do Until UCase(Left(scrap, 4)) = "WAVE"
+            Do Until UCase(Strings.Left(scrap, 4)) = "WAVE"
 read_support:
                 Support = New CSupport
                 scrap = LineInput(f)
-                If UCase(Left(LTrim(scrap), 4)) = "WAVE" Then GoTo find_wavedata
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 4)) = "WAVE" Then GoTo find_wavedata
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
                     Support.node = Val(Mid(scrap, 1, 9))
                     Support.Restraint = Val(Mid(scrap, 10, 10))
@@ -248,11 +250,11 @@ read_support:
             Loop
 
 find_wavedata:
-            Do Until UCase(Left(LTrim(scrap), 7)) = "CURRENT"
+            Do Until UCase(Strings.Left(LTrim(scrap), 7)) = "CURRENT"
 read_wavedata:
                 scrap = LineInput(f)
-                If UCase(Left(LTrim(scrap), 7)) = "CURRENT" Then GoTo find_current
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 7)) = "CURRENT" Then GoTo find_current
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
                     ' Each wave line replaces gWaveData, so only the last data line is kept.
                     gWaveData = New cWaveData
@@ -276,11 +278,11 @@ read_wavedata:
 
 find_current:
             gcolCurrentDataSets = New Collection
-            Do Until UCase(Left(LTrim(scrap), 6)) = "MARINE"
+            Do Until UCase(Strings.Left(LTrim(scrap), 6)) = "MARINE"
 read_current:
                 scrap = LineInput(f)
-                If UCase(Left(LTrim(scrap), 6)) = "MARINE" Then GoTo find_marine
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 6)) = "MARINE" Then GoTo find_marine
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
                     currdata = New cCurrentData
                     currdata.Level = Val(Mid(scrap, 1, 9))
@@ -296,11 +298,11 @@ read_current:
 
 find_marine:
             gcolGrowthDataSets = New Collection
-            Do Until UCase(Left(LTrim(scrap), 4)) = "LRFD"
+            Do Until UCase(Strings.Left(LTrim(scrap), 4)) = "LRFD"
 read_marine:
                 scrap = LineInput(f)
-                If UCase(Left(LTrim(scrap), 4)) = "LRFD" Then GoTo find_lrfd
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 4)) = "LRFD" Then GoTo find_lrfd
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
                     marine = New cMarineGrowth
                     marine.Level = Val(Mid(scrap, 1, 9))
@@ -319,11 +321,11 @@ read_marine:
 find_lrfd:
             ' If no data line follows, the freshly created factors object is kept as it is.
             gLRDF_LoadFactors = New cApiLrfdLoadFactors
-            Do Until UCase(Left(LTrim(scrap), 6)) = "NODE L"
+            Do Until UCase(Strings.Left(LTrim(scrap), 6)) = "NODE L"
 read_lrfd:
                 scrap = LineInput(f)
-                If UCase(Left(LTrim(scrap), 6)) = "NODE L" Then GoTo find_node_loads
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 6)) = "NODE L" Then GoTo find_node_loads
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
                     gLRDF_LoadFactors.FactorD1 = Val(Mid(scrap, 1, 9))
                     gLRDF_LoadFactors.FactorW = Val(Mid(scrap, 10, 10))
@@ -336,20 +338,19 @@ read_lrfd:
             Loop
 
 find_node_loads:
-            ' Node loads are appended to gcolNodeLoads, which this routine does not clear. Member
-            ' loads are handled the same way.
-            Do Until UCase(Left(scrap, 6)) = "MEMBER"
+            ' Node loads and member loads replace those of the structure read before.
+            Do Until UCase(Strings.Left(scrap, 6)) = "MEMBER"
 read_node_loads:
                 nodeload = New cNodeLoad
                 scrap = LineInput(f)
-                If UCase(Left(LTrim(scrap), 6)) = "MEMBER" Then GoTo find_member_loads
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If UCase(Strings.Left(LTrim(scrap), 6)) = "MEMBER" Then GoTo find_member_loads
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
 
                     Dim userNodeID As Short
                     ' The node ID is in columns 1-14. The first matching node wins. If none
                     ' matches, Nodei and NodeID are not set here.
-                    userNodeID = Val(Left(scrap, 14))
+                    userNodeID = Val(Strings.Left(scrap, 14))
                     For nn = 1 To gcolNodes.Count
                         If userNodeID = gcolNodes.Item(nn).ID Then
                             nodeload.Nodei = nn
@@ -389,7 +390,7 @@ find_member_loads:
                 memberLoad = New CMemberLoad
                 scrap = LineInput(f)
 
-                If Left(LTrim(scrap), 1) = "*" Or Left(LTrim(RTrim(scrap)), 1) = "" Then
+                If Strings.Left(LTrim(scrap), 1) = "*" Or Strings.Left(LTrim(RTrim(scrap)), 1) = "" Then
                 Else
 
                     memberLoad.Member = Val(Mid(scrap, 1, 11))
@@ -402,6 +403,14 @@ find_member_loads:
                     memberLoad.Ls = CDbl(Mid(scrap, 35, 10))
                     memberLoad.val2 = CDbl(Mid(scrap, 45, 10))
                     memberLoad.l = CDbl(Mid(scrap, 55, 20))
+                    ' The load is tied to its member's node positions, as the analysis reads them.
+                    For nn = 1 To gcolMembers.Count
+                        If gcolMembers.Item(nn).Number = memberLoad.Member Then
+                            memberLoad.Memberi = nn
+                            memberLoad.startNi = gcolMembers.Item(nn).startNi
+                            memberLoad.endNi = gcolMembers.Item(nn).endNi
+                        End If
+                    Next nn
                     gcolMemberLoads.Add(memberLoad)
                 End If
 

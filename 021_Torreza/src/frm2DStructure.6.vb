@@ -455,7 +455,7 @@ Partial Friend Class frm2DStructure
 	End Sub
 	
 	
-	Private Sub cmdDeleteSupport_Click()
+	Private Sub cmdDeleteSupport_Click() Handles cmdDeleteSupport.Click
 		
 		If gcolAllSupports.Count = 0 Or mgrdSupports_row < 0 Then Beep() : Exit Sub
 		' The last support is removed by replacing the collection and clearing the grid directly.
@@ -473,39 +473,39 @@ Partial Friend Class frm2DStructure
 		
 	End Sub
 	
-	Private Sub img_support_0_Click()
+	Private Sub img_support_0_Click() Handles img_support_0.Click
 		Call SupportSetting(0)
 	End Sub
 	
-	Private Sub img_support_1_Click()
+	Private Sub img_support_1_Click() Handles img_support_1.Click
 		Call SupportSetting(1)
 	End Sub
 	
-	Private Sub img_support_2_Click()
+	Private Sub img_support_2_Click() Handles img_support_2.Click
 		Call SupportSetting(2)
 	End Sub
 	
-	Private Sub img_support_3_Click()
+	Private Sub img_support_3_Click() Handles img_support_3.Click
 		Call SupportSetting(3)
 	End Sub
 	
-	Private Sub img_support_4_Click()
+	Private Sub img_support_4_Click() Handles img_support_4.Click
 		Call SupportSetting(4)
 	End Sub
 	
-	Private Sub img_support_5_Click()
+	Private Sub img_support_5_Click() Handles img_support_5.Click
 		Call SupportSetting(5)
 	End Sub
 	
-	Private Sub img_support_6_Click()
+	Private Sub img_support_6_Click() Handles img_support_6.Click
 		Call SupportSetting(6)
 	End Sub
 	
-	Private Sub img_support_7_Click()
+	Private Sub img_support_7_Click() Handles img_support_7.Click
 		Call SupportSetting(7)
 	End Sub
 	
-	Private Sub img_support_8_Click()
+	Private Sub img_support_8_Click() Handles img_support_8.Click
 		Call SupportSetting(8)
 	End Sub
 	
@@ -525,7 +525,7 @@ Partial Friend Class frm2DStructure
         Call RefreshSupportGrid()
     End Sub
 	
-	Private Sub cmd_zoom_0_Click()
+	Private Sub cmd_zoom_0_Click() Handles cmd_zoom_0.Click
 		' Zoom steps are not inverses: one step in and one out leaves the scale at 1.05 * 0.95 =
 		' 0.9975 of before. Only the reset button restores the original exactly.
 		mScale = 1.05 * mScale
@@ -536,109 +536,109 @@ Partial Friend Class frm2DStructure
         Call DrawFrame_pic_2D()
 	End Sub
 	
-	Private Sub cmd_zoom_0_MouseDown()
+	Private Sub cmd_zoom_0_MouseDown() Handles cmd_zoom_0.MouseDown
 		' While the button is held, the timer repeats the click step.
 		Timer0.Enabled = True
 	End Sub
 	
-	Private Sub cmd_zoom_0_MouseUp()
+	Private Sub cmd_zoom_0_MouseUp() Handles cmd_zoom_0.MouseUp
 		Timer0.Enabled = False
 	End Sub
 	
-	Private Sub Timer0_Tick()
+	Private Sub Timer0_Tick() Handles Timer0.Tick
 		Call cmd_zoom_0_Click()
 	End Sub
 	
-	Private Sub cmd_zoom_1_Click()
+	Private Sub cmd_zoom_1_Click() Handles cmd_zoom_1.Click
 		mScale = 0.95 * mScale
         mOffsetX = mOffsetX + (0.01 * pic_2D_frame.Width)
         mOffsetY = mOffsetY - (0.01 * pic_2D_frame.Width)
         Call DrawFrame_pic_2D()
 	End Sub
 	
-	Private Sub cmd_zoom_1_MouseDown()
+	Private Sub cmd_zoom_1_MouseDown() Handles cmd_zoom_1.MouseDown
 		Timer1.Enabled = True
 	End Sub
 	
-	Private Sub cmd_zoom_1_MouseUp()
+	Private Sub cmd_zoom_1_MouseUp() Handles cmd_zoom_1.MouseUp
 		Timer1.Enabled = False
 	End Sub
 	
-	Private Sub Timer1_Tick()
+	Private Sub Timer1_Tick() Handles Timer1.Tick
 		Call cmd_zoom_1_Click()
 	End Sub
 	
-	Private Sub cmd_zoom_2_Click()
+	Private Sub cmd_zoom_2_Click() Handles cmd_zoom_2.Click
 		' Each pan step moves the view by 3% of the picture width.
 		mOffsetX = mOffsetX - (0.03 * pic_2D_frame.Width)
 		Call DrawFrame_pic_2D()
 	End Sub
 	
-	Private Sub cmd_zoom_2_MouseDown()
+	Private Sub cmd_zoom_2_MouseDown() Handles cmd_zoom_2.MouseDown
 		Timer2.Enabled = True
 	End Sub
 	
-	Private Sub cmd_zoom_2_MouseUp()
+	Private Sub cmd_zoom_2_MouseUp() Handles cmd_zoom_2.MouseUp
 		Timer2.Enabled = False
 	End Sub
 	
-	Private Sub Timer2_Tick()
+	Private Sub Timer2_Tick() Handles Timer2.Tick
 		Call cmd_zoom_2_Click()
 	End Sub
 	
-	Private Sub cmd_zoom_3_Click()
+	Private Sub cmd_zoom_3_Click() Handles cmd_zoom_3.Click
 		mOffsetX = mOffsetX + (0.03 * pic_2D_frame.Width)
 		Call DrawFrame_pic_2D()
 	End Sub
 	
-	Private Sub cmd_zoom_3_MouseDown()
+	Private Sub cmd_zoom_3_MouseDown() Handles cmd_zoom_3.MouseDown
 		Timer3.Enabled = True
 	End Sub
 	
-	Private Sub cmd_zoom_3_MouseUp()
+	Private Sub cmd_zoom_3_MouseUp() Handles cmd_zoom_3.MouseUp
 		Timer3.Enabled = False
 	End Sub
 	
-	Private Sub Timer3_Tick()
+	Private Sub Timer3_Tick() Handles Timer3.Tick
 		Call cmd_zoom_3_Click()
 	End Sub
 	
-	Private Sub cmd_zoom_4_Click()
+	Private Sub cmd_zoom_4_Click() Handles cmd_zoom_4.Click
         mOffsetY = mOffsetY - (0.03 * pic_2D_frame.Width)
 		Call DrawFrame_pic_2D()
 	End Sub
 	
-	Private Sub cmd_zoom_4_MouseDown()
+	Private Sub cmd_zoom_4_MouseDown() Handles cmd_zoom_4.MouseDown
 		Timer4.Enabled = True
 	End Sub
 	
-	Private Sub cmd_zoom_4_MouseUp()
+	Private Sub cmd_zoom_4_MouseUp() Handles cmd_zoom_4.MouseUp
 		Timer4.Enabled = False
 	End Sub
 	
-	Private Sub Timer4_Tick()
+	Private Sub Timer4_Tick() Handles Timer4.Tick
 		
 		Call cmd_zoom_4_Click()
 	End Sub
 	
-	Private Sub cmd_zoom_5_Click()
+	Private Sub cmd_zoom_5_Click() Handles cmd_zoom_5.Click
         mOffsetY = mOffsetY + (0.03 * pic_2D_frame.Width)
 		Call DrawFrame_pic_2D()
 	End Sub
 	
-	Private Sub cmd_zoom_5_MouseDown()
+	Private Sub cmd_zoom_5_MouseDown() Handles cmd_zoom_5.MouseDown
 		Timer5.Enabled = True
 	End Sub
 	
-	Private Sub cmd_zoom_5_MouseUp()
+	Private Sub cmd_zoom_5_MouseUp() Handles cmd_zoom_5.MouseUp
 		Timer5.Enabled = False
 	End Sub
 	
-	Private Sub Timer5_Tick()
+	Private Sub Timer5_Tick() Handles Timer5.Tick
 		Call cmd_zoom_5_Click()
 	End Sub
 	
-	Private Sub cmd_zoom_6_Click()
+	Private Sub cmd_zoom_6_Click() Handles cmd_zoom_6.Click
 		' Returns to the scale and offsets stored as originals.
 		mOffsetX = mOffsetXoriginal
 		mOffsetY = mOffsetYoriginal

@@ -156,6 +156,8 @@ Partial Friend Class frmCodeCheckIn
         mCodeToUse = "APIWSD"
         Me.lstCodeToUse.Items.Add("AISC 360/API (ASD)")
         Me.lstCodeToUse.Items.Add("AISC 360/API (LRFD)")
+        Me.lstCodeToUse.Items.Add("BS 5950:2000")
+        Me.lstCodeToUse.Items.Add("BS EN 1993:2005")
         Me.lstCodeToUse.SelectedIndex = 0
         ' default value for Cm
         Me.txtDefCm_0.Text = "1.0"

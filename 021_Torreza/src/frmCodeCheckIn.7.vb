@@ -181,8 +181,7 @@ Partial Friend Class frmCodeCheckIn
 
 	End Sub
 
-	Public Sub mnuFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-		Dim Index As Short
+	Public Sub mnuFile_Click(ByVal Index As Short)
 
 
 		dlgSave.FileName = "*.*" : dlgSave.Filter = "*.*"
@@ -228,6 +227,7 @@ Partial Friend Class frmCodeCheckIn
 			Case 0 : lFile = gs_SaveDir & mCodeCheckSumm1
 			Case 1 : lFile = gs_SaveDir & mCodeCheckFull
 		End Select
+		mFileToRead = lFile
 
 	End Sub
 	Public Sub ViewCodeCheckResultsFile_nu(ByRef Index As Short)

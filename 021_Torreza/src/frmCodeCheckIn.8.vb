@@ -138,7 +138,7 @@ Partial Class frmCodeCheckIn
             .Fcaxial = Pax_
             .Mxx = Math.Abs(Mx_)
             .Myy = Math.Abs(My_)
-            .Fv = Math.Abs(Vy_)
+            .Fv_Renamed = Math.Abs(Vy_)
 
             'Check Member
             .CodeCheck()

@@ -588,45 +588,45 @@ errorhandle:
         u_offset = Val(Me.txtGridOrigin_U.Text)
     End Sub
 
-    Private Sub txtGridOrigin_V_Enter()
+    Private Sub txtGridOrigin_V_Enter() Handles txtGridOrigin_V.Enter
         Got_focus_txt(Me.txtGridOrigin_V)
     End Sub
-    Private Sub txtGridOrigin_V_Leave()
+    Private Sub txtGridOrigin_V_Leave() Handles txtGridOrigin_V.Leave
         Lost_focus_txt(Me.txtGridOrigin_V)
     End Sub
     Private Sub txtGridOrigin_V_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
                                                                                     Handles txtGridOrigin_V.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtGridOrigin_V_TextChanged()
+    Private Sub txtGridOrigin_V_TextChanged() Handles txtGridOrigin_V.TextChanged
         v_offset = Val(Me.txtGridOrigin_V.Text)
     End Sub
 
-    Private Sub txtGridPointsU_Enter()
+    Private Sub txtGridPointsU_Enter() Handles txtGridPointsU.Enter
         Got_focus_txt(Me.txtGridPointsU)
     End Sub
-    Private Sub txtGridPointsU_Leave()
+    Private Sub txtGridPointsU_Leave() Handles txtGridPointsU.Leave
         Lost_focus_txt(Me.txtGridPointsU)
     End Sub
     Private Sub txtGridPointsU_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
                                                                                     Handles txtGridPointsU.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtGridPointsU_TextChanged()
+    Private Sub txtGridPointsU_TextChanged() Handles txtGridPointsU.TextChanged
         x_points = Val(Me.txtGridPointsU.Text)
     End Sub
 
-    Private Sub txtGridPointsV_Enter()
+    Private Sub txtGridPointsV_Enter() Handles txtGridPointsV.Enter
         Got_focus_txt(Me.txtGridPointsV)
     End Sub
-    Private Sub txtGridPointsV_Leave()
+    Private Sub txtGridPointsV_Leave() Handles txtGridPointsV.Leave
         Lost_focus_txt(Me.txtGridPointsV)
     End Sub
     Private Sub txtGridPointsV_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
                                                                     Handles txtGridPointsV.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtGridPointsV_TextChanged()
+    Private Sub txtGridPointsV_TextChanged() Handles txtGridPointsV.TextChanged
         y_points = Val(Me.txtGridPointsV.Text)
     End Sub
 

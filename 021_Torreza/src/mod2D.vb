@@ -1954,6 +1954,8 @@ Module mod2D
         'print the node coord array
 
         PrintLine(filehandle)
+        ' Self weight settings, on the SW line Read_file looks for before the nodes.
+        PrintLine(filehandle, "SW", TAB(5), gAddSelfWeight, TAB(15), gMaterialDensity, TAB(25), gLoadFactor2D_SW, TAB(35), gLoadFactor2D_All)
         ' Each block starts with a heading line so a reader can find it. TAB(n) sets the 1-based
         ' column where the next value starts.
         PrintLine(filehandle, TAB(5), "Nodes", TAB(20), "|  x", TAB(40), "|  y")
@@ -2156,7 +2158,16 @@ Module mod2D
         Next
 
         PrintLine(filehandle)
-        ' The trailing empty line marks the end of the node load block before the file closes.
+        ' Member loads close the file, in the columns Read_file reads them from.
+        PrintLine(filehandle, TAB(5), "Member loads")
+        Print(filehandle, TAB(5), "* memb", TAB(12), "|type", TAB(18), "|axes", TAB(25), "|P,M,w1", TAB(35))
+        PrintLine(filehandle, "|a", TAB(45), "|w2", TAB(55), "|b")
+        For i = 1 To gcolMemberLoads.Count
+            Print(filehandle, TAB(2), gcolMemberLoads.Item(i).Member, TAB(12), gcolMemberLoads.Item(i).Description, TAB(18))
+            Print(filehandle, gcolMemberLoads.Item(i).G_L & gcolMemberLoads.Item(i).X_Y, TAB(25))
+            Print(filehandle, Format(gcolMemberLoads.Item(i).val1, "0.0000"), TAB(35), Format(gcolMemberLoads.Item(i).Ls, "0.000"), TAB(45))
+            PrintLine(filehandle, Format(gcolMemberLoads.Item(i).val2, "0.0000"), TAB(55), Format(gcolMemberLoads.Item(i).l, "0.000"))
+        Next
         FileClose(filehandle)      ' close the file.
 
     End Sub

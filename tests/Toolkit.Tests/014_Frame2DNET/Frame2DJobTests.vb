@@ -1,0 +1,131 @@
+Imports Xunit
+Imports Frame2D_NET
+
+''' <summary>
+''' Frame2D's jobs on a fixed-base portal frame (5 m columns, 8 m beam, UB 203x133x25), drawn on
+''' the structure screen, with a 10 kN/m load down the beam.
+''' </summary>
+Public Class Frame2DJobTests
+    Implements IDisposable
+
+    Private ReadOnly Forms As Object = Frame2D_NET.My.MyProject.Forms
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        FormReset.DisposeDefaultForms(Forms)
+    End Sub
+
+    Private Function Rows(g As DataGridView) As Integer
+        Return g.Rows.Count - If(g.AllowUserToAddRows, 1, 0)
+    End Function
+
+    ''' <summary>Draws the portal and gives every member the library section.</summary>
+    Private Function Geometry() As frm2DGeometry
+        Dim f = Frame2D_NET.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.DrawPortal(f)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Dim g = Frame2D_NET.My.MyProject.Forms.frm2DGeometry
+        Frame2DUi.GiveSection(g.grid_geometry, g.optUnitsmetres, g.lst_sections, "UB 203x133x25")
+        Return g
+    End Function
+
+    ''' <summary>Loading screen: a UDL of 10 kN/m down the beam, no self weight, then analysis.</summary>
+    Private Function Analysed() As frm2DResults
+        Dim g = Geometry()
+        Ui.Dismissing(Sub() g.cmd_to_loading.PerformClick())
+        Dim l = Frame2D_NET.My.MyProject.Forms.frm2DLoading
+        l.chkSelfWeight.Checked = False
+        l.cmdClearMemberLoads.PerformClick()
+        l.cmdClearNodeLoads.PerformClick()
+        Frame2DUi.Click(l.img_memb_load_1, 5, 5)
+        Dim row = l.grid_memb_loads.Rows(0)
+        row.Cells(1).Value = "2" : row.Cells(3).Value = "G" : row.Cells(4).Value = "Y"
+        row.Cells(5).Value = "-10" : row.Cells(6).Value = "0" : row.Cells(7).Value = "-10" : row.Cells(8).Value = "8"
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Return Frame2D_NET.My.MyProject.Forms.frm2DResults
+    End Function
+
+    <Fact>
+    Public Sub FrameIsDrawnOnTheTorreZaStructureScreen()
+        Dim f = Frame2D_NET.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.DrawPortal(f)
+        Assert.Equal(4, Rows(f.grid_Nodes))
+        Assert.Equal(3, Rows(f.grid_Members))
+        Assert.Equal(2, Rows(f.grid_Supports))
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Assert.True(Frame2D_NET.My.MyProject.Forms.frm2DGeometry.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub MembersTakeTheLibrarySection()
+        Dim g = Geometry()
+        Assert.Equal(0.0032, CDbl(mod2D.gcolMembers(2).Area), 4)
+        Assert.Equal(205000000.0, mod2D.gE_Young)
+        Assert.Equal("UB 203x133x25", Trim(CStr(g.grid_geometry.Rows(1).Cells(5).Value)))
+    End Sub
+
+    <Fact>
+    Public Sub BeamLoadIsCarriedHalfToEachBase()
+        Dim r = Analysed()
+        Assert.True(r.Visible)
+        Dim react = Frame2DUi.Reactions(Frame2DUi.AnalysisOutput(mod_2D_mainW.gs_SaveDir))
+        ' 80 kN on a symmetric frame: 40 kN up at each base, base shears equal and opposite.
+        Assert.Equal(40.0, react(1)(1), 1)
+        Assert.Equal(40.0, react(4)(1), 1)
+        Assert.Equal(0.0, react(1)(0) + react(4)(0), 2)
+        ' Fixed-base portal, UDL on the beam, k = (Ib/L)/(Ic/h) = 5/8: base shear H = wL²/(4h(k+2))
+        ' = 640/52.5 = 12.19 kN and base moment wL²/(12(k+2)) = 20.32 kNm (axial strain aside).
+        Assert.Equal(12.19, Math.Abs(react(1)(0)), 1)
+        Assert.Equal(20.32, Math.Abs(react(1)(2)), 0)
+        Assert.Equal(1, mod2D.gcolMemberLoads.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AnalysedStructureReopensFromTheLoadingRecentList()
+        Dim r = Analysed()
+        r.cmd_to_loading.PerformClick()
+        Ui.Pump()
+        Dim l = Frame2D_NET.My.MyProject.Forms.frm2DLoading
+        ' The analysis saved the structure with its loads and put the file on the recent list.
+        Frame2DUi.OpenRecent(l.mnuFileM, "tk_safe.dat")
+        Dim f = Frame2D_NET.My.MyProject.Forms.frm2DStructure
+        Assert.True(f.Visible)
+        Assert.EndsWith("tk_safe.dat", f.lblStructureFile_1.Text)
+        Assert.Equal(4, mod2D.gcolNodes.Count)
+        Assert.Equal(1, mod2D.gcolMemberLoads.Count)
+        Assert.Equal(-10.0, CDbl(mod2D.gcolMemberLoads(1).val1))
+        Assert.Equal(0.0032, CDbl(mod2D.gcolMembers(2).Area), 4)
+    End Sub
+
+    <Fact>
+    Public Sub ResultsPlotAndMemberPlot()
+        Dim r = Analysed()
+        For Each c In {r.chkMoment, r.chkShear, r.chkAxial, r.chkDeflections}
+            c.Checked = True
+            Ui.Pump()
+            Assert.NotNull(r.pic_plots.Image)
+            c.Checked = False
+        Next
+        r.txt_memb.Text = "2"
+        Dim plot = Ui.Dismissing(Sub() r.cmd_member_plot.PerformClick())
+        Assert.Equal("", r.memb_lbl_error.Text)
+        Assert.Single(plot.Texts)
+    End Sub
+
+    <Fact>
+    Public Sub Bs5950CheckPassesTheBeam()
+        Dim r = Analysed()
+        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
+        Dim c = Frame2D_NET.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = 2
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Dim full = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
+        Assert.Contains("BS 5950:2000", full)
+        ' Beam moments under 10 kN/m over 8 m stay well inside a UB 203x133x25 (Mcx about 75 kNm).
+        For i = 1 To 3
+            Assert.True(mod2D.gMaxCodeIR(i, 1) > 0 And mod2D.gMaxCodeIR(i, 1) < 1, "member " & i & " ratio " & mod2D.gMaxCodeIR(i, 1))
+        Next
+    End Sub
+End Class

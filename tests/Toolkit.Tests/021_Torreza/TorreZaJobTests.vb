@@ -1,0 +1,168 @@
+Imports Xunit
+Imports Torreza
+
+''' <summary>TorreZa's jobs on a portal frame with a wave on it.</summary>
+Public Class TorreZaJobTests
+    Implements IDisposable
+
+    Private ReadOnly Forms As Object = Torreza.My.MyProject.Forms
+
+    Private mFile As String
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        FormReset.DisposeDefaultForms(Forms)
+        If mFile IsNot Nothing Then IO.File.Delete(mFile)
+    End Sub
+
+    Private Function Rows(g As DataGridView) As Integer
+        Return g.Rows.Count - If(g.AllowUserToAddRows, 1, 0)
+    End Function
+
+    ''' <summary>Opens the portal file from the structure screen's recent-files list.</summary>
+    Private Function OpenPortal() As frm2DStructure
+        Dim path = Frame2DUi.WritePortalFile()
+        mFile = path
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Return f
+    End Function
+
+    ''' <summary>Structure, member properties, loading: wave loads generated.</summary>
+    Private Function WaveLoaded() As frm2DLoading
+        Dim f = OpenPortal()
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Dim g = Torreza.My.MyProject.Forms.frm2DGeometry
+        Ui.Dismissing(Sub() g.cmd_to_loading.PerformClick())
+        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
+        l.txtLoadFactor_D1.Text = "1.1"
+        l.txtLoadFactor_W.Text = "1.35"
+        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
+        Return l
+    End Function
+
+    <Fact>
+    Public Sub FrameIsDrawnByClickingNodesMembersAndSupports()
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.DrawPortal(f)
+        Assert.Equal(4, Rows(f.grid_Nodes))
+        Assert.Equal(3, Rows(f.grid_Members))
+        Assert.Equal(2, Rows(f.grid_Supports))
+        Assert.Equal(8.0, CDbl(mod2D.gcolMembers(2).Length), 3)
+        Assert.Equal(123S, CShort(mod2D.gcolAllSupports(2).Restraint))
+        ' New structure clears it again.
+        f.cmd_new_structure.PerformClick()
+        Assert.Equal(0, mod2D.gcolNodes.Count)
+    End Sub
+
+    <Fact>
+    Public Sub RecentStructureFileOpensWithItsWaveAndSectionData()
+        Dim f = OpenPortal()
+        Assert.Equal(4, mod2D.gcolNodes.Count)
+        Assert.Equal(3, mod2D.gcolMembers.Count)
+        Assert.Equal(2, mod2D.gcolSupports.Count + mod2D.gcolAllSupports.Count - mod2D.gcolSupports.Count)
+        Assert.Equal(3.0, mod2D.gWaveData.WaveHeight)
+        Assert.Equal(-5.0, mod2D.gWaveData.SeaBedYcoord)
+        Assert.Equal(0.7, CDbl(mod2D.gcolMembers(1).Cd))
+        Assert.EndsWith(".dat", f.lblStructureFile_1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NodeListAndAboutAreShown()
+        Dim f = OpenPortal()
+        f.mnuViewNodes.PerformClick()
+        Ui.Pump()
+        Dim d = Torreza.My.MyProject.Forms.frmDisplay
+        Assert.True(d.Visible)
+        Assert.True(d.lstDisplay.Items.Count >= 4)
+        Dim about = Ui.Dismissing(Sub() f.mnuHelpAbout.PerformClick())
+        Assert.NotEmpty(about.Texts)
+    End Sub
+
+    <Fact>
+    Public Sub LibrarySectionGivesMembersAreaAndI()
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.DrawPortal(f)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Dim g = Torreza.My.MyProject.Forms.frm2DGeometry
+        Assert.True(g.Visible)
+        Frame2DUi.GiveSection(g.grid_geometry, g.optUnitsmetres, g.lst_sections, "UB 203x133x25")
+        ' Library sections arrive in mm and are turned into metres; E follows (kN/m2).
+        Assert.Equal(0.0032, CDbl(mod2D.gcolMembers(1).Area), 4)
+        Assert.Equal(0.0000234, CDbl(mod2D.gcolMembers(3).Ibend), 6)
+        Assert.Equal(205000000.0, mod2D.gE_Young)
+        Ui.Dismissing(Sub() g.cmd_to_loading.PerformClick())
+        Assert.True(Torreza.My.MyProject.Forms.frm2DLoading.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub WaveLoadsAreGeneratedOnTheWettedColumns()
+        Dim l = WaveLoaded()
+        Assert.Equal("", l.lbl_error.Text)
+        Assert.True(l.cmd_analyse.Enabled)
+        ' Members 1 and 3 (the columns) stand in the water; the beam at y = 5 is above the crest.
+        Dim wet = mod2D.gcolTorreZas.Cast(Of CMemberLoad)().Select(Function(m) CInt(m.Member)).Distinct().ToList()
+        Assert.Contains(1, wet)
+        Assert.Contains(3, wet)
+        Assert.DoesNotContain(2, wet)
+        Assert.Equal(1.35, mod2D.gLRDF_LoadFactors.FactorW)
+        Assert.True(mod2D.gWaveData.WaveLength > 50 And mod2D.gWaveData.WaveLength < 90)
+    End Sub
+
+    <Fact>
+    Public Sub AnalysisBalancesTheWaveLoadAndShowsResults()
+        Dim l = WaveLoaded()
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Assert.True(r.Visible, "results")
+        Dim output = Frame2DUi.AnalysisOutput(mod_2D_mainW.gs_SaveDir)
+        Dim saved = mod2D.gcolMemberLoads.Count
+        Assert.DoesNotContain("NaN", output)
+        Dim react = Frame2DUi.Reactions(output)
+        ' The wave pushes in +x at the crest (x = 0): both bases push back in -x.
+        Assert.True(react(1)(0) < 0 And react(4)(0) < 0, "FX " & react(1)(0) & " " & react(4)(0))
+        ' The analysis saved the structure with its loads; reopened, it analyses to the same reactions.
+        r.cmd_to_loading.PerformClick()
+        Ui.Pump()
+        Frame2DUi.OpenRecent(Torreza.My.MyProject.Forms.frm2DLoading.mnuFileM, "tk_safe.dat")
+        Assert.Equal(saved, mod2D.gcolMemberLoads.Count)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DLoading.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim again = Frame2DUi.Reactions(Frame2DUi.AnalysisOutput(mod_2D_mainW.gs_SaveDir))
+        Assert.Equal(react(1)(0), again(1)(0), 2)
+        r = Torreza.My.MyProject.Forms.frm2DResults
+        r.chkMoment.Checked = True
+        Ui.Pump()
+        r.txt_memb.Text = "1"
+        Dim plot = Ui.Dismissing(Sub() r.cmd_member_plot.PerformClick())
+        Assert.Equal("", r.memb_lbl_error.Text)
+        Assert.Single(plot.Texts)
+    End Sub
+
+    <Theory>
+    <InlineData(1, "API RP 2A-LRFD")>
+    <InlineData(3, "BS EN 1993:2005")>
+    Public Sub CodeCheckWritesRatiosForEveryMember(code As Integer, title As String)
+        Dim l = WaveLoaded()
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        Assert.True(c.Visible)
+        c.lstCodeToUse.SelectedIndex = code
+        Ui.Pump()
+        Dim a = Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Dim full = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
+        Assert.Contains(title, full)
+        Assert.DoesNotContain("NaN", full)
+        ' Every member gets a governing ratio; a UB 203 portal under this wave is far from failing.
+        For i = 1 To 3
+            Assert.True(mod2D.gMaxCodeIR(i, 1) > 0 And mod2D.gMaxCodeIR(i, 1) < 1, "member " & i & " ratio " & mod2D.gMaxCodeIR(i, 1))
+        Next
+    End Sub
+End Class
