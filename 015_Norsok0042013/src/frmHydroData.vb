@@ -108,9 +108,10 @@ Friend Class frmHydroData
         Dim HaveError As Boolean
         Select Case Index
             Case 0
-                ' Hide rather than Close keeps the form and its entries for the next showing.
+                ' Setting DialogResult ends the dialog and keeps the form and its entries for the
+                ' next showing (Hide left the main form disabled under Mono).
                 ' Cancel writes nothing back to frmMain.
-                Me.Hide()
+                Me.DialogResult = DialogResult.Cancel
             Case 1
                 ' Do some checking and update data in the parent dialog
                 mHydroLoadFactor = Val(txtLoadFactor.Text)
@@ -140,7 +141,7 @@ Friend Class frmHydroData
                     'if the hydrostatic data are modified
                     .HydroOptionFirst.Checked = True
                 End With
-                Me.Hide()
+                Me.DialogResult = DialogResult.OK
         End Select
     End Sub
 

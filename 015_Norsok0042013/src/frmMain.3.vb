@@ -64,13 +64,13 @@ Partial Friend Class frmMain
         ByVal eventSender As System.Object,
         ByVal eventArgs As System.EventArgs) _
         Handles cmdCalcCm.Click
-        With My.Forms.frmCmFactorsNorsok
+        With My.Forms.frmCmFactors
             .NcSd = mNsd
             .Area = _section.Area
             .kLy = mLcolMajor
             .kLz = mLcolMinor
-            .iy = _section.rmajor
-            .iz = _section.rminor
+            .ry = _section.rmajor
+            .rz = _section.rminor
             ' ShowDialog blocks, so the next line runs only after the user closes the form.
             .ShowDialog()
             .fraMomentPlot.Visible = False

@@ -209,9 +209,9 @@ Partial Friend Class frmNorsokPunch
         PrintLine(local_file, mJointType)
 
         PrintLine(local_file, mChordD)
-        PrintLine(local_file, mChordT)
+        PrintLine(local_file, mChordTnom)
         PrintLine(local_file, mChordFy)
-        PrintLine(local_file, mChordFut)
+        PrintLine(local_file, mChordTcan)
         PrintLine(local_file, mChordAx)
         PrintLine(local_file, mChordMip)
         PrintLine(local_file, mChordMop)
