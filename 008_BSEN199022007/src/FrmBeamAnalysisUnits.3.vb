@@ -645,15 +645,16 @@ contloop2:
 		mIbend = mIxx
 		' 501 points give 500 segments. The cursor steps through them one point at a time.
 		i_points = 501
-		hsc_cursor.Maximum = i_points
-		hsc_cursor.Minimum = 1
-		hsc_cursor.LargeChange = 1
-
-		' New Double(n) {} gives indexes 0 to n, so index i_points is valid.
+		' New Double(n) {} gives indexes 0 to n, so index i_points is valid. They exist before the
+		' scroll bar is set up, since setting its range can raise ValueChanged.
 		SF_tot = New Double(i_points) {}
 		BM_tot = New Double(i_points) {}
 		delta_tot = New Double(i_points) {}
 		rotation_tot = New Double(i_points) {}
+		hsc_cursor.Maximum = i_points
+		hsc_cursor.Minimum = 1
+		hsc_cursor.LargeChange = 1
+
 
 		'restraint
 		ec_start = "pin"

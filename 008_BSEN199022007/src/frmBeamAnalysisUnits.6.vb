@@ -17,6 +17,13 @@ Partial Friend Class frmBeamAnalysisUnits
 		Dim UDL2 As Double
         Dim Dist_a As Double
         Dim Dist_b As Double
+        ' The values of Key: 1 point load, 2 moment, 3 uniform load, 4 trapezoidal load.
+        Enum enumLoadType As Short
+            tlPoint = 1
+            tlMoment = 2
+            tlUDL = 3
+            tlTrapezoid = 4
+        End Enum
     End Structure
     Private Sub txt_span_TextChanged() Handles txt_span.TextChanged
         ' Val returns 0 for text that is not numeric. With the span at 0 the combinations picture

@@ -365,11 +365,11 @@ Partial Friend Class frmMain
 
     ''' <summary>
     ''' This is the single entry point that refreshes the display and reruns the check. It does
-    ''' nothing while the form is initialising. Shape "O" is the tubular member: it gets the
+    ''' nothing while the form is initialising or loading. Shape "O" is the tubular member: it gets the
     ''' hydrostatic inputs and the BS EN 19902 check, and every other shape gets the EC3 check.
     ''' </summary>
     Private Sub PassInputData()
-        If IsInitialising Then
+        If IsInitialising Or mLoadingForm Then
             Exit Sub
         End If
 
@@ -446,6 +446,57 @@ Partial Friend Class frmMain
             optHydro_1.Enabled = False
             Call RunEC3()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Tubular member check to BS EN ISO 19902: a new run object gets the resistance factors, the
+    ''' hydrostatic and ring data and then the inputs, which start the calculation.
+    ''' </summary>
+    Private Sub RunBSEN19902()
+        mCrun = New cBSEN19902run
+        mCrun.RegisteredUser = mRegisteredUser
+
+        With mCrun
+            .GammaRt = mGammaRt
+            .GammaRc = mGammaRc
+            .GammaRb = mGammaRb
+            .GammaRv = mGammaRv
+            .GammaRh = mGammaRh
+            .GammafG1 = mGammafG1
+
+            .HydroDataLoaded = mHaveHydroData
+            .ApplyHydrostatic = mApplyHydrostaticLoad
+            .WaveLength = mWaveL
+            .WaveHeight = mWaveH
+            .StillWaterDepth = mSWD
+            .MemberDepth = mMemberDepth
+            .HydrostaticEndForceIsInPd = mHydroEndForceIsInPd
+            .RingType = mRingType
+            .RingSpacing = mRingSpacing
+            .RingWebT = mRingtw
+            .RingWebD = mRingWebD
+            .RingFlangeT = mRingTf
+            .RingFlangeB = mRingBf
+        End With
+
+        mCrun.InputData(mS, mIsUserFy, mFy, mGrade, mLcolMajor, mLcolMinor, _
+                        mNsd, mMysd, mMzsd, mMvtsd, mVsd, _
+                        mCmyBSEN19902, mCmzBSEN19902, mLoadUnits, mSteelThicknessCode)
+    End Sub
+
+    ''' <summary>
+    ''' EN 1993-1-1 check of I, C and RHS members, as the EC3 program passes its inputs.
+    ''' </summary>
+    Private Sub RunEC3()
+        mCrun = New cEurocode3_2005_Run
+        mCrun.RegisteredUser = mRegisteredUser
+
+        Call mCrun.InputData(mS, mIsUserFy, mFy, mGrade,
+                             mCmLT, mCmy, mCmz,
+                             mRolled, mWelded,
+                             mLb, mLcolMajor, mLcolMinor, mLcolTorFlex, mNsd, mMysd, mMzsd, mVsd, mVyEd, mC1LTB, mC2LTB,
+                             mkcLTB, mkLTB,
+                             mGammaM0, mGammaM1, mNeta, mAlphaLT_a, mAlphaLT_b, mAlphaLT_c, mAlphaLT_d, mSteelThicknessCode, mIs_Use_6312_4, mIs_Use_6322_4)
     End Sub
     Private Sub cmdBeamAnalysis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBeamAnalysis.Click
         Dim iEC3_2005 As New cEurocode3_2005

@@ -259,7 +259,7 @@ Partial Friend Class frmMain
             Case 13
                 mkcLTB = Val(txtInput_13.Text)
             Case 20
-                mkcLTB = Val(txtLcrT.Text)
+                mLcolTorFlex = Val(txtLcrT.Text)
 
             Case 21
                 mVyEd = Val(txtVyEd.Text)

@@ -19,7 +19,7 @@ Partial Public Class frmSpanAnalysis
         Dim bError As Boolean
         bError = False
 
-        Dim beam As BS_EN_19902_2007.cBeam
+        Dim beam As cBeam
         Dim bl As cBeamLoad
 
         DisplayError(lblError, "Clear")

@@ -546,13 +546,13 @@ Partial Public Class BSEN_19931_8_joints
 
     End Sub
 
-    Private Sub txtIn_gap_Enter()
+    Private Sub txtIn_gap_Enter() Handles txtIn_gap.Enter
 
         Got_focus_txt(txtIn_gap)
 
     End Sub
 
-    Private Sub txtIn_gap_Leave()
+    Private Sub txtIn_gap_Leave() Handles txtIn_gap.Leave
 
         Lost_focus_txt(txtIn_gap)
 
@@ -574,13 +574,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_olap_Enter()
+    Private Sub txtIn_olap_Enter() Handles txtIn_olap.Enter
 
         Got_focus_txt(txtIn_olap)
 
     End Sub
 
-    Private Sub txtIn_olap_Leave()
+    Private Sub txtIn_olap_Leave() Handles txtIn_olap.Leave
 
         Lost_focus_txt(txtIn_olap)
 
@@ -602,13 +602,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_01_Enter()
+    Private Sub txtIn_01_Enter() Handles txtIn_01.Enter
 
         Got_focus_txt(txtIn_01)
 
     End Sub
 
-    Private Sub txtIn_01_Leave()
+    Private Sub txtIn_01_Leave() Handles txtIn_01.Leave
 
         Lost_focus_txt(txtIn_01)
 
@@ -625,13 +625,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_02_Enter()
+    Private Sub txtIn_02_Enter() Handles txtIn_02.Enter
 
         Got_focus_txt(txtIn_02)
 
     End Sub
 
-    Private Sub txtIn_02_Leave()
+    Private Sub txtIn_02_Leave() Handles txtIn_02.Leave
 
         Lost_focus_txt(txtIn_02)
 
@@ -647,13 +647,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_03_Enter()
+    Private Sub txtIn_03_Enter() Handles txtIn_03.Enter
 
         Got_focus_txt(txtIn_03)
 
     End Sub
 
-    Private Sub txtIn_03_Leave()
+    Private Sub txtIn_03_Leave() Handles txtIn_03.Leave
 
         Lost_focus_txt(txtIn_03)
 
@@ -668,13 +668,13 @@ Partial Public Class BSEN_19931_8_joints
 
     End Sub
 
-    Private Sub txtIn_04_Enter()
+    Private Sub txtIn_04_Enter() Handles txtIn_04.Enter
 
         Got_focus_txt(txtIn_04)
 
     End Sub
 
-    Private Sub txtIn_04_Leave()
+    Private Sub txtIn_04_Leave() Handles txtIn_04.Leave
 
         Lost_focus_txt(txtIn_04)
 
@@ -690,13 +690,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
     '***********************************************************************
-    Private Sub txtIn_06_Enter()
+    Private Sub txtIn_06_Enter() Handles txtIn_06.Enter
 
         Got_focus_txt(txtIn_06)
 
     End Sub
 
-    Private Sub txtIn_06_Leave()
+    Private Sub txtIn_06_Leave() Handles txtIn_06.Leave
 
         Lost_focus_txt(txtIn_06)
 
@@ -711,13 +711,13 @@ Partial Public Class BSEN_19931_8_joints
 
     End Sub
 
-    Private Sub txtIn_07_Enter()
+    Private Sub txtIn_07_Enter() Handles txtIn_07.Enter
 
         Got_focus_txt(txtIn_07)
 
     End Sub
 
-    Private Sub txtIn_07_Leave()
+    Private Sub txtIn_07_Leave() Handles txtIn_07.Leave
 
         Lost_focus_txt(txtIn_07)
 
@@ -734,13 +734,13 @@ Partial Public Class BSEN_19931_8_joints
 
     '***********************************************************************
 
-    Private Sub txtIn_11_Enter()
+    Private Sub txtIn_11_Enter() Handles txtIn_11.Enter
 
         Got_focus_txt(txtIn_11)
 
     End Sub
 
-    Private Sub txtIn_11_Leave()
+    Private Sub txtIn_11_Leave() Handles txtIn_11.Leave
 
         Lost_focus_txt(txtIn_11)
 
@@ -756,13 +756,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_12_Enter()
+    Private Sub txtIn_12_Enter() Handles txtIn_12.Enter
 
         Got_focus_txt(txtIn_12)
 
     End Sub
 
-    Private Sub txtIn_12_Leave()
+    Private Sub txtIn_12_Leave() Handles txtIn_12.Leave
 
         Lost_focus_txt(txtIn_12)
 
@@ -778,13 +778,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_13_Enter()
+    Private Sub txtIn_13_Enter() Handles txtIn_13.Enter
 
         Got_focus_txt(txtIn_13)
 
     End Sub
 
-    Private Sub txtIn_13_Leave()
+    Private Sub txtIn_13_Leave() Handles txtIn_13.Leave
 
         Lost_focus_txt(txtIn_13)
 
@@ -799,13 +799,13 @@ Partial Public Class BSEN_19931_8_joints
 
     End Sub
 
-    Private Sub txtIn_14_Enter()
+    Private Sub txtIn_14_Enter() Handles txtIn_14.Enter
 
         Got_focus_txt(txtIn_14)
 
     End Sub
 
-    Private Sub txtIn_14_Leave()
+    Private Sub txtIn_14_Leave() Handles txtIn_14.Leave
 
         Lost_focus_txt(txtIn_14)
 
@@ -821,13 +821,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_15_Enter()
+    Private Sub txtIn_15_Enter() Handles txtIn_15.Enter
 
         Got_focus_txt(txtIn_15)
 
     End Sub
 
-    Private Sub txtIn_15_Leave()
+    Private Sub txtIn_15_Leave() Handles txtIn_15.Leave
 
         Lost_focus_txt(txtIn_15)
 
@@ -843,13 +843,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_16_Enter()
+    Private Sub txtIn_16_Enter() Handles txtIn_16.Enter
 
         Got_focus_txt(txtIn_16)
 
     End Sub
 
-    Private Sub txtIn_16_Leave()
+    Private Sub txtIn_16_Leave() Handles txtIn_16.Leave
 
         Lost_focus_txt(txtIn_16)
 
@@ -865,13 +865,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_17_Enter()
+    Private Sub txtIn_17_Enter() Handles txtIn_17.Enter
 
         Got_focus_txt(txtIn_17)
 
     End Sub
 
-    Private Sub txtIn_17_Leave()
+    Private Sub txtIn_17_Leave() Handles txtIn_17.Leave
 
         Lost_focus_txt(txtIn_17)
 
@@ -887,13 +887,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_18_Enter()
+    Private Sub txtIn_18_Enter() Handles txtIn_18.Enter
 
         Got_focus_txt(txtIn_18)
 
     End Sub
 
-    Private Sub txtIn_18_Leave()
+    Private Sub txtIn_18_Leave() Handles txtIn_18.Leave
 
         Lost_focus_txt(txtIn_18)
 
@@ -909,13 +909,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_21_Enter()
+    Private Sub txtIn_21_Enter() Handles txtIn_21.Enter
 
         Got_focus_txt(txtIn_21)
 
     End Sub
 
-    Private Sub txtIn_21_Leave()
+    Private Sub txtIn_21_Leave() Handles txtIn_21.Leave
 
         Lost_focus_txt(txtIn_21)
 
@@ -931,13 +931,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_22_Enter()
+    Private Sub txtIn_22_Enter() Handles txtIn_22.Enter
 
         Got_focus_txt(txtIn_22)
 
     End Sub
 
-    Private Sub txtIn_22_Leave()
+    Private Sub txtIn_22_Leave() Handles txtIn_22.Leave
 
         Lost_focus_txt(txtIn_22)
 
@@ -953,13 +953,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_23_Enter()
+    Private Sub txtIn_23_Enter() Handles txtIn_23.Enter
 
         Got_focus_txt(txtIn_23)
 
     End Sub
 
-    Private Sub txtIn_23_Leave()
+    Private Sub txtIn_23_Leave() Handles txtIn_23.Leave
 
         Lost_focus_txt(txtIn_23)
 
@@ -974,13 +974,13 @@ Partial Public Class BSEN_19931_8_joints
 
     End Sub
 
-    Private Sub txtIn_24_Enter()
+    Private Sub txtIn_24_Enter() Handles txtIn_24.Enter
 
         Got_focus_txt(txtIn_24)
 
     End Sub
 
-    Private Sub txtIn_24_Leave()
+    Private Sub txtIn_24_Leave() Handles txtIn_24.Leave
 
         Lost_focus_txt(txtIn_24)
 
@@ -996,13 +996,13 @@ Partial Public Class BSEN_19931_8_joints
     End Sub
 
 
-    Private Sub txtIn_25_Enter()
+    Private Sub txtIn_25_Enter() Handles txtIn_25.Enter
 
         Got_focus_txt(txtIn_25)
 
     End Sub
 
-    Private Sub txtIn_25_Leave()
+    Private Sub txtIn_25_Leave() Handles txtIn_25.Leave
 
         Lost_focus_txt(txtIn_25)
 

@@ -33,6 +33,13 @@ Public Class cBeam
     Public MaxAbsDeflection As Double
 End Class
 Public Class cBeamLoad
+    ' The values of Key: 1 point load, 2 moment, 3 uniform load, 4 trapezoidal load.
+    Public Enum enumBeamLoadType As Short
+        PointA = 1
+        MomentA = 2
+        UDL = 3
+        TrapezoidalLoad = 4
+    End Enum
     Public Index As Integer
     Public Description As String
     Public IsSelfWeight As Boolean

@@ -47,7 +47,7 @@ Partial Public Class frmAngleMain
 			lstGrade.Items.Add("S 275")
 			lstGrade.Items.Add("S 355")
 			lstGrade.Items.Add("S 450")
-			Call LoadSectionFiles(cboSection)
+			Call modAngleSectionPropertiesData.LoadSectionFiles(cboSection)
 			cboSection.Text = "British"
 			TabControl1.SelectedIndex = 0
 		Catch ex
@@ -58,7 +58,7 @@ Partial Public Class frmAngleMain
 	End Sub
 	Private Sub cboSection_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboSection.SelectedIndexChanged
 		mcboSectionsIndex = cboSection.SelectedIndex
-		Call Read_Input_File(SectionsListBoxSelected(cboSection.Text, dlgOpen), dlgOpen, False)
+		Call modAngleSectionPropertiesData.Read_Input_File(modAngleSectionPropertiesData.SectionsListBoxSelected(cboSection.Text, dlgOpen), dlgOpen, False)
 		Call LoadSectionListBoxByShape(lstSections)
 
 		lstSections.SelectedIndex = 0
@@ -140,7 +140,7 @@ Partial Public Class frmAngleMain
 			lblSection.Text = s
 		Else
 			Try
-				mS = SectionByID(CStr(lstSections.SelectedItem.ToString))
+				mS = modAngleSectionPropertiesData.SectionByID(CStr(lstSections.SelectedItem.ToString))
 			Catch ex2 As Exception
 				MsgBox(lstSections.SelectedItem.ToString.Trim & vbCrLf & ex2.ToString)
 			End Try

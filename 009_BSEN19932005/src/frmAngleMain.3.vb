@@ -617,7 +617,7 @@ Partial Public Class frmAngleMain
 
     End Sub
     '======================= Myy entries ==============================
-    Private Sub txtMyy_Enter()
+    Private Sub txtMyy_Enter() Handles txtMyy.Enter
 
         General1.Got_focus_txt(txtMyy)
 
@@ -642,12 +642,12 @@ Partial Public Class frmAngleMain
 
     End Sub
     '============================================================
-    Private Sub txtMzz_Enter()
+    Private Sub txtMzz_Enter() Handles txtMzz.Enter
 
         General1.Got_focus_txt(txtMzz)
 
     End Sub
-    Private Sub txtMzz_Leave()
+    Private Sub txtMzz_Leave() Handles txtMzz.Leave
 
         General1.Lost_focus_txt(txtMzz)
 
@@ -694,13 +694,13 @@ Partial Public Class frmAngleMain
     End Sub
     '================= text entry for shear ==========================
 
-    Private Sub txtFvv_y_Enter()
+    Private Sub txtFvv_y_Enter() Handles txtFvv_Y.Enter
 
         General1.Got_focus_txt(txtFvv_Y)
 
     End Sub
 
-    Private Sub txtFvv_Y_Leave()
+    Private Sub txtFvv_Y_Leave() Handles txtFvv_Y.Leave
 
         General1.Lost_focus_txt(txtFvv_Y)
 
@@ -720,13 +720,13 @@ Partial Public Class frmAngleMain
         RecalculateAll()
 
     End Sub
-    Private Sub txtFvv_zEnter()
+    Private Sub txtFvv_zEnter() Handles txtFvv_Z.Enter
 
         General1.Got_focus_txt(txtFvv_Z)
 
     End Sub
 
-    Private Sub txtFvv_z_Leave()
+    Private Sub txtFvv_z_Leave() Handles txtFvv_Z.Leave
 
         General1.Lost_focus_txt(txtFvv_Z)
 
@@ -785,13 +785,13 @@ Partial Public Class frmAngleMain
     End Sub
 
     '================= text entry for L_LTB ==========================
-    Private Sub txtL_LTB_Enter()
+    Private Sub txtL_LTB_Enter() Handles txtL_LTB.Enter
 
         General1.Got_focus_txt(txtL_LTB)
 
     End Sub
 
-    Private Sub txtL_LTB_Leave()
+    Private Sub txtL_LTB_Leave() Handles txtL_LTB.Leave
 
         General1.Lost_focus_txt(txtL_LTB)
 
@@ -805,12 +805,12 @@ Partial Public Class frmAngleMain
 
     End Sub
     '================= text entry for Lc yy ==========================
-    Private Sub txtLcYY_Enter()
+    Private Sub txtLcYY_Enter() Handles txtLcYY.Enter
 
         General1.Got_focus_txt(txtLcYY)
 
     End Sub
-    Private Sub txtLcYY_Leave()
+    Private Sub txtLcYY_Leave() Handles txtLcYY.Leave
 
         General1.Lost_focus_txt(txtLcYY)
 
@@ -830,12 +830,12 @@ Partial Public Class frmAngleMain
 
     '================= text entry for Lc zz ==========================
 
-    Private Sub txtLcZZ_Enter()
+    Private Sub txtLcZZ_Enter() Handles txtLcZZ.Enter
 
         General1.Got_focus_txt(txtLcZZ)
 
     End Sub
-    Private Sub txtLcZZ_Leave()
+    Private Sub txtLcZZ_Leave() Handles txtLcZZ.Leave
 
         General1.Lost_focus_txt(txtLcZZ)
 
@@ -853,12 +853,12 @@ Partial Public Class frmAngleMain
     End Sub
     '================= text entry for Lc vv ==========================
 
-    Private Sub txtLcVV_Enter()
+    Private Sub txtLcVV_Enter() Handles txtLcVV.Enter
 
         General1.Got_focus_txt(txtLcVV)
 
     End Sub
-    Private Sub txtLcVV_Leave()
+    Private Sub txtLcVV_Leave() Handles txtLcVV.Leave
 
         General1.Lost_focus_txt(txtLcVV)
 

@@ -296,7 +296,7 @@ Partial Class frmBeamAnalysisTorsion
 		mLoadsExist = True
 	End Sub
 	
-	Private Sub cmd_clear_loads_Click()
+	Private Sub cmd_clear_loads_Click() Handles cmd_clear_loads.Click
 		
 		mLoadsExist = False
 		

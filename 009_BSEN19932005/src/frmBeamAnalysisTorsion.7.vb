@@ -525,6 +525,7 @@ Partial Friend Class frmBeamAnalysisTorsion
     End Sub
     Private Sub grdLoading_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdloading.CellDoubleClick
         'Call this subroutine whenever we double click anywhere on the grid
+        Static b As Boolean   ' keeps the grid's state between double clicks
         b = Not b   'vScroll toggle
         With grdloading
             If b Then

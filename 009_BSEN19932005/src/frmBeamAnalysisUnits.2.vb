@@ -4,45 +4,7 @@
 Partial Friend Class frmBeamAnalysisUnits
     Inherits System.Windows.Forms.Form
 
-#Region "Global Constants and Variables"
-
-	Private mArea As Double
-	Private mIbend As Double
-	Private mSpan As Double
-
-	Private mNode_loads As Short
-
-	Private mMember_loads As Short
-
-	Private mLoadcount As Short
-	Private mNode_loadcount As Short
-	Private mLoadsExist As Boolean
-	Private ec_start As String
-	Private ec_end As String
-	Private loadcomb(,) As Double
-	Private array_count, i_points As Short
-
-	Private SF_tot() As Double
-	Private BM_tot() As Double
-	Private delta_tot() As Double
-	Private rotation_tot() As Double
-
-	Private NLD(,) As Double
-	Private MLD(,) As Double
-
-	'Array of node definitions (i, x coord, y coord) i=1 to n
-	Private ND(,) As Double
-	Private nodal_load() As Double
-    Private mYoungsModulus As Double
-
-    Private mUnits As String
-#End Region
-
-    Public WithEvents pic_BMD As System.Windows.Forms.PictureBox
-    Public WithEvents pic_SFD As System.Windows.Forms.PictureBox
-    Public WithEvents pic_comb As System.Windows.Forms.PictureBox
-    Public WithEvents lbl_moment As System.Windows.Forms.Label
-    Public WithEvents lbl_shear As System.Windows.Forms.Label
+    ' The fields and controls this piece uses are declared once, in 008's frmBeamAnalysisUnits.vb and designer files.
 
     Private Sub stiff_analysis()
 

@@ -455,7 +455,7 @@ Partial Friend Class frmMain
         Lost_focus_txt(txtInput_8)
     End Sub
 
-    Private Sub txtInput_9_TextChanged()
+    Private Sub txtInput_9_TextChanged() Handles txtInput_9.TextChanged
         InputData(9)
     End Sub
     Private Sub txtInput_9_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_9.KeyPress
@@ -470,18 +470,18 @@ Partial Friend Class frmMain
         Lost_focus_txt(txtInput_9)
     End Sub
 
-    Private Sub txtInput_10_TextChanged()
+    Private Sub txtInput_10_TextChanged() Handles txtInput_10.TextChanged
         InputData(10)
     End Sub
     Private Sub txtInput_10_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_10.KeyPress
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtInput_10_GotFocus()
+    Private Sub txtInput_10_GotFocus() Handles txtInput_10.GotFocus
         Got_focus_txt(txtInput_10)
     End Sub
 
-    Private Sub txtInput_10_LostFocus()
+    Private Sub txtInput_10_LostFocus() Handles txtInput_10.LostFocus
         Lost_focus_txt(txtInput_10)
     End Sub
     Private Sub txtInput_11_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_11.KeyPress
@@ -520,11 +520,11 @@ Partial Friend Class frmMain
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtInput_13_GotFocus()
+    Private Sub txtInput_13_GotFocus() Handles txtInput_13.GotFocus
         Got_focus_txt(txtInput_13)
     End Sub
 
-    Private Sub txtInput_13_LostFocus()
+    Private Sub txtInput_13_LostFocus() Handles txtInput_13.LostFocus
         Lost_focus_txt(txtInput_13)
     End Sub
 
@@ -532,22 +532,22 @@ Partial Friend Class frmMain
         InputData(13)
     End Sub
 
-    Private Sub txtLcrT_GotFocus()
+    Private Sub txtLcrT_GotFocus() Handles txtLcrT.GotFocus
         Got_focus_txt(txtLcrT)
     End Sub
 
-    Private Sub txtLcrT_LostFocus()
+    Private Sub txtLcrT_LostFocus() Handles txtLcrT.LostFocus
         Lost_focus_txt(txtLcrT)
     End Sub
 
     Private Sub txtLcrT_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtLcrT.TextChanged
         InputData(6)
     End Sub
-    Private Sub txtShearVy_GotFocus()
+    Private Sub txtShearVy_GotFocus() Handles txtShearVy.GotFocus
         Got_focus_txt(txtShearVy)
     End Sub
 
-    Private Sub txtShearVy_LostFocus()
+    Private Sub txtShearVy_LostFocus() Handles txtShearVy.LostFocus
         Lost_focus_txt(txtShearVy)
     End Sub
 
@@ -765,18 +765,6 @@ Partial Friend Class frmMain
             .Show()
             .BringToFront()
         End With
-    End Sub
-
-    Private Sub txtInput_10_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_10.LostFocus
-
-    End Sub
-
-    Private Sub txtInput_10_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_10.GotFocus
-
-    End Sub
-
-    Private Sub txtInput_10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_10.TextChanged
-
     End Sub
 
     Private Sub opt6312_4_on_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles opt6312_4_on.CheckedChanged

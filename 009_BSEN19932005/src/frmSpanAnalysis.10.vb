@@ -1,7 +1,7 @@
 Partial Public Class frmSpanAnalysis
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdApplySections_Click()
+    Private Sub cmdApplySections_Click() Handles cmdApplySections.Click
         ' Called from ON INITIALISATION and from cmdRunAnalysis_Click()
         ' Assigns the section property from the cboSections object, to all or selected spans
         Try
@@ -183,35 +183,35 @@ Partial Public Class frmSpanAnalysis
     End Sub
 
 
-    Private Sub opt_ec_start_0_CheckedChanged()
+    Private Sub opt_ec_start_0_CheckedChanged() Handles opt_ec_start_0.CheckedChanged
         opt_ec_start_CheckedChanged(0)
     End Sub
 
-    Private Sub opt_ec_start_1_CheckedChanged()
+    Private Sub opt_ec_start_1_CheckedChanged() Handles opt_ec_start_1.CheckedChanged
         opt_ec_start_CheckedChanged(1)
     End Sub
 
-    Private Sub opt_ec_start_2_CheckedChanged()
+    Private Sub opt_ec_start_2_CheckedChanged() Handles opt_ec_start_2.CheckedChanged
         opt_ec_start_CheckedChanged(2)
     End Sub
 
-    Private Sub opt_ec_start_3_CheckedChanged()
+    Private Sub opt_ec_start_3_CheckedChanged() Handles opt_ec_start_3.CheckedChanged
         opt_ec_start_CheckedChanged(3)
     End Sub
 
-    Private Sub opt_ec_end_0_CheckedChanged()
+    Private Sub opt_ec_end_0_CheckedChanged() Handles opt_ec_end_0.CheckedChanged
         opt_ec_end_CheckedChanged(0)
     End Sub
 
-    Private Sub opt_ec_end_1_CheckedChanged()
+    Private Sub opt_ec_end_1_CheckedChanged() Handles opt_ec_end_1.CheckedChanged
         opt_ec_end_CheckedChanged(1)
     End Sub
 
-    Private Sub opt_ec_end_2_CheckedChanged()
+    Private Sub opt_ec_end_2_CheckedChanged() Handles opt_ec_end_2.CheckedChanged
         opt_ec_end_CheckedChanged(2)
     End Sub
 
-    Private Sub opt_ec_end_3_CheckedChanged()
+    Private Sub opt_ec_end_3_CheckedChanged() Handles opt_ec_end_3.CheckedChanged
         opt_ec_end_CheckedChanged(3)
     End Sub
 

@@ -313,7 +313,7 @@ Partial Public Class frmSpanAnalysis
     End Sub
 
 
-    Private Sub cboSpans_SelectedIndexChanged()
+    Private Sub cboSpans_SelectedIndexChanged() Handles cboSpans.SelectedIndexChanged
 
         ' we have a selection from the drop down list box
 

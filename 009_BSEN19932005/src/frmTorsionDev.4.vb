@@ -475,7 +475,7 @@ Partial Public Class frmTorsionDev
         End Try
 
 
-        LoadSectionFiles(cboSectionFile)
+        modSectionPropertiesData.LoadSectionFiles(cboSectionFile)
         stra = GetSetting("BS1993Torsion", "Sectionfile", "datafile", "British")
         ' The name "Your data file" is never restored at start-up and falls back to "British".
         If stra = "Your data file" Then
@@ -609,7 +609,7 @@ Partial Public Class frmTorsionDev
     ''' A blank selection exits before mS is replaced. SetSections must run before GetFy and
     ''' DisplaySectionData, because both read mS.
     ''' </summary>
-    Private Sub cboSections_SelectedIndexChanged()
+    Private Sub cboSections_SelectedIndexChanged() Handles cboSections.SelectedIndexChanged
 
         If cboSections.SelectedItem = "" Then Exit Sub
 
@@ -630,7 +630,7 @@ Partial Public Class frmTorsionDev
         '"British , Default , My data files"
 
         Try
-            mS = SectionByID(Trim(cboSections.SelectedItem.ToString))
+            mS = modSectionPropertiesData.SectionByID(Trim(cboSections.SelectedItem.ToString))
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation, Nothing)
             Exit Sub

@@ -48,8 +48,8 @@ Partial Public Class frmTorsionDev
         Dim nCount As Integer
 
         ' The file is read before the combo is filled, so the list reflects the newly chosen file.
-        mSectionDataFile = SectionsListBoxSelected(cboSectionFile.Text, dlgOpen)
-        Read_Input_File(mSectionDataFile, dlgOpen, False)
+        mSectionDataFile = modSectionPropertiesData.SectionsListBoxSelected(cboSectionFile.Text, dlgOpen)
+        modSectionPropertiesData.Read_Input_File(mSectionDataFile, dlgOpen, False)
 
         ' Choosing a new file resets the filter to all shapes in normal order.
         mSelectedShape = "ALL"
