@@ -365,12 +365,12 @@ Partial Friend Class frm_struct
     End Sub
 
 
-    Private Sub txt_a_in_0_Enter()
+    Private Sub txt_a_in_0_Enter() Handles txt_a_in_0.Enter
 
         Got_focus_txt(txt_a_in_0)
 
     End Sub
-    Private Sub txt_a_in_0_Leave()
+    Private Sub txt_a_in_0_Leave() Handles txt_a_in_0.Leave
 
         Lost_focus_txt(txt_a_in_0)
 
@@ -385,12 +385,12 @@ Partial Friend Class frm_struct
         txt_a_in_TextChanged(0)
 
     End Sub
-    Private Sub txt_a_in_1_Enter()
+    Private Sub txt_a_in_1_Enter() Handles txt_a_in_1.Enter
 
         Got_focus_txt(txt_a_in_1)
 
     End Sub
-    Private Sub txt_a_in_1_Leave()
+    Private Sub txt_a_in_1_Leave() Handles txt_a_in_1.Leave
 
         Lost_focus_txt(txt_a_in_1)
 
@@ -405,12 +405,12 @@ Partial Friend Class frm_struct
         txt_a_in_TextChanged(1)
 
     End Sub
-    Private Sub txt_a_in_2_Enter()
+    Private Sub txt_a_in_2_Enter() Handles txt_a_in_2.Enter
 
         Got_focus_txt(txt_a_in_2)
 
     End Sub
-    Private Sub txt_a_in_2_Leave()
+    Private Sub txt_a_in_2_Leave() Handles txt_a_in_2.Leave
 
         Lost_focus_txt(txt_a_in_2)
 
@@ -425,12 +425,12 @@ Partial Friend Class frm_struct
         txt_a_in_TextChanged(2)
 
     End Sub
-    Private Sub txt_a_in_3_Enter()
+    Private Sub txt_a_in_3_Enter() Handles txt_a_in_3.Enter
 
         Got_focus_txt(txt_a_in_3)
 
     End Sub
-    Private Sub txt_a_in_3_Leave()
+    Private Sub txt_a_in_3_Leave() Handles txt_a_in_3.Leave
 
 
         Lost_focus_txt(txt_a_in_3)
@@ -446,12 +446,12 @@ Partial Friend Class frm_struct
         txt_a_in_TextChanged(3)
 
     End Sub
-    Private Sub txt_a_in_4_Enter()
+    Private Sub txt_a_in_4_Enter() Handles txt_a_in_4.Enter
 
         Got_focus_txt(txt_a_in_4)
 
     End Sub
-    Private Sub txt_a_in_4_Leave()
+    Private Sub txt_a_in_4_Leave() Handles txt_a_in_4.Leave
 
         Lost_focus_txt(txt_a_in_4)
 
@@ -466,12 +466,12 @@ Partial Friend Class frm_struct
         txt_a_in_TextChanged(4)
 
     End Sub
-    Private Sub txt_a_in_5_Enter()
+    Private Sub txt_a_in_5_Enter() Handles txt_a_in_5.Enter
 
         Got_focus_txt(txt_a_in_5)
 
     End Sub
-    Private Sub txt_a_in_5_Leave()
+    Private Sub txt_a_in_5_Leave() Handles txt_a_in_5.Leave
 
         Lost_focus_txt(txt_a_in_5)
 
@@ -488,13 +488,13 @@ Partial Friend Class frm_struct
         txt_a_in_TextChanged(5)
 
     End Sub
-    Private Sub txt_a_in_6_Enter()
+    Private Sub txt_a_in_6_Enter() Handles txt_a_in_6.Enter
 
         Got_focus_txt(txt_a_in_6)
 
 
     End Sub
-    Private Sub txt_a_in_6_Leave()
+    Private Sub txt_a_in_6_Leave() Handles txt_a_in_6.Leave
 
         Lost_focus_txt(txt_a_in_6)
 
@@ -509,12 +509,12 @@ Partial Friend Class frm_struct
         txt_a_in_TextChanged(6)
 
     End Sub
-    Private Sub txt_c_0_Enter()
+    Private Sub txt_c_0_Enter() Handles txt_c_0.Enter
 
         Got_focus_txt(txt_c_0)
 
     End Sub
-    Private Sub txt_c_0_Leave()
+    Private Sub txt_c_0_Leave() Handles txt_c_0.Leave
 
         Lost_focus_txt(txt_c_0)
 
@@ -529,12 +529,12 @@ Partial Friend Class frm_struct
         txt_c_TextChanged(0)
 
     End Sub
-    Private Sub txt_c_1_Enter()
+    Private Sub txt_c_1_Enter() Handles txt_c_1.Enter
 
         Got_focus_txt(txt_c_1)
 
     End Sub
-    Private Sub txt_c_1_Leave()
+    Private Sub txt_c_1_Leave() Handles txt_c_1.Leave
 
         Lost_focus_txt(txt_c_1)
 
@@ -549,12 +549,12 @@ Partial Friend Class frm_struct
         txt_c_TextChanged(1)
 
     End Sub
-    Private Sub txt_c_2_Enter()
+    Private Sub txt_c_2_Enter() Handles txt_c_2.Enter
 
         Got_focus_txt(txt_c_2)
 
     End Sub
-    Private Sub txt_c_2_Leave()
+    Private Sub txt_c_2_Leave() Handles txt_c_2.Leave
 
         Lost_focus_txt(txt_c_2)
 
@@ -570,12 +570,12 @@ Partial Friend Class frm_struct
 
 
     End Sub
-    Private Sub txt_dbl_0_Enter()
+    Private Sub txt_dbl_0_Enter() Handles txt_dbl_0.Enter
 
         Got_focus_txt(txt_dbl_0)
 
     End Sub
-    Private Sub txt_dbl_0_Leave()
+    Private Sub txt_dbl_0_Leave() Handles txt_dbl_0.Leave
 
         Lost_focus_txt(txt_dbl_0)
 
@@ -590,12 +590,12 @@ Partial Friend Class frm_struct
         txt_dbl_TextChanged(0)
 
     End Sub
-    Private Sub txt_dbl_1_Enter()
+    Private Sub txt_dbl_1_Enter() Handles txt_dbl_1.Enter
 
         Got_focus_txt(txt_dbl_1)
 
     End Sub
-    Private Sub txt_dbl_1_Leave()
+    Private Sub txt_dbl_1_Leave() Handles txt_dbl_1.Leave
 
         Lost_focus_txt(txt_dbl_1)
 
@@ -610,12 +610,12 @@ Partial Friend Class frm_struct
         txt_dbl_TextChanged(1)
 
     End Sub
-    Private Sub txt_dbl_2_Enter()
+    Private Sub txt_dbl_2_Enter() Handles txt_dbl_2.Enter
 
         Got_focus_txt(txt_dbl_2)
 
     End Sub
-    Private Sub txt_dbl_2_Leave()
+    Private Sub txt_dbl_2_Leave() Handles txt_dbl_2.Leave
 
         Lost_focus_txt(txt_dbl_2)
 
@@ -818,12 +818,12 @@ Partial Friend Class frm_struct
 
 
     End Sub
-    Private Sub txt_accel_0_Enter()
+    Private Sub txt_accel_0_Enter() Handles txt_accel_0.Enter
 
         Got_focus_txt(txt_accel_0)
 
     End Sub
-    Private Sub txt_accel_0_Leave()
+    Private Sub txt_accel_0_Leave() Handles txt_accel_0.Leave
 
         Lost_focus_txt(txt_accel_0)
 
@@ -833,17 +833,17 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_accel_0_TextChanged()
+    Private Sub txt_accel_0_TextChanged() Handles txt_accel_0.TextChanged
 
         txt_accel_TextChanged(0)
 
     End Sub
-    Private Sub txt_accel_1_Enter()
+    Private Sub txt_accel_1_Enter() Handles txt_accel_1.Enter
 
         Got_focus_txt(txt_accel_1)
 
     End Sub
-    Private Sub txt_accel_1_Leave()
+    Private Sub txt_accel_1_Leave() Handles txt_accel_1.Leave
 
         Lost_focus_txt(txt_accel_1)
 
@@ -853,17 +853,17 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_accel_1_TextChanged()
+    Private Sub txt_accel_1_TextChanged() Handles txt_accel_1.TextChanged
 
         txt_accel_TextChanged(1)
 
     End Sub
-    Private Sub txt_accel_4_Enter()
+    Private Sub txt_accel_4_Enter() Handles txt_accel_4.Enter
 
         Got_focus_txt(txt_accel_4)
 
     End Sub
-    Private Sub txt_accel_4_Leave()
+    Private Sub txt_accel_4_Leave() Handles txt_accel_4.Leave
 
         Lost_focus_txt(txt_accel_4)
 
@@ -875,19 +875,19 @@ Partial Friend Class frm_struct
 
 
     End Sub
-    Private Sub txt_accel_4_TextChanged()
+    Private Sub txt_accel_4_TextChanged() Handles txt_accel_4.TextChanged
 
 
         txt_accel_TextChanged(4)
 
 
     End Sub
-    Private Sub txt_hydro_0_Enter()
+    Private Sub txt_hydro_0_Enter() Handles txt_hydro_0.Enter
 
         Got_focus_txt(txt_hydro_0)
 
     End Sub
-    Private Sub txt_hydro_0_Leave()
+    Private Sub txt_hydro_0_Leave() Handles txt_hydro_0.Leave
 
         Lost_focus_txt(txt_hydro_0)
 
@@ -897,17 +897,17 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_0_TextChanged()
+    Private Sub txt_hydro_0_TextChanged() Handles txt_hydro_0.TextChanged
 
         HydroInput(0)
 
     End Sub
-    Private Sub txt_hydro_1_Enter()
+    Private Sub txt_hydro_1_Enter() Handles txt_hydro_1.Enter
 
         Got_focus_txt(txt_hydro_1)
 
     End Sub
-    Private Sub txt_hydro_1_Leave()
+    Private Sub txt_hydro_1_Leave() Handles txt_hydro_1.Leave
 
         Lost_focus_txt(txt_hydro_1)
 
@@ -917,17 +917,17 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_1_TextChanged()
+    Private Sub txt_hydro_1_TextChanged() Handles txt_hydro_1.TextChanged
 
         HydroInput(1)
 
     End Sub
-    Private Sub txt_hydro_2_Enter()
+    Private Sub txt_hydro_2_Enter() Handles txt_hydro_2.Enter
 
         Got_focus_txt(txt_hydro_2)
 
     End Sub
-    Private Sub txt_hydro_2_Leave()
+    Private Sub txt_hydro_2_Leave() Handles txt_hydro_2.Leave
 
         Lost_focus_txt(txt_hydro_2)
 
@@ -939,18 +939,18 @@ Partial Friend Class frm_struct
 
 
     End Sub
-    Private Sub txt_hydro_2_TextChanged()
+    Private Sub txt_hydro_2_TextChanged() Handles txt_hydro_2.TextChanged
 
         HydroInput(2)
 
     End Sub
-    Private Sub txt_hydro_3_Enter()
+    Private Sub txt_hydro_3_Enter() Handles txt_hydro_3.Enter
 
         Got_focus_txt(txt_hydro_3)
 
 
     End Sub
-    Private Sub txt_hydro_3_Leave()
+    Private Sub txt_hydro_3_Leave() Handles txt_hydro_3.Leave
 
         Lost_focus_txt(txt_hydro_3)
 
@@ -960,18 +960,18 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_3_TextChanged()
+    Private Sub txt_hydro_3_TextChanged() Handles txt_hydro_3.TextChanged
 
         HydroInput(3)
 
     End Sub
-    Private Sub txt_hydro_4_Enter()
+    Private Sub txt_hydro_4_Enter() Handles txt_hydro_4.Enter
 
         Got_focus_txt(txt_hydro_4)
 
 
     End Sub
-    Private Sub txt_hydro_4_Leave()
+    Private Sub txt_hydro_4_Leave() Handles txt_hydro_4.Leave
 
         Lost_focus_txt(txt_hydro_4)
 
@@ -981,18 +981,18 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_4_TextChanged()
+    Private Sub txt_hydro_4_TextChanged() Handles txt_hydro_4.TextChanged
 
         HydroInput(4)
 
     End Sub
-    Private Sub txt_hydro_5_Enter()
+    Private Sub txt_hydro_5_Enter() Handles txt_hydro_5.Enter
 
         Got_focus_txt(txt_hydro_5)
 
 
     End Sub
-    Private Sub txt_hydro_5_Leave()
+    Private Sub txt_hydro_5_Leave() Handles txt_hydro_5.Leave
 
         Lost_focus_txt(txt_hydro_5)
 
@@ -1002,17 +1002,17 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_5_TextChanged()
+    Private Sub txt_hydro_5_TextChanged() Handles txt_hydro_5.TextChanged
 
         HydroInput(5)
 
     End Sub
-    Private Sub txt_hydro_6_Enter()
+    Private Sub txt_hydro_6_Enter() Handles txt_hydro_6.Enter
 
         Got_focus_txt(txt_hydro_6)
 
     End Sub
-    Private Sub txt_hydro_6_Leave()
+    Private Sub txt_hydro_6_Leave() Handles txt_hydro_6.Leave
 
         Lost_focus_txt(txt_hydro_6)
 
@@ -1022,17 +1022,17 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_6_TextChanged()
+    Private Sub txt_hydro_6_TextChanged() Handles txt_hydro_6.TextChanged
 
         HydroInput(6)
 
     End Sub
-    Private Sub txt_hydro_7_Enter()
+    Private Sub txt_hydro_7_Enter() Handles txt_hydro_7.Enter
 
         Got_focus_txt(txt_hydro_7)
 
     End Sub
-    Private Sub txt_hydro_7_Leave()
+    Private Sub txt_hydro_7_Leave() Handles txt_hydro_7.Leave
 
         Lost_focus_txt(txt_hydro_7)
 
@@ -1042,17 +1042,17 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_7_TextChanged()
+    Private Sub txt_hydro_7_TextChanged() Handles txt_hydro_7.TextChanged
 
         HydroInput(7)
 
     End Sub
-    Private Sub txt_hydro_8_Enter()
+    Private Sub txt_hydro_8_Enter() Handles txt_hydro_8.Enter
 
         Got_focus_txt(txt_hydro_8)
 
     End Sub
-    Private Sub txt_hydro_8_Leave()
+    Private Sub txt_hydro_8_Leave() Handles txt_hydro_8.Leave
 
         Lost_focus_txt(txt_hydro_8)
 
@@ -1062,18 +1062,18 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_8_TextChanged()
+    Private Sub txt_hydro_8_TextChanged() Handles txt_hydro_8.TextChanged
 
         HydroInput(8)
 
     End Sub
-    Private Sub txt_hydro_9_Enter()
+    Private Sub txt_hydro_9_Enter() Handles txt_hydro_9.Enter
 
         Got_focus_txt(txt_hydro_9)
 
 
     End Sub
-    Private Sub txt_hydro_9_Leave()
+    Private Sub txt_hydro_9_Leave() Handles txt_hydro_9.Leave
 
         Lost_focus_txt(txt_hydro_9)
 
@@ -1083,18 +1083,18 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_9_TextChanged()
+    Private Sub txt_hydro_9_TextChanged() Handles txt_hydro_9.TextChanged
 
         HydroInput(9)
 
     End Sub
-    Private Sub txt_hydro_10_Enter()
+    Private Sub txt_hydro_10_Enter() Handles txt_hydro_10.Enter
 
         Got_focus_txt(txt_hydro_10)
 
 
     End Sub
-    Private Sub txt_hydro_10_Leave()
+    Private Sub txt_hydro_10_Leave() Handles txt_hydro_10.Leave
 
         Lost_focus_txt(txt_hydro_10)
 
@@ -1104,18 +1104,18 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_10_TextChanged()
+    Private Sub txt_hydro_10_TextChanged() Handles txt_hydro_10.TextChanged
 
         HydroInput(10)
 
     End Sub
-    Private Sub txt_hydro_11_Enter()
+    Private Sub txt_hydro_11_Enter() Handles txt_hydro_11.Enter
 
         Got_focus_txt(txt_hydro_11)
 
 
     End Sub
-    Private Sub txt_hydro_11_Leave()
+    Private Sub txt_hydro_11_Leave() Handles txt_hydro_11.Leave
 
         Lost_focus_txt(txt_hydro_11)
 
@@ -1125,18 +1125,18 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_11_TextChanged()
+    Private Sub txt_hydro_11_TextChanged() Handles txt_hydro_11.TextChanged
 
         HydroInput(11)
 
     End Sub
-    Private Sub txt_hydro_12_Enter()
+    Private Sub txt_hydro_12_Enter() Handles txt_hydro_12.Enter
 
         Got_focus_txt(txt_hydro_12)
 
 
     End Sub
-    Private Sub txt_hydro_12_Leave()
+    Private Sub txt_hydro_12_Leave() Handles txt_hydro_12.Leave
 
         Lost_focus_txt(txt_hydro_12)
 
@@ -1146,7 +1146,7 @@ Partial Friend Class frm_struct
         KeyPress_TAB(e)
 
     End Sub
-    Private Sub txt_hydro_12_TextChanged()
+    Private Sub txt_hydro_12_TextChanged() Handles txt_hydro_12.TextChanged
 
         HydroInput(12)
 

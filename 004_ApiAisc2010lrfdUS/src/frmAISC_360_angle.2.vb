@@ -121,7 +121,7 @@ Partial Public Class frmAISC_360_angle
             Me.lstGrade.Items.Add("A572/50")
             Me.lstGrade.Items.Add("A572/60")
             Me.lstGrade.Items.Add("A572/65")
-            LoadSectionFiles(cboSection)
+            modAngleSectionPropertiesData.LoadSectionFiles(cboSection)
             Me.cboSection.Text = "British"
             Me.optE5_c.Checked = True
             optE5_c.TabStop = False

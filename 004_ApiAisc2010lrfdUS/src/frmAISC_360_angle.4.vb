@@ -539,11 +539,11 @@ Partial Public Class frmAISC_360_angle
 	End Sub
 
 
-	Private Sub txtPax_Enter()
+	Private Sub txtPax_Enter() Handles txtPax.Enter
 		Call General1.Got_focus_txt(txtPax)
 	End Sub
 
-	Private Sub txtPax_Leave()
+	Private Sub txtPax_Leave() Handles txtPax.Leave
 		Call General1.Lost_focus_txt(txtPax)
 	End Sub
 
@@ -552,16 +552,16 @@ Partial Public Class frmAISC_360_angle
 		Call General1.KeyPress_TAB(e)
 	End Sub
 
-	Private Sub txtPax_TextChanged()
+	Private Sub txtPax_TextChanged() Handles txtPax.TextChanged
 		mPax = Val(txtPax.Text)
 		RecalculateAll()
 	End Sub
 
-	Private Sub txtMxx_Enter()
+	Private Sub txtMxx_Enter() Handles txtMxx.Enter
 		Call General1.Got_focus_txt(txtMxx)
 	End Sub
 
-	Private Sub txtMxx_Leave()
+	Private Sub txtMxx_Leave() Handles txtMxx.Leave
 		Call General1.Lost_focus_txt(txtMxx)
 	End Sub
 
@@ -577,11 +577,11 @@ Partial Public Class frmAISC_360_angle
 	End Sub
 
 
-	Private Sub txtMyy_Enter()
+	Private Sub txtMyy_Enter() Handles txtMyy.Enter
 		Call General1.Got_focus_txt(txtMyy)
 	End Sub
 
-	Private Sub txtMyy_Leave()
+	Private Sub txtMyy_Leave() Handles txtMyy.Leave
 		Call General1.Lost_focus_txt(txtMyy)
 	End Sub
 

@@ -301,7 +301,7 @@ Partial Public Class frmAISC_360_angle
 		
 		'load section properties from a file into the listbox
 
-		Read_Input_File(SectionsListBoxSelected(cboSection.Text, dlgOpen), dlgOpen)
+		modAngleSectionPropertiesData.Read_Input_File(modAngleSectionPropertiesData.SectionsListBoxSelected(cboSection.Text, dlgOpen), dlgOpen)
 		
 		LoadSectionListBoxByShape(lstSections)
 		

@@ -174,13 +174,13 @@ Partial Friend Class frmAISCwebCrushing
 
         ' If the section file is missing, End closes the whole application, not just this form.
         ' The cursor is reset first so it is not left in a wait state.
-        Read_Input_File("SECT_UK.DAT", dlgOpen, FileNotExisting)
+        modSectionPropertiesData.Read_Input_File("Sect_UK.dat", dlgOpen, FileNotExisting)
         If FileNotExisting Then
             Cursor.Current = Cursors.Default
             End
         End If
-        LoadSectionsListbox(lstSections)
-        LoadSectionFiles(Combo_sect)
+        modSectionPropertiesData.LoadSectionsListbox(lstSections)
+        modSectionPropertiesData.LoadSectionFiles(Combo_sect)
         RecalculateAll()
 
 
@@ -276,9 +276,9 @@ Partial Friend Class frmAISCwebCrushing
         Dim SectionFile As String = ""
         Dim FileNotExisting As Boolean = False
         Dim Message As String = ""
-        SectionFile = SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
-        Read_Input_File(SectionFile, dlgOpen, False)
-        LoadSectionsListbox(lstSections)
+        SectionFile = modSectionPropertiesData.SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
+        modSectionPropertiesData.Read_Input_File(SectionFile, dlgOpen, False)
+        modSectionPropertiesData.LoadSectionsListbox(lstSections)
     End Sub
 
 

@@ -97,7 +97,7 @@ Partial Friend Class frmAISCwebCrushing
 
         ' The section is always rebuilt from scratch, so no properties from the previous selection
         ' survive.
-        CalculateSectionProps(mS, lstSections.SelectedIndex, "")
+        modSectionPropertiesData.CalculateSectionProps(mS, lstSections.SelectedIndex, "")
 
         ' Any units other than "in" are treated as mm and converted, so section dimensions match
         ' the inch-based stored values.

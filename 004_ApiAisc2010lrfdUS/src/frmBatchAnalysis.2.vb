@@ -565,7 +565,7 @@ Partial Friend Class frmBatchAnalysis
     Private Sub lstSections_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstSections.SelectedIndexChanged
 		mS = New cSectionProperties
 		With lstSections
-            CalculateSectionProps(mS, .SelectedIndex, "")
+            modSectionPropertiesData.CalculateSectionProps(mS, .SelectedIndex, "")
         End With
 
 		lbl_section.Text = mS.UserDescription

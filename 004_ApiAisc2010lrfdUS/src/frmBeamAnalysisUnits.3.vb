@@ -389,7 +389,7 @@ Partial Friend Class frmBeamAnalysisUnits
         mLoadsExist = True
 
     End Sub
-    Private Sub cmd_clear_loads_Click()
+    Private Sub cmd_clear_loads_Click() Handles cmd_clear_loads.Click
         mLoadsExist = False
         pic_comb.Image = Nothing
         pic_SFD.Image = Nothing
@@ -407,7 +407,7 @@ Partial Friend Class frmBeamAnalysisUnits
         mcLoads = New Collection
 
     End Sub
-    Private Sub cmd_moment_x_Click()
+    Private Sub cmd_moment_x_Click() Handles cmd_moment_x.Click
 
         Try
             ' Only the magnitude is passed on, so sign is lost. Val returns 0 for a blank or
@@ -419,7 +419,7 @@ Partial Friend Class frmBeamAnalysisUnits
 
 
     End Sub
-    Private Sub cmd_moment_y_Click()
+    Private Sub cmd_moment_y_Click() Handles cmd_moment_y.Click
         Try
             frmMain.MomentMinor = Math.Abs(Val(lbl_moment.Text))
         Catch ex As Exception

@@ -247,18 +247,19 @@ Partial Friend Class frmBeamAnalysisUnits
         ' 501 points give 500 equal intervals along the span.
         i_points = 501
 
+        ' ReDim(i_points) gives indices 0..i_points, which matches the scroll range 1..i_points
+        ' used directly as an index. They exist before the scroll bar is set, since Mono raises
+        ' ValueChanged (which reads them) when Minimum moves the value.
+        ReDim SF_tot(i_points)
+        ReDim BM_tot(i_points)
+        ReDim delta_tot(i_points)
+        ReDim rotation_tot(i_points)
         hsc_cursor.Maximum = i_points
         ' Minimum is 1, so element 0 of the result arrays is never read by the cursor.
         hsc_cursor.Minimum = 1
         ' A scroll bar's reachable maximum is Maximum - LargeChange + 1. With LargeChange = 1 the
         ' last point (i_points) can be reached, which the cursor readout needs.
         hsc_cursor.LargeChange = 1
-        ' ReDim(i_points) gives indices 0..i_points, which matches the scroll range 1..i_points
-        ' used directly as an index.
-        ReDim SF_tot(i_points)
-        ReDim BM_tot(i_points)
-        ReDim delta_tot(i_points)
-        ReDim rotation_tot(i_points)
 
         '   set edge conditions
         ec_start = "pin"

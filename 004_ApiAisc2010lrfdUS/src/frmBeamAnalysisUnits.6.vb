@@ -27,6 +27,7 @@ Partial Friend Class frmBeamAnalysisUnits
 		Dim elem As Short
 		Dim ival As Short
 		Dim el_len As Double
+		Dim K0(,) As Double
 		Dim F0() As Double
 		Dim site As Short
 		Dim col As Double

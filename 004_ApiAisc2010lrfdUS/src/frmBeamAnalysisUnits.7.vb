@@ -57,7 +57,7 @@ Partial Friend Class frmBeamAnalysisUnits
 
     '
     'UPGRADE_NOTE: txt_span.TextChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub txt_span_TextChanged()
+    Private Sub txt_span_TextChanged() Handles txt_span.TextChanged
         ' Val reads only the leading number, so blank or non-numeric text gives a span of 0, and
         ' "12ft" gives 12. A span of 0 skips the plot.
         mSpan = Val(txt_span.Text)
@@ -568,42 +568,42 @@ Partial Friend Class frmBeamAnalysisUnits
     End Sub
     '
     'UPGRADE_NOTE: opt_ec_start_0.CheckedChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub opt_ec_start_0_CheckedChanged()
+    Private Sub opt_ec_start_0_CheckedChanged() Handles opt_ec_start_0.CheckedChanged
         opt_ec_start_CheckedChanged(0)
     End Sub
     '
     'UPGRADE_NOTE: opt_ec_start_1.CheckedChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub opt_ec_start_1_CheckedChanged()
+    Private Sub opt_ec_start_1_CheckedChanged() Handles opt_ec_start_1.CheckedChanged
         opt_ec_start_CheckedChanged(1)
     End Sub
     '
     'UPGRADE_NOTE: opt_ec_start_2.CheckedChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub opt_ec_start_2_CheckedChanged()
+    Private Sub opt_ec_start_2_CheckedChanged() Handles opt_ec_start_2.CheckedChanged
         opt_ec_start_CheckedChanged(2)
     End Sub
     '
     'UPGRADE_NOTE: opt_ec_start_3.CheckedChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub opt_ec_start_3_CheckedChanged()
+    Private Sub opt_ec_start_3_CheckedChanged() Handles opt_ec_start_3.CheckedChanged
         opt_ec_start_CheckedChanged(3)
     End Sub
     '
     'UPGRADE_NOTE: opt_ec_end_0.CheckedChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub opt_ec_end_0_CheckedChanged()
+    Private Sub opt_ec_end_0_CheckedChanged() Handles opt_ec_end_0.CheckedChanged
         opt_ec_end_CheckedChanged(0)
     End Sub
     '
     'UPGRADE_NOTE: opt_ec_end_1.CheckedChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub opt_ec_end_1_CheckedChanged()
+    Private Sub opt_ec_end_1_CheckedChanged() Handles opt_ec_end_1.CheckedChanged
         opt_ec_end_CheckedChanged(1)
     End Sub
     '
     'UPGRADE_NOTE: opt_ec_end_2.CheckedChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub opt_ec_end_2_CheckedChanged()
+    Private Sub opt_ec_end_2_CheckedChanged() Handles opt_ec_end_2.CheckedChanged
         opt_ec_end_CheckedChanged(2)
     End Sub
     '
     'UPGRADE_NOTE: opt_ec_end_3.CheckedChanged() was added. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="8E2ED315-E310-458E-B0E9-CDD74FE4FF5D"'
-    Private Sub opt_ec_end_3_CheckedChanged()
+    Private Sub opt_ec_end_3_CheckedChanged() Handles opt_ec_end_3.CheckedChanged
         opt_ec_end_CheckedChanged(3)
     End Sub
     '
@@ -676,7 +676,7 @@ Partial Friend Class frmBeamAnalysisUnits
         mgrdLoading_col = e.ColumnIndex
     End Sub
     '
-    Private Sub grdloading_CellEndEdit()
+    Private Sub grdloading_CellEndEdit() Handles grdloading.CellEndEdit
 
         Dim bError As Boolean
         bError = False
@@ -747,7 +747,7 @@ Partial Friend Class frmBeamAnalysisUnits
     End Sub
     '
     '=====================================================================================
-    Private Sub mnuFileSave_Click()
+    Private Sub mnuFileSave_Click() Handles mnuFileSave.Click
         '=====================================================================================
         With dlgSave
             .Title = "Save load data"

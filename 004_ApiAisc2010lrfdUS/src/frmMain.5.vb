@@ -159,13 +159,17 @@ Partial Public Class frmMain
         txtInput_0.Text = CStr(mCb)
         txtInput_1.Text = CStr(mCmx)
         txtInput_2.Text = CStr(mCmy)
-        txtInput_3.Text = CStr(mLb)
-        txtInput_4.Text = CStr(mLcolx)
-        txtInput_5.Text = CStr(mLcoly)
+        ' The file holds inches and kip-in; in US units the boxes show feet and kip-ft (their
+        ' TextChanged multiplies by 12 again).
+        Dim cvFt As Double = 1
+        If mLoadUnits = "US" Then cvFt = 12
+        txtInput_3.Text = CStr(mLb / cvFt)
+        txtInput_4.Text = CStr(mLcolx / cvFt)
+        txtInput_5.Text = CStr(mLcoly / cvFt)
 
         txtInput_7.Text = CStr(mPu)
-        txtInput_8.Text = CStr(mMux)
-        txtInput_9.Text = CStr(mMuy)
+        txtInput_8.Text = CStr(mMux / cvFt)
+        txtInput_9.Text = CStr(mMuy / cvFt)
         txtInput_10.Text = CStr(mVuy)
 
         Call PassInputData()
@@ -260,8 +264,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Combo_sect_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo_sect.SelectedIndexChanged
-        mSectionDataFile = SectionsListBoxSelected(Combo_sect.Text, Me.dlgOpen)
-        Read_Input_File(mSectionDataFile, Me.dlgOpen)
+        mSectionDataFile = modSectionPropertiesData.SectionsListBoxSelected(Combo_sect.Text, Me.dlgOpen)
+        modSectionPropertiesData.Read_Input_File(mSectionDataFile, Me.dlgOpen)
         ' A new section file resets the shape filter to all shapes in normal order.
         mSelectedShape = "ALL"
         mReverseOrder = False
@@ -369,7 +373,7 @@ Partial Public Class frmMain
         Catch exi As Exception
             MsgBox(exi.ToString)
         End Try
-        Call LoadSectionFiles(Combo_sect)
+        Call modSectionPropertiesData.LoadSectionFiles(Combo_sect)
         sPrevUsed = GetSetting("API_AISC_2005", "Sectionfile", "datafile", "American")
         ' A user data file is not restored at startup. The American list is used instead.
         If sPrevUsed = "Your data file" Then sPrevUsed = "American"
@@ -396,7 +400,7 @@ Partial Public Class frmMain
         ' one.
         mS = New cSectionProperties
         Try
-            mS = SectionByID(Trim(lstSections.SelectedItem.ToString))
+            mS = modSectionPropertiesData.SectionByID(Trim(lstSections.SelectedItem.ToString))
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
         End Try

@@ -155,7 +155,7 @@ Partial Public Class frmSpanAnalysis
         Call SetUpBeamsCollection()
         cmdApplySections.BackColor = Color.Yellow
 
-        Call LoadSectionFiles(cboSectionFile)
+        Call modSectionPropertiesData.LoadSectionFiles(cboSectionFile)
         Dim strDataFile As String = GetSetting("SpanAnalysis", "Sectionfile", "datafile", "American")
         ' A stored "Your data file" is treated as not chosen and falls back to "American".
         If strDataFile = "Your data file" Then strDataFile = "American" ' 1st time using SecProp2010US

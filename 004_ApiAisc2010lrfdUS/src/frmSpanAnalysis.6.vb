@@ -262,7 +262,7 @@ Partial Public Class frmSpanAnalysis
             Next tmpLoad
         Next spanIDX
     End Sub
-    Private Sub cboSpans_SelectedIndexChanged()
+    Private Sub cboSpans_SelectedIndexChanged() Handles cboSpans.SelectedIndexChanged
         'Set the number of spans (mNumbSpans) and update the text boxes related to the spans
         Dim HaveError As Boolean = False
         Dim i As Int16

@@ -216,9 +216,9 @@ Partial Public Class frmSpanAnalysis
         Dim iRes As Integer
 
         'A section file has been selected get the file name
-        mSectionDataFile = SectionsListBoxSelected(cboSectionFile.Text, dlgOpen)
+        mSectionDataFile = modSectionPropertiesData.SectionsListBoxSelected(cboSectionFile.Text, dlgOpen)
         'Using the file name read in the section data
-        Read_Input_File(mSectionDataFile, dlgOpen, False)
+        modSectionPropertiesData.Read_Input_File(mSectionDataFile, dlgOpen, False)
         'No shape is selected, but run sub anyway to put all
         'shapes into combo box labels same as shape lookup buttons
         mSelectedShape = "ALL"
@@ -328,7 +328,7 @@ Partial Public Class frmSpanAnalysis
         SetSections()
 
     End Sub
-    Private Sub cmdApplySections_Click()
+    Private Sub cmdApplySections_Click() Handles cmdApplySections.Click
 
         Dim dConvert As Double
 
@@ -552,29 +552,29 @@ Partial Public Class frmSpanAnalysis
 #End Region
 
 #Region "option handlers"
-    Private Sub opt_ec_start_0_CheckedChanged()
+    Private Sub opt_ec_start_0_CheckedChanged() Handles opt_ec_start_0.CheckedChanged
         opt_ec_start_CheckedChanged(0)
     End Sub
-    Private Sub opt_ec_start_1_CheckedChanged()
+    Private Sub opt_ec_start_1_CheckedChanged() Handles opt_ec_start_1.CheckedChanged
         opt_ec_start_CheckedChanged(1)
     End Sub
-    Private Sub opt_ec_start_2_CheckedChanged()
+    Private Sub opt_ec_start_2_CheckedChanged() Handles opt_ec_start_2.CheckedChanged
         opt_ec_start_CheckedChanged(2)
     End Sub
-    Private Sub opt_ec_start_3_CheckedChanged()
+    Private Sub opt_ec_start_3_CheckedChanged() Handles opt_ec_start_3.CheckedChanged
         opt_ec_start_CheckedChanged(3)
     End Sub
 
-    Private Sub opt_ec_end_0_CheckedChanged()
+    Private Sub opt_ec_end_0_CheckedChanged() Handles opt_ec_end_0.CheckedChanged
         opt_ec_end_CheckedChanged(0)
     End Sub
-    Private Sub opt_ec_end_1_CheckedChanged()
+    Private Sub opt_ec_end_1_CheckedChanged() Handles opt_ec_end_1.CheckedChanged
         opt_ec_end_CheckedChanged(1)
     End Sub
-    Private Sub opt_ec_end_2_CheckedChanged()
+    Private Sub opt_ec_end_2_CheckedChanged() Handles opt_ec_end_2.CheckedChanged
         opt_ec_end_CheckedChanged(2)
     End Sub
-    Private Sub opt_ec_end_3_CheckedChanged()
+    Private Sub opt_ec_end_3_CheckedChanged() Handles opt_ec_end_3.CheckedChanged
         opt_ec_end_CheckedChanged(3)
     End Sub
 

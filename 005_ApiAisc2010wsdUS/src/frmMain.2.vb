@@ -312,7 +312,7 @@ Partial Friend Class frmMain
 
         ' While the designer is still building controls, the load logic would touch controls that
         ' are not ready yet.
-        If IsInitialising() Then Exit Sub
+        If IsInitialising Then Exit Sub
         ' Trial is forced to False here, so Main runs on every load.
         Dim Trial As Boolean = True                                                 'Trial should be false when release occurs
         Trial = False                                                                   'do not prompt
@@ -409,7 +409,7 @@ Partial Friend Class frmMain
             MsgBox(ee.ToString)
         End Try
 
-        LoadSectionFiles(Combo_sect)
+        modSectionPropertiesData.LoadSectionFiles(Combo_sect)
         SectionFile = GetSetting("API_AISC_2005", "Sectionfile", "datafile", "British")
         ' A user data file is never restored at start-up; the American tables are used instead.
         If SectionFile = "Your data file" Then SectionFile = "American"
@@ -581,12 +581,12 @@ Partial Friend Class frmMain
         Dim sub_ret As Integer
 
 
-        If Me.IsInitialising() Then Exit Sub                                                    'skip this event if the form is still initialising
+        If Me.IsInitialising Then Exit Sub                                                    'skip this event if the form is still initialising
         ' A new section file reloads the list. The filter is reset to all shapes in forward order,
         ' so earlier shape buttons no longer apply.
-        sect_file = SectionsListBoxSelected(Combo_sect.Text, dlgOpen)                               'set  the selected sections list
+        sect_file = modSectionPropertiesData.SectionsListBoxSelected(Combo_sect.Text, dlgOpen)                               'set  the selected sections list
 
-        Read_Input_File(sect_file, dlgOpen, False)
+        modSectionPropertiesData.Read_Input_File(sect_file, dlgOpen, False)
         mSelectedShape = "ALL"
         mReverseOrder = False
         sub_ret = LoadSectionsListBoxByShape(mSelectedShape, lstSections, mReverseOrder)
@@ -595,7 +595,7 @@ Partial Friend Class frmMain
 
     Private Sub lstSections_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstSections.SelectedIndexChanged
 
-        If Me.IsInitialising() Then Exit Sub
+        If Me.IsInitialising Then Exit Sub
         ' An empty selection is skipped, so no section lookup or check runs for it.
         If lstSections.SelectedItem = "" Then Exit Sub
 
@@ -603,7 +603,7 @@ Partial Friend Class frmMain
         ' and PassInputData still runs on that blank section instead of the previous one.
         mS = New cSectionProperties
         Try
-            mS = SectionByID(Trim(lstSections.SelectedItem.ToString))
+            mS = modSectionPropertiesData.SectionByID(Trim(lstSections.SelectedItem.ToString))
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation, Nothing)

@@ -131,15 +131,19 @@ Partial Friend Class frmMain
         Me.txtInput_1.Text = CStr(mCmx)
         Me.txtInput_2.Text = CStr(mCmy)
 
-        Me.txtInput_3.Text = CStr(mLb)
-        Me.txtInput_4.Text = CStr(mLcolx)
-        Me.txtInput_5.Text = CStr(mLcoly)
+        ' The file holds inches and kip-in; in US units the boxes show feet and kip-ft (their
+        ' TextChanged multiplies by 12 again).
+        Dim cvFt As Double = 1
+        If mLoadUnits = "US" Then cvFt = 12
+        Me.txtInput_3.Text = CStr(mLb / cvFt)
+        Me.txtInput_4.Text = CStr(mLcolx / cvFt)
+        Me.txtInput_5.Text = CStr(mLcoly / cvFt)
 
         Me.txtInput_6.Text = CStr(mAllowSF)
 
         Me.txtInput_7.Text = CStr(mPax)
-        Me.txtInput_8.Text = CStr(mMx)
-        Me.txtInput_9.Text = CStr(mMy)
+        Me.txtInput_8.Text = CStr(mMx / cvFt)
+        Me.txtInput_9.Text = CStr(mMy / cvFt)
 
         Me.txtInput_10.Text = CStr(mVy)
 
@@ -488,7 +492,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_0_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_0.LostFocus
         Call Lost_focus_txt(txtInput_0)
     End Sub
-    Private Sub txtInput_0_TextChanged()
+    Private Sub txtInput_0_TextChanged() Handles txtInput_0.TextChanged
         Call InputTextChanged(0)
     End Sub
     Private Sub txtInput_1_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_1.GotFocus
@@ -500,7 +504,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_1_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_1.LostFocus
         Call Lost_focus_txt(txtInput_1)
     End Sub
-    Private Sub txtInput_1_TextChanged()
+    Private Sub txtInput_1_TextChanged() Handles txtInput_1.TextChanged
         Call InputTextChanged(1)
     End Sub
     Private Sub txtInput_2_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_2.GotFocus
@@ -512,7 +516,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_2_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_2.LostFocus
         Call Lost_focus_txt(txtInput_2)
     End Sub
-    Private Sub txtInput_2_TextChanged()
+    Private Sub txtInput_2_TextChanged() Handles txtInput_2.TextChanged
         Call InputTextChanged(2)
     End Sub
     Private Sub txtInput_3_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_3.GotFocus
@@ -524,7 +528,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_3_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_3.LostFocus
         Call Lost_focus_txt(txtInput_3)
     End Sub
-    Private Sub txtInput_3_TextChanged()
+    Private Sub txtInput_3_TextChanged() Handles txtInput_3.TextChanged
         Call InputTextChanged(3)
     End Sub
     Private Sub txtInput_4_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_4.GotFocus
@@ -536,7 +540,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_4_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_4.LostFocus
         Call Lost_focus_txt(txtInput_4)
     End Sub
-    Private Sub txtInput_4_TextChanged()
+    Private Sub txtInput_4_TextChanged() Handles txtInput_4.TextChanged
         Call InputTextChanged(4)
     End Sub
     Private Sub txtInput_5_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_5.GotFocus
@@ -548,7 +552,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_5_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_5.LostFocus
         Call Lost_focus_txt(txtInput_5)
     End Sub
-    Private Sub txtInput_5_TextChanged()
+    Private Sub txtInput_5_TextChanged() Handles txtInput_5.TextChanged
         Call InputTextChanged(5)
     End Sub
     Private Sub txtInput_6_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_6.GotFocus
@@ -560,7 +564,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_6_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_6.LostFocus
         Call Lost_focus_txt(txtInput_6)
     End Sub
-    Private Sub txtInput_6_TextChanged()
+    Private Sub txtInput_6_TextChanged() Handles txtInput_6.TextChanged
         Call InputTextChanged(6)
     End Sub
     Private Sub txtInput_7_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_7.GotFocus
@@ -572,7 +576,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_7_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_7.LostFocus
         Call Lost_focus_txt(txtInput_7)
     End Sub
-    Private Sub txtInput_7_TextChanged()
+    Private Sub txtInput_7_TextChanged() Handles txtInput_7.TextChanged
         Call InputTextChanged(7)
     End Sub
     Private Sub txtInput_8_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_8.GotFocus
@@ -584,7 +588,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_8_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_8.LostFocus
         Call Lost_focus_txt(txtInput_8)
     End Sub
-    Private Sub txtInput_8_TextChanged()
+    Private Sub txtInput_8_TextChanged() Handles txtInput_8.TextChanged
         Call InputTextChanged(8)
     End Sub
     Private Sub txtInput_9_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_9.GotFocus
@@ -596,7 +600,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_9_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_9.LostFocus
         Call Lost_focus_txt(txtInput_9)
     End Sub
-    Private Sub txtInput_9_TextChanged()
+    Private Sub txtInput_9_TextChanged() Handles txtInput_9.TextChanged
         Call InputTextChanged(9)
     End Sub
     Private Sub txtInput_10_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_10.GotFocus
@@ -608,7 +612,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_10_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_10.LostFocus
         Call Lost_focus_txt(txtInput_10)
     End Sub
-    Private Sub txtInput_10_TextChanged()
+    Private Sub txtInput_10_TextChanged() Handles txtInput_10.TextChanged
         Call InputTextChanged(10)
     End Sub
 
@@ -658,4 +662,82 @@ Partial Friend Class frmMain
     End Sub
 
 
+    Private Sub cmdShape_I_Click(ByVal Eventsender As System.Object, ByVal Eventargs As System.EventArgs) Handles cmdShape_I.Click
+        'Load all the I beam sections only
+        Dim SectionCount As Integer
+        ' Shape codes used are I, [ for channels, [] for RHS/HSS, O for CHS/pipe, and ALL.
+        SectionCount = LoadSectionsListBoxByShape("I", lstSections, mReverseOrder)
+        If SectionCount = 0 Then
+            MsgBox("No I shape sections found.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Shape not found")
+            Exit Sub
+        End If
+        ' Set only when at least one section loaded, so reverse order reloads the last shape that
+        ' gave a result.
+        mSelectedShape = "I"
+    End Sub
+    Private Sub cmdShape_C_Click(ByVal Eventsender As System.Object, ByVal Eventargs As System.EventArgs) Handles cmdShape_C.Click
+        'Load all the C beam sections only
+        Dim SectionCount As Integer
+        SectionCount = LoadSectionsListBoxByShape("[", lstSections, mReverseOrder)
+        If SectionCount = 0 Then
+            MsgBox("No Channel shape sections found.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Shape not found")
+            Exit Sub
+        End If
+        mSelectedShape = "["
+    End Sub
+    Private Sub cmdShape_RHS_Click(ByVal Eventsender As System.Object, ByVal Eventargs As System.EventArgs) Handles cmdShape_RHS.Click
+        'Load all the RHS sections only
+        Dim SectionCount As Integer
+        SectionCount = LoadSectionsListBoxByShape("[]", lstSections, mReverseOrder)
+        If SectionCount = 0 Then
+            MsgBox("No RHS/HSS shape sections found.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Shape not found")
+            Exit Sub
+        End If
+        mSelectedShape = "[]"
+    End Sub
+    Private Sub cmdShape_CHS_Click(ByVal Eventsender As System.Object, ByVal Eventargs As System.EventArgs) Handles cmdShape_CHS.Click
+        'Load all the CHS sections only
+        Dim SectionCount As Integer
+        SectionCount = LoadSectionsListBoxByShape("O", lstSections, mReverseOrder)
+        If SectionCount = 0 Then
+            MsgBox("No CHS/Pipe shape sections found.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Shape not found")
+            Exit Sub
+        End If
+        mSelectedShape = "O"
+    End Sub
+    Private Sub cmdShape_All_Click(ByVal Eventsender As System.Object, ByVal Eventargs As System.EventArgs) Handles cmdShape_All.Click
+        'Load all the sections
+        Dim SectionCount As Integer
+        SectionCount = LoadSectionsListBoxByShape("ALL", lstSections, mReverseOrder)
+        If SectionCount = 0 Then
+            MsgBox("No sections found.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Shape not found")
+            Exit Sub
+        End If
+        mSelectedShape = "ALL"
+    End Sub
+    Private Sub cmdShape_reverse_Click(ByVal Eventsender As System.Object, ByVal Eventargs As System.EventArgs) Handles cmdShape_reverse.Click
+        'Reload the selected shape sections in reverse order
+        Dim SectionCount As Integer
+        ' The flag flips before reloading, so each click alternates the order, and a later shape
+        ' pick keeps whichever order is current.
+        mReverseOrder = Not mReverseOrder
+        SectionCount = LoadSectionsListBoxByShape(mSelectedShape, lstSections, mReverseOrder)
+    End Sub
+    Private Sub cmdContinuousBeam_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdContinuousBeam.Click
+        'Show the span analysis form
+        Dim frm As New frmSpanAnalysis
+        With frm
+            .cmdUseMomentValue.Enabled = True  'true sets moment request
+            .cmdUseShearValue.Enabled = True   'false hides shear request
+            .Show()
+            .IsCalledFromExe = True
+            .CallingForm = Me
+            ' Any unit other than US, including UK, is sent to the span form as SI.
+            If mLoadUnits = "US" Then
+                .Units = "US"
+            Else
+                .Units = "SI"
+            End If
+        End With
+    End Sub
 End Class

@@ -412,11 +412,11 @@ Partial Friend Class frmMain
         'permissible UK and ZA sections to catalog
 
         ' Read in converted Sherpa sections data.
-        ReadInputFilePermissableShapes("SECT_UK.DAT", dlgOpen, "I [ ", dontStartLoading)
+        ReadInputFilePermissableShapes("Sect_UK.dat", dlgOpen, "I [ ", dontStartLoading)
         ' The program cannot run without the section file, so it ends here. Setting SelectedIndex
         ' = 0 below needs at least one section in the list.
         If dontStartLoading Then
-            MsgBox("Cannot open file SECT_UK.DAT",
+            MsgBox("Cannot open file Sect_UK.dat",
                 vbCritical + vbOKOnly, "File Error")
             End
         End If

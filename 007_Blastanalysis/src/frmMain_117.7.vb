@@ -41,10 +41,10 @@ Partial Public Class frmMain_117
 
         Dim ErrorCount As Boolean
         ' The section file must load, otherwise the application ends before the list is used.
-        ReadInputFilePermissableShapes("SECT_UK.DAT", dlgOpen, "I [ ", ErrorCount)
+        ReadInputFilePermissableShapes("Sect_UK.dat", dlgOpen, "I [ ", ErrorCount)
 
         If ErrorCount Then
-            MsgBox("Cannot open file SECT_UK.DAT", vbCritical + vbOKOnly, "File Error")
+            MsgBox("Cannot open file Sect_UK.dat", vbCritical + vbOKOnly, "File Error")
             End
         End If
 

@@ -173,7 +173,7 @@ Partial Friend Class frmMain
         Combo_sect.Items.Add("Japanese")
         Dim ss As Boolean
 
-        Dim selectedFile As String = "SECT_UK.DAT"
+        Dim selectedFile As String = "Sect_UK.dat"
 
         ' If ss comes back True, the section file could not be used and the application ends.
         Read_Input_File(selectedFile, dlgOpen, ss)

@@ -3,7 +3,7 @@ Partial Class frmMain
 #Region "Windows Form Designer generated code "
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container
-		Dim resources As System.Resources.ComponentResourceManager = New System.Resources.ComponentResourceManager(GetType(frmMain))
+		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
 		Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
 		Me.cboHoistClass = New System.Windows.Forms.ComboBox
 		Me.lblResults10 = New System.Windows.Forms.Label

@@ -170,11 +170,7 @@ Option Explicit On
     ''' </summary>
     Const mE_Young As Integer = 205000
     Const mG_shear As Integer = 80000
-    ''' <summary>
-    ''' Multiply a force in N by this to report it in kN, e.g. 25000 N × 1.0E-03 = 25 kN. To go back
-    ''' from kN to N, divide by it rather than multiplying.
-    ''' </summary>
-    Const N_kN As Double = 1.0E-03
+    ' N_kN (N to kN, 1.0E-03) is declared in frmMain.2.vb.
     ''' <summary>
     ''' Multiply a moment in N·mm by this to report it in kNm, e.g. 48,000,000 N·mm × 1.0E-06 = 48
     ''' kNm. Using N_kN here instead would be out by a factor of 1000.

@@ -50,7 +50,6 @@ Module ROARK1
 
     Public gcRing As cRingStiffener
     Private mobjWord As Object
-    Private mPi As Double
     Private Sub Print_ShearFlow_WORD()
 
         Dim i As Short

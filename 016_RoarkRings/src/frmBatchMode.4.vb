@@ -6,9 +6,6 @@ Imports System.Text.RegularExpressions
 Partial Public Class frmBatchMode
     Inherits System.Windows.Forms.Form
 
-    Private mMaxUFtitle As String
-    Private mMaxUFvalueShear As Double
-    Private mMaxUFtitleShear As String
 
     Private Sub frmBatchMode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 

@@ -1,9 +1,9 @@
-Partial Class frm_calc_forces_old
+Partial Class frm_calc_forces
 	Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container()
-		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm_calc_forces_old))
+		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm_calc_forces))
 		Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
 		Me.MainMenu1 = New System.Windows.Forms.MenuStrip()
 		Me.mnuFileM = New System.Windows.Forms.ToolStripMenuItem()

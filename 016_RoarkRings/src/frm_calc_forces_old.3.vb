@@ -1,4 +1,4 @@
-Partial Public Class frm_calc_forces_old
+Partial Public Class frm_calc_forces
     Inherits System.Windows.Forms.Form
 
     Private Sub stiff_analysis()

@@ -3,7 +3,7 @@ Option Explicit On
 Imports RoarkRings.General1
 Imports RoarkRings.ROARK1
 
-Partial Public Class frm_calc_forces_old
+Partial Public Class frm_calc_forces
     Inherits System.Windows.Forms.Form
 
 #Region " Printing related "

@@ -1,4 +1,4 @@
-Partial Class frm_calc_forces_old
+Partial Class frm_calc_forces
     Inherits System.Windows.Forms.Form
 
     Public WithEvents lst_nodes As System.Windows.Forms.ListBox

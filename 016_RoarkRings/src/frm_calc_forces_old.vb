@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class frm_calc_forces_old
+Partial Public Class frm_calc_forces
     Inherits System.Windows.Forms.Form
 
 #Region "Windows Form Designer generated code "

@@ -401,7 +401,7 @@ Partial Public Class frmC201
 
 
 #Region "Private subs - Common ------------------------------------------------"
-    Private Sub lstSections_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSections_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSections.SelectedIndexChanged
         ' With Option Strict Off, Nothing compares equal to "", so this also exits when nothing is
         ' selected.
         If lstSections.SelectedItem = "" Then

@@ -437,7 +437,7 @@ Partial Public Class frmC201
     ''' <summary>
     ''' Each click opens a new non-modal window, so several calculation windows can be open at once.
     ''' </summary>
-    Private Sub cmdViewCalcs_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdViewCalcs_Click(sender As System.Object, e As System.EventArgs) Handles cmdViewCalcs.Click
 
         With New frmCodeData
             .Show()
@@ -448,7 +448,7 @@ Partial Public Class frmC201
 
     End Sub
 
-    Private Sub cmdHelp_Lt_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdHelp_Lt_Click(sender As System.Object, e As System.EventArgs) Handles cmdHelp_Lt.Click
 
         ' The help text starts with a blank line because x is seeded with a line break.
         Dim x As String = vbCrLf
@@ -485,17 +485,17 @@ Partial Public Class frmC201
 
     End Sub
 
-    Private Sub mnuPrint_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPrint_Click(sender As System.Object, e As System.EventArgs) Handles mnuPrint.Click
 
         Call PrintOutput(False)
 
     End Sub
 
-    Private Sub mnuPrintPreview_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPrintPreview_Click(sender As System.Object, e As System.EventArgs) Handles mnuPrintPreview.Click
         Call PrintOutput(True)
     End Sub
 
-    Private Sub cmdViewSectionProps_Click(sender As Object, e As EventArgs)
+    Private Sub cmdViewSectionProps_Click(sender As Object, e As EventArgs) Handles cmdViewSectionProps.Click
 
         ' A local Boolean starts False. The properties window opens unless CheckSectionInput sets
         ' the flag.
@@ -511,11 +511,11 @@ Partial Public Class frmC201
         End If
     End Sub
 
-    Private Sub mnuHelpContents_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuHelpContents_Click(sender As System.Object, e As System.EventArgs) Handles mnuHelpContents.Click
         Call Help.ShowHelp(Me, mAppHelpFileName, HelpNavigator.TableOfContents)
     End Sub
 
-    Private Sub cboSections_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboSections_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboSections.SelectedIndexChanged
 
         Dim strFile As String
 
@@ -538,20 +538,20 @@ Partial Public Class frmC201
 #End Region
 
 #Region "Menu"
-    Private Sub mnuHelpPDF_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuHelpPDF_Click(sender As System.Object, e As System.EventArgs) Handles mnuHelpPDF.Click
         Call ShowAnyFile(My.Application.Info.DirectoryPath & "\StiffenedPlateC201.pdf")
     End Sub
 #End Region
 
 #Region "Event code"
 
-    Private Sub chkUse_po_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkUse_po_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkUse_po.CheckedChanged
 
         Call RecalculateAll()
 
     End Sub
 
-    Private Sub cmdHelp_po_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdHelp_po_Click(sender As System.Object, e As System.EventArgs) Handles cmdHelp_po.Click
 
         Dim x As String = vbCrLf
 
@@ -572,7 +572,7 @@ Partial Public Class frmC201
 
     End Sub
 
-    Private Sub cmdClearDefinedLoads_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdClearDefinedLoads_Click(sender As System.Object, e As System.EventArgs) Handles cmdClearDefinedLoads.Click
 
         txtM1.Text = ""
         txtM2.Text = ""
@@ -583,7 +583,7 @@ Partial Public Class frmC201
 
     End Sub
 
-    Private Sub cmdBeamAnalysis_Click(sender As Object, e As EventArgs)
+    Private Sub cmdBeamAnalysis_Click(sender As Object, e As EventArgs) Handles cmdBeamAnalysis.Click
 
         ' The beam analysis window opens with unit choice hidden and fixed to SI. Its moment and
         ' shear transfer buttons are hidden, so results are not passed back here.
@@ -600,7 +600,7 @@ Partial Public Class frmC201
 
     End Sub
 
-    Private Sub cmdHelpBeamAnalysis_Click(sender As Object, e As EventArgs)
+    Private Sub cmdHelpBeamAnalysis_Click(sender As Object, e As EventArgs) Handles cmdHelpBeamAnalysis.Click
 
         Dim x As String = vbCrLf
 
@@ -617,7 +617,7 @@ Partial Public Class frmC201
     End Sub
 
 
-    Private Sub cmdHelp_Se_Click(sender As Object, e As EventArgs)
+    Private Sub cmdHelp_Se_Click(sender As Object, e As EventArgs) Handles cmdHelp_Se.Click
 
         Dim x As String = vbCrLf
 
@@ -640,7 +640,7 @@ Partial Public Class frmC201
     ''' The user effective width box is enabled only while the option is ticked. The flag is changed
     ''' before recalculating so the new width is used at once.
     ''' </summary>
-    Private Sub chkUserBe_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkUserBe_CheckedChanged(sender As Object, e As EventArgs) Handles chkUserBe.CheckedChanged
         If chkUserBe.Checked = True Then
             mIsUserSetSe = True
             txtUserSe.Enabled = True
@@ -653,7 +653,7 @@ Partial Public Class frmC201
 
     End Sub
 
-    Private Sub optSS_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optSS_CheckedChanged(sender As Object, e As EventArgs) Handles optSS.CheckedChanged
         ' This skips changes made while the form loads its defaults, so RecalculateAll does not
         ' run on half-set input.
         If mIsInitialising = True Then Exit Sub
@@ -672,7 +672,7 @@ Partial Public Class frmC201
 
     End Sub
 
-    Private Sub optCont_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optCont_CheckedChanged(sender As Object, e As EventArgs) Handles optCont.CheckedChanged
         If mIsInitialising = True Then Exit Sub
 
         If sender.Checked Then
@@ -685,24 +685,24 @@ Partial Public Class frmC201
 
     End Sub
 
-    Private Sub mnuHelpAbout_Click(sender As Object, e As EventArgs)
+    Private Sub mnuHelpAbout_Click(sender As Object, e As EventArgs) Handles mnuHelpAbout.Click
         Call DisplayAboutForm(Me, mAppName, mAppVersion, mAppVersionDate, mHelpAboutMessage, mRegisteredUser)
     End Sub
 
 
-    Private Sub txtPlateThickness_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtPlateThickness_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPlateThickness.KeyPress
         Call KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtPlateThickness_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPlateThickness_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPlateThickness.GotFocus
         Call Got_focus_txt(txtPlateThickness)
     End Sub
 
-    Private Sub txtPlateThickness_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPlateThickness_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPlateThickness.LostFocus
         Call Lost_focus_txt(txtPlateThickness)
     End Sub
 
-    Private Sub txtPlateThickness_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPlateThickness_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPlateThickness.TextChanged
         ' Val reads only the leading number and ignores the regional decimal separator. "12,5"
         ' gives 12, and an empty or non-numeric box gives 0, which is then used in the
         ' recalculation.
@@ -712,79 +712,79 @@ Partial Public Class frmC201
         Call RecalculateAll()
     End Sub
 
-    Private Sub txtBFcentres_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtBFcentres_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtBFcentres.KeyPress
         Call KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtBFcentres_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBFcentres_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBFcentres.GotFocus
         Call Got_focus_txt(txtBFcentres)
     End Sub
 
-    Private Sub txtBFcentres_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBFcentres_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBFcentres.LostFocus
         Call Lost_focus_txt(txtBFcentres)
     End Sub
 
     ''' <summary>
     ''' mBFcc is also used as S in the p0.S line load shown with the results.
     ''' </summary>
-    Private Sub txtBFcentres_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBFcentres_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBFcentres.TextChanged
         'NB. This is the girder centres spacing for Fcc (Cl. 7.4.3 )
         mBFcc = Val(txtBFcentres.Text)
         Call RecalculateAll()
     End Sub
 
-    Private Sub txtPlateFy_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtPlateFy_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPlateFy.KeyPress
         Call KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtPlateFy_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPlateFy_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPlateFy.GotFocus
         Call Got_focus_txt(txtPlateFy)
     End Sub
 
-    Private Sub txtPlateFy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPlateFy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPlateFy.LostFocus
         Call Lost_focus_txt(txtPlateFy)
     End Sub
 
-    Private Sub txtPlateFy_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPlateFy_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPlateFy.TextChanged
         mFy_plate = Val(txtPlateFy.Text)
         Call RecalculateAll()
     End Sub
 
 
-    Private Sub txtBF_Fy_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtBF_Fy_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBF_Fy.KeyPress
         Call KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtBF_Fy_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBF_Fy_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBF_Fy.GotFocus
         Call Got_focus_txt(txtBF_Fy)
     End Sub
 
-    Private Sub txtBF_Fy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBF_Fy_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBF_Fy.LostFocus
         Call Lost_focus_txt(txtBF_Fy)
     End Sub
 
-    Private Sub txtBF_Fy_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBF_Fy_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBF_Fy.TextChanged
         mFy_BF = Val(txtBF_Fy.Text)
         Call RecalculateAll()
     End Sub
 
-    Private Sub mnuExit_Click(sender As Object, e As EventArgs)
+    Private Sub mnuExit_Click(sender As Object, e As EventArgs) Handles mnuExit.Click
         Call EndProgram()
     End Sub
 
-    Private Sub txt_Lt_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_Lt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_Lt.KeyPress
         Call KeyPress_TAB(e)
     End Sub
 
-    Private Sub txt_Lt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_Lt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lt.GotFocus
         Call Got_focus_txt(txt_Lt)
     End Sub
 
-    Private Sub txt_Lt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_Lt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lt.LostFocus
         Call Lost_focus_txt(txt_Lt)
     End Sub
 
-    Private Sub txtLe_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtLe_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lt.TextChanged
         ' mLt is 0 when the box is empty or non-numeric.
         mLt = Val(txt_Lt.Text)
         Call RecalculateAll()

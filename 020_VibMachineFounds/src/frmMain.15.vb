@@ -254,11 +254,11 @@ Private Sub PlotSlabBMP()
 
     'First draw the axis for convenience
     'x-axis
-    g.DrawLine(LinePen, 0, 0, 0.2 * picSlabPlot.Width, 0)
+    g.DrawLine(LinePen, 0, 0, 0.2F * picSlabPlot.Width, 0)
     'label the x-axis
     g.DrawString("X", MyFont, MyBrush1, 0.2 * picSlabPlot.Width, 0)
     '-y axis
-    g.DrawLine(LinePen, 0, 0, 0, -0.2 * picSlabPlot.Height)
+    g.DrawLine(LinePen, 0, 0, 0, -0.2F * picSlabPlot.Height)
     'label the y-axis
     g.DrawString("Y", MyFont, MyBrush1, 0, -0.2 * picSlabPlot.Height)
 
@@ -278,24 +278,24 @@ Private Sub PlotSlabBMP()
 
     ' Model Y is negated because screen Y grows downward. Together with the translation to the
     ' offsets, this gives the usual upward Y axis. Each label is drawn at its node position.
-    g.DrawLine(LinePen, node1.X * Scale, -node1.Y * Scale, _
-                        node2.X * Scale, -node2.Y * Scale)
+    g.DrawLine(LinePen, CSng(node1.X * Scale), CSng(-node1.Y * Scale), _
+                        CSng(node2.X * Scale), CSng(-node2.Y * Scale))
     g.DrawString("2", MyFont, MyBrush1, node2.X * Scale, _
                     -node2.Y * Scale)
 
 
-    g.DrawLine(LinePen, node2.X * Scale, -node2.Y * Scale, _
-                                node3.X * Scale, -node3.Y * Scale)
+    g.DrawLine(LinePen, CSng(node2.X * Scale), CSng(-node2.Y * Scale), _
+                                CSng(node3.X * Scale), CSng(-node3.Y * Scale))
     g.DrawString("3", MyFont, MyBrush1, node3.X * Scale, _
                               -node3.Y * Scale)
 
 
-    g.DrawLine(LinePen, node3.X * Scale, -node3.Y * Scale, _
-                                node4.X * Scale, -node4.Y * Scale)
+    g.DrawLine(LinePen, CSng(node3.X * Scale), CSng(-node3.Y * Scale), _
+                                CSng(node4.X * Scale), CSng(-node4.Y * Scale))
     g.DrawString("4", MyFont, MyBrush1, node4.X * Scale, _
                           -node4.Y * Scale)
-    g.DrawLine(LinePen, node4.X * Scale, -node4.Y * Scale, _
-                              node1.X * Scale, -node1.Y * Scale)
+    g.DrawLine(LinePen, CSng(node4.X * Scale), CSng(-node4.Y * Scale), _
+                              CSng(node1.X * Scale), CSng(-node1.Y * Scale))
     g.DrawString("1", MyFont, MyBrush1, node1.X * Scale, _
                                  - node1.Y * Scale)
 
@@ -326,19 +326,19 @@ End Sub
 
 	End Sub
 	
-	Private Sub cmdUnitsHelp_0_Click()
+	Private Sub cmdUnitsHelp_0_Click() Handles cmdUnitsHelp_0.Click
         frmUnitsHelp.Show()
 	End Sub
 	
-    Private Sub cmdUnitsHelp_1_Click()
+    Private Sub cmdUnitsHelp_1_Click() Handles cmdUnitsHelp_1.Click
         frmUnitsHelp.Show()
     End Sub
 
-    Private Sub cmdUnitsHelp_2_Click()
+    Private Sub cmdUnitsHelp_2_Click() Handles cmdUnitsHelp_2.Click
         frmUnitsHelp.Show()
     End Sub
 
-    Private Sub cmdUnitsHelp_3_Click()
+    Private Sub cmdUnitsHelp_3_Click() Handles cmdUnitsHelp_3.Click
         frmUnitsHelp.Show()
     End Sub
 
@@ -380,6 +380,7 @@ End Sub
     Private Sub cmdSlabmodelPlot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSlabModelPlot.Click
         ' Reloads slab coordinates first, so the model plot uses the current corner values.
         ReadSlabCoordinates()
+        mPlot = "SLAB"
         cmdMassPlot_Click()
     End Sub
 
@@ -430,12 +431,12 @@ End Sub
 
         Next mrow
     End Sub
-    Private Sub cmdMassClear_Click()
+    Private Sub cmdMassClear_Click() Handles cmdMass_0.Click
         '	rEMOVE ALL rows FROM Mass COORDINATES grid
         gridMass.Rows.Clear()
     End Sub
 
-    Private Sub cmdMassPlot_Click()
+    Private Sub cmdMassPlot_Click() Handles cmdMass_3.Click
         Dim haveerror As Boolean
 
         ' Validates before reading, so the collections are not filled from a grid with errors.
@@ -507,10 +508,11 @@ End Sub
     End Sub
 
     Private Sub cmdPilesModelPlot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPilesModelPlot.Click
+        mPlot = "PILES"
         cmdMassPlot_Click()
     End Sub
 
-    Private Sub cmdPilesGetProperties_Click()
+    Private Sub cmdPilesGetProperties_Click() Handles cmdPilesGetProperties.Click
         Dim haveerror As Boolean
         '   GET A PILE GROUP OBJECT FROM THE DEFINITION GRID
         '	from the data in the three grids= Plies, Mass, Data
@@ -533,7 +535,7 @@ End Sub
     ''' PrintOutput reads both mPrintReportIndex and mIsPrintPreview, so both are set before every
     ''' call. Index 0 is the mass report, shared by its print and preview items.
     ''' </summary>
-    Private Sub mnuMassPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuMassPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMassPrint.Click
         'set the report index
         mPrintReportIndex = 0
         mIsPrintPreview = False
@@ -541,7 +543,7 @@ End Sub
         PrintOutput()
     End Sub
 
-    Private Sub mnuMassPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuMassPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMassPrintPreview.Click
         'set the report index
         mPrintReportIndex = 0
         mIsPrintPreview = True
@@ -552,7 +554,7 @@ End Sub
     ''' <summary>
     ''' Index 1 is the pile group properties report.
     ''' </summary>
-    Private Sub mnuPileGroupPropertiesPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPileGroupPropertiesPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPileGroupPropertiesPrint.Click
         'set the report index
         mPrintReportIndex = 1
         mIsPrintPreview = False
@@ -560,7 +562,7 @@ End Sub
         PrintOutput()
     End Sub
 
-    Private Sub mnuPileGroupPropertiesPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPileGroupPropertiesPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPileGroupPropertiesPrintPreview.Click
         'set the report index
         mPrintReportIndex = 1
         mIsPrintPreview = True
@@ -585,7 +587,7 @@ End Sub
 
         PrintOutput()
     End Sub
-    Private Sub mnuSlabWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSlabWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSlabWord.Click
         PrintOutputCP2012word()
     End Sub
     ''' <summary>
@@ -607,7 +609,7 @@ End Sub
         PrintOutput()
     End Sub
 
-    Private Sub mnuPileAnalysisWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPileAnalysisWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPileAnalysisWord.Click
         PrintOutputPileAnalysisWord()
     End Sub
     Private Sub cmdPrintResultsDisplay_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintResultsDisplay_0.Click
@@ -633,11 +635,11 @@ End Sub
     End Sub
 
 
-    Private Sub txtForcingLoads_0_Enter()
+    Private Sub txtForcingLoads_0_Enter() Handles txtForcingLoads_0.Enter
         Got_focus_txt(txtForcingLoads_0)
     End Sub
 
-    Private Sub txtForcingLoads_0_Leave()
+    Private Sub txtForcingLoads_0_Leave() Handles txtForcingLoads_0.Leave
         Lost_focus_txt(txtForcingLoads_0)
     End Sub
 
@@ -645,11 +647,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_1_Enter()
+    Private Sub txtForcingLoads_1_Enter() Handles txtForcingLoads_1.Enter
         Got_focus_txt(txtForcingLoads_1)
     End Sub
 
-    Private Sub txtForcingLoads_1_Leave()
+    Private Sub txtForcingLoads_1_Leave() Handles txtForcingLoads_1.Leave
         Lost_focus_txt(txtForcingLoads_1)
     End Sub
 
@@ -657,11 +659,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_2_Enter()
+    Private Sub txtForcingLoads_2_Enter() Handles txtForcingLoads_2.Enter
         Got_focus_txt(txtForcingLoads_2)
     End Sub
 
-    Private Sub txtForcingLoads_2_Leave()
+    Private Sub txtForcingLoads_2_Leave() Handles txtForcingLoads_2.Leave
         Lost_focus_txt(txtForcingLoads_2)
     End Sub
 
@@ -669,11 +671,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_3_Enter()
+    Private Sub txtForcingLoads_3_Enter() Handles txtForcingLoads_3.Enter
         Got_focus_txt(txtForcingLoads_3)
     End Sub
 
-    Private Sub txtForcingLoads_3_Leave()
+    Private Sub txtForcingLoads_3_Leave() Handles txtForcingLoads_3.Leave
         Lost_focus_txt(txtForcingLoads_3)
     End Sub
 
@@ -681,11 +683,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_4_Enter()
+    Private Sub txtForcingLoads_4_Enter() Handles txtForcingLoads_4.Enter
         Got_focus_txt(txtForcingLoads_4)
     End Sub
 
-    Private Sub txtForcingLoads_4_Leave()
+    Private Sub txtForcingLoads_4_Leave() Handles txtForcingLoads_4.Leave
         Lost_focus_txt(txtForcingLoads_4)
     End Sub
 
@@ -693,11 +695,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_5_Enter()
+    Private Sub txtForcingLoads_5_Enter() Handles txtForcingLoads_5.Enter
         Got_focus_txt(txtForcingLoads_5)
     End Sub
 
-    Private Sub txtForcingLoads_5_Leave()
+    Private Sub txtForcingLoads_5_Leave() Handles txtForcingLoads_5.Leave
         Lost_focus_txt(txtForcingLoads_5)
     End Sub
 
@@ -705,11 +707,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_6_Enter()
+    Private Sub txtForcingLoads_6_Enter() Handles txtForcingLoads_6.Enter
         Got_focus_txt(txtForcingLoads_6)
     End Sub
 
-    Private Sub txtForcingLoads_6_Leave()
+    Private Sub txtForcingLoads_6_Leave() Handles txtForcingLoads_6.Leave
         Lost_focus_txt(txtForcingLoads_6)
     End Sub
 
@@ -717,11 +719,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_7_Enter()
+    Private Sub txtForcingLoads_7_Enter() Handles txtForcingLoads_7.Enter
         Got_focus_txt(txtForcingLoads_7)
     End Sub
 
-    Private Sub txtForcingLoads_7_Leave()
+    Private Sub txtForcingLoads_7_Leave() Handles txtForcingLoads_7.Leave
         Lost_focus_txt(txtForcingLoads_7)
     End Sub
 
@@ -729,11 +731,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_8_Enter()
+    Private Sub txtForcingLoads_8_Enter() Handles txtForcingLoads_8.Enter
         Got_focus_txt(txtForcingLoads_8)
     End Sub
 
-    Private Sub txtForcingLoads_8_Leave()
+    Private Sub txtForcingLoads_8_Leave() Handles txtForcingLoads_8.Leave
         Lost_focus_txt(txtForcingLoads_8)
     End Sub
 
@@ -741,11 +743,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_9_Enter()
+    Private Sub txtForcingLoads_9_Enter() Handles txtForcingLoads_9.Enter
         Got_focus_txt(txtForcingLoads_9)
     End Sub
 
-    Private Sub txtForcingLoads_9_Leave()
+    Private Sub txtForcingLoads_9_Leave() Handles txtForcingLoads_9.Leave
         Lost_focus_txt(txtForcingLoads_9)
     End Sub
 
@@ -753,11 +755,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_10_Enter()
+    Private Sub txtForcingLoads_10_Enter() Handles txtForcingLoads_10.Enter
         Got_focus_txt(txtForcingLoads_10)
     End Sub
 
-    Private Sub txtForcingLoads_10_Leave()
+    Private Sub txtForcingLoads_10_Leave() Handles txtForcingLoads_10.Leave
         Lost_focus_txt(txtForcingLoads_10)
     End Sub
 
@@ -765,11 +767,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtForcingLoads_11_Enter()
+    Private Sub txtForcingLoads_11_Enter() Handles txtForcingLoads_11.Enter
         Got_focus_txt(txtForcingLoads_11)
     End Sub
 
-    Private Sub txtForcingLoads_11_Leave()
+    Private Sub txtForcingLoads_11_Leave() Handles txtForcingLoads_11.Leave
         Lost_focus_txt(txtForcingLoads_11)
     End Sub
 
@@ -778,11 +780,11 @@ End Sub
     End Sub
 
 
-    Private Sub txtforcingFreq_0_Enter()
+    Private Sub txtforcingFreq_0_Enter() Handles txtforcingFreq_0.Enter
         Got_focus_txt(txtforcingFreq_0)
     End Sub
 
-    Private Sub txtforcingFreq_0_Leave()
+    Private Sub txtforcingFreq_0_Leave() Handles txtforcingFreq_0.Leave
         Lost_focus_txt(txtforcingFreq_0)
     End Sub
 
@@ -790,11 +792,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtforcingFreq_1_Enter()
+    Private Sub txtforcingFreq_1_Enter() Handles txtforcingFreq_1.Enter
         Got_focus_txt(txtforcingFreq_1)
     End Sub
 
-    Private Sub txtforcingFreq_1_Leave()
+    Private Sub txtforcingFreq_1_Leave() Handles txtforcingFreq_1.Leave
         Lost_focus_txt(txtforcingFreq_1)
     End Sub
 
@@ -802,11 +804,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtforcingFreq_2_Enter()
+    Private Sub txtforcingFreq_2_Enter() Handles txtforcingFreq_2.Enter
         Got_focus_txt(txtforcingFreq_2)
     End Sub
 
-    Private Sub txtforcingFreq_2_Leave()
+    Private Sub txtforcingFreq_2_Leave() Handles txtforcingFreq_2.Leave
         Lost_focus_txt(txtforcingFreq_2)
     End Sub
 
@@ -814,11 +816,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtforcingFreq_3_Enter()
+    Private Sub txtforcingFreq_3_Enter() Handles txtforcingFreq_3.Enter
         Got_focus_txt(txtforcingFreq_3)
     End Sub
 
-    Private Sub txtforcingFreq_3_Leave()
+    Private Sub txtforcingFreq_3_Leave() Handles txtforcingFreq_3.Leave
         Lost_focus_txt(txtforcingFreq_3)
     End Sub
 
@@ -826,11 +828,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtforcingFreq_4_Enter()
+    Private Sub txtforcingFreq_4_Enter() Handles txtforcingFreq_4.Enter
         Got_focus_txt(txtforcingFreq_4)
     End Sub
 
-    Private Sub txtforcingFreq_4_Leave()
+    Private Sub txtforcingFreq_4_Leave() Handles txtforcingFreq_4.Leave
         Lost_focus_txt(txtforcingFreq_4)
     End Sub
 
@@ -838,11 +840,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtforcingFreq_5_Enter()
+    Private Sub txtforcingFreq_5_Enter() Handles txtforcingFreq_5.Enter
         Got_focus_txt(txtforcingFreq_5)
     End Sub
 
-    Private Sub txtforcingFreq_5_Leave()
+    Private Sub txtforcingFreq_5_Leave() Handles txtforcingFreq_5.Leave
         Lost_focus_txt(txtforcingFreq_5)
     End Sub
 
@@ -944,22 +946,22 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtSoilPropSlab_0_Enter()
+    Private Sub txtSoilPropSlab_0_Enter() Handles txtSoilPropSlab_0.Enter
         Got_focus_txt(txtSoilPropSlab_0)
     End Sub
 
-    Private Sub txtSoilPropSlab_0_Leave()
+    Private Sub txtSoilPropSlab_0_Leave() Handles txtSoilPropSlab_0.Leave
         Lost_focus_txt(txtSoilPropSlab_0)
     End Sub
 
     Private Sub txtSoilPropSlab_0_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSoilPropSlab_0.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtSoilPropSlab_1_Enter()
+    Private Sub txtSoilPropSlab_1_Enter() Handles txtSoilPropSlab_1.Enter
         Got_focus_txt(txtSoilPropSlab_1)
     End Sub
 
-    Private Sub txtSoilPropSlab_1_Leave()
+    Private Sub txtSoilPropSlab_1_Leave() Handles txtSoilPropSlab_1.Leave
         Lost_focus_txt(txtSoilPropSlab_1)
     End Sub
 
@@ -967,11 +969,11 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtSoilPropSlab_2_Enter()
+    Private Sub txtSoilPropSlab_2_Enter() Handles txtSoilPropSlab_2.Enter
         Got_focus_txt(txtSoilPropSlab_2)
     End Sub
 
-    Private Sub txtSoilPropSlab_2_Leave()
+    Private Sub txtSoilPropSlab_2_Leave() Handles txtSoilPropSlab_2.Leave
         Lost_focus_txt(txtSoilPropSlab_2)
     End Sub
 
@@ -980,11 +982,11 @@ End Sub
     End Sub
 
     
-    Private Sub txtSoilPropSlab_3_Enter()
+    Private Sub txtSoilPropSlab_3_Enter() Handles txtSoilPropSlab_3.Enter
         Got_focus_txt(txtSoilPropSlab_3)
     End Sub
 
-    Private Sub txtSoilPropSlab_3_Leave()
+    Private Sub txtSoilPropSlab_3_Leave() Handles txtSoilPropSlab_3.Leave
         Lost_focus_txt(txtSoilPropSlab_3)
     End Sub
 
@@ -992,23 +994,23 @@ End Sub
         KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtPiles_0_Enter()
+    Private Sub txtPiles_0_Enter() Handles txtPiles_0.Enter
         Got_focus_txt(txtPiles_0)
     End Sub
 
-    Private Sub txtPiles_0_Leave()
+    Private Sub txtPiles_0_Leave() Handles txtPiles_0.Leave
         Lost_focus_txt(txtPiles_0)
     End Sub
 
     Private Sub txtPiles_0_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPiles_0.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtPiles_1_Enter()
+    Private Sub txtPiles_1_Enter() Handles txtPiles_1.Enter
         Got_focus_txt(txtPiles_1)
     End Sub
 
 
-    Private Sub txtPiles_1_Leave()
+    Private Sub txtPiles_1_Leave() Handles txtPiles_1.Leave
         Lost_focus_txt(txtPiles_1)
     End Sub
 
@@ -1017,11 +1019,11 @@ End Sub
     End Sub
 
     
-    Private Sub txtPiles_2_Enter()
+    Private Sub txtPiles_2_Enter() Handles txtPiles_2.Enter
         Got_focus_txt(txtPiles_2)
     End Sub
 
-    Private Sub txtPiles_2_Leave()
+    Private Sub txtPiles_2_Leave() Handles txtPiles_2.Leave
         Lost_focus_txt(txtPiles_2)
     End Sub
 

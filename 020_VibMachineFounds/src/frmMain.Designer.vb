@@ -68,6 +68,6 @@ Partial Class frmMain
 	Public WithEvents txtForcingLoads_8 As System.Windows.Forms.TextBox
 	Public WithEvents txtForcingLoads_7 As System.Windows.Forms.TextBox
 	Dim mFaceColours(6) As System.Drawing.Color
-	Private mClient As Scosc.Client = Nothing
+	Private mClient As SecureOnCloudClient.SOCClient = Nothing
 #End Region
 End Class

@@ -79,7 +79,7 @@ Partial Class frmMain
     End Sub
 
 
-    Private Sub gridMass_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub gridMass_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles gridMass.CellMouseClick
         ' Header clicks report -1 for the row or column index, so they never move the current cell
         ' or open the menu.
         If e.Button = MouseButtons.Right And e.ColumnIndex > -1 And e.RowIndex > -1 Then
@@ -90,7 +90,7 @@ Partial Class frmMain
         End If
     End Sub
 
-    Private Sub dgvContextCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dgvContextCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvContextCopy.Click
         ' GetClipboardContent returns Nothing when no cells are selected, and in that case the
         ' clipboard is left unchanged.
         Dim dtObj As DataObject = gridMass.GetClipboardContent
@@ -102,7 +102,7 @@ Partial Class frmMain
 
     End Sub
 
-    Private Sub dgvContextPaste_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub dgvContextPaste_Click(sender As System.Object, e As System.EventArgs) Handles dgvContextPaste.Click
         PasteClipboardValue(gridMass)
     End Sub
 

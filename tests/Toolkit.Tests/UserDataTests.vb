@@ -1,6 +1,6 @@
 Imports Xunit
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True, MaxParallelThreads:=1)>
 
 ''' <summary>The 30-day trial of UserData_NET, kept in the (Mono) registry.</summary>
 Public Class UserDataTests

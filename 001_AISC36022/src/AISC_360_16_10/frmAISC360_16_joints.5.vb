@@ -10,10 +10,6 @@ Partial Public Class frmAISC360_16_joints
     ' mFy(0) - chord fy     .      mFy(1) - Brace 1 Fy
 
 
-    ''' <summary>
-    ''' The formulas expect stresses in ksi. The mcv* factors are applied only to displayed values.
-    ''' </summary>
-    Private Const mEsteel As Double = 29000 ' ksi         ' Young's modulus of elasticity
 
     Private Function fnc_Qf_CHS() As Double
 

@@ -9,420 +9,38 @@ Imports AISC_360_16_10.clsUtility
 Imports UserData_NET
 
 
-Namespace AISC_360_16_10
+Namespace AISC_360_22
 Partial Public Class frmTorsionDev
     Inherits System.Windows.Forms.Form
+
+    ' Expanded (True) or normal layout of the top-10, flexure points and results grids.
+    Private ew, ex, ey As Boolean
 
 #Region " frmMain.frm"
     'static form, no dynamic controls created
 
-    Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim i As Short
-        Dim Text_File_Name As String = ""
-        Dim RHS_Chk As Boolean
-        Dim CHS_Chk As Boolean
-
-        ' While this flag is True, the grade and Fy text handlers exit at once, so selecting the
-        ' steel code below does not yet reset the grade or Fy.
-        mLoadingForm = True
-
-        RHS_Chk = True
-        CHS_Chk = False
-
-        mAppName = My.Application.Info.ProductName
-        ' The version is built as Major.Minor.Build.Revision, for example 1.2.0.5.
-        mAppVersion = My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString & "." & My.Application.Info.Version.Build.ToString & "." & My.Application.Info.Version.Revision.ToString
-        mAppVersionDate = My.Application.Info.Description
-        mAppHomeDirectory = My.Application.Info.DirectoryPath
-        mAppHelpFileName = My.Application.Info.DirectoryPath & "\Aisc360.chm"
-
-        mTitle = "AISC 360-16 Torsion DG9"
-        Me.Text = mTitle
-
-        ' Files saved through mnuSave are added to this list. Opening a file does not add it.
-        m_MruList = New cMruList("AISC_360Torsion", "frmMainMRU", mnuFileM, 5)
-
-        mDesignMethod = "LRFD"
-
-        ' This is a starting value only; GetFy replaces it near the end of the load.
-        mFy = 1
-
-        mCb = 1
-
-        mCmx = 1
-
-        mCmy = 1
-
-        'set for no change
-        mIsRolled = True
-        mIsWelded = False
-
-        'now output section.
-
-        txtInput_0.Text = Format(mCb, "0.00")
-
-        mnuFactors.Text = "Set " & mchrPhi
-
-        lblPhiNonstandard.Visible = False
-        lblPhiNonstandard.Text = mchrPhi & " changed"
-        ToolTip1.SetToolTip(Me.lblPhiNonstandard, "Warning: One or more " & mchrPhi & " values are not their AISC 360 value ")
-
-        'member design
-        mPhi_t = 0.9
-        mPhi_c = 0.9
-        mPhi_b = 0.9
-        mPhi_v = 0.9
-        mOmega_t = 1.67
-        mOmega_c = 1.67
-        mOmega_b = 1.67
-        mOmega_v = 1.67
-
-        i = Val(GetSetting("AISC_360Torsion", "Units", "idx", "0"))
-        ' A stored value other than 0 or 1 matches no case, so neither option is checked and
-        ' mLoadUnits keeps its earlier value.
-        Select Case i
-            Case 0
-                mLoadUnits = "US"
-                optUnits_0.Checked = True
-            Case 1
-                mLoadUnits = "UK"
-                optUnits_1.Checked = True
-        End Select
-
-        SetScreenForUnits()
-
-        Dim objSteelYield As New cSteelYield
-        'load list of all valid steel codes
-        objSteelYield.LoadListBoxSteelCodes(lstSteel, False)
-
-        'yield stress variant
-        'get length units from AISC_360, then set combo boxes to user's last values
-        i = Val(GetSetting("AISC_360Torsion", "SteelCode", "idx", "0"))
-        ' A saved index of -1 (nothing selected at close) is clamped to 0. An index past the end
-        ' of the list throws and is caught below.
-        If i < 0 Then i = 0
-
-        Try
-            lstSteel.SelectedIndex = i
-        Catch exc As Exception
-            MsgBox(Text_File_Name & vbCrLf & exc.ToString)
-        End Try
-
-        ' The flag is cleared before the grade is selected, so the grade handler can run from here
-        ' on.
-        mLoadingForm = False
-
-        Try
-            lstSteelGrade.SelectedIndex = 0
-        Catch exc As Exception
-            MsgBox(Text_File_Name & vbCrLf & exc.ToString)
-        End Try
-
-        'always do this last to get variables set
-        mSectPropsData.LoadSectionFiles(cboSectionFile)
-
-        ' A saved choice of "Your data file" is not restored at start-up. The "American" file is
-        ' used instead.
-        Dim strSectionFile As String = GetSetting("AISC_360Torsion", "Sectionfile", "datafile", "American")
-        If strSectionFile = "Your data file" Then
-            strSectionFile = "American"
-        End If
-        ' When the text matches a listed file, the selection change runs
-        ' cboSectionFile_SelectedIndexChanged. That handler reads the file and fills cboSections.
-        cboSectionFile.Text = strSectionFile
-
-        ' Selecting index 0 throws if the chosen file gave no sections, and nothing here catches
-        ' it.
-        cboSections.SelectedIndex = 0
-
-        mGrade = lstSteelGrade.Text
-
-        GetFy()
-
-        lblGrade.Text = mGrade
-        lbl_Fy.Text = mFy.ToString("0.0")
-
-        'setup the output datagridview
-        Setup_lsvLoadCases()
-        SetUp_dgv_output(dgvResults)
-        SetUp_dgv_output(dgvTop10)
-
-    End Sub
-    ''' <summary>
-    ''' The grid must already define at least six columns, indexes 0 to 5.
-    ''' </summary>
-    Private Sub SetUp_dgv_output(ByRef dgv As DataGridView)
-        With dgv
-            .ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableWithoutHeaderText
-            .RowHeadersVisible = False
-
-            ' Column 1 holds the combined warping and bending normal stress. Columns 2 and 3 hold
-            ' the summed shear stresses in the flange and the web.
-            .Columns(1).HeaderText = mchrSigma & "w + " & mchrSigma & "b"
-            .Columns(2).HeaderText = "Flange" & vbCrLf & mchrtau & "t+" & mchrtau & "w+" & mchrtau & "b"
-            .Columns(3).HeaderText = "Web" & vbCrLf & mchrtau & "t+" & mchrtau & "w+" & mchrtau & "b"
-            .Columns(4).HeaderText = "IR max"
-
-            .Columns(0).Width = 60
-            .Columns(1).Width = 75
-            .Columns(2).Width = 75
-            .Columns(3).Width = 75
-            .Columns(4).Width = 40
-            .Columns(5).Width = 25
-
-        End With
-
-    End Sub
-
-    ''' <summary>
-    ''' Each item's image index equals its position, and lsvLoadCases_SelectedIndexChanged uses that
-    ''' position as mLoadCase.
-    ''' </summary>
-    Private Sub Setup_lsvLoadCases()
-        Try
-            lsvLoadCases.View = View.SmallIcon
-            lsvLoadCases.LargeImageList = imgListLoadCases
-            lsvLoadCases.SmallImageList = imgListLoadCases
-            lsvLoadCases.Items.Add("Support conditions ", 0)
-            lsvLoadCases.Items.Add("Case 1. Point torque applied at the free end", 1)
-            lsvLoadCases.Items.Add("Case 2. T applied to member end, which can rotate about Z.", 2)
-            lsvLoadCases.Items.Add("Case 3.                                                     ", 3)
-            lsvLoadCases.Items.Add("Case 4. T as a UDL.                                        ", 4)
-            lsvLoadCases.Items.Add("Case 5.                                                    ", 5)
-            lsvLoadCases.Items.Add("Case 6.                                                    ", 6)
-            lsvLoadCases.Items.Add("Case 7. As for 1 but fixed support.                        ", 7)
-            lsvLoadCases.Items.Add("Case 8.                                                     ", 8)
-            lsvLoadCases.Items.Add("Case 9.                                                     ", 9)
-            lsvLoadCases.Items.Add("Case 10. T as linearly varying distributed load. ", 10)
-
-        Catch ex As Exception
-            MessageBox.Show("error : " & ex.Message)
-        End Try
-
-    End Sub
-
-
-    ''' <summary>
-    ''' These settings are read back in frmMain_Load. Units are stored as 0 = US and 1 = UK, and the
-    ''' steel code as its list index.
-    ''' </summary>
-    Private Sub frmMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        Dim i As Short
-        'save current yield stress
-        If optUnits_0.Checked Then
-            i = 0
-        Else
-            i = 1
-        End If
-        SaveSetting("AISC_360Torsion", "Units", "idx", CStr(i))
-
-        SaveSetting("AISC_360Torsion", "SteelCode", "idx", CStr(lstSteel.SelectedIndex))
-
-        ' The section file is also saved every time it changes, not only on close.
-        SaveSetting("AISC_360Torsion", "Sectionfile", "datafile", cboSectionFile.Text)
-
-    End Sub
-
-    Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Unregistering is attempted only when the licence data file exists and a client was
-        ' created.
-        If System.IO.File.Exists(mLicenceDataFileName) Then
-            Try
-                If mClient IsNot Nothing Then
-                    mClient.Unregister()
-                End If
-            Catch ex As Exception
-                ' End stops the process immediately, so no further closing code or events run
-                ' after this message.
-                MessageBox.Show("FormClosing event. Exception: " & ex.Message, "Licence Client", MessageBoxButtons.OK, MessageBoxIcon.Hand)
-                End
-            End Try
-        End If
-    End Sub
-
-    Private Sub cmdDisplaySectProps_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDisplaySectProps.Click
-        ' The same frmCodeData instance is refilled and reused on each click.
-        With frmCodeData
-            .txtData.Text = mSectPropsData.ReturnSectionProperties(mS)
-            .Text = "Section properties"
-            .Show()
-            .BringToFront()
-        End With
-
-    End Sub
-
-    Private Sub cmdViewSection_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdViewSection.Click
-
-        ' A new plot form is created on each click, so several sections can be viewed at once.
-        Dim frm As New frmPlotSection
-
-        With frm
-            .SectionObject = mS
-            .Text = mS.UserDescription
-            .Show()
-            .BringToFront()
-        End With
-
-    End Sub
-
-
-
-    Private Sub cboSections_SelectedIndexChanged()
-
-        If cboSections.SelectedItem = "" Then Exit Sub
-
-        ' GetFy and DisplaySectionData run only after mS holds the newly selected section.
-        Call SetSections()
-
-        Call GetFy()
-        Call DisplaySectionData()
-
-    End Sub
-
-    Private Sub SetSections()
-
-        ' mS is replaced before the lookup. If SectionByID throws, mS stays a blank section rather
-        ' than keeping the previously selected one.
-        mS = New cSectionProperties
-
-        Try
-            mS = mSectPropsData.SectionByID(Trim(cboSections.SelectedItem.ToString))
-
-        Catch ex As Exception
-            MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
-
-        End Try
-
-    End Sub
-
-
-    Private Sub lstSteel_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstSteel.SelectedIndexChanged
-        If IsInitialising Then Exit Sub
-
-        Dim objSteelYield As New cSteelYield
-
-        Dim i As Integer
-
-        ' These indexes must follow the order in which LoadListBoxSteelCodes fills lstSteel. Any
-        ' other index leaves the grade list unchanged.
-        Select Case lstSteel.SelectedIndex
-            Case 0
-                mSteelThicknessCode = "US"
-                objSteelYield.LoadListBoxAISC(lstSteelGrade)
-            Case 1
-                mSteelThicknessCode = "EN"
-                objSteelYield.LoadListBoxEN10025(lstSteelGrade)
-            Case 2
-                mSteelThicknessCode = "BS"
-                objSteelYield.LoadListBoxBS5950_2000(lstSteelGrade)
-        End Select
-        'set the steel grade to have the first index
-        lstSteelGrade.SelectedIndex = 0
-
-    End Sub
-    Private Sub lstSteelGrade_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstSteelGrade.SelectedIndexChanged
-
-        If IsInitialising Then Exit Sub
-        If mLoadingForm = True Then Exit Sub
-
-        ' Clearing the box fires txt_Fy_TextChanged, which marks a user Fy, sets mGrade to "n.a."
-        ' and sets mFy to Val("") = 0. The lines below must come after this clear so they can undo
-        ' that.
-        txt_Fy.Text = ""
-        mIsUserFy = False
-        lbl_Fy_set.Enabled = False
-        lblGeneral_0.Enabled = True
-
-        mGrade = lstSteelGrade.Text
-        lblGrade.Text = mGrade
-
-        GetFy()
-
-    End Sub
-    Private Sub mnu_calc_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu_calc.Click
-        GetCalculator()
-    End Sub
-    Private Sub mnuConvert_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuConvert.Click
-        frm_convert_units.Show()
-    End Sub
-    Private Sub mnuFactors_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFactors.Click
-        frmAISC360_phi_omega.DesignMethod_ASD_LRFD = mDesignMethod
-        frmAISC360_phi_omega.Show()
-    End Sub
-    Private Sub mnuFileExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnufileExit.Click
-        Me.Close()
-    End Sub
-
-
-    Private Sub txt_Fy_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_Fy.TextChanged
-        If IsInitialising Then Exit Sub
-        If mLoadingForm = True Then Exit Sub
-
-        ' A typed Fy detaches the result from any listed grade.
-        mGrade = "n.a."
-        lblGrade.Text = ""
-
-        mIsUserFy = True
-
-        ' Val reads leading digits only: "345 MPa" gives 345, and empty or non-numeric text gives
-        ' 0.
-        mFy = Val(txt_Fy.Text)
-        lbl_Fy.Text = CStr(mFy)
-
-    End Sub
-
-    Private Sub txt_Fy_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_Fy.Enter
-        Call Got_focus_txt(txt_Fy)
-
-        lbl_Fy_set.Enabled = True
-
-    End Sub
-    Private Sub txt_Fy_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_Fy.Leave
-        Call Lost_focus_txt(txt_Fy)
-
-    End Sub
-    Private Sub txt_Fy_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txt_Fy.KeyPress
-        Call KeyPress_TAB(eventArgs)
-    End Sub
-    Private Sub optUnits_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optUnits_0.CheckedChanged
-        If IsInitialising Then Exit Sub
-
-        'CheckedChanged is triggered for all so test if checked
-        If optUnits_0.Checked = True Then
-            mLoadUnits = "US"
-
-            Call GetInputLoadFactors()
-
-            DisplaySectionData()
-
-            SetScreenForUnits()
-
-        End If
-
-    End Sub
-
-    Private Sub optUnits_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optUnits_1.CheckedChanged
-        If IsInitialising Then Exit Sub
-
-        'CheckedChanged is triggered for all so test if checked
-        If optUnits_1.Checked = True Then
-            mLoadUnits = "UK"
-
-            Call GetInputLoadFactors()
-
-            DisplaySectionData()
-
-            SetScreenForUnits()
-
-        End If
-
-    End Sub
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
 
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
         Call PrintOutput(False)
 
     End Sub
-    Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click
         Call PrintOutput(True)
 
     End Sub
@@ -473,7 +91,7 @@ Partial Public Class frmTorsionDev
     End Sub
 
     Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click
-        frmTorsionHelp.Show()
+        AISC_360_16_10.frmTorsionHelp.Show()
     End Sub
 
     Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click
@@ -481,7 +99,7 @@ Partial Public Class frmTorsionDev
         Call DisplayAboutForm(Me, mAppName, mAppVersion, mAppVersionDate, mAppAboutMessage, mRegisteredUser)
 
     End Sub
-    Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click
         'open existing data file
         With dlgOpen
             .Title = "Open existing data file"
@@ -492,7 +110,7 @@ Partial Public Class frmTorsionDev
         End With
 
     End Sub
-    Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
         With dlgSave
             'code checks - AISC 360 convention, e.g. F2-2 means torsion for rectangular plates and box sections
             .Title = "Save code check data"
@@ -506,7 +124,7 @@ Partial Public Class frmTorsionDev
         End With
 
     End Sub
-    Private Sub optDesignLRFD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optDesignLRFD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDesignLRFD.CheckedChanged
         If IsInitialising Then Exit Sub
 
         ' Switching methods fires both option handlers. Only the checked one sets mDesignMethod,
@@ -516,7 +134,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub optDesignASD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optDesignASD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDesignASD.CheckedChanged
         If IsInitialising Then Exit Sub
 
         If optDesignASD.Checked Then mDesignMethod = "ASD"
@@ -524,7 +142,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub cmdShape_I_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdShape_I_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_I.Click
         Dim intSections As Integer
         ' The count of loaded sections decides the outcome. On zero, mSelectedShape keeps the
         ' previous shape, so the reverse button reloads that shape.
@@ -536,7 +154,7 @@ Partial Public Class frmTorsionDev
         End If
 
     End Sub
-    Private Sub cmdShape_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdShape_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_C.Click
         Dim intSections As Integer
         intSections = mSectPropsData.LoadSectionsComboBoxByShape("[", cboSections, mReverseOrder)
         If intSections = 0 Then
@@ -547,7 +165,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub cmdShape_reverse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdShape_reverse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_reverse.Click
         Dim intSections As Integer
 
         ' The order flag toggles on each press. Choosing a new section file resets it to False and
@@ -579,71 +197,71 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub txtTorque_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtTorque_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTorque.Enter
         'P
         Call Got_focus_txt(txtTorque)
         lbl_Fy_set.Enabled = True
 
     End Sub
 
-    Private Sub txtTorque_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtTorque_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTorque.Leave
         'P
         Call Lost_focus_txt(txtTorque)
 
     End Sub
-    Private Sub txtTorque_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTorque_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtTorque.KeyPress
         'P
         Call KeyPress_TAB(eventArgs)
     End Sub
-    Private Sub txtTorque_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtTorque_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTorque.TextChanged
         Call InputTextChanged(1)
 
     End Sub
 
-    Private Sub txtZ_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtZ_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaL.Enter
         'P
         Call Got_focus_txt(txtAlphaL)
         lbl_Fy_set.Enabled = True
 
     End Sub
 
-    Private Sub txtZ_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtZ_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaL.Leave
         'P
         Call Lost_focus_txt(txtAlphaL)
 
     End Sub
 
-    Private Sub txtZ_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtZ_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAlphaL.KeyPress
         'P
         Call KeyPress_TAB(eventArgs)
     End Sub
 
-    Private Sub txtZ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtZ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAlphaL.TextChanged
         'B
         Call InputTextChanged(2)
 
     End Sub
-    Private Sub txtSpan_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtSpan_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSpan.Enter
         Call Got_focus_txt(txtSpan)
         lbl_Fy_set.Enabled = True
     End Sub
-    Private Sub txtSpan_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtSpan_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSpan.Leave
         'P
         Call Lost_focus_txt(txtSpan)
 
     End Sub
-    Private Sub txtSpan_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSpan_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSpan.KeyPress
         'P
         Call KeyPress_TAB(eventArgs)
     End Sub
-    Private Sub txtSpan_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSpan_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSpan.TextChanged
         Call InputTextChanged(4)
     End Sub
-    Private Sub btnRunCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRunCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRunCheck.Click
         mUseCheckPointsTable = True
         Call RunCheck()
     End Sub
-    Private Sub btnDGVdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDGVdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDGVdelete.Click
         For Each row As DataGridViewRow In Me.dgvFlexPoints.SelectedRows
             Try
                 dgvFlexPoints.Rows.Remove(row)
@@ -657,7 +275,7 @@ Partial Public Class frmTorsionDev
         Call SaveCheckPointsCollection()
     End Sub
 
-    Private Sub lsvLoadCases_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub lsvLoadCases_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lsvLoadCases.SelectedIndexChanged
         Dim lngItemNo As Integer
 
         ' Item 0 is the support-conditions picture, not a load case. For items from 1 on, the list
@@ -689,7 +307,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub cmdUserSection_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdUserSection_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUserSection.Click
         frmUserSection.CallingObject = Me
         frmUserSection.Show()
         ' The user-section form offers only the shapes and symmetry this check supports. Its units
@@ -706,7 +324,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub btnRun2Danalysis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRun2Danalysis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRun2Danalysis.Click
         ' The 2D path does not use the check points table. Analysis checking becomes available
         ' only after Run2D has been called.
         mUseCheckPointsTable = False
@@ -715,11 +333,11 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub btnAnalyse2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAnalyse2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnalyse2D.Click
         Call Run2DAnalysisCheck()
     End Sub
 
-    Private Sub btnHelp2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnHelp2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp2D.Click
         Dim strHelp As String
 
         strHelp = "Press the 'Run 2D analysis' button to see the analysis form." & vbCrLf
@@ -743,7 +361,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub dgvTop10_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvTop10_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTop10.CellDoubleClick
         ' The grid toggles between expanded and normal layouts. Both keep the bottom edge at 261
         ' (0 + 261 and 82 + 179).
         ew = Not ew
@@ -760,7 +378,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub dgvFlexPoints_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvFlexPoints_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFlexPoints.CellDoubleClick
         ' Each click on a cell toggles between the tall layout at the top and the normal position.
         ex = Not ex
         With dgvFlexPoints
@@ -775,7 +393,7 @@ Partial Public Class frmTorsionDev
         End With
 
     End Sub
-    Private Sub dgvResults_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvResults_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvResults.CellDoubleClick
         ' Both layouts keep the bottom edge at 622 (36 + 586 and 416 + 206).
         ey = Not ey
         With dgvResults

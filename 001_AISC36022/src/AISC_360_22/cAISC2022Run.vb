@@ -1360,51 +1360,51 @@ Public Class cAISC2022Run
             .selection.Paragraphs.tabstops.Add(position:=150)
             With mCC
                 If mS.Shape <> "O" Then
-                    .selection.typetext("Lp = " + Format(mCC.Lp, "0.0") + vbTab)
-                    .selection.typetext("Lr = " + Format(mCC.Lr, "0.0") + u4 + vbCrLf)
+                    mobjWord.selection.typetext("Lp = " + Format(mCC.Lp, "0.0") + vbTab)
+                    mobjWord.selection.typetext("Lr = " + Format(mCC.Lr, "0.0") + u4 + vbCrLf)
                 End If
-                .selection.typetext("Mn(x) = " + Format(.Mnx, "0.0") + vbTab)
-                .selection.typetext("Mn(y) = " + Format(.Mny, "0.0") + u3 + vbCrLf)
+                mobjWord.selection.typetext("Mn(x) = " + Format(.Mnx, "0.0") + vbTab)
+                mobjWord.selection.typetext("Mn(y) = " + Format(.Mny, "0.0") + u3 + vbCrLf)
 
                 If mCodeToUse = "LRFD" Then
-                    .selection.font.Bold = True
-                    .selection.typetext(vbCrLf + "Member resistance capacity (" & mchrPhi & ".Rn)" + vbCrLf)
-                    .selection.font.Bold = False
-                    .selection.typetext(mchrPhi + ".t = " & mCC.PhiAISC_t.ToString("0.00") + vbTab)
-                    .selection.typetext(mchrPhi + ".c = " & mCC.PhiAISC_c.ToString("0.00") + vbTab)
-                    .selection.typetext(mchrPhi + ".b = " & mCC.PhiAISC_b.ToString("0.00") + vbTab)
+                    mobjWord.selection.font.Bold = True
+                    mobjWord.selection.typetext(vbCrLf + "Member resistance capacity (" & mchrPhi & ".Rn)" + vbCrLf)
+                    mobjWord.selection.font.Bold = False
+                    mobjWord.selection.typetext(mchrPhi + ".t = " & mCC.PhiAISC_t.ToString("0.00") + vbTab)
+                    mobjWord.selection.typetext(mchrPhi + ".c = " & mCC.PhiAISC_c.ToString("0.00") + vbTab)
+                    mobjWord.selection.typetext(mchrPhi + ".b = " & mCC.PhiAISC_b.ToString("0.00") + vbTab)
                     If mS.Shape = "O" Or mS.Shape = "[]" Then
 
-                        .selection.typetext(mchrPhi + ".T = " & mCC.PhiAISC_Tor.ToString("0.00") + vbTab)
+                        mobjWord.selection.typetext(mchrPhi + ".T = " & mCC.PhiAISC_Tor.ToString("0.00") + vbTab)
 
                     End If
-                    .selection.typetext(mchrPhi + ".v = " & mCC.PhiAISC_v.ToString("0.00") + vbCrLf + vbCrLf)
+                    mobjWord.selection.typetext(mchrPhi + ".v = " & mCC.PhiAISC_v.ToString("0.00") + vbCrLf + vbCrLf)
                 Else
-                    .selection.font.Bold = True
-                    .selection.typetext(vbCrLf + "Member resistance capacity ( Rn/" & mchrOmega & ")" + vbCrLf)
-                    .selection.font.Bold = False
-                    .selection.typetext(mchrOmega + ".t = " & mCC.Omega_t.ToString("0.00") + vbTab)
-                    .selection.typetext(mchrOmega + ".c = " & mCC.Omega_c.ToString("0.00") + vbTab)
-                    .selection.typetext(mchrOmega + ".b = " & mCC.Omega_b.ToString("0.00") + vbTab)
+                    mobjWord.selection.font.Bold = True
+                    mobjWord.selection.typetext(vbCrLf + "Member resistance capacity ( Rn/" & mchrOmega & ")" + vbCrLf)
+                    mobjWord.selection.font.Bold = False
+                    mobjWord.selection.typetext(mchrOmega + ".t = " & mCC.Omega_t.ToString("0.00") + vbTab)
+                    mobjWord.selection.typetext(mchrOmega + ".c = " & mCC.Omega_c.ToString("0.00") + vbTab)
+                    mobjWord.selection.typetext(mchrOmega + ".b = " & mCC.Omega_b.ToString("0.00") + vbTab)
                     If mS.Shape = "O" Or mS.Shape = "[]" Then
-                        .selection.typetext(mchrOmega + ".T = " & mCC.Omega_tor.ToString("0.00") + vbTab)
+                        mobjWord.selection.typetext(mchrOmega + ".T = " & mCC.Omega_tor.ToString("0.00") + vbTab)
 
                     End If
-                    .selection.typetext(mchrOmega + ".v = " & mCC.Omega_v.ToString("0.00") + vbCrLf + vbCrLf)
+                    mobjWord.selection.typetext(mchrOmega + ".v = " & mCC.Omega_v.ToString("0.00") + vbCrLf + vbCrLf)
                 End If
 
-                .selection.typetext("Axial" + vbCrLf)
-                .selection.typetext("Pc(t)=" + Format(.Pnt_cap, "0.00") + vbTab)
-                .selection.typetext("Pc(c)=" + Format(.Pnc_cap, "0.00") + vbCrLf)
-                .selection.typetext("Moment" + vbCrLf)
-                .selection.typetext("Mc(x) = " + Format(.Mnx_cap / cvl, "0.0") + "     Eqn " + mCC.FlexureEquationXX + vbTab)
-                .selection.typetext("Mc(y) = " + Format(.Mny_cap / cvl, "0.0") + "     Eqn " + mCC.FlexureEquationYY + vbCrLf)
+                mobjWord.selection.typetext("Axial" + vbCrLf)
+                mobjWord.selection.typetext("Pc(t)=" + Format(.Pnt_cap, "0.00") + vbTab)
+                mobjWord.selection.typetext("Pc(c)=" + Format(.Pnc_cap, "0.00") + vbCrLf)
+                mobjWord.selection.typetext("Moment" + vbCrLf)
+                mobjWord.selection.typetext("Mc(x) = " + Format(.Mnx_cap / cvl, "0.0") + "     Eqn " + mCC.FlexureEquationXX + vbTab)
+                mobjWord.selection.typetext("Mc(y) = " + Format(.Mny_cap / cvl, "0.0") + "     Eqn " + mCC.FlexureEquationYY + vbCrLf)
                 If mS.Shape = "O" Or mS.Shape = "[]" Then
-                    .selection.typetext("Tc (z) = " + mCC.Tor_cap.ToString("0.00") + vbCrLf)
+                    mobjWord.selection.typetext("Tc (z) = " + mCC.Tor_cap.ToString("0.00") + vbCrLf)
                 End If
 
-                .selection.typetext("Shear" + vbCrLf)
-                .selection.typetext("Vc = " + Format(.Vn_cap, "0.0") + "     Eqn " & mCC.Vc_eqn + vbCrLf)
+                mobjWord.selection.typetext("Shear" + vbCrLf)
+                mobjWord.selection.typetext("Vc = " + Format(.Vn_cap, "0.0") + "     Eqn " & mCC.Vc_eqn + vbCrLf)
 
             End With
         End With

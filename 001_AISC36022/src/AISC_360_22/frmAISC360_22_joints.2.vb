@@ -22,7 +22,7 @@ Partial Public Class frmAISC360_22_joints
 #Region "Class level variables"
 
     Dim mIsLoading As Boolean = True
-    Dim mSectPropData As New SectionPropertiesLibrary.cSectionPropertiesData
+    Dim mSectPropData As New cSectionPropertiesData
 
     Dim mGap As Double = 0
 

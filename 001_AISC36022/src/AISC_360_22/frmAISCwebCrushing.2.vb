@@ -168,7 +168,7 @@ Partial Friend Class frmAISCwebCrushing
         txtDistanceK.Text = Format(mkflange * mcvL, "0.00")
 
         'load user database values and store in Shared array variables
-        Call mSectPropsData.Read_Input_File("SECT_UK.DAT", dlgFileOpen, CancelProg)
+        Call mSectPropsData.Read_Input_File("Sect_UK.dat", dlgFileOpen, CancelProg)
         ' Failing to read the default section file ends the whole application, not just this form.
         ' The cursor is reset first so it is not left busy.
         If CancelProg Then 'error opening SECT_UK file

@@ -2,11 +2,6 @@ Namespace AISC_360_22
 Partial Friend Class frmAISCwebCrushing
     Inherits System.Windows.Forms.Form
 
-    'Defaults for Omega and Phi
-    Const CONOmega_2 As Double = 1.5
-    Const CONPhi_4 As Double = 0.85
-    Const CONPhi_3 As Double = 0.75
-    Const CONOmega_4 As Double = 1.76
 
     ''' <summary>
     ''' Prints the J10 results for each ticked check, starting at y, and leaves y below the last

@@ -127,12 +127,6 @@ Partial Friend Class frmBatchAnalysis
         End Set
     End Property
 
-    Public WriteOnly Property Fy() As Double
-        Set(ByVal Value As Double)
-            mFy = Value
-        End Set
-    End Property
-
     Public WriteOnly Property Eyoung() As Double
         Set(ByVal Value As Double)
             mEyoung = Value

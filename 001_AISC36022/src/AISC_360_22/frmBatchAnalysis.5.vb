@@ -5,6 +5,7 @@ Option Infer On
 Namespace AISC_360_22
 Partial Class frmBatchAnalysis
     Inherits System.Windows.Forms.Form
+    Dim mEyoung As Double
     Dim mFy As Double 'yield stress
     Dim mLcolx As Double  'effective length of the member with respect to x
     Dim mLb As Double 'unbraced length of member
@@ -17,6 +18,8 @@ Partial Class frmBatchAnalysis
     Dim mCurrentInputDataFile As String 'path and fname of input data
     Dim mLoadUnits As String 'input units for load
     Dim mcvL As Double 'conversion factor lenght
+    Dim mcvA As Double
+    Dim mcvLhyd As Double
     Dim mcvP As Double 'conversion factor force
     Dim mcvF As Double 'conversion factor stress
     Dim mcvM As Double 'conversion factor for moment

@@ -739,15 +739,17 @@ Partial Friend Class frmBeamAnalysisUnits
         mIbend = mIxx
         ' Number of analysis points; the result arrays are sized 0 to i_points.
         i_points = 501
+        ' Sized before the scroll bar is set: Mono raises ValueChanged when Minimum moves the
+        ' value, and the cursor handler reads these arrays.
+        ReDim SF_tot(i_points)
+        ReDim BM_tot(i_points)
+        ReDim delta_tot(i_points)
+        ReDim rotation_tot(i_points)
         ' With LargeChange 1 the scroll bar can reach Maximum, so the cursor covers points 1 to
         ' i_points.
         hsc_cursor.Maximum = i_points
         hsc_cursor.Minimum = 1
         hsc_cursor.LargeChange = 1
-        ReDim SF_tot(i_points)
-        ReDim BM_tot(i_points)
-        ReDim delta_tot(i_points)
-        ReDim rotation_tot(i_points)
         ec_start = "pin"
         im_ec_st_p.Visible = True
         im_ec_st_f.Visible = False

@@ -361,12 +361,12 @@ Partial Public Class frmTorsionDev
         strDataFile = GetSetting("AISC_360Torsion", "Sectionfile", "datafile", "American")
         ' "Your data file" is never restored at start-up; it falls back to "American".
         If strDataFile = "Your data file" Then strDataFile = "American"
+        ' Grade is set before the section file: filling the section list runs GetFy. Fy is also set
+        ' directly here because the grade handler may have been skipped while mLoadingForm was True.
+        mGrade = lstSteelGrade.Text
         cboSectionFile.Text = strDataFile
         cboSections.SelectedIndex = 0
 
-        ' Grade and Fy are also set directly here because the grade handler may have been skipped
-        ' while mLoadingForm was True.
-        mGrade = lstSteelGrade.Text
         GetFy()
         lblGrade.Text = mGrade
         lbl_Fy.Text = mFy.ToString("0.0")

@@ -1,0 +1,73 @@
+Imports Xunit
+
+''' <summary>AISC 360: the continuous beam and the batch analysis over load combinations.</summary>
+<Collection("AISC 360")>
+Public Class AiscBeamTests
+    ''' <summary>
+    ''' Two equal 10 ft spans, 2 kip/ft on both: the moment over the middle support is
+    ''' wL^2/8 = 25 kip-ft; "use moment" sends it to the main form; the plots are drawn.
+    ''' </summary>
+    <Fact>
+    Public Sub ContinuousBeamSupportMoment()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            AiscMemberTests.PickSection(f, "W8X31")
+            f.cmdContinuousBeam.PerformClick()
+            Dim b = AiscMemberTests.Opened(Of AISC_360_22.frmSpanAnalysis)()
+            b.cboSpans.Text = "2"
+            b.txtSpanL1.Text = "10"
+            b.txtSpanL2.Text = "10"
+            b.cboSections.SelectedIndex = b.cboSections.FindStringExact("W8X31")
+            b.chkSectionAll.Checked = True
+            b.cmdApplySections.PerformClick()
+            For Each spanTab In {0, 1}
+                b.tabSpanLoads.SelectedIndex = spanTab
+                AiscMemberTests.ClickOn(b.picUDL)
+                b.txt_load_w_0.Text = "2"
+                b.txt_dist_l_0.Text = "0"
+                b.txt_dist_l_1.Text = "10"
+                b.cmdAddLoad.PerformClick()
+            Next
+            Ui.Dismissing(Sub() b.cmdRunAnalysis.PerformClick())
+            Assert.Equal("-ve M = -25.00", b.lblMaxM1.Text)
+            Assert.Equal("+ve M = 14.06", b.lblMaxM2.Text) ' 9wL^2/128
+            Assert.NotNull(b.picPlot_BMD.Image)
+            Assert.NotNull(b.picPlot_SFD.Image)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' One basic load (UDL 1 kip/ft over a 10 ft span, M = 12.5 kip-ft) in two combinations,
+    ''' factors 1.0 and 2.0: the results grid gives 12.50 and 25.00 kip-ft.
+    ''' </summary>
+    <Fact>
+    Public Sub BatchOverLoadCombinations()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            AiscMemberTests.PickSection(f, "W8X31")
+            f.cmdBatchAnalysis.PerformClick()
+            Dim b = AiscMemberTests.Opened(Of AISC_360_22.frmBatchAnalysis)()
+            b.txt_span.Text = "10"
+            b.cmdNewLoad.PerformClick()
+            Dim r = b.grdLoads.Rows(0)
+            r.Cells(0).Value = "D"
+            r.Cells(1).Value = "dead"
+            r.Cells(4).Value = "U"
+            r.Cells(5).Value = "1"
+            r.Cells(6).Value = "0"
+            r.Cells(8).Value = "10"
+            AiscMemberTests.Press(b.cmdSaveBasicLoads)
+            Assert.Equal(Color.Lime, b.lblBasicLoadsApplied.BackColor)
+            b.grdLoadCombs.Rows.Add("C1", "D", "1.0")
+            b.grdLoadCombs.Rows.Add("C2", "D", "2.0")
+            Ui.Dismissing(Sub() AiscMemberTests.Press(b.cmdRunAnalyses))
+            Assert.Equal(2, b.grdResults.Rows.Cast(Of DataGridViewRow)().Count(Function(x) Not x.IsNewRow))
+            Assert.Equal("12.50", CStr(b.grdResults.Rows(0).Cells(2).Value))
+            Assert.Equal("25.00", CStr(b.grdResults.Rows(1).Cells(2).Value))
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+End Class

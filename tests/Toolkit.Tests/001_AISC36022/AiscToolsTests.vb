@@ -1,0 +1,154 @@
+Imports Xunit
+
+''' <summary>AISC 360 tools reached from the main form's menus.</summary>
+<Collection("AISC 360")>
+Public Class AiscToolsTests
+    ''' <summary>A single angle (E5/F10/H2): a light axial load passes, a heavy one fails.</summary>
+    <Fact>
+    Public Sub SingleAngleLightPassesHeavyFails()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            f.mnuAngleSection.PerformClick()
+            Dim a = AiscMemberTests.Opened(Of AISC_360_22.frmAISC_360_16_angle)()
+            a.txtE5_L1.Text = "1"
+            a.txtE5_L2.Text = "1"
+            a.txtPax.Text = "1"
+            Assert.Equal(Color.LimeGreen, a.lblPassFail_11.BackColor)
+            a.txtPax.Text = "5000"
+            Assert.Equal(Color.Red, a.lblPassFail_11.BackColor)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>J10.1 flange local bending: IR = force / capacity shown.</summary>
+    <Fact>
+    Public Sub WebLocalLoadsRatioIsForceOverCapacity()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            AiscMemberTests.PickSection(f, "W8X31")
+            f.mnuWebCrippling.PerformClick()
+            Dim w = AiscMemberTests.Opened(Of AISC_360_22.frmAISCwebCrushing)()
+            w.txtFBForce.Text = "10"
+            Dim cap = CDbl(w.lblFlangeBending2.Text)
+            Assert.True(cap > 0)
+            Assert.Equal(Format(10 / cap, "IR = 0.00"), w.lblIR_LFB.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Tee 250 x 200 mm, flange 12, stem 10, Fy 345 MPa: the shear ratio is Vr/Vc, so 100 kN
+    ''' passes and ten times that fails with ten times the ratio.
+    ''' </summary>
+    <Fact>
+    Public Sub TeeSectionShearCheck()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            f.mnuTeeSection.PerformClick()
+            Dim t = AiscMemberTests.Opened(Of frmAISC360_Tee)()
+            t.optUnits_SI.Checked = True
+            t.txtTeeIn_0.Text = "250"
+            t.txtTeeIn_1.Text = "200"
+            t.txtTeeIn_2.Text = "12"
+            t.txtTeeIn_3.Text = "10"
+            t.txtIn_0.Text = "345"
+            t.txtIn_6.Text = "100"
+            Dim light = CDbl(t.lblCodeCheck_4.Text)
+            Assert.InRange(light, 0.01, 0.99)
+            t.txtIn_6.Text = "1000"
+            Dim heavy = CDbl(t.lblCodeCheck_4.Text)
+            Assert.True(heavy > 1.0)
+            Assert.InRange(heavy, light * 10 - 0.1, light * 10 + 0.1)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Prying (Manual 15th ed., LRFD): tnp = sqrt(4 T b' / (phi p Fu)) with b' = b - db/2:
+    ''' sqrt(4 x 10 x 1.125 / (0.9 x 3 x 65)) = 0.51 in.
+    ''' </summary>
+    <Fact>
+    Public Sub BoltPryingThicknessByHand()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            f.mnuBoltPryingForces.PerformClick()
+            Dim b = AiscMemberTests.Opened(Of AISC_360_22.frmBoltPrying_15Ed)()
+            b.optDesign_LRFD.Checked = True
+            Dim v = {"65", "10", "1.5", "0.75", "3", "3", "1.5", "0.8125", "20", "0.625"}
+            Dim boxes = {b.txtInput_0, b.txtInput_1, b.txtInput_2, b.txtInput_3, b.txtInput_4, b.txtInput_5, b.txtInput_6, b.txtInput_7, b.txtInput_8, b.txtInput_9}
+            For i = 0 To 9
+                boxes(i).Text = v(i)
+            Next
+            Assert.Equal("0.51", b.lblTnp9_17ab.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+End Class
+
+''' <summary>Torsion to Design Guide 9 (W section, case 1: torque at the free end).</summary>
+<Collection("AISC 360")>
+Public Class AiscTorsionTests
+    Private Shared Function MaxIR(t As AISC_360_22.frmTorsionDev) As Double
+        Return t.dgvResults.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Max(Function(r) CDbl(r.Cells(4).Value))
+    End Function
+
+    ''' <summary>With no bending at the check point the stresses, and so the ratio, scale with the torque.</summary>
+    <Fact>
+    Public Sub TorsionRatioScalesWithTorque()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            Dim opening = Ui.Dismissing(Sub() f.mnuTorsionUBChannel.PerformClick())
+            Assert.Empty(opening.Texts) ' the grade is known before the section list fills
+            Dim t = AiscMemberTests.Opened(Of AISC_360_22.frmTorsionDev)()
+            Dim item = t.lsvLoadCases.Items(1)
+            t.lsvLoadCases.FocusedItem = item
+            item.Selected = True
+            t.txtSpan.Text = "10"
+            t.txtTorque.Text = "1"
+            t.dgvFlexPoints.Rows.Add("5", "0", "0")
+            Ui.Dismissing(Sub() AiscMemberTests.Press(t.btnRunCheck))
+            Dim light = MaxIR(t)
+            Assert.InRange(light, 0.01, 0.99)
+            t.txtTorque.Text = "10"
+            Ui.Dismissing(Sub() AiscMemberTests.Press(t.btnRunCheck))
+            Dim heavy = MaxIR(t)
+            Assert.InRange(heavy, light * 10 - 0.1, light * 10 + 0.1)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+End Class
+
+''' <summary>HSS joints to Chapter K.</summary>
+<Collection("AISC 360")>
+Public Class AiscJointTests
+    ''' <summary>
+    ''' A T joint of RHS, brace axial load only: the brace ratio is Pr / Pc, with Pc the joint
+    ''' strength the form shows.
+    ''' </summary>
+    <Fact>
+    Public Sub RhsTJointRatioIsLoadOverStrength()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            f.mnuChaptK_joints.PerformClick()
+            Dim j = AiscMemberTests.Opened(Of AISC_360_22.frmAISC360_22_joints)()
+            j.optUnits_US.Checked = True
+            j.optSectionRHS.Checked = True
+            j.optUserSection.Checked = True
+            j.optJoint_0.Checked = True
+            j.txtIn_01.Text = "8" : j.txtIn_02.Text = "8" : j.txtIn_03.Text = "0.5" : j.txtIn_04.Text = "46"
+            j.txtIn_11.Text = "4" : j.txtIn_12.Text = "4" : j.txtIn_13.Text = "0.25" : j.txtIn_15.Text = "90"
+            j.txtIn_Lend.Text = "20"
+            j.txtIn_16.Text = "10"
+            Dim pc = CDbl(j.lblOut_5.Text.Split("="c)(1).Trim().Split(" "c)(0))
+            Assert.True(pc > 0)
+            Assert.Equal((10 / pc).ToString("0.00"), j.lblRes_14.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+End Class

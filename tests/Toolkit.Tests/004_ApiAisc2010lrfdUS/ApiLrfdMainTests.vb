@@ -1,0 +1,358 @@
+Imports System.Reflection
+Imports Xunit
+Imports ApiAisc2010lrfdUS
+
+Namespace ApiLrfd
+
+    ''' <summary>Helpers: the main form as the start shows it (the default instance, which Main and
+    ''' the other forms write to), with the section databases in the current folder.</summary>
+    Friend Module Lrfd
+        ''' <summary>Exceptions a form's event raised that WinForms would only report.</summary>
+        Friend ReadOnly Thrown As New List(Of Exception)
+        Private mHooked As Boolean
+
+        Friend Function Start() As frmMain
+            If Not mHooked Then
+                AddHandler Application.ThreadException, Sub(s, e) Thrown.Add(e.Exception)
+                mHooked = True
+            End If
+            Thrown.Clear()
+            Environment.CurrentDirectory = Ui.BinDir
+            Dim f As frmMain = ApiAisc2010lrfdUS.My.MyProject.Forms.frmMain
+            f.Show()
+            Ui.Pump()
+            Return f
+        End Function
+
+        Friend Sub Pick(f As frmMain, id As String)
+            f.cmdShape_All.PerformClick()
+            Dim i = f.lstSections.FindStringExact(id)
+            Assert.True(i >= 0, id & " not listed")
+            f.lstSections.SelectedIndex = i
+            Ui.Pump()
+        End Sub
+
+        Friend Function Opened(Of T As Form)() As T
+            Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+        End Function
+
+        Friend Sub CloseAll(f As Form)
+            For Each g In Application.OpenForms.Cast(Of Form)().ToList()
+                If g IsNot f Then g.Close()
+            Next
+            f.Close()
+            Assert.True(Thrown.Count = 0, String.Join(vbLf, Thrown.Select(Function(x) x.ToString())))
+        End Sub
+
+        ''' <summary>Answers Mono's file dialog as a user does: types the name and presses Open/Save.</summary>
+        Friend Function Typing(path As String) As Func(Of Form, DialogResult)
+            Return Function(frm)
+                       Dim all = Every(frm).ToList()
+                       Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso Not c.GetType().Name.Contains("Dir"))
+                       Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", "")))
+                       If box Is Nothing OrElse ok Is Nothing Then Return DialogResult.OK
+                       box.Text = path
+                       ok.PerformClick()
+                       Return frm.DialogResult
+                   End Function
+        End Function
+
+        Private Iterator Function Every(c As Control) As IEnumerable(Of Control)
+            For Each k As Control In c.Controls
+                Yield k
+                For Each kk In Every(k)
+                    Yield kk
+                Next
+            Next
+        End Function
+
+        Friend Function Answering(job As Action, path As String) As Ui.Answered
+            Return Ui.Dismissing(Function()
+                              job()
+                              Return Nothing
+                          End Function, answerFor:=Typing(path))
+        End Function
+
+        ''' <summary>A picture box has no PerformClick: raise its Click as a mouse click would.</summary>
+        Friend Sub ClickPicture(p As Control)
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p, {EventArgs.Empty})
+        End Sub
+
+        Friend Function Fails(f As frmMain) As Boolean
+            Return {f.lblPass_Fail_0, f.lblPass_Fail_1, f.lblPass_Fail_2, f.lblPass_Fail_3, f.lblPass_Fail_4, f.lblPass_Fail_5}.Any(Function(l) l.Visible AndAlso l.Text = "X")
+        End Function
+    End Module
+
+    <Collection("API AISC 2010")>
+    Public Class ApiLrfdMainTests
+
+        ''' <summary>
+        ''' W8X31, A36, LRFD, fully braced: phi.Mnx = 0.9 x 36 ksi x 30.4 in3 = 984.96 kip-in = 82.08
+        ''' kip-ft, so Mux = 41.04 kip-ft gives H1-1b ratio 0.50 (pass) and 100 kip-ft fails.
+        ''' </summary>
+        <Fact>
+        Public Sub AiscMemberCheckGivesTheHandRatio()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.txtInput_3.Text = "0"
+                f.txtInput_8.Text = "41.04"
+                Ui.Pump()
+                Assert.Equal("0.50", f.lblCodeCheck_4.Text)
+                Assert.False(Fails(f))
+                f.txtInput_8.Text = "100"
+                Ui.Pump()
+                Assert.True(Fails(f))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>A tubular goes to API RP2A-LRFD: a small axial load passes, a huge one fails.</summary>
+        <Fact>
+        Public Sub ApiTubularCheckPassesAndFails()
+            Dim f = Start()
+            Try
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
+                Ui.Pump()
+                f.txtInput_4.Text = "10"
+                f.txtInput_5.Text = "10"
+                f.txtInput_7.Text = "20"
+                Ui.Pump()
+                Dim text = String.Join(" ", {f.lblCodeCheck_0, f.lblCodeCheck_1, f.lblCodeCheck_2, f.lblCodeCheck_3, f.lblCodeCheck_4}.Select(Function(l) l.Text))
+                Assert.Contains("D", text)
+                Assert.False(Fails(f), text)
+                f.txtInput_7.Text = "5000"
+                Ui.Pump()
+                Assert.True(Fails(f))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub ShapeFiltersPropertiesPlotAndUserSection()
+            Dim f = Start()
+            Try
+                f.cmdShape_I.PerformClick()
+                Dim items = f.lstSections.Items.Cast(Of Object)().Select(Function(o) o.ToString().Trim()).ToList()
+                Assert.NotEmpty(items)
+                Assert.All(items, Sub(s) Assert.StartsWith("W", s))
+                f.cmdShape_reverse.PerformClick()
+                Assert.Equal(items.Last(), f.lstSections.Items(0).ToString().Trim())
+                f.lstSections.SelectedIndex = 0
+                Ui.Pump()
+                f.cmdViewSection.PerformClick()
+                Assert.Equal(items.Last(), Opened(Of frmPlotSection)().Text.Trim())
+                f.cmdUserSection.PerformClick()
+                Assert.True(ApiAisc2010lrfdUS.My.MyProject.Forms.frmUserSection.Visible)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub CalculationDetailsListTheGoverningCheck()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.txtInput_3.Text = "0"
+                f.txtInput_8.Text = "41.04"
+                Ui.Pump()
+                f.cmdMoreData.PerformClick()
+                Assert.Contains("Chapter F", Opened(Of frmCodeData)().txtData.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>Hydrostatic pressure on a deep tubular adds hoop stress: the check changes.</summary>
+        <Fact>
+        Public Sub HydroDataReachTheTubularCheck()
+            Dim f = Start()
+            Try
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
+                f.txtInput_4.Text = "10"
+                f.txtInput_5.Text = "10"
+                f.txtInput_7.Text = "100"
+                Ui.Pump()
+                Dim before = f.lblCodeCheck_4.Text & f.lblCodeCheck_9.Text & f.lblCodeCheck_14.Text
+                f.optHydro_0.Checked = True
+                Ui.Pump()
+                Dim shown = Ui.Dismissing(Function()
+                                              f.cmdHydroData.PerformClick()
+                                              Return Nothing
+                                          End Function, answerFor:=
+                    Function(d)
+                        Dim h = TryCast(d, frmHydroData)
+                        If h Is Nothing Then Return DialogResult.OK
+                        h.txtInput_0.Text = "300"
+                        h.txtInput_1.Text = "250"
+                        h.txtInput_2.Text = "30"
+                        h.txtInput_3.Text = "400"
+                        h.cmdApplyData.PerformClick()
+                        Return DialogResult.OK
+                    End Function)
+                Ui.Pump()
+                Dim after = f.lblCodeCheck_4.Text & f.lblCodeCheck_9.Text & f.lblCodeCheck_14.Text
+                Assert.NotEqual(before, after)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>Single span 20 ft, UDL 2 kip/ft: M = wL^2/8 = 100 kip-ft goes back to the main form.</summary>
+        <Fact>
+        Public Sub SingleSpanSendsTheMidspanMomentBack()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmd_calc_loads.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBeamAnalysisUnits)()
+                b.txt_span.Text = "20"
+                ClickPicture(b.img_UDL)
+                b.txt_load_w_1.Text = "2"
+                b.txt_dist_l_0.Text = "0"
+                b.txt_dist_l_1.Text = "20"
+                Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+                Ui.Pump()
+                Assert.Equal(100.0, Math.Abs(Val(b.lbl_moment.Text)), 0)
+                b.cmd_moment_x.PerformClick()
+                Ui.Pump()
+                Assert.Equal(100.0, Val(f.txtInput_8.Text), 0)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub ContinuousBeamFormStartsBehindItsLicenceCheck()
+            Dim f = Start()
+            Try
+                f.cmdContinuousBeam.PerformClick()
+                Ui.Pump()
+                Dim s = Opened(Of frmSpanAnalysis)()
+                Assert.NotNull(s)
+                Assert.True(s.Visible)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>Batch: one UDL basic load of 10 kN/m on 6 m, factor 1.5: M = 1.5 x 10 x 36 / 8 = 67.5 kNm.</summary>
+        <Fact>
+        Public Sub BatchCombinationGivesTheHandMoment()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmdBatchAnalysis.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBatchAnalysis)()
+                b.txt_span.Text = "6"
+                b.grdLoads.Rows.Add("L1", "dead", "0", "0", "U", "10", "0", "", "6")
+                Ui.Dismissing(Sub() b.cmdSaveBasicLoads.PerformClick())
+                b.tabLoading.SelectedIndex = 1
+                Ui.Pump()
+                b.grdLoadCombs.Rows.Add("C1", "L1", "1.5")
+                Ui.Dismissing(Sub() b.cmdRunAnalyses.PerformClick())
+                Ui.Pump()
+                Dim errs = "E:" & String.Join("|", b.lstErrors.Items.Cast(Of Object)()) & " W:" & String.Join("|", b.lstWarnings.Items.Cast(Of Object)()) & " B:" & String.Join("|", b.lstBasicLoads.Items.Cast(Of Object)()) & " D:" & String.Join("|", b.lstWarningsDataCheck.Items.Cast(Of Object)()) & " " & b.lblBasicLoadsApplied.BackColor.ToString() & " rows " & b.grdLoads.Rows.Count & "/" & b.grdLoadCombs.Rows.Count & " sect " & b.lbl_section.Text
+                Assert.True(b.grdResults.Rows.Count > 0, errs)
+                Assert.Equal(67.5, Math.Abs(Val(b.grdResults.Rows(0).Cells(2).Value)), 1)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub SavedInputOpensAgainFromTheRecentFiles()
+            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "api_lrfd_test.cod")
+            IO.File.Delete(file)
+            Dim f = Start()
+            Try
+                Pick(f, "W10X49")
+                f.txtInput_3.Text = "0"
+                f.txtInput_8.Text = "55"
+                Ui.Pump()
+                Dim ratio = f.lblCodeCheck_4.Text
+                ' Mono's save dialog cannot be answered here: the save runs as File/Save does after
+                ' the dialog (SaveData, then the file joins the recent list).
+                Dim fl = BindingFlags.NonPublic Or BindingFlags.Instance
+                GetType(frmMain).GetMethod("SaveData", fl).Invoke(f, {file})
+                Dim mru = GetType(frmMain).GetField("_m_MruList", fl).GetValue(f)
+                mru.GetType().GetMethod("Add").Invoke(mru, {file})
+                Assert.True(IO.File.Exists(file))
+                Pick(f, "W8X31")
+                f.txtInput_8.Text = "1"
+                Ui.Pump()
+                Dim item = f.mnuFileM.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text.Contains("api_lrfd_test.cod"))
+                Ui.Dismissing(Sub() item.PerformClick())
+                Ui.Pump()
+                Assert.Equal("W10X49", f.lblsection.Text.Trim())
+                Assert.Equal("55", f.txtInput_8.Text)
+                Assert.Equal(ratio, f.lblCodeCheck_4.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub PrintAndWordReportTheCheck()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.txtInput_3.Text = "0"
+                f.txtInput_8.Text = "41.04"
+                Ui.Pump()
+                Dim printed = Ui.Dismissing(Sub() f.mnuPrint.PerformClick())
+                Assert.True(printed.Texts.Count >= 2, String.Join("|", printed.Texts))
+                Dim t0 = Now.AddSeconds(-1)
+                Ui.Dismissing(Sub() f.mnuPrintWord.PerformClick())
+                Dim doc = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Word_*.txt").Select(Function(p) New IO.FileInfo(p)).Where(Function(i) i.LastWriteTime >= t0).OrderBy(Function(i) i.LastWriteTime).LastOrDefault()
+                Assert.NotNull(doc)
+                Assert.Contains("H1-1b", IO.File.ReadAllText(doc.FullName))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>phi.b set to 0.45 halves the bending strength: the 0.50 ratio becomes 1.00.</summary>
+        <Fact>
+        Public Sub PhiFactorsReachTheCheck()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.txtInput_3.Text = "0"
+                f.txtInput_8.Text = "41.04"
+                Ui.Pump()
+                f.mnuFactors.PerformClick()
+                Ui.Pump()
+                Dim p = Opened(Of frmAISC360_phi_omega)()
+                p.txtPhi_b.Text = "0.45"
+                Ui.Dismissing(Sub() p.cmdApply.PerformClick())
+                Ui.Pump()
+                Assert.Equal("1.00", f.lblCodeCheck_4.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub ToolsMenusOpenTheirScreens()
+            Dim f = Start()
+            Try
+                f.mnuConvert.PerformClick()
+                Assert.NotNull(Opened(Of frm_convert_units)())
+                Dim about = Ui.Dismissing(Sub() f.mnuHelpAbout.PerformClick())
+                Assert.Contains(about.Texts, Function(t) t.StartsWith("About"))
+                Dim help = Ui.Dismissing(Sub() f.mnuHelp.PerformClick())
+                Assert.Contains(help.Texts, Function(t) t.Contains("AiscApiLRFD2005.chm"))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,152 @@
+Imports Xunit
+Imports ApiAisc2010lrfdUS
+
+Namespace ApiLrfd
+
+    ''' <summary>The screens the main form's menus open: web local loads, angle, tee, joints.</summary>
+    <Collection("API AISC 2010")>
+    Public Class ApiLrfdToolFormTests
+
+        Private Shared Function AnyFail(g As Form, prefix As String) As Boolean
+            Return Every(g).Where(Function(c) c.Name.StartsWith(prefix) AndAlso c.Visible).Any(Function(c) c.Text.Trim() = "X" OrElse c.BackColor.ToArgb() = Color.Red.ToArgb())
+        End Function
+
+        Private Shared Iterator Function Every(c As Control) As IEnumerable(Of Control)
+            For Each k As Control In c.Controls
+                Yield k
+                For Each kk In Every(k)
+                    Yield kk
+                Next
+            Next
+        End Function
+
+        ''' <summary>W8X31 web local yielding at the end: IR = force / capacity shown.</summary>
+        <Fact>
+        Public Sub WebLocalYieldingRatioIsForceOverCapacity()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.mnuWebCrippling.PerformClick()
+                Ui.Pump()
+                Dim w = ApiAisc2010lrfdUS.My.MyProject.Forms.frmAISCwebCrushing
+                w.txtBearingN.Text = "4"
+                w.chkLWY.Checked = True
+                w.txtFBForce.Text = "10"
+                Ui.Pump()
+                Dim cap = Val(w.lblWebYielding2.Text)
+                Assert.True(cap > 0)
+                Assert.Equal("IR = " & Format(10 / cap, "0.00"), w.lblIR_LWY.Text)
+                Assert.NotEqual("X", w.lblPassFail_LWY.Text)
+                w.txtFBForce.Text = CStr(Math.Ceiling(cap * 2))
+                Ui.Pump()
+                Assert.Equal("X", w.lblPassFail_LWY.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub SingleAnglePassesAndFailsOnAxialLoad()
+            Dim f = Start()
+            Try
+                f.mnuAngleSection.PerformClick()
+                Ui.Pump()
+                Dim a = Opened(Of frmAISC_360_angle)()
+                a.lstSections.SelectedIndex = a.lstSections.Items.Count - 1
+                a.txtPax.Text = "1"
+                a.cmdRun.PerformClick()
+                Ui.Pump()
+                Assert.False(AnyFail(a, "lblPassFail"))
+                a.txtPax.Text = "5000"
+                a.cmdRun.PerformClick()
+                Ui.Pump()
+                Assert.True(AnyFail(a, "lblPassFail"))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub TeeSectionPassesAndFailsOnMoment()
+            Dim f = Start()
+            Try
+                f.mnuTeeSection.PerformClick()
+                Ui.Pump()
+                Dim t = Opened(Of frmAISC360_Tee)()
+                ' Fy is checked in MPa (100 to 800), so the tee is entered in SI units.
+                t.optUnits_SI.Checked = True
+                t.txtTeeIn_0.Text = "200"
+                t.txtTeeIn_1.Text = "200"
+                t.txtTeeIn_2.Text = "12"
+                t.txtTeeIn_3.Text = "10"
+                t.txtIn_0.Text = "355"
+                t.txtIn_1.Text = "1000"
+                t.txtIn_2.Text = "1000"
+                t.txtIn_3.Text = "1000"
+                t.txtIn_4.Text = "10"
+                t.txtIn_5.Text = "1"
+                Ui.Pump()
+                Assert.False(AnyFail(t, "lblPass_Fail"))
+                t.txtIn_5.Text = "5000"
+                Ui.Pump()
+                Assert.True(AnyFail(t, "lblPass_Fail"))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' X joint, chord 24 x 0.75 in can, brace 12 in (beta 0.5), then across a 0.5 in chord with a
+        ''' 24 in can: r = 24 / (2.5 x 24) = 0.4, factor = 0.4 + 0.6 x (0.5 / 0.75)^2 = 0.667.
+        ''' </summary>
+        <Fact>
+        Public Sub XJointCapacityAcrossTheChordIsReducedByTheCanFactor()
+            Dim f = Start()
+            Try
+                f.mnuAPIjoints.PerformClick()
+                Ui.Pump()
+                Dim j = ApiAisc2010lrfdUS.My.MyProject.Forms.frmApiPunchLRFD_1
+                j.optJoint_Xwo.Checked = True
+                j.txtInput_0.Text = "24"
+                j.txtInput_1.Text = "0.75"
+                j.txtInput_2.Text = "50"
+                j.txtInput_3.Text = "65"
+                j.txtInput_7.Text = "12"
+                j.txtInput_8.Text = "0.5"
+                j.txtInput_9.Text = "50"
+                j.txtInput_10.Text = "100"
+                j.txtInput_13.Text = "90"
+                Ui.Pump()
+                Dim cap = Val(j.lbl_cap_1.Text)
+                Assert.True(cap > 0, j.lblerror.Text)
+                Assert.Equal("", j.lblPass_Fail_0.Text)
+                j.cmd_X_chords.PerformClick()
+                Ui.Pump()
+                Dim x = ApiAisc2010lrfdUS.My.MyProject.Forms.frmApiPunchLRFD_3
+                x.txtTn.Text = "0.5"
+                x.txtLc.Text = "24"
+                Ui.Pump()
+                Assert.Contains("r = 0.400", x.lblResults.Text)
+                Assert.Contains("= 0.667", x.lblResults.Text)
+                Assert.Contains(Format(cap * (0.4 + 0.6 * (0.5 / 0.75) ^ 2), "0.0"), x.lblResults.Text)
+                Dim t0 = Now.AddSeconds(-1)
+                Ui.Dismissing(Sub() x.cmdWord.PerformClick())
+                Dim doc = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Word_*.txt").Select(Function(p) New IO.FileInfo(p)).Where(Function(i) i.LastWriteTime >= t0).OrderBy(Function(i) i.LastWriteTime).LastOrDefault()
+                Assert.NotNull(doc)
+                Dim text = IO.File.ReadAllText(doc.FullName)
+                Assert.Contains("Punch check to API RP2A  LRFD", text)
+                Assert.Contains("load transfer across the chord", text)
+                Assert.DoesNotContain("Joint capacities", text)
+                ' The joint form's own report goes on to its capacities and code check.
+                Dim t1 = Now.AddSeconds(-1)
+                Ui.Dismissing(Sub() j.mnuMSWord.PerformClick())
+                Dim full = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Word_*.txt").Select(Function(p) New IO.FileInfo(p)).Where(Function(i) i.LastWriteTime >= t1).OrderBy(Function(i) i.LastWriteTime).Last()
+                Assert.Contains("Joint capacities", IO.File.ReadAllText(full.FullName))
+                Dim printed = Ui.Dismissing(Sub() j.mnuPrint.PerformClick())
+                Assert.True(printed.Texts.Count >= 2, String.Join("|", printed.Texts))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+    End Class
+End Namespace
