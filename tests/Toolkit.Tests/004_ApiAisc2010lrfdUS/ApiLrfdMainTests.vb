@@ -144,7 +144,7 @@ Namespace ApiLrfd
                 f.lstSections.SelectedIndex = 0
                 Ui.Pump()
                 f.cmdViewSection.PerformClick()
-                Assert.Equal(items.Last(), Opened(Of frmPlotSection)().Text.Trim())
+                Assert.Equal(items.Last(), Opened(Of ApiAisc2010lrfdUS.frmPlotSection)().Text.Trim())
                 f.cmdUserSection.PerformClick()
                 Assert.True(ApiAisc2010lrfdUS.My.MyProject.Forms.frmUserSection.Visible)
             Finally
@@ -161,7 +161,7 @@ Namespace ApiLrfd
                 f.txtInput_8.Text = "41.04"
                 Ui.Pump()
                 f.cmdMoreData.PerformClick()
-                Assert.Contains("Chapter F", Opened(Of frmCodeData)().txtData.Text)
+                Assert.Contains("Chapter F", Opened(Of ApiAisc2010lrfdUS.frmCodeData)().txtData.Text)
             Finally
                 CloseAll(f)
             End Try
@@ -345,7 +345,7 @@ Namespace ApiLrfd
             Dim f = Start()
             Try
                 f.mnuConvert.PerformClick()
-                Assert.NotNull(Opened(Of frm_convert_units)())
+                Assert.NotNull(Opened(Of ApiAisc2010lrfdUS.frm_convert_units)())
                 Dim about = Ui.Dismissing(Sub() f.mnuHelpAbout.PerformClick())
                 Assert.Contains(about.Texts, Function(t) t.StartsWith("About"))
                 Dim help = Ui.Dismissing(Sub() f.mnuHelp.PerformClick())

@@ -72,7 +72,7 @@ Namespace ApiLrfd
             Try
                 f.mnuTeeSection.PerformClick()
                 Ui.Pump()
-                Dim t = Opened(Of frmAISC360_Tee)()
+                Dim t = Opened(Of ApiAisc2010lrfdUS.frmAISC360_Tee)()
                 ' Fy is checked in MPa (100 to 800), so the tee is entered in SI units.
                 t.optUnits_SI.Checked = True
                 t.txtTeeIn_0.Text = "200"

@@ -95,7 +95,7 @@ Namespace ApiWsd
                 Ui.Pump()
                 Assert.True(Fails(f))
                 f.cmdMoreData.PerformClick()
-                Assert.Contains("API", Opened(Of frmCodeData)().txtData.Text)
+                Assert.Contains("API", Opened(Of ApiAisc2010wsdUS.frmCodeData)().txtData.Text)
             Finally
                 CloseAll(f)
             End Try
@@ -264,7 +264,7 @@ Namespace ApiWsd
                 f.mnuAngleSection.PerformClick()
                 Assert.NotNull(Opened(Of frmAISC_360_angle)())
                 f.mnuTeeSection.PerformClick()
-                Assert.NotNull(Opened(Of frmAISC360_Tee)())
+                Assert.NotNull(Opened(Of ApiAisc2010wsdUS.frmAISC360_Tee)())
                 f.mnuConvertUnits.PerformClick()
                 Assert.True(ApiAisc2010wsdUS.My.MyProject.Forms.frm_convert_units.Visible)
                 Dim about = Ui.Dismissing(Sub() f.mnuHelpAbout.PerformClick())

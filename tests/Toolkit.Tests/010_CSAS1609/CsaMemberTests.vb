@@ -73,7 +73,7 @@ Namespace CsaS1609
                 Loads(f, "6000", "50", "10")
                 f.cmdMoreData.PerformClick()
                 Pump()
-                Dim cd = Application.OpenForms.OfType(Of frmCodeData)().Last()
+                Dim cd = Application.OpenForms.OfType(Of CSA_S16_09.frmCodeData)().Last()
                 Assert.Contains("13.6", cd.txtData.Text)
                 Assert.Contains("13.8", cd.txtData.Text)
                 cd.Close()
@@ -99,7 +99,7 @@ Namespace CsaS1609
                 SelectSection(f, "W8X31")
                 f.cmdViewSection.PerformClick()
                 Pump()
-                Dim plot = Application.OpenForms.OfType(Of frmPlotSection)().Last()
+                Dim plot = Application.OpenForms.OfType(Of CSA_S16_09.frmPlotSection)().Last()
                 plot.Close()
             Finally
                 f.Close()

@@ -94,7 +94,7 @@ Namespace Norsok004
 
                 j.cmdCalcDetails.PerformClick()
                 Pump()
-                Dim cd = Application.OpenForms.OfType(Of frmCodeData)().Last()
+                Dim cd = Application.OpenForms.OfType(Of Norsok004_2013.frmCodeData)().Last()
                 Assert.Contains("6.4.3.4", cd.txtData.Text)
                 Assert.Contains("Can factor = 0.695", cd.txtData.Text)
                 cd.Close()

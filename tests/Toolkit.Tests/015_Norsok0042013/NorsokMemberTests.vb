@@ -164,7 +164,7 @@ Namespace Norsok004
                 Loads(f, "100", "5")
                 f.cmdViewCalcData.PerformClick()
                 Pump()
-                Dim cd = Application.OpenForms.OfType(Of frmCodeData)().Last()
+                Dim cd = Application.OpenForms.OfType(Of Norsok004_2013.frmCodeData)().Last()
                 Assert.Contains("6.3", cd.txtData.Text)
                 cd.Close()
 

@@ -87,7 +87,7 @@ Namespace RoarkRingsTests
                 b.cmdViewInputFile.PerformClick()
                 b.cmdViewOutputFile.PerformClick()
                 Pump()
-                Dim editors = Application.OpenForms.OfType(Of frmMainTextEditor)().ToList()
+                Dim editors = Application.OpenForms.OfType(Of RoarkRings.frmMainTextEditor)().ToList()
                 Assert.Equal(2, editors.Count)
                 Assert.Contains("RESTRAINT", editors(0).rtbDoc.Text)
                 Assert.Contains("Reactions", editors(1).rtbDoc.Text)

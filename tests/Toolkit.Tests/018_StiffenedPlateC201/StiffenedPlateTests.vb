@@ -38,9 +38,9 @@ Namespace StiffenedPlate
                 .Where(Function(l) l.Text.Trim <> "").Select(Function(l) Double.Parse(l.Text, Globalization.CultureInfo.InvariantCulture)).ToArray()
         End Function
 
-        Private Shared Function CodeData() As frmCodeData
+        Private Shared Function CodeData() As StiffenedPlateC201.frmCodeData
             Pump()
-            Return Application.OpenForms.OfType(Of frmCodeData)().Last()
+            Return Application.OpenForms.OfType(Of StiffenedPlateC201.frmCodeData)().Last()
         End Function
 
         <Fact>

@@ -1,0 +1,81 @@
+Imports Xunit
+
+''' <summary>
+''' The member code check of BS_EN_19902_2007 (frmMain): tubulars to BS EN ISO 19902, other shapes
+''' to EN 1993-1-1, run through the form's own inputs.
+''' </summary>
+<Collection("BS EN programs")>
+Public Class MemberCheckTests19902
+
+    Friend Shared Function OpenMain() As BS_EN_19902_2007.frmMain
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        ' The start's main form is the default instance: the run objects write their results there.
+        Dim f = BS_EN_19902_2007.My.MyProject.Forms.frmMain
+        f.Show()
+        Ui.Pump()
+        Return f
+    End Function
+
+    Friend Shared Function Failed(lbl As Label) As Boolean
+        Return lbl.Visible AndAlso lbl.BackColor = Color.Red
+    End Function
+
+    Friend Shared Function Passed(lbl As Label) As Boolean
+        Return lbl.Visible AndAlso lbl.BackColor = Color.Lime
+    End Function
+
+    <Fact>
+    Public Sub TubularIsCheckedTo19902AndAnOverloadFails()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "CHS 219.1x8.0"
+        Ui.Pump()
+        Assert.Equal("O", f.SectionObject.Shape)
+        f.txtInput_4.Text = "3000"
+        f.txtInput_5.Text = "3000"
+        f.txtInput_7.Text = "100"
+        Ui.Pump()
+        Assert.Equal("BSEN19902", f.CodeCheckObject.CodeCheckUsed)
+        Assert.True(Passed(f.lblPass_Fail_1), "100 kN on a CHS 219.1x8 passes")
+        Assert.True(Val(f.lbl_res_9.Text) < 0.2)
+
+        f.txtInput_8.Text = "400"
+        Ui.Pump()
+        Assert.True(Failed(f.lblPass_Fail_1), "400 kNm on a CHS 219.1x8 fails")
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ISectionIsCheckedToEC3AndLcrTReachesTheCheck()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        Assert.Equal("EC3_2005", f.CodeCheckObject.CodeCheckUsed)
+        f.txtInput_3.Text = "2000"
+        f.txtInput_4.Text = "2000"
+        f.txtInput_5.Text = "2000"
+        f.txtInput_8.Text = "30"
+        Ui.Pump()
+        Dim passMsgs = String.Join("|", f.lstErrors.Items.Cast(Of Object)())
+        Assert.False(f.lstErrors.Visible, passMsgs)
+        Assert.False(Failed(f.lblPass_Fail_0) Or Failed(f.lblPass_Fail_1) Or Failed(f.lblPass_Fail_2))
+
+        ' Mc,y,Rd of a UB 203x133x25 in S 275 is about 71 kNm: 100 kNm fails.
+        f.txtInput_8.Text = "100"
+        Ui.Pump()
+        Assert.True(Failed(f.lblPass_Fail_0) Or Failed(f.lblPass_Fail_1) Or Failed(f.lblPass_Fail_2))
+
+        ' The torsional-flexural buckling length is its own input (it used to overwrite kc) and
+        ' reaches the calculation the user views.
+        f.txtInput_8.Text = "0"
+        f.txtInput_7.Text = "100"
+        f.txtLcrT.Text = "2500"
+        Ui.Pump()
+        Assert.Equal("1.00", f.txtInput_13.Text)
+        f.cmdViewCalcData.PerformClick()
+        Ui.Pump()
+        Dim view = Application.OpenForms.OfType(Of BS_EN_19902_2007.frmMainTextEditor)().Last()
+        Assert.Contains("Lcr.T = 2500.00", view.rtbDoc.Text)
+        view.Close()
+        f.Close()
+    End Sub
+End Class

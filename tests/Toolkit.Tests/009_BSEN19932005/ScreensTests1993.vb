@@ -1,0 +1,70 @@
+Imports Xunit
+
+''' <summary>
+''' The screens BS_EN_1993_2005 opens from its main form: section plot and code data, factor
+''' screens, beam analyses, web check, torsion, EN 1993-1-8 joints and the single-angle check.
+''' </summary>
+<Collection("BS EN programs")>
+Public Class ScreensTests1993
+
+    Private Shared Function Opened(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+    End Function
+
+    <Fact>
+    Public Sub EveryToolScreenOpensFromTheMainForm()
+        Dim f = MemberCheckTests1993.OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        f.txtInput_8.Text = "30"
+        Ui.Pump()
+        Dim shown = Ui.Dismissing(Sub() f.cmdBetaFactors.PerformClick())
+        Assert.Contains(shown.Texts, Function(t) t.StartsWith("Cm factors"))
+        shown = Ui.Dismissing(Sub() f.mnuSettings.PerformClick())
+        Assert.Contains(shown.Texts, Function(t) t.StartsWith("Settings"))
+
+        For Each item In New ToolStripItem() {f.mnuWebTransverse, f.mnuTorsionToSCIP385, f.mnu_Part_8_joints, f.SingleAngleToolStripMenuItem}
+            Ui.Dismissing(Sub() item.PerformClick())
+        Next
+        For Each b In New Button() {f.cmdPlotSection, f.cmdMoreData, f.cmdSN003, f.cmdBeamAnalysis, f.cmdContinuousBeam}
+            Ui.Dismissing(Sub() b.PerformClick())
+        Next
+        Ui.Pump()
+        Dim names = Application.OpenForms.Cast(Of Form)().Select(Function(x) x.GetType().Name).ToList()
+        For Each n In {"frmPlotSection", "frmMainTextEditor", "frmC1C2", "frmBeamAnalysisUnits", "frmSpanAnalysis",
+                       "frmShear1993_1_5", "frmTorsionDev", "BSEN_19931_8_joints", "frmAngleMain"}
+            Assert.Contains(n, names)
+        Next
+        For Each x In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot f).ToList()
+            x.Close()
+        Next
+        f.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The beam analysis form shared with BS_EN_19902_2007: 6 m span, 10 kN/m UDL plus a 20 kN
+    ''' point load at mid-span: M = 10 x 36 / 8 + 20 x 6 / 4 = 75 kNm.
+    ''' </summary>
+    <Fact>
+    Public Sub SingleSpanBeamAnalysisAddsLoads()
+        Dim f = MemberCheckTests1993.OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        f.cmdBeamAnalysis.PerformClick()
+        Ui.Pump()
+        Dim b = Opened(Of BS_EN_1993_2005.frmBeamAnalysisUnits)()
+        b.txt_span.Text = "6"
+        ToolFormsTests19902.ClickPicture(b.img_UDL)
+        b.txt_load_w_1.Text = "10"
+        b.txt_dist_l_0.Text = "0"
+        b.txt_dist_l_1.Text = "6"
+        b.cmd_add_load.PerformClick()
+        ToolFormsTests19902.ClickPicture(b.img_point_load)
+        b.txt_load_w_1.Text = "20"
+        b.txt_dist_l_0.Text = "3"
+        b.cmd_add_load.PerformClick()
+        Ui.Pump()
+        Assert.Equal("75.00", b.lbl_max_moment.Text)
+        b.Close()
+        f.Close()
+    End Sub
+End Class
