@@ -77,3 +77,27 @@ Public Module Ui
         Next
     End Sub
 End Module
+
+''' <summary>
+''' Around every test: the test starts in its own output folder (where the data files are), and a
+''' test that hangs (a window nobody answers) ends the run instead of blocking it.
+''' </summary>
+<AttributeUsage(AttributeTargets.Assembly Or AttributeTargets.Class Or AttributeTargets.Method)>
+Public Class EachTestAttribute
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+
+    Private mWatchdog As Threading.Timer
+
+    Public Overrides Sub Before(methodUnderTest As Reflection.MethodInfo)
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Dim name = methodUnderTest.DeclaringType.Name & "." & methodUnderTest.Name
+        mWatchdog = New Threading.Timer(Sub()
+                                            Console.Error.WriteLine("Test hung: " & name)
+                                            Environment.Exit(3)
+                                        End Sub, Nothing, 180000, Threading.Timeout.Infinite)
+    End Sub
+
+    Public Overrides Sub After(methodUnderTest As Reflection.MethodInfo)
+        mWatchdog.Dispose()
+    End Sub
+End Class

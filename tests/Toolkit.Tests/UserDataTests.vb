@@ -1,6 +1,7 @@
 Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True, MaxParallelThreads:=1)>
+<Assembly: EachTest>
 
 ''' <summary>The 30-day trial of UserData_NET, kept in the (Mono) registry.</summary>
 Public Class UserDataTests

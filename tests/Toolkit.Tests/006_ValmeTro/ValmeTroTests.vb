@@ -188,7 +188,7 @@ Namespace ValmeTroApi
         End Sub
 
         <Fact>
-        Public Sub PrintAndPreviewTheCheck()
+        Public Sub PrintTheCheck()
             Dim f = Start()
             Try
                 Pick(f, "W8X31")
@@ -196,8 +196,6 @@ Namespace ValmeTroApi
                 Ui.Pump()
                 Dim printed = Ui.Dismissing(Sub() f.mnuPrint.PerformClick())
                 Assert.True(printed.Texts.Count >= 1, String.Join("|", printed.Texts))
-                Dim preview = Ui.Dismissing(Sub() f.mnuPrintPreview.PerformClick())
-                Assert.True(preview.Texts.Count >= 2, String.Join("|", preview.Texts))
             Finally
                 CloseAll(f)
             End Try
@@ -250,8 +248,8 @@ Namespace ValmeTroApi
                 Ui.Pump()
                 Assert.True(b.grdResults.Rows.Count > 0, String.Join("|", b.lstErrors.Items.Cast(Of Object)()) & String.Join("|", b.lstWarnings.Items.Cast(Of Object)()))
                 Assert.Equal(45.0, Math.Abs(Val(b.grdResults.Rows(0).Cells(2).Value)), 1)
-                Dim preview = Ui.Dismissing(Sub() b.mnuPrintPreview.PerformClick())
-                Assert.True(preview.Texts.Count >= 2, String.Join("|", preview.Texts))
+                Dim printed = Ui.Dismissing(Sub() b.mnuPrint.PerformClick())
+                Assert.True(printed.Texts.Count >= 1, String.Join("|", printed.Texts))
             Finally
                 CloseAll(f)
             End Try

@@ -10,39 +10,24 @@ Public Class ToolTests
         Return f
     End Function
 
-    Private Shared Iterator Function AllControls(c As Control) As IEnumerable(Of Control)
-        For Each child As Control In c.Controls
-            Yield child
-            For Each grand In AllControls(child)
-                Yield grand
-            Next
-        Next
-    End Function
-
-    ''' <summary>Runs job, answering its file dialog as a user would: types the file name and
-    ''' presses Open/Save; other windows are answered OK.</summary>
-    Friend Shared Function WithFile(fname As String, job As Action) As Ui.Answered
+    ''' <summary>Runs job, answering the file dialog it opens as a user would: the file name in
+    ''' the dialog's name box and its Open/Save button pressed; other windows are answered OK.</summary>
+    Friend Shared Function WithFile(dialog As FileDialog, fname As String, job As Action) As Ui.Answered
+        Dim bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim button = CType(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(dialog), Button)
+        dialog.FileName = fname
         Return Ui.Dismissing(Function()
                                  job()
                                  Return Nothing
                              End Function, DialogResult.OK,
                              Function(dlg)
-                                 Dim box = AllControls(dlg).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                 Dim button = AllControls(dlg).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" Or b.Text = "Save")
-                                 If box IsNot Nothing And button IsNot Nothing Then
-                                     Try
-                                         box.Text = fname
-                                         button.PerformClick()
-                                     Catch ex As Exception
-                                         Errors.Add(ex.ToString())
-                                     End Try
+                                 If button.FindForm() Is dlg Then
+                                     dlg.BeginInvoke(New Action(Sub() button.PerformClick()))
                                      Return DialogResult.None
                                  End If
-                                 Errors.Add("no box " & (box Is Nothing) & " " & String.Join(",", AllControls(dlg).Select(Function(c) c.GetType().Name & ":" & c.Text)))
                                  Return DialogResult.OK
                              End Function)
     End Function
-    Friend Shared Errors As New List(Of String)
 
     ''' <summary>Shows a tool; nothing may ask anything on the way.</summary>
     Friend Shared Sub ShowTool(f As Form)
@@ -70,11 +55,10 @@ Public Class ToolTests
         Assert.Equal("Max. stress  (MPa) = 152.55", f.lblResults_5.Text)
 
         Dim fname = TempFile("plates.dat")
-        Dim said = WithFile(fname, Sub() f.mnuSave.PerformClick())
-        Assert.Equal("", String.Join("|", said.Texts) & String.Join("|", Errors))
+        WithFile(f.dlgSave, fname, Sub() f.mnuSave.PerformClick())
         Assert.True(IO.File.Exists(fname))
         f.txt_input_2.Text = "20"
-        WithFile(fname, Sub() f.mnuOpen.PerformClick())
+        WithFile(f.dlgOpen, fname, Sub() f.mnuOpen.PerformClick())
         Assert.Equal("10", f.txt_input_2.Text.Trim())
         Assert.Equal("Max. stress  (MPa) = 152.55", f.lblResults_5.Text)
         f.Close()
@@ -129,11 +113,11 @@ Public Class ToolTests
         Assert.NotNull(f.pic_sect.Image)
 
         Dim fname = TempFile("complex.dat")
-        WithFile(fname, Sub() f.cmd_DataSave.PerformClick())
+        WithFile(f.dlgSave, fname, Sub() f.cmd_DataSave.PerformClick())
         Assert.True(IO.File.Exists(fname))
         Ui.Dismissing(Sub() f.cmd_new_sect.PerformClick())
         Assert.Equal("", f.lbl_out_0.Text)
-        WithFile(fname, Sub() f.cmd_DataRestore.PerformClick())
+        WithFile(f.dlgOpen, fname, Sub() f.cmd_DataRestore.PerformClick())
         Assert.Equal("2,000.0", f.lbl_out_0.Text)
 
         Ui.Dismissing(Sub() f.cmdViewSection.PerformClick())

@@ -1,0 +1,188 @@
+Imports System.Reflection
+Imports Xunit
+Imports ValmeTro
+
+Namespace ValmeTroApi
+
+    ''' <summary>The API WSD joint punching forms of ValmeTro.exe (API joint menu).</summary>
+    Public Class ApiPunchWsdTests
+        Private Shared ReadOnly Thrown As New List(Of Exception)
+        Private Shared mHooked As Boolean
+
+        Private Shared Function Start() As frmMain
+            If Not mHooked Then
+                AddHandler Application.ThreadException, Sub(s, e) Thrown.Add(e.Exception)
+                mHooked = True
+            End If
+            Thrown.Clear()
+            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            Dim f As frmMain = ValmeTro.My.MyProject.Forms.frmMain
+            f.Show()
+            Ui.Pump()
+            Return f
+        End Function
+
+        Private Shared Sub CloseAll(f As Form)
+            For Each g In Application.OpenForms.Cast(Of Form)().ToList()
+                If g IsNot f Then g.Close()
+            Next
+            f.Close()
+            Assert.True(Thrown.Count = 0, String.Join(vbLf, Thrown.Select(Function(x) x.ToString())))
+        End Sub
+
+        ''' <summary>Chord 1000 x 25, brace 500 x 12.5 (Fy 345, chord Fut 490), T joint at 90 deg, brace
+        ''' axial 500 kN, no chord load. Fyc = min(345, 2/3 490) = 326.7; gamma 20, tau 0.5, beta 0.5.
+        ''' fa = 500e3 / 19144 = 26.12 MPa, vp = 0.5 x 26.12 = 13.06; Qq = 1.1 + 0.2/0.5 = 1.5,
+        ''' vpa = 1.5 x 326.7 / (0.6 x 20) = 40.83: eq 4.3.1-3b = 13.06/40.83 = 0.32.
+        ''' eq 4.1-1 = 345 x 20 x 0.5 / (326.7 x (11 + 3)) = 0.75.</summary>
+        Private Shared Sub EnterTJoint(j As Object)
+            j.txtInput_0.Text = "1000"
+            j.txtInput_1.Text = "25"
+            j.txtInput_2.Text = "345"
+            j.txtInput_3.Text = "490"
+            j.txtInput_7.Text = "500"
+            j.txtInput_8.Text = "12.5"
+            j.txtInput_9.Text = "345"
+            j.txtInput_10.Text = "500"
+            j.txtInput_13.Text = "90"
+            j.optJoint_1.Checked = True
+            Ui.Pump()
+        End Sub
+
+        <Fact>
+        Public Sub Punching1993GivesTheHandRatiosAndReports()
+            Dim f = Start()
+            Try
+                f.mnuJoint1989.PerformClick()
+                Ui.Pump()
+                Dim j = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_1993
+                EnterTJoint(j)
+                Assert.Equal("0.75", j.lblIR1.Text)
+                Assert.Equal("0.32", j.lbl3b.Text)
+                Assert.Equal("", j.lblPass_Fail_2.Text)
+                j.txtInput_10.Text = "2000"
+                Ui.Pump()
+                Assert.Equal("X", j.lblPass_Fail_2.Text)
+                Dim printed = Ui.Dismissing(Sub() j.mnuPrint.PerformClick())
+                Assert.True(printed.Texts.Count >= 1, String.Join("|", printed.Texts))
+                Dim t0 = Now.AddSeconds(-1)
+                Ui.Dismissing(Sub() j.mnuPrintMSWord.PerformClick())
+                Dim doc = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Word_*.txt").Select(Function(p) New IO.FileInfo(p)).Where(Function(i) i.LastWriteTime >= t0).OrderBy(Function(i) i.LastWriteTime).LastOrDefault()
+                Assert.NotNull(doc)
+                Dim txt = IO.File.ReadAllText(doc.FullName)
+                Assert.Contains("eq (4.3.1-3b)", txt)
+                Assert.Contains("FAILS", txt)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>The 2000 form runs the same punching shear check; its file saves and opens
+        ''' again from the recent list, and its X-chord sub-form takes the can reduction
+        ''' r = Lc/(2.5 D) = 1000/2500 = 0.4, r + (1 - r)(Tn/Tc)^2 = 0.4 + 0.6 x 0.25 = 0.550.</summary>
+        <Fact>
+        Public Sub Punching2000ChecksSavesOpensAndReducesForTheCan()
+            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "punch2000_test.dat")
+            IO.File.Delete(file)
+            Dim f = Start()
+            Try
+                f.mnuJoint2000.PerformClick()
+                Ui.Pump()
+                Dim j = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_2000
+                EnterTJoint(j)
+                Assert.Equal("0.75", j.lblIR1.Text)
+                Assert.Equal("0.32", j.lbl3b.Text)
+                Dim fl = BindingFlags.NonPublic Or BindingFlags.Instance
+                GetType(frmApiPunchWSD_2000).GetMethod("SaveDataFile", fl).Invoke(j, {file})
+                j.m_MruList.Add(file)
+                j.txtInput_10.Text = "2000"
+                Ui.Pump()
+                Assert.Equal("X", j.lblPass_Fail_2.Text)
+                Dim item = j.mnuFileM.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text.Contains("punch2000_test.dat"))
+                Ui.Dismissing(Sub() item.PerformClick())
+                Ui.Pump()
+                Assert.Equal(500.0, Val(j.txtInput_10.Text))
+                Assert.Equal("0.32", j.lbl3b.Text)
+
+                j.optJoint_2.Checked = True
+                Ui.Pump()
+                Assert.True(j.cmd_X_chords.Enabled)
+                j.cmd_X_chords.PerformClick()
+                Ui.Pump()
+                Dim x = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_3_2000
+                x.txtTn.Text = "12.5"
+                x.txtLc.Text = "1000"
+                Ui.Pump()
+                Assert.Contains("= 0.550", x.lblResults.Text)
+                j.optJointconfig_1.Checked = True
+                j.cmd_olap.PerformClick()
+                Ui.Pump()
+                Assert.True(ValmeTro.My.MyProject.Forms.frmApiPunchWSD_2.Visible)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>22nd Ed (2014) joint: a small brace load passes, a large one fails.</summary>
+        <Fact>
+        Public Sub Punching2014PassesAndFails()
+            Dim f = Start()
+            Try
+                f.mnuJoint2007.PerformClick()
+                Ui.Pump()
+                Dim j = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_2014
+                j.txtInput_0.Text = "1000"
+                j.txtInput_1.Text = "25"
+                j.txtInput_2.Text = "345"
+                j.txtInput_7.Text = "500"
+                j.txtInput_8.Text = "12.5"
+                j.txtInput_9.Text = "345"
+                j.txtInput_10.Text = "100"
+                j.txtInput_13.Text = "90"
+                j.optJoint_1.Checked = True
+                Ui.Pump()
+                Assert.NotEqual("X", j.lblPass_Fail_0.Text)
+                j.txtInput_10.Text = "20000"
+                Ui.Pump()
+                Assert.Equal("X", j.lblPass_Fail_0.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+    End Class
+
+    ''' <summary>Api22_Aisc89.exe: the same forms with 003's run object and its API 22nd Ed tubular
+    ''' check.</summary>
+    Public Class Api22Aisc89Tests
+        <Fact>
+        Public Sub StartsAndChecksATubularToApi22()
+            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            Dim f = Api22_Aisc89.My.MyProject.Forms.frmMain
+            f.Show()
+            Ui.Pump()
+            Try
+                f.Combo_sect.SelectedIndex = f.Combo_sect.FindStringExact("American")
+                Ui.Pump()
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = 0
+                f.txtInput_4.Text = "3000"
+                f.txtInput_5.Text = "3000"
+                f.txtInput_7.Text = "10"
+                Ui.Pump()
+                Dim fails = Function() {f.lblPass_Fail_0, f.lblPass_Fail_1, f.lblPass_Fail_2, f.lblPass_Fail_3, f.lblPass_Fail_4}.Any(Function(l) l.Visible AndAlso l.Text = "X")
+                Assert.False(fails())
+                f.txtInput_7.Text = "5000"
+                Ui.Pump()
+                Assert.True(fails())
+                f.cmdMoreData.PerformClick()
+                Ui.Pump()
+                Dim ed = Application.OpenForms.OfType(Of Api22_Aisc89.frmMainTextEditor)().LastOrDefault()
+                Assert.Contains("22", ed.rtbDoc.Text)
+            Finally
+                For Each g In Application.OpenForms.Cast(Of Form)().ToList()
+                    g.Close()
+                Next
+            End Try
+        End Sub
+    End Class
+End Namespace
