@@ -155,7 +155,6 @@ Friend Class cValmeTroRun
                     txt = mCC.CalculationDetails
                     cap = "Code check detail calculations"
                     DisplayData(txt, cap)
-                    mCC.CalculationDetails = txt
             End Select
         End Set
     End Property

@@ -1220,7 +1220,7 @@ Friend Class CAngleCodeCheck
         End If
 
     End Function 'LRFD_Sect513
-    Private Function WSD_Sect511(ByRef B As Double, ByRef t As Double, ByRef Q As Double) As Double
+    Private Function WSD_Sect511(ByVal B As Double, ByVal t As Double, ByRef Q As Double) As Double
         'AISC WSD L 1989
         'flange design allowable stress in bending
         'b_t = local buckling slenderness   (really H_T for angles)

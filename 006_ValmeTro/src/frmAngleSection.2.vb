@@ -218,13 +218,13 @@ Partial Friend Class frmAngleSection
 			Next i
 
 			bError = False
-			mSectionsFileName = "sect_ang.dat"
+			mSectionsFileName = "Sect_ANG.dat"
 			modAngleSectionPropertiesData.Read_Input_File(mSectionsFileName, CMDialog1Open, bError)
 			If bError Then
 				System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 			Else
 				Read_Input_File(mSectionsFileName, bError)
-				LoadSectionsListbox(lstSections)
+				modAngleSectionPropertiesData.LoadSectionsListbox(lstSections)
 				lstSections.SelectedIndex = 1
 			End If
 			mLoadingTheForm = False
@@ -378,7 +378,7 @@ Partial Friend Class frmAngleSection
 		Call PassFail(lblPassFail_0, mIR(50))
 	End Sub
 
-	Private Sub lstGrade_SelectedIndexChanged()
+	Private Sub lstGrade_SelectedIndexChanged() Handles lstGrade.SelectedIndexChanged
 		If Me.IsInitializing Then Exit Sub
 		' Choosing a grade discards any user-set Fy, and RecalculateAll then calls SetFy to take
 		' Fy from the grade.

@@ -231,7 +231,7 @@ Partial Friend Class frmApiPunchWSD_1993
         frmApiPunchWSD_2.Show()
     End Sub
     Private Sub cmd_X_chords_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_X_chords.Click
-        frmApiPunchWSD_3_2000.Show()
+        frmApiPunchWSD_3_2000.Show(Me)
     End Sub
     ''' <summary>
     ''' Draws the chord as a filled bar and the brace as a parallelogram standing on it, both at one

@@ -218,7 +218,7 @@ Partial Friend Class frmApiPunchWSD_2000
     End Sub
 
     Private Sub cmd_X_chords_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_X_chords.Click
-        frmApiPunchWSD_3_2000.Show()
+        frmApiPunchWSD_3_2000.Show(Me)
     End Sub
 
     Private Sub Draw_geometry(ByVal pic As System.Windows.Forms.PictureBox)
@@ -342,6 +342,7 @@ Partial Friend Class frmApiPunchWSD_2000
         mAllow_SF = 1.0#
         mGap = 0.0#
         mChordTension = False
+        m_MruList = New cMruList("PunchWSD", "frmApiPunchWSD_2000", mnuFileM, 5)
         txtInput_15.Text = VB.Format(mAllow_SF, "#0.0")
         txtInput_14.Text = VB.Format(mGap, "#0.#")
 

@@ -1186,4 +1186,32 @@ Partial Class frmBatchAnalysis
 
     End Sub
 #End Region
+    Private components As System.ComponentModel.IContainer
+    Public WithEvents Combo_sect As System.Windows.Forms.ComboBox
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents Picture1 As System.Windows.Forms.PictureBox
+    Public WithEvents SSTab1 As System.Windows.Forms.TabControl
+    Public WithEvents TabHelp As System.Windows.Forms.TabControl
+    Public WithEvents _SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents _TabHelp_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents _TabHelp_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents _TabHelp_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents _TabHelp_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents lblInstructions1 As System.Windows.Forms.Label
+    Public WithEvents lblInstructionsOut As System.Windows.Forms.Label
+    Public WithEvents lstBasicLoads As System.Windows.Forms.ListBox
+    Public WithEvents mnu1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuBarMRU As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFileM As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFileOpen As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFileSave As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuPrintM As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents pic_comb As System.Windows.Forms.PictureBox
+    Public WithEvents tabLoading As System.Windows.Forms.TabControl
+    Public WithEvents tabLoadingCombs As System.Windows.Forms.TabPage
+    Public WithEvents tabLoading_Basic As System.Windows.Forms.TabPage
 End Class

@@ -570,7 +570,7 @@ Partial Friend Class frmBatchAnalysis
 
 
         mS = New cSectionProperties
-        CalculateSectionProps(mS, lstSections.SelectedIndex, "")
+        modSectionPropertiesData.CalculateSectionProps(mS, lstSections.SelectedIndex, "")
 
         lbl_section.Text = mS.UserDescription
 

@@ -3,7 +3,7 @@ Imports System.Collections.ObjectModel
 Imports ValmeTro.modCodeCheckPage
 #End Region
 
-Partial Friend Class frmBatchAnalysis
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Friend Class frmBatchAnalysis
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents grdResults As System.Windows.Forms.DataGridView
@@ -26,6 +26,10 @@ Partial Friend Class frmBatchAnalysis
     Friend WithEvents grdLoadCombs As System.Windows.Forms.DataGridView
 
     Private WithEvents m_MruList As cMruList
+    Private mEyoung As Double
+    Private mDesignMethod As String
+    Private mcvA As Double
+    Private mcvLhyd As Double
 
 #Region "   Global variables"
     ''' <summary>
@@ -211,7 +215,6 @@ Partial Friend Class frmBatchAnalysis
             Next Load
             TabHelp.SelectedIndex = 3
             lblBasicLoadsApplied.BackColor = Color.Lime
-            tabLoading.TabPages(2).Enabled = False
         Else
             ResetLoading()
         End If
@@ -222,9 +225,9 @@ Partial Friend Class frmBatchAnalysis
         Dim dum_s, xfiletag As String
         dum_s = ""
         xfiletag = ""
-        dum_s = SectionsListBoxSelected(Combo_sect.Text, dlgFileOpen)
-        Read_Input_File(dum_s, dlgFileOpen, False)
-        LoadSectionsListbox(lstSections)
+        dum_s = modSectionPropertiesData.SectionsListBoxSelected(Combo_sect.Text, dlgFileOpen)
+        modSectionPropertiesData.Read_Input_File(dum_s, dlgFileOpen, False)
+        modSectionPropertiesData.LoadSectionsListbox(lstSections)
     End Sub
 #End Region
 
@@ -265,7 +268,7 @@ Partial Friend Class frmBatchAnalysis
 
         ' Combo_sect must be filled before the handler below runs, since it looks up the section
         ' from the combo text.
-        LoadSectionFiles(Combo_sect)
+        modSectionPropertiesData.LoadSectionFiles(Combo_sect)
         Combo_sect_SelectedIndexChanged(Combo_sect, New System.EventArgs()) 'Fake action to get it to load section 1.
 
         tString = "Basic loads: (kN, m)" & vbCrLf

@@ -200,7 +200,7 @@ Partial Friend Class frmMain
         End Get
     End Property
 #End Region
-    Private Sub cmd_calc_loads_Click()
+    Private Sub cmd_calc_loads_Click() Handles cmd_calc_loads.Click
         '
         ' Purpose: Launch beam analysis form
         ' Date: 5/27/14

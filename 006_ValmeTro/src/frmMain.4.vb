@@ -173,7 +173,7 @@ Partial Friend Class frmMain
     ''' Keeps Cb, Cmx and Cmy in boxes 0 to 2 and the chosen section and grade. Only lengths, loads
     ''' and the safety factor are cleared, the safety factor back to 1.0.
     ''' </summary>
-    Private Sub cmdReset_Click()
+    Private Sub cmdReset_Click() Handles cmdReset.Click
 
         'Reset some boxes and give focus
         txtInput_3.Text = ""   'Lb
@@ -190,7 +190,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub cmdUserSection_Click()
+    Private Sub cmdUserSection_Click() Handles cmdUserSection.Click
 
         frmUserSection.CallingObject = Me
         ' Units cannot be changed on the user-section form; they follow this form's setting.
@@ -210,9 +210,9 @@ Partial Friend Class frmMain
 
         'Get the selected section file
         Dim slistboxtext As String = ""
-        slistboxtext = SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
+        slistboxtext = modSectionPropertiesData.SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
 
-        Read_Input_File(slistboxtext, dlgOpen, False)
+        modSectionPropertiesData.Read_Input_File(slistboxtext, dlgOpen, False)
 
         'Load the section listbox;  Set the module wide selection variable ready
         mSelectedShape = "ALL"
@@ -335,7 +335,7 @@ Partial Friend Class frmMain
 
         '--------------------------------------------------------------
         'Load the sectionfile combobox; all files in the data directory
-        LoadSectionFiles(Combo_sect)
+        modSectionPropertiesData.LoadSectionFiles(Combo_sect)
 
         'Return value: sets the combobox set by registry, or if the file has been deleted
         s = GetSetting("API_AISC_WSD1", "Sectionfile", "datafile", "American")
@@ -380,7 +380,7 @@ Partial Friend Class frmMain
         'Load the sectiom according to that selected AND post the result directly to the form display
         Try
 
-            mS = SectionByID(Trim(lstSections.SelectedItem.ToString))
+            mS = modSectionPropertiesData.SectionByID(Trim(lstSections.SelectedItem.ToString))
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
@@ -476,7 +476,7 @@ Partial Friend Class frmMain
     Private Sub optRT_C_F1_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optRT_C_F1_1.CheckedChanged
         PassInputData()
     End Sub
-    Private Sub optRT_F1_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optRT_C_F1_1.CheckedChanged
+    Private Sub optRT_F1_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optRT_F1_3.CheckedChanged
 
         If IsInitializing Then Exit Sub
 
@@ -647,7 +647,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_0_TextChanged()
+    Private Sub txtInput_0_TextChanged() Handles txtInput_0.TextChanged
 
         txt_Input(0)
 
@@ -671,7 +671,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_1_TextChanged()
+    Private Sub txtInput_1_TextChanged() Handles txtInput_1.TextChanged
 
         txt_Input(1)
 
@@ -695,7 +695,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_2_TextChanged()
+    Private Sub txtInput_2_TextChanged() Handles txtInput_2.TextChanged
 
         txt_Input(2)
 
@@ -719,7 +719,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_3_TextChanged()
+    Private Sub txtInput_3_TextChanged() Handles txtInput_3.TextChanged
 
         txt_Input(3)
 
@@ -743,7 +743,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_4_TextChanged()
+    Private Sub txtInput_4_TextChanged() Handles txtInput_4.TextChanged
 
         txt_Input(4)
 
@@ -767,7 +767,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_5_TextChanged()
+    Private Sub txtInput_5_TextChanged() Handles txtInput_5.TextChanged
 
         txt_Input(5)
 
@@ -791,7 +791,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_6_TextChanged()
+    Private Sub txtInput_6_TextChanged() Handles txtInput_6.TextChanged
 
         txt_Input(6)
 
@@ -815,7 +815,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_7_TextChanged()
+    Private Sub txtInput_7_TextChanged() Handles txtInput_7.TextChanged
 
         txt_Input(7)
 
@@ -839,7 +839,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_8_TextChanged()
+    Private Sub txtInput_8_TextChanged() Handles txtInput_8.TextChanged
 
         txt_Input(8)
 
@@ -863,7 +863,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_9_TextChanged()
+    Private Sub txtInput_9_TextChanged() Handles txtInput_9.TextChanged
 
         txt_Input(9)
 
@@ -887,7 +887,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub txtInput_10_TextChanged()
+    Private Sub txtInput_10_TextChanged() Handles txtInput_10.TextChanged
 
         txt_Input(10)
 

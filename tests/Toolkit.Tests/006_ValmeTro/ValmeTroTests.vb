@@ -124,7 +124,7 @@ Namespace ValmeTroApi
                 f.lstSections.SelectedIndex = 0
                 Ui.Pump()
                 f.cmdViewSection.PerformClick()
-                Assert.NotNull(Opened(Of frmPlotSection)())
+                Assert.NotNull(Opened(Of ValmeTro.frmPlotSection)())
                 f.cmdUserSection.PerformClick()
                 Ui.Pump()
                 Assert.True(ValmeTro.My.MyProject.Forms.frmUserSection.Visible)
@@ -150,7 +150,7 @@ Namespace ValmeTroApi
                 Dim shown = Ui.Dismissing(Sub() f.cmdHydroData.PerformClick(), DialogResult.Cancel)
                 f.cmdMoreData.PerformClick()
                 Ui.Pump()
-                Dim ed = Opened(Of frmMainTextEditor)()
+                Dim ed = Opened(Of ValmeTro.frmMainTextEditor)()
                 Assert.NotNull(ed)
                 Assert.Contains("API", ed.rtbDoc.Text)
             Finally
@@ -268,7 +268,7 @@ Namespace ValmeTroApi
                 Dim run = Ui.Dismissing(Sub() a.cmdRun.PerformClick())
                 a.cmdViewCalcs.PerformClick()
                 Ui.Pump()
-                Dim ed = Opened(Of frmMainTextEditor)()
+                Dim ed = Opened(Of ValmeTro.frmMainTextEditor)()
                 Assert.NotNull(ed)
                 Assert.NotEqual("", ed.rtbDoc.Text)
             Finally

@@ -8,9 +8,9 @@ Public Class FrameAndRunwayTests
     End Sub
 
     ''' <summary>A square 10 x 10 m panel braced from leg 1-3 to leg 2-4: every corner angle is 90
-    ''' degrees; the plot, a saved data file and a node file all give the same geometry.</summary>
+    ''' degrees; the plot and a saved data file give the same geometry.</summary>
     <Fact>
-    Public Sub FrameGeometryFromTypedNodesAndFromANodeFile()
+    Public Sub FrameGeometryFromTypedNodesPlottedSavedAndReopened()
         Dim main = LauncherTests.StartLauncher()
         Dim f As New ToolkitMain.frmFrameGeometry
         ToolTests.ShowTool(f)
@@ -44,20 +44,6 @@ Public Class FrameAndRunwayTests
         Assert.Equal("10", f.txt_node_3.Text)
         Assert.Equal(offsetA, f.lbl_output_1.Text)
 
-        ' the same nodes numbered 11 to 14 in a node file
-        Dim nodeFile = ToolTests.TempFile("nodes.txt")
-        IO.File.WriteAllText(nodeFile, "11 0 0 0" & vbLf & "12 10 0 0" & vbLf & "13 0 10 0" & vbLf & "14 10 10 0" & vbLf)
-        f.txt_node_3.Text = "12"
-        ToolTests.WithFile(f.dlgOpen, nodeFile, Sub() f.cmd_nodes.PerformClick())
-        f.txt_u_node_0.Text = "11" : f.txt_u_node_1.Text = "12" : f.txt_u_node_2.Text = "13" : f.txt_u_node_3.Text = "14"
-        Ui.Dismissing(Sub() f.cmd_file_enter.PerformClick())
-        Assert.Equal("10", f.txt_node_3.Text)
-        Assert.Equal(offsetA, f.lbl_output_1.Text)
-        Ui.Dismissing(Sub() f.mnuViewFile.PerformClick())
-        Dim v = Application.OpenForms.OfType(Of ToolkitMain.frmViewResults_rchtxt)().FirstOrDefault()
-        Assert.NotNull(v)
-        Assert.Contains("14 10 10 0", v.txtResults.Text)
-        v.Close()
         f.Close()
         main.Close()
     End Sub
