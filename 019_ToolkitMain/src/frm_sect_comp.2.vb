@@ -70,6 +70,7 @@ Partial Friend Class frm_sect_comp
         mHelpFile = My.Application.Info.DirectoryPath & "\TKComplexSections.chm"
 
         ' record usage
+        mRegisteredUser = frmOmniMain.RegisteredUser
         RecordUse("ComplexSection", mRegisteredUser)
 
         Me.Text = "Complex sections"
@@ -129,7 +130,7 @@ Partial Friend Class frm_sect_comp
 
         ' read SECTION PROPERTIES from file
         Dim bErr As Boolean
-        Read_Input_File("SECT_UK.DAT", dlgOpen, bErr)
+        Read_Input_File("Sect_UK.dat", dlgOpen, bErr)
 
         ' On a read error the sections list and Combo_sect are left empty, because they are only
         ' filled when the data file was read.

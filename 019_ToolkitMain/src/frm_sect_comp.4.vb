@@ -533,7 +533,7 @@ Partial Friend Class frm_sect_comp
         ' Maps the region name to its section data file.
         Select Case Combo_sect.Text
             Case "British" : fThere = "Sect_UK.dat"
-            Case "Tubulars (Nordic)" : fThere = "Sect_NOR.dat"
+            Case "Tubulars (Nordic)" : fThere = "Sect_nor.dat"
             Case "European" : fThere = "Sect_EU.dat"
             Case "American" : fThere = "Sect_US.dat"
             Case "Australian" : fThere = "Sect_NZ.dat"

@@ -109,7 +109,7 @@ Partial Public Class frm_sect_props
 			Case "Australian"
 				dataPath = "Sect_NZ.dat"
 			Case "Tubular"
-				dataPath = "Sect_NOR.dat"
+				dataPath = "Sect_nor.dat"
 		End Select
 
 		'Read the data in the file
@@ -482,7 +482,7 @@ ErrorHandler:
 		'Set the general format of the section */
 
 		'  with newly formatted sect_UK.dat and sect_EU.dat */
-		Dim FSF As String = "sect_UK.dat"
+		Dim FSF As String = "Sect_UK.dat"
 
 		' The flag is cleared before the default is set, so setting Text below raises
 		' SelectedIndexChanged and loads the British catalogue.

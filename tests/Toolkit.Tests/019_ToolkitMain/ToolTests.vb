@@ -16,13 +16,20 @@ Public Class ToolTests
         Dim bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Dim button = CType(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(dialog), Button)
         dialog.FileName = fname
+        Dim opened As Date = Nothing
         Return Ui.Dismissing(Function()
                                  job()
                                  Return Nothing
                              End Function, DialogResult.OK,
                              Function(dlg)
                                  If button.FindForm() Is dlg Then
-                                     dlg.BeginInvoke(New Action(Sub() button.PerformClick()))
+                                     ' Mono lists the folder on a thread of its own: the button is pressed
+                                     ' once that has had time to end, else the program comes down.
+                                     If opened = Nothing Then opened = Now
+                                     If (Now - opened).TotalSeconds > 1 Then
+                                         opened = Date.MaxValue
+                                         dlg.BeginInvoke(New Action(Sub() button.PerformClick()))
+                                     End If
                                      Return DialogResult.None
                                  End If
                                  Return DialogResult.OK

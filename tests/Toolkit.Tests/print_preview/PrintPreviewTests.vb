@@ -1,0 +1,70 @@
+Imports Xunit
+
+Namespace PrintPreview
+
+    ''' <summary>
+    ''' Print preview of a report whose first page asks for the calc-sheet header
+    ''' (General1.PrintCalcSheetHeaderNET, shared by the programs). Mono's preview draws the pages
+    ''' from its own Paint, so the header dialog is shown while the preview is painting.
+    ''' </summary>
+    Public Class PrintPreviewTests
+
+        ''' <summary>
+        ''' CSA_S16_09: Print output > Print preview after a check. The header is asked for once, and
+        ''' the preview then shows the page (white paper with the report's text on it) and no error.
+        ''' </summary>
+        <Fact>
+        Public Sub PreviewAsksForTheHeaderOnceAndShowsThePage()
+            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            Dim f = CSA_S16_09.My.MyProject.Forms.frmMain
+            f.Show()
+            Pump()
+            Try
+                f.txtInput_3.Text = "3000"
+                f.txtInput_7.Text = "50"
+                f.txtInput_8.Text = "10"
+                Pump()
+
+                Dim asked = 0
+                Dim page As Bitmap = Nothing
+                Dim answered = Dismissing(
+                    Function()
+                        f.mnuPrintPreview.PerformClick()
+                        Return Nothing
+                    End Function,
+                    answerFor:=Function(w)
+                                   If TypeOf w Is CSA_S16_09.frmCalcSheetData Then
+                                       asked += 1
+                                       Console.Error.WriteLine("ASK " & w.GetHashCode() & " " & Now.ToString("ss.fff") & " " & w.Visible & " " & w.Modal & Environment.StackTrace)
+                                       Return DialogResult.OK
+                                   End If
+                                   Dim preview = TryCast(w, PrintPreviewDialog)
+                                   If preview Is Nothing Then Return DialogResult.OK           ' the printer dialog
+                                   ' Looked at once the header is answered and the pages are drawn.
+                                   If Application.OpenForms.OfType(Of CSA_S16_09.frmCalcSheetData)().Any(Function(d) d.Visible) Then Return DialogResult.None
+                                   Dim c = preview.PrintPreviewControl
+                                   page = New Bitmap(c.Width, c.Height)
+                                   c.DrawToBitmap(page, New Rectangle(0, 0, c.Width, c.Height))
+                                   Return DialogResult.Cancel
+                               End Function)
+
+                Assert.Equal(1, asked)
+                ' Mono's preview reports a page that failed to draw in an "Error" box.
+                Assert.DoesNotContain(answered.Texts, Function(t) t.StartsWith("Error"))
+                Assert.NotNull(page)
+                Dim paper = 0, ink = 0
+                For x = 0 To page.Width - 1 Step 2
+                    For y = 0 To page.Height - 1 Step 2
+                        Dim p = page.GetPixel(x, y)
+                        If p.R = 255 AndAlso p.G = 255 AndAlso p.B = 255 Then paper += 1
+                        If p.R < 100 AndAlso p.G < 100 AndAlso p.B < 100 Then ink += 1
+                    Next
+                Next
+                Assert.True(paper > 1000, "no page in the preview (" & paper & " white pixels)")
+                Assert.True(ink > 20, "the page is blank (" & ink & " dark pixels)")
+            Finally
+                f.Close()
+            End Try
+        End Sub
+    End Class
+End Namespace
