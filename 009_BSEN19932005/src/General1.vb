@@ -374,7 +374,16 @@ L1:
     End Sub
     Public Function PrintCalcSheetHeaderNET(ByVal RegisteredUser As String, ByRef e As Printing.PrintPageEventArgs, Optional ByVal IsLandscape As Boolean = False) As Boolean
 
+        ' Mono's print preview draws its pages from its own Paint, and starts them again on any
+        ' paint that comes while this dialog is open: the dialog is shown a second time and the page
+        ' begun here is thrown away. The open preview's pages are hidden until the user answers.
+        Dim preview As PrintPreviewControl = Nothing
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is PrintPreviewDialog AndAlso f.Visible Then preview = CType(f, PrintPreviewDialog).PrintPreviewControl
+        Next
+        If preview IsNot Nothing Then preview.Visible = False
         frmCalcSheetData.ShowDialog()
+        If preview IsNot Nothing Then preview.Visible = True
 
         If frmCalcSheetData.PrintCancelled Then
             PrintCalcSheetHeaderNET = False

@@ -48,6 +48,38 @@ Public Class FrameAndRunwayTests
         main.Close()
     End Sub
 
+    ''' <summary>The same square panel from a node file ("number x y z" a line): nodes 11-14 of
+    ''' the file are picked as nodes 1-4 and give the 90 degree corners.</summary>
+    <Fact>
+    Public Sub FrameGeometryFromANodeFile()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frmFrameGeometry
+        ToolTests.ShowTool(f)
+        ClickOn(f.img_opt_1)
+        Dim fname = ToolTests.TempFile("nodes.txt")
+        IO.File.WriteAllLines(fname, {"Node  X  Y  Z", "5 3.0 4.0 7.5", "11 0 0 0", "12 10 0 0", "13 0 10 0", "14 10 10 0"})
+        ToolTests.WithFile(f.dlgOpen, fname, Sub() f.optFile.Checked = True)
+        Assert.True(f.fraNodes.Visible)
+        f.txt_u_node_0.Text = "11" : f.txt_u_node_1.Text = "12"
+        f.txt_u_node_2.Text = "13" : f.txt_u_node_3.Text = "14"
+        f.txt_input_2.Text = "1.0" : f.txt_input_4.Text = "1.0"
+        f.txt_input_6.Text = "0.8" : f.txt_input_7.Text = "0.8"
+        f.txt_input_8.Text = "0.6" : f.txt_input_9.Text = "0.075" : f.txt_input_10.Text = "0.075"
+        Ui.Dismissing(Sub() f.cmd_file_enter.PerformClick())
+        Assert.False(f.lbl_error.Visible, f.lbl_error.Text)
+        Assert.Equal("10", f.txt_node_3.Text)
+        Assert.Equal("10", f.txt_node_10.Text)
+        Assert.EndsWith("90.000", f.lbl_angles_1.Text)
+        Assert.EndsWith("90.000", f.lbl_angles_3.Text)
+
+        ' a node the file does not hold
+        f.txt_u_node_3.Text = "15"
+        Ui.Dismissing(Sub() f.cmd_file_enter.PerformClick())
+        Assert.Equal("Node 15 doesn't exist", f.lbl_error.Text)
+        f.Close()
+        main.Close()
+    End Sub
+
     ''' <summary>UB 305x165x40 (D 303.4, Ixx 85.03e6 mm4, A 5130 mm2) simply supported over 5 m,
     ''' SWL 20 kN electric (DAF 1.25) + trolley 2 kN on two wheels: P = 27 kN,
     ''' w = 5130 x 7.85e-6 x 9.81 = 0.395 N/mm, R1 = P + wL/2 = 28.0 kN,

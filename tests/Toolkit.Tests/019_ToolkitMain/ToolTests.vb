@@ -95,6 +95,31 @@ Public Class ToolTests
         main.Close()
     End Sub
 
+    ''' <summary>The section's inputs and results printed go to the PDF printer.</summary>
+    <Fact>
+    Public Sub SectionPropertiesPrintToPdf()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frm_sect_props
+        ShowTool(f)
+        f.GetType().GetMethod("img_sec_0_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+        f.txt_input_0.Text = "300"
+        f.txt_input_1.Text = "150"
+        f.txt_input_2.Text = "10"
+        f.txt_input_3.Text = "8"
+        Dim pdfDir = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before = If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf"), New String() {})
+        Ui.Dismissing(Sub() f.mnuPrint.PerformClick())
+        f.Close()
+        main.Close()
+        Dim printed As New List(Of String)
+        For i = 1 To 40
+            If IO.Directory.Exists(pdfDir) Then printed = IO.Directory.GetFiles(pdfDir, "*.pdf").Except(before).ToList()
+            If printed.Count > 0 Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotEmpty(printed)
+    End Sub
+
     ''' <summary>One 100 x 10 rectangle: A = 1000, Ixx = 100 x 10^3 / 12 = 8333.3,
     ''' Iyy = 10 x 100^3 / 12 = 833,333.3; a second one 100 above doubles the area and puts the
     ''' centroid at y = 50.</summary>

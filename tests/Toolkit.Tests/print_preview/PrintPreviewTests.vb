@@ -35,7 +35,6 @@ Namespace PrintPreview
                     answerFor:=Function(w)
                                    If TypeOf w Is CSA_S16_09.frmCalcSheetData Then
                                        asked += 1
-                                       Console.Error.WriteLine("ASK " & w.GetHashCode() & " " & Now.ToString("ss.fff") & " " & w.Visible & " " & w.Modal & Environment.StackTrace)
                                        Return DialogResult.OK
                                    End If
                                    Dim preview = TryCast(w, PrintPreviewDialog)
@@ -45,23 +44,33 @@ Namespace PrintPreview
                                    Dim c = preview.PrintPreviewControl
                                    page = New Bitmap(c.Width, c.Height)
                                    c.DrawToBitmap(page, New Rectangle(0, 0, c.Width, c.Height))
-                                   Return DialogResult.Cancel
+                                   preview.Close()                                               ' its Close button
+                                   Return DialogResult.None
                                End Function)
 
                 Assert.Equal(1, asked)
                 ' Mono's preview reports a page that failed to draw in an "Error" box.
                 Assert.DoesNotContain(answered.Texts, Function(t) t.StartsWith("Error"))
                 Assert.NotNull(page)
+                ' The paper is the white area; the report's text is what is not white on it.
                 Dim paper = 0, ink = 0
-                For x = 0 To page.Width - 1 Step 2
-                    For y = 0 To page.Height - 1 Step 2
-                        Dim p = page.GetPixel(x, y)
-                        If p.R = 255 AndAlso p.G = 255 AndAlso p.B = 255 Then paper += 1
-                        If p.R < 100 AndAlso p.G < 100 AndAlso p.B < 100 Then ink += 1
+                Dim left = page.Width, right = 0, top = page.Height, bottom = 0
+                For x = 0 To page.Width - 1
+                    For y = 0 To page.Height - 1
+                        If page.GetPixel(x, y).ToArgb() = Color.White.ToArgb() Then
+                            paper += 1
+                            left = Math.Min(left, x) : right = Math.Max(right, x)
+                            top = Math.Min(top, y) : bottom = Math.Max(bottom, y)
+                        End If
+                    Next
+                Next
+                For x = left + 3 To right - 3
+                    For y = top + 3 To bottom - 3
+                        If page.GetPixel(x, y).R < 200 Then ink += 1
                     Next
                 Next
                 Assert.True(paper > 1000, "no page in the preview (" & paper & " white pixels)")
-                Assert.True(ink > 20, "the page is blank (" & ink & " dark pixels)")
+                Assert.True(ink > 100, "the page is blank (" & ink & " pixels of text)")
             Finally
                 f.Close()
             End Try
