@@ -31,7 +31,9 @@ Public Module Ui
                                For Each f In Application.OpenForms.Cast(Of Form)().ToList()
                                    If f.Modal AndAlso Not before.Contains(f) AndAlso f.Visible Then
                                        a.Texts.Add(TextOf(f))
-                                       f.DialogResult = If(answerFor Is Nothing, answer, answerFor(f))
+                                       Dim result = If(answerFor Is Nothing, answer, answerFor(f))
+                                       ' None leaves the window to its own buttons (a file dialog being answered).
+                                       If result <> DialogResult.None Then f.DialogResult = result
                                    End If
                                Next
                            End Sub
@@ -50,6 +52,44 @@ Public Module Ui
                               job()
                               Return Nothing
                           End Function, answer)
+    End Function
+
+    ''' <summary>Runs job, answering the file dialog it opens as a user would: the file name in
+    ''' the dialog's name box and its Open/Save button pressed; other windows are answered OK.</summary>
+    ''' <summary>
+    ''' A path for a test's file in a small folder of its own: Mono's file dialog lists the folder
+    ''' before it answers, which in a crowded temp folder takes longer than a test waits.
+    ''' </summary>
+    Public Function FileIn(name As String) As String
+        Dim folder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "files")
+        IO.Directory.CreateDirectory(folder)
+        Dim f = IO.Path.Combine(folder, name)
+        IO.File.Delete(f)
+        Return f
+    End Function
+
+    Public Function WithFile(dialog As FileDialog, fname As String, job As Action) As Answered
+        Dim bf = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim button = CType(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(dialog), Button)
+        dialog.FileName = fname
+        Dim opened As Date = Nothing
+        Return Dismissing(Function()
+                              job()
+                              Return Nothing
+                          End Function, DialogResult.OK,
+                          Function(dlg)
+                              If button.FindForm() Is dlg Then
+                                  ' Mono lists the folder on a thread of its own: the button is pressed
+                                  ' once that has had time to end, else the program comes down.
+                                  If opened = Nothing Then opened = Now
+                                  If (Now - opened).TotalSeconds > 1 Then
+                                      opened = Date.MaxValue
+                                      dlg.BeginInvoke(New Action(Sub() button.PerformClick()))
+                                  End If
+                                  Return DialogResult.None
+                              End If
+                              Return DialogResult.OK
+                          End Function)
     End Function
 
     ''' <summary>A message box's caption and message (Mono keeps the message in a private field).</summary>

@@ -36,11 +36,11 @@ Public Class FrameAndRunwayTests
         Assert.NotNull(f.pic_plot.Image)
 
         Dim fname = ToolTests.TempFile("frame.dat")
-        ToolTests.WithFile(f.dlgSave, fname, Sub() f.mnuSave.PerformClick())
+        Ui.WithFile(f.dlgSave, fname, Sub() f.mnuSave.PerformClick())
         Assert.True(IO.File.Exists(fname))
         f.txt_node_3.Text = "12"
         Assert.NotEqual(offsetA, f.lbl_output_1.Text)
-        ToolTests.WithFile(f.dlgOpen, fname, Sub() f.mnuOpen.PerformClick())
+        Ui.WithFile(f.dlgOpen, fname, Sub() f.mnuOpen.PerformClick())
         Assert.Equal("10", f.txt_node_3.Text)
         Assert.Equal(offsetA, f.lbl_output_1.Text)
 
@@ -56,9 +56,9 @@ Public Class FrameAndRunwayTests
         Dim f As New ToolkitMain.frmFrameGeometry
         ToolTests.ShowTool(f)
         ClickOn(f.img_opt_1)
-        Dim fname = ToolTests.TempFile("nodes.txt")
+        Dim fname = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tk019_nodes.txt")
         IO.File.WriteAllLines(fname, {"Node  X  Y  Z", "5 3.0 4.0 7.5", "11 0 0 0", "12 10 0 0", "13 0 10 0", "14 10 10 0"})
-        ToolTests.WithFile(f.dlgOpen, fname, Sub() f.optFile.Checked = True)
+        Ui.WithFile(f.dlgOpen, fname, Sub() f.optFile.Checked = True)
         Assert.True(f.fraNodes.Visible)
         f.txt_u_node_0.Text = "11" : f.txt_u_node_1.Text = "12"
         f.txt_u_node_2.Text = "13" : f.txt_u_node_3.Text = "14"
@@ -112,13 +112,13 @@ Public Class FrameAndRunwayTests
         v.Close()
 
         Dim fname = ToolTests.TempFile("runway.dat")
-        ToolTests.WithFile(f.dlgSave, fname, Sub() f.mnuSave.PerformClick())
+        Ui.WithFile(f.dlgSave, fname, Sub() f.mnuSave.PerformClick())
         Assert.True(IO.File.Exists(fname))
 
         f.txt_SWL.Text = "200"
         Assert.Equal("FAIL", f.lbl_Pass_fail_0.Text)
 
-        ToolTests.WithFile(f.dlgOpen, fname, Sub() f.mnuOpen.PerformClick())
+        Ui.WithFile(f.dlgOpen, fname, Sub() f.mnuOpen.PerformClick())
         Assert.Equal("20", f.txt_SWL.Text)
         Assert.True(f.optHoist_1.Checked)
         Assert.Equal("25.0", f.lbl_R1.Text)

@@ -5,35 +5,7 @@ Imports Xunit
 Public Class ToolTests
 
     Friend Shared Function TempFile(name As String) As String
-        Dim f = IO.Path.Combine(IO.Path.GetTempPath(), "tk019_" & name)
-        IO.File.Delete(f)
-        Return f
-    End Function
-
-    ''' <summary>Runs job, answering the file dialog it opens as a user would: the file name in
-    ''' the dialog's name box and its Open/Save button pressed; other windows are answered OK.</summary>
-    Friend Shared Function WithFile(dialog As FileDialog, fname As String, job As Action) As Ui.Answered
-        Dim bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Dim button = CType(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(dialog), Button)
-        dialog.FileName = fname
-        Dim opened As Date = Nothing
-        Return Ui.Dismissing(Function()
-                                 job()
-                                 Return Nothing
-                             End Function, DialogResult.OK,
-                             Function(dlg)
-                                 If button.FindForm() Is dlg Then
-                                     ' Mono lists the folder on a thread of its own: the button is pressed
-                                     ' once that has had time to end, else the program comes down.
-                                     If opened = Nothing Then opened = Now
-                                     If (Now - opened).TotalSeconds > 1 Then
-                                         opened = Date.MaxValue
-                                         dlg.BeginInvoke(New Action(Sub() button.PerformClick()))
-                                     End If
-                                     Return DialogResult.None
-                                 End If
-                                 Return DialogResult.OK
-                             End Function)
+        Return Ui.FileIn("tk019_" & name)
     End Function
 
     ''' <summary>Shows a tool; nothing may ask anything on the way.</summary>
@@ -62,10 +34,10 @@ Public Class ToolTests
         Assert.Equal("Max. stress  (MPa) = 152.55", f.lblResults_5.Text)
 
         Dim fname = TempFile("plates.dat")
-        WithFile(f.dlgSave, fname, Sub() f.mnuSave.PerformClick())
+        Ui.WithFile(f.dlgSave, fname, Sub() f.mnuSave.PerformClick())
         Assert.True(IO.File.Exists(fname))
         f.txt_input_2.Text = "20"
-        WithFile(f.dlgOpen, fname, Sub() f.mnuOpen.PerformClick())
+        Ui.WithFile(f.dlgOpen, fname, Sub() f.mnuOpen.PerformClick())
         Assert.Equal("10", f.txt_input_2.Text.Trim())
         Assert.Equal("Max. stress  (MPa) = 152.55", f.lblResults_5.Text)
         f.Close()
@@ -145,11 +117,11 @@ Public Class ToolTests
         Assert.NotNull(f.pic_sect.Image)
 
         Dim fname = TempFile("complex.dat")
-        WithFile(f.dlgSave, fname, Sub() f.cmd_DataSave.PerformClick())
+        Ui.WithFile(f.dlgSave, fname, Sub() f.cmd_DataSave.PerformClick())
         Assert.True(IO.File.Exists(fname))
         Ui.Dismissing(Sub() f.cmd_new_sect.PerformClick())
         Assert.Equal("", f.lbl_out_0.Text)
-        WithFile(f.dlgOpen, fname, Sub() f.cmd_DataRestore.PerformClick())
+        Ui.WithFile(f.dlgOpen, fname, Sub() f.cmd_DataRestore.PerformClick())
         Assert.Equal("2,000.0", f.lbl_out_0.Text)
 
         Ui.Dismissing(Sub() f.cmdViewSection.PerformClick())
