@@ -31,6 +31,7 @@ Partial Friend Class frmMain
     Public WriteOnly Property SectionObject As cSectionProperties
         Set(value As cSectionProperties)
             _section = value
+            lblSection.Text = _section.UserDescription & "   tf = " & CStr(_section.Tflange) & "   tw = " & CStr(_section.tweb)
             ' Setting a new section reruns every calculation straight away.
             RecalculateAll()
         End Set

@@ -276,6 +276,7 @@ Partial Friend Class frmMain
 		S1.Units = "mm"
 		' The form keeps its own copy, so S1 is not shared with _section.
 		_section = S1.CopySection()
+		lblSection.Text = _section.UserDescription & "   b = " & _section.Bflange & "   tf = " & _section.Tflange & "   tw = " & _section.tweb
 
 		' This divides by the same 1000 that the TextChanged handlers multiply by.
 		txtTrolleyWeight.Text = mTrolleyWeight / 1000

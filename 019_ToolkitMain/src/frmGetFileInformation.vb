@@ -199,7 +199,7 @@ ERROR_SUCCESS)
         mFilesToCheck(11, 2) = "Toolkit main app"
         mFilesToCheck(12, 1) = d1 & "Api22_Aisc89.exe"
         mFilesToCheck(12, 2) = "API 22Ed + AISC 1989 WSD"
-        mFilesToCheck(13, 1) = d1 & "torreza.exe"
+        mFilesToCheck(13, 1) = d1 & "TorreZa.exe"
         mFilesToCheck(13, 2) = "Torrezas"
         mFilesToCheck(14, 1) = d1 & "CSA_S16_09.exe"
         mFilesToCheck(14, 2) = "Canadian steel code S16"

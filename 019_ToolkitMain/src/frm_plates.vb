@@ -1076,6 +1076,7 @@ Public Class frm_plates
             Case 81 : TabPlate.SelectedIndex = 1 : optCase8_0.Checked = True
             Case 82 : TabPlate.SelectedIndex = 1 : optCase8_1.Checked = True
         End Select
+        Call mRecalculateAll()
 
         textLine = LineInput(RoarkFile) 'line contains load description
         ' The description from the file replaces the one set by the recalculation.

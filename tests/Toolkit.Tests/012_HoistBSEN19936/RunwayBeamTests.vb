@@ -87,6 +87,7 @@ Public Class RunwayBeamTests
         u.cmdFinished_1.PerformClick()
         Ui.Pump()
         Assert.True(Val(f.lblIR10.Text) < irIpe)
+        Assert.StartsWith("Girder 600x300", f.lblSection.Text)
         Assert.Equal(Color.Lime, f.lblPassFail_span_A_1.BackColor)
         u.Close()
         f.Close()
@@ -112,23 +113,21 @@ Public Class RunwayBeamTests
 
     <Fact>
     Public Sub SavedInputOpensAgainToTheSameCheck()
-        ' The save and open menus run SaveData / RestoreData behind a file dialog.
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "runway_test.dat")
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim file = Ui.FileIn("runway_test.dat")
         Dim f = OpenWith("UB 356x171x51", "30")
         Dim ir = f.lblIR10.Text
-        GetType(HoistBSEN1993_6.frmMain).GetMethod("SaveData", flags).Invoke(f, {file})
+        Ui.WithFile(f.dlgSave, file, Sub() f.mnuSave.PerformClick())
         Assert.True(IO.File.Exists(file))
         f.Close()
 
         Dim g = OpenWith("UB 203x133x25", "5")
-        GetType(HoistBSEN1993_6.frmMain).GetMethod("RestoreData", flags).Invoke(g, {file})
+        Ui.WithFile(g.dlgOpen, file, Sub() g.mnuOpen.PerformClick())
         Ui.Pump()
         Assert.Equal("30", g.txtSWL.Text)
         Assert.Equal("6000", g.txtSpan1.Text)
         Assert.Equal(ir, g.lblIR10.Text)
+        Assert.StartsWith("UB 356x171x51", g.lblSection.Text)
         Assert.True(g.mnuFileM.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text.Contains("runway_test.dat")))
         g.Close()
-        IO.File.Delete(file)
     End Sub
 End Class

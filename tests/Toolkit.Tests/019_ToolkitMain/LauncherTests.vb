@@ -65,8 +65,11 @@ Public Class LauncherTests
         For Each m In Application.OpenForms.OfType(Of ToolkitMain.frmMessageBox)().ToList()
             m.Close()
         Next
-        Ui.Dismissing(Sub() f.mnuCheckUpdatesNow.PerformClick())
+        Dim asked = Ui.Dismissing(Sub() f.mnuCheckUpdatesNow.PerformClick())
         Ui.Pump()
+        ' Offline, the local versions are listed: every program shipped is found by its exe name.
+        Assert.Contains("Torrezas  (TorreZa.exe)  ", ToolkitMain.My.MyProject.Forms.frmGetFileInformation.txtOutput.Text)
+        Assert.DoesNotContain(asked.Texts, Function(t) t.Contains("Torrezas"))
         Dim msg = Application.OpenForms.OfType(Of ToolkitMain.frmMessageBox)().FirstOrDefault()
         Assert.NotNull(msg)
         Assert.Contains("not been possible", msg.lblMessage1.Text)

@@ -36,7 +36,10 @@ Public Class ToolTests
         Dim fname = TempFile("plates.dat")
         Ui.WithFile(f.dlgSave, fname, Sub() f.mnuSave.PerformClick())
         Assert.True(IO.File.Exists(fname))
-        f.txt_input_2.Text = "20"
+        f.Close()
+        ' Reopened in a fresh window, where no case has been clicked yet.
+        f = New ToolkitMain.frm_plates
+        ShowTool(f)
         Ui.WithFile(f.dlgOpen, fname, Sub() f.mnuOpen.PerformClick())
         Assert.Equal("10", f.txt_input_2.Text.Trim())
         Assert.Equal("Max. stress  (MPa) = 152.55", f.lblResults_5.Text)
