@@ -26,9 +26,8 @@ Partial Class frmMain
         FillSDOFGrid(grdSDOF, mResponse)
     End Sub
 
-    ''' <summary>The moment envelopes that PlotBMD draws, from the largest and smallest spring force.</summary>
+    ''' <summary>The moment envelopes that PlotBMD draws, from the largest and the rebound SDOF displacement.</summary>
     Private Sub GetBMDarrays()
-        Dim fs() As Double = ResponseColumn(mResponse, 7)
-        BendingMomentEnvelope(mMemberForcesUnitBlast, mMemberForcesMass, mMassAsGravityLoad, fs.Max(), fs.Min(), mBMpos, mBMneg)
+        BendingMomentEnvelope(mMemberForcesUnitBlast, mDyUnitBlast, mMemberForcesMass, mMassAsGravityLoad, mMaxDynamicDisplacement, mMinDynamicDisplacement, mBMpos, mBMneg)
     End Sub
 End Class

@@ -26,10 +26,9 @@ Partial Class frmMain_117
         FillSDOFGrid(grdSDOF, mResponse)
     End Sub
 
-    ''' <summary>The moment envelopes that PlotBMD draws, from the largest and smallest spring force.</summary>
+    ''' <summary>The moment envelopes that PlotBMD draws, from the largest and the rebound SDOF displacement.</summary>
     Private Sub GetBMDarrays()
-        Dim fs() As Double = ResponseColumn(mResponse, 7)
-        BendingMomentEnvelope(mMemberForcesUnitBlast, mMemberForcesMass, mMassAsGravityLoad, fs.Max(), fs.Min(), mBMpos, mBMneg)
+        BendingMomentEnvelope(mMemberForcesUnitBlast, mDyUnitBlast, mMemberForcesMass, mMassAsGravityLoad, mMaxDynamicDisplacement, mMinDynamicDisplacement, mBMpos, mBMneg)
     End Sub
 
     ''' <summary>The user SDOF period T = 2 pi sqrt(m/k), from the mass and stiffness typed in.</summary>

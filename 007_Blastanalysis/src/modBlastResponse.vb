@@ -179,12 +179,13 @@ Friend Module modBlastResponse
     End Function
 
     ''' <summary>
-    ''' Bending moments (kNm) at each element end for the largest positive and negative spring
-    ''' forces: the unit blast analysis (a total load of 1) scaled by the spring force (N), plus the
-    ''' beam mass moments when the mass acts as a gravity load.
+    ''' Bending moments (kNm) at each element end for the largest and the rebound SDOF displacements
+    ''' (m, positive down): BM(static) + D(SDOF) / D(unit blast) x unit blast BM, BM(static) being the
+    ''' beam mass moments when the mass acts as a gravity load. The analyses give a downward load's
+    ''' sagging as negative at element end 1 and D(unit blast) is negative: both terms give sagging positive.
     ''' </summary>
-    Public Sub BendingMomentEnvelope(ByVal unitForces(,) As Double, ByVal massForces(,) As Double, ByVal useMass As Boolean,
-                                     ByVal springMax As Double, ByVal springMin As Double, ByRef bmPos(,) As Double, ByRef bmNeg(,) As Double)
+    Public Sub BendingMomentEnvelope(ByVal unitForces(,) As Double, ByVal dyUnit As Double, ByVal massForces(,) As Double, ByVal useMass As Boolean,
+                                     ByVal dMax As Double, ByVal dMin As Double, ByRef bmPos(,) As Double, ByRef bmNeg(,) As Double)
         Dim n As Integer = UBound(unitForces, 1)
         ReDim bmPos(n, 2)
         ReDim bmNeg(n, 2)
@@ -192,9 +193,9 @@ Friend Module modBlastResponse
             For k As Integer = 1 To 2
                 Dim col As Integer = If(k = 1, 3, 6)
                 Dim mass As Double = 0
-                If useMass AndAlso massForces IsNot Nothing AndAlso UBound(massForces, 1) >= i Then mass = massForces(i, col)
-                bmPos(i, k) = unitForces(i, col) * springMax / 1000 + mass
-                bmNeg(i, k) = unitForces(i, col) * springMin / 1000 + mass
+                If useMass AndAlso massForces IsNot Nothing AndAlso UBound(massForces, 1) >= i Then mass = -massForces(i, col)
+                bmPos(i, k) = unitForces(i, col) * dMax / dyUnit + mass
+                bmNeg(i, k) = unitForces(i, col) * dMin / dyUnit + mass
             Next
         Next
     End Sub

@@ -69,6 +69,19 @@ Public Class BlastTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' The blast BMD read-out, put at mid-span by the run, is the pinned UDL moment of the peak
+    ''' spring force R (kN): R L / 8 on the 6 m span, sagging positive.
+    ''' </summary>
+    <Fact>
+    Public Sub BlastMomentAtMidSpanIsPeakSpringForceTimesSpanOverEight()
+        Dim f = RunPinnedBeam()
+        Dim r = f.grdSDOF.Rows.Cast(Of DataGridViewRow)().Max(Function(row) CDbl(row.Cells(6).Value))
+        Assert.Equal(" 3.00", f.lblBMDOut_0.Text)
+        Assert.InRange(CDbl(f.lblBMDOut_1.Text), r * 6 / 8 - 0.1, r * 6 / 8 + 0.1)
+        f.Close()
+    End Sub
+
     ''' <summary>The AISC check and the ductility check run on the response, and the SDOF report goes to Word.</summary>
     <Fact>
     Public Sub CodeAndDuctilityChecksAndWordReport()
