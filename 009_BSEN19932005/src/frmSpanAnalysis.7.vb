@@ -114,6 +114,17 @@ Partial Public Class frmSpanAnalysis
                 End Select
             End If
         Next
+        ' The last span has no closing marker: its loads run to the end of the list.
+        Select Case ckey
+            Case 1
+                idx1 = str.GetUpperBound(0)
+            Case 2
+                idx2 = str.GetUpperBound(0)
+            Case 3
+                idx3 = str.GetUpperBound(0)
+            Case 4
+                idx4 = str.GetUpperBound(0)
+        End Select
 
         Dim udl As cBeamLoad
         For i = 1 To idx1

@@ -29,4 +29,45 @@ Public Class FileTests1993
         Assert.Equal(40.0, Val(f.txtInput_8.Text))
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' The continuous beam, two 6 m spans under 10 kN/m, saved and opened again in a new beam form
+    ''' through its File menu: both spans' loads come back, so the moments stay -wL²/8 = -45.00
+    ''' over the middle support and 9wL²/128 = 25.31 in the spans.
+    ''' </summary>
+    <Fact>
+    Public Sub ContinuousBeamReopensWithEverySpansLoads()
+        Dim f = MemberCheckTests1993.OpenMain()
+        f.cmdContinuousBeam.PerformClick()
+        Dim b = Application.OpenForms.OfType(Of BS_EN_1993_2005.frmSpanAnalysis)().Last()
+        b.cboSpans.SelectedIndex = 1
+        b.txtSpanL1.Text = "6"
+        b.txtSpanL2.Text = "6"
+        b.cboSections.SelectedIndex = 3
+        b.chkSectionAll.Checked = True
+        b.cmdApplySections.PerformClick()
+        For Each spanTab In {0, 1}
+            b.tabSpanLoads.SelectedIndex = spanTab
+            ToolFormsTests19902.ClickPicture(b.picUDL)
+            b.txt_load_w_0.Text = "10"
+            b.txt_dist_l_0.Text = "0"
+            b.txt_dist_l_1.Text = "6"
+            b.cmdAddLoad.PerformClick()
+        Next
+        Ui.Dismissing(Sub() b.cmdRunAnalysis.PerformClick())
+        Assert.Equal("-ve M = -45.00", b.lblMaxM1.Text)
+        Assert.Equal("+ve M = 25.31", b.lblMaxM2.Text)
+        Dim fname = Ui.FileIn("tk009_beam.dat")
+        Ui.WithFile(b.dlgSave, fname, Sub() b.mnuFileSave.PerformClick())
+        b.Close()
+
+        f.cmdContinuousBeam.PerformClick()
+        b = Application.OpenForms.OfType(Of BS_EN_1993_2005.frmSpanAnalysis)().Last()
+        Ui.WithFile(b.dlgOpen, fname, Sub() b.mnuFileOpen.PerformClick())
+        Ui.Dismissing(Sub() b.cmdRunAnalysis.PerformClick())
+        Assert.Equal("-ve M = -45.00", b.lblMaxM1.Text)
+        Assert.Equal("+ve M = 25.31", b.lblMaxM2.Text)
+        b.Close()
+        f.Close()
+    End Sub
 End Class
