@@ -676,15 +676,15 @@ next_load:
 		' 501 points give 500 equal segments; result arrays are sized so indices 1 to 501 are
 		' valid.
 		i_points = 501 'set up points for calculation curve
+		ReDim SF_tot(i_points)
+		ReDim BM_tot(i_points)
+		ReDim delta_tot(i_points)
+		ReDim rotation_tot(i_points)
 		' Scroll range 1 to i_points matches the result array indices used directly in
 		' hsc_cursor_Change.
 		hsc_cursor.Maximum = i_points
 		hsc_cursor.Minimum = 1
 		hsc_cursor.LargeChange = 1
-		ReDim SF_tot(i_points)
-		ReDim BM_tot(i_points)
-		ReDim delta_tot(i_points)
-		ReDim rotation_tot(i_points)
 		
 		' Default to a pin pin support condition
 		ec_start = "pin"

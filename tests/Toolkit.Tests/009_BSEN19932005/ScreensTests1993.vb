@@ -67,4 +67,39 @@ Public Class ScreensTests1993
         b.Close()
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' The torsion screen's "Run 2D analysis" opens the beam analysis with the 6 m span; 10 kN/m
+    ''' over it gives wL²/8 = 45 kNm and wL/2 = 30 kN, and the diagrams are drawn.
+    ''' </summary>
+    <Fact>
+    Public Sub TorsionTwoDAnalysisRunsAndPlots()
+        Dim f = MemberCheckTests1993.OpenMain()
+        f.mnuTorsionToSCIP385.PerformClick()
+        Ui.Pump()
+        Dim t = Opened(Of BS_EN_1993_2005.frmTorsionDev)()
+        t.cboSections.SelectedIndex = 3
+        t.lsvLoadCases.Items(1).Focused = True
+        t.lsvLoadCases.Items(1).Selected = True
+        t.txtSpan.Text = "6000"
+        t.txtTorque.Text = "5"
+        Ui.Reveal(t.cmdRun2Danalysis)
+        t.cmdRun2Danalysis.PerformClick()
+        Ui.Pump()
+        Dim b = Opened(Of BS_EN_1993_2005.frmBeamAnalysisTorsion)()
+        Assert.Equal("Span = 6  m", b.lblSpan.Text)
+        ToolFormsTests19902.ClickPicture(b.img_UDL)
+        b.txt_load_w_1.Text = "10"
+        b.txt_dist_l_0.Text = "0"
+        b.txt_dist_l_1.Text = "6"
+        b.cmd_add_load.PerformClick()
+        Ui.Pump()
+        Assert.Equal("45.00", b.lbl_max_moment.Text)
+        Assert.Equal("30.00", b.lbl_max_shear.Text)
+        Assert.NotNull(b.pic_BMD.Image)
+        Assert.NotNull(b.pic_SFD.Image)
+        b.Close()
+        t.Close()
+        f.Close()
+    End Sub
 End Class
