@@ -573,7 +573,7 @@ Friend Class frmShear1993_1_5
 		' meN is held at 0, so Ned adds no moment. mFy is the flange yield, set in RunApp. The
 		' result feeds mIR7_2 = mNeta2 + 0.8 * mNeta1, which DisplaySection7 checks against 1.4
 		' rather than 1.
-		mNeta1 = (mNed * mGammaM0 / (mFy * mS.EffArea) + (mMed + mNed * meN) * mGammaM0 / (mFy * mS.EffSxx))
+		mNeta1 = (mNed * mGammaM0 / (mFy * mS.EffArea) + (mMed + mNed * meN) * mGammaM0 / (mFy * mS.Weffy))
 		mIR7_2 = mNeta2 + 0.8 * mNeta1
 		
 		Call AddCalcDetails("7.2 (1) Interaction")
