@@ -15,9 +15,8 @@ Public Class frm19902_Resistance_gammas
   Public WriteOnly Property CallingForm() As Object
     Set(ByVal value As Object)
       frmCallingForm = value
-      ' Only a caller title containing "joint" selects joint mode; any other title selects member
-      ' mode.
-      If InStr(frmCallingForm.text, "joint") > 0 Then
+      ' Opened from the joint form: joint mode; any other caller selects member mode.
+      If TypeOf frmCallingForm Is frmJointPunch1 Then
         mIsJoint = True
       Else
         mIsJoint = False

@@ -81,4 +81,22 @@ Public Class JointPunchTests19902
 
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' The factors form opened from the joint form's menu sends gamma R,j: Pd = 3328.1 / 1.20 =
+    ''' 2773.44 kN for the T/Y joint.
+    ''' </summary>
+    <Fact>
+    Public Sub ResistanceFactorsFromTheJointFormReachPd()
+        Dim f = OpenJoint()
+        f.mnuResistanceFactors.PerformClick()
+        Ui.Pump()
+        Dim g = ToolFormsTests19902.Opened(Of BS_EN_19902_2007.frm19902_Resistance_gammas)()
+        g.txtGammaRj.Text = "1.20"
+        g.cmdApply.PerformClick()
+        Ui.Pump()
+        Assert.Equal("2773.44", f.lbl_cap_0.Text)
+        g.Close()
+        f.Close()
+    End Sub
 End Class
