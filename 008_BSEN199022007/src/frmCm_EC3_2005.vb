@@ -241,9 +241,8 @@ Friend Class frmCm_EC3_2005
 					mCM = 0.9 + 0.1 * psiMs
 				End If
 			Else
-				' This branch covers a larger end moment with the same sign as the centre moment,
-				' or a zero one.
-				If pMSmax > 0 And Mmax > 0 Or pMSmax < 0 And Mmax < 0 Then
+				' Table B.3 takes alpha_h = Mh/Ms where |Mh| < |Ms|, and alpha_s = Ms/Mh otherwise.
+				If System.Math.Abs(pMSmax) < System.Math.Abs(Mmax) Then
 					psiMs = pMSmax / Mmax
 					If psiMs > 0 Then
 						If mHaveUDL = True Then
@@ -262,12 +261,12 @@ Friend Class frmCm_EC3_2005
 							If mHaveUDL = True Then
 								mCM = 0.95 + 0.05 * psiMs * (1 + 2 * psi)
 							Else
-								mCM = 0.9 - 0.1 * psiMs * (1 + 2 * psi)
+								mCM = 0.9 + 0.1 * psiMs * (1 + 2 * psi)
 							End If
 						End If
 					End If
 				Else
-					psiMs = pMSmax / Mmax
+					psiMs = Mmax / pMSmax
 					If psiMs > 0 Then
 						mCM = 0.2 + 0.8 * psiMs
 					Else
@@ -275,7 +274,7 @@ Friend Class frmCm_EC3_2005
 							If mHaveUDL = True Then
 								mCM = 0.1 - 0.8 * psiMs
 							Else
-								mCM = 0.1 - 0.8 * psiMs
+								mCM = -0.8 * psiMs
 							End If
 						Else
 							If mHaveUDL = True Then
@@ -285,8 +284,8 @@ Friend Class frmCm_EC3_2005
 							End If
 						End If
 					End If
-					' The 0.4 floor applies only in the opposite-sign branch; the same-sign
-					' results are not clamped.
+					' The 0.4 floor applies only to the alpha_s rows; the alpha_h results are not
+					' clamped.
 					If mCM < 0.4 Then
 						mCM = 0.4
 					End If
