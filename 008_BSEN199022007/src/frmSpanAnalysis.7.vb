@@ -121,6 +121,13 @@ Partial Public Class frmSpanAnalysis
                 End Select
             End If
         Next i
+        ' The last span has no closing marker: its loads run to the last token, as span 5's do.
+        Select Case LineNum
+            Case 1 : cut2 = S.GetUpperBound(0)
+            Case 2 : cut3 = S.GetUpperBound(0)
+            Case 3 : cut4 = S.GetUpperBound(0)
+            Case 4 : cut5 = S.GetUpperBound(0)
+        End Select
 
         ' work out how many lines of loding per beam
         For i = 1 To cut2

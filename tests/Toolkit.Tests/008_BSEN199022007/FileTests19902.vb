@@ -29,4 +29,43 @@ Public Class FileTests19902
         Assert.Equal(100.0, Val(f.txtInput_7.Text))
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' Continuous beam, two 6 m spans with 10 kN/m on each: the saved file opens in a new
+    ''' continuous beam form with both spans' loads.
+    ''' </summary>
+    <Fact>
+    Public Sub ContinuousBeamFileKeepsTheLastSpansLoads()
+        Dim f = MemberCheckTests19902.OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        f.cmdContinuousBeam.PerformClick()
+        Ui.Pump()
+        Dim s = ToolFormsTests19902.Opened(Of BS_EN_19902_2007.frmSpanAnalysis)()
+        s.cboSpans.SelectedIndex = 1
+        s.txtSpanL1.Text = "6"
+        s.txtSpanL2.Text = "6"
+        For Each page In {0, 1}
+            s.tabSpanLoads.SelectedIndex = page
+            Ui.Pump()
+            ToolFormsTests19902.ClickPicture(s.picUDL)
+            s.txt_load_w_0.Text = "10"
+            s.txt_dist_l_0.Text = "0"
+            s.txt_dist_l_1.Text = "6"
+            s.cmdAddLoad.PerformClick()
+        Next
+        Dim fname = Ui.FileIn("tk008_span.txt")
+        Ui.WithFile(s.dlgSave, fname, Sub() s.mnuFileSave.PerformClick())
+        s.Close()
+
+        f.cmdContinuousBeam.PerformClick()
+        Ui.Pump()
+        s = ToolFormsTests19902.Opened(Of BS_EN_19902_2007.frmSpanAnalysis)()
+        Ui.WithFile(s.dlgOpen, fname, Sub() s.mnuFileOpen.PerformClick())
+        Assert.Equal(1, s.dgvSpan1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+        Assert.Equal(1, s.dgvSpan2.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+        Assert.Equal(10.0, Val(s.dgvSpan2.Rows(0).Cells(2).Value))
+        s.Close()
+        f.Close()
+    End Sub
 End Class
