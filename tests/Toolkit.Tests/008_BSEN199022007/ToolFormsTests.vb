@@ -113,4 +113,72 @@ Public Class ToolFormsTests19902
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' EN 1993-1-1 Table B.3 through the Cm screen: UDL with ends -100/-100 and centre 50 gives
+    ''' alpha_s = -0.5, 0.1 + 0.4 = 0.50; ends -20/-20 and centre 100 give alpha_h = -0.2,
+    ''' 0.95 - 0.01 = 0.94; ends 0/0 and centre 80 give 0.95 (UDL) and 0.90 (point load); an
+    ''' unloaded span with ends 100/50 gives 0.6 + 0.4 x 0.5 = 0.80.
+    ''' </summary>
+    <Fact>
+    Public Sub CmScreenFollowsTableB3()
+        Dim f = MemberCheckTests19902.OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        Dim cms As New List(Of String)
+        Norsok004.NorsokMemberTests.Driving(Of BS_EN_19902_2007.frmCm_EC3_2005)(
+            Sub() f.cmdBetaFactors.PerformClick(),
+            Sub(d)
+                Dim calc = Sub(e1 As String, ms As String, e2 As String)
+                               d.txtMoments_0.Text = e1
+                               d.txtMoments_1.Text = ms
+                               d.txtMoments_2.Text = e2
+                               d.cmdExit_1.PerformClick()
+                               cms.Add(d.lblBeta.Text)
+                           End Sub
+                d.optLoaded_0.Checked = True
+                d.optLoadType_0.Checked = True
+                calc("-100", "50", "-100")
+                calc("-20", "100", "-20")
+                calc("0", "80", "0")
+                d.optLoadType_1.Checked = True
+                calc("0", "80", "0")
+                d.optLoaded_1.Checked = True
+                calc("100", "0", "50")
+                d.cmdExit_0.PerformClick()
+            End Sub)
+        Assert.Equal({"Cm = 0.50", "Cm = 0.94", "Cm = 0.95", "Cm = 0.90", "Cm = 0.80"}, cms)
+        f.Close()
+    End Sub
+
+    ''' <summary>
+    ''' EN 1993-1-5 7.2 takes eta1 from the section's effective area and modulus: 30 kNm more in
+    ''' the web check adds 0.8 x 30E6 / (275 x 230E3) = 0.38 (Wel.y of a UB 203x133x25 is about
+    ''' 230 cm3, S 275).
+    ''' </summary>
+    <Fact>
+    Public Sub WebCheck72FollowsTheMoment()
+        Dim f = MemberCheckTests19902.OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        f.txtInput_7.Text = "50"
+        f.txtInput_8.Text = "30"
+        f.txtInput_10.Text = "20"
+        Ui.Pump()
+        f.mnuWebTransverse.PerformClick()
+        Ui.Pump()
+        Dim web = Opened(Of BS_EN_19902_2007.frmShear1993_1_5)()
+        Ui.Reveal(web.cmd_6a)
+        web.txtSbearing.Text = "100"
+        web.txtMed.Text = "30"
+        web.cmd_6a.PerformClick()
+        Dim r1 = web.lblRes6.Text
+        web.txtMed.Text = "60"
+        web.cmd_6a.PerformClick()
+        Dim r2 = web.lblRes6.Text
+        Assert.Matches("^\d+\.\d\d$", r1)
+        Assert.Matches("^\d+\.\d\d$", r2)
+        Assert.InRange(Val(r2) - Val(r1), 0.36, 0.4)
+        web.Close()
+        f.Close()
+    End Sub
+
 End Class
