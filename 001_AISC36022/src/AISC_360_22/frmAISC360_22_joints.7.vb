@@ -706,7 +706,7 @@ Partial Public Class frmAISC360_22_joints
         Dim tempresult As Double = mFy(0) * mt(0) ^ 2 / Math.Sin(mTheta(i))
         Dim tempresult2 As Double = 2 * mNeta(i) / (1 - mBeta(i))
         Dim tempresult3 As Double = 4 / Math.Sqrt(1 - mBeta(i))
-        Dim tempresult4 As Double = tempresult * tempresult2 * tempresult3 * mQf
+        Dim tempresult4 As Double = tempresult * (tempresult2 + tempresult3) * mQf
 
         If mDesignMethod = "LRFD" Then
             fnc_DG24_2_2 = 1 * tempresult4 'Eq. K3.1a

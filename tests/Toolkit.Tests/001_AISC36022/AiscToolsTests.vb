@@ -127,11 +127,12 @@ End Class
 <Collection("AISC 360")>
 Public Class AiscJointTests
     ''' <summary>
-    ''' A T joint of RHS, brace axial load only: the brace ratio is Pr / Pc, with Pc the joint
-    ''' strength the form shows.
+    ''' A T joint of RHS, brace axial load only: chord-wall plastification (2-2) governs,
+    ''' Pc = Fy t^2 [2 eta / (1 - beta) + 4 / sqrt(1 - beta)] Qf / sin(theta) = 46 x 0.25 x
+    ''' (2 + 5.657) = 88.05 kips (the bracket terms add), and the ratio is 10 / 88.05 = 0.11.
     ''' </summary>
     <Fact>
-    Public Sub RhsTJointRatioIsLoadOverStrength()
+    Public Sub RhsTJointChordWallPlastificationByHand()
         Dim f = AiscMemberTests.StartForm()
         Try
             f.mnuChaptK_joints.PerformClick()
@@ -144,9 +145,8 @@ Public Class AiscJointTests
             j.txtIn_11.Text = "4" : j.txtIn_12.Text = "4" : j.txtIn_13.Text = "0.25" : j.txtIn_15.Text = "90"
             j.txtIn_Lend.Text = "20"
             j.txtIn_16.Text = "10"
-            Dim pc = CDbl(j.lblOut_5.Text.Split("="c)(1).Trim().Split(" "c)(0))
-            Assert.True(pc > 0)
-            Assert.Equal((10 / pc).ToString("0.00"), j.lblRes_14.Text)
+            Assert.Equal("Pc 1    = 88.05   (2-2)", j.lblOut_5.Text)
+            Assert.Equal("0.11", j.lblRes_14.Text)
         Finally
             AiscMemberTests.CloseAll()
         End Try
