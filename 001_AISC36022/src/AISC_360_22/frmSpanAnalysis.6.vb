@@ -112,6 +112,13 @@ Partial Public Class frmSpanAnalysis
                 End Select
             End If
         Next i
+        ' The last span has no marker after it: its loads run to the end of the file.
+        Select Case lastSpan
+            Case 1 : iBeamLen1 = aa.GetUpperBound(0)
+            Case 2 : iBeamLen2 = aa.GetUpperBound(0)
+            Case 3 : iBeamLen3 = aa.GetUpperBound(0)
+            Case 4 : iBeamLen4 = aa.GetUpperBound(0)
+        End Select
 
         '------------------
         'build collection of loads for beam 1

@@ -5,10 +5,11 @@ Imports Xunit
 Public Class AiscBeamTests
     ''' <summary>
     ''' Two equal 10 ft spans, 2 kip/ft on both: the moment over the middle support is
-    ''' wL^2/8 = 25 kip-ft; "use moment" sends it to the main form; the plots are drawn.
+    ''' wL^2/8 = 25 kip-ft; the plots are drawn. Saved and opened in a new beam form through the
+    ''' File menu, both spans keep their loads and give the same moments.
     ''' </summary>
     <Fact>
-    Public Sub ContinuousBeamSupportMoment()
+    Public Sub ContinuousBeamSupportMomentSavedAndReopened()
         Dim f = AiscMemberTests.StartForm()
         Try
             AiscMemberTests.PickSection(f, "W8X31")
@@ -33,6 +34,17 @@ Public Class AiscBeamTests
             Assert.Equal("+ve M = 14.06", b.lblMaxM2.Text) ' 9wL^2/128
             Assert.NotNull(b.picPlot_BMD.Image)
             Assert.NotNull(b.picPlot_SFD.Image)
+
+            Dim fname = Ui.FileIn("aisc360_2spans.dat")
+            Ui.WithFile(b.dlgSave, fname, Sub() b.mnuFileSave.PerformClick())
+            Ui.Dismissing(Sub() b.Close())
+            f.cmdContinuousBeam.PerformClick()
+            Dim r = AiscMemberTests.Opened(Of AISC_360_22.frmSpanAnalysis)()
+            Assert.NotSame(b, r)
+            Ui.WithFile(r.dlgOpen, fname, Sub() r.mnuFileOpen.PerformClick())
+            Ui.Dismissing(Sub() r.cmdRunAnalysis.PerformClick())
+            Assert.Equal("-ve M = -25.00", r.lblMaxM1.Text)
+            Assert.Equal("+ve M = 14.06", r.lblMaxM2.Text)
         Finally
             AiscMemberTests.CloseAll()
         End Try
