@@ -744,6 +744,11 @@ Next_Load:
 		'This will be increased or decreased later
 		i_points = 501
 		
+		ReDim SF_tot(i_points)
+		ReDim BM_tot(i_points)
+		ReDim delta_tot(i_points)
+		ReDim rotation_tot(i_points)
+		
 		' set the slider to one step per point
 		hsc_cursor.Maximum = i_points
 		' With Minimum 1, Maximum i_points and LargeChange 1, the slider reaches every value from
@@ -751,11 +756,6 @@ Next_Load:
 		' and the ReDim to i_points makes each one valid.
 		hsc_cursor.Minimum = 1
 		hsc_cursor.LargeChange = 1
-		
-		ReDim SF_tot(i_points)
-		ReDim BM_tot(i_points)
-		ReDim delta_tot(i_points)
-		ReDim rotation_tot(i_points)
 		
 		'Sets the default end conditions
 		ec_start = "pin"

@@ -121,6 +121,36 @@ Public Class AiscTorsionTests
             AiscMemberTests.CloseAll()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' "Run 2D analysis" opens the beam form with the span (10 ft); a UDL of 1 kip/ft over it
+    ''' gives the largest moment wL^2/8 = 12.50 kip-ft at mid-span.
+    ''' </summary>
+    <Fact>
+    Public Sub Run2DAnalysisOpensTheBeamForm()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            Ui.Dismissing(Sub() f.mnuTorsionUBChannel.PerformClick())
+            Dim t = AiscMemberTests.Opened(Of AISC_360_22.frmTorsionDev)()
+            Dim item = t.lsvLoadCases.Items(1)
+            t.lsvLoadCases.FocusedItem = item
+            item.Selected = True
+            t.txtSpan.Text = "10"
+            t.txtTorque.Text = "1"
+            AiscMemberTests.Press(t.btnRun2Danalysis)
+            Dim b = AiscMemberTests.Opened(Of AISC_360_22.frmBeamAnalysisTorsion)()
+            Assert.Equal("Span = 10  ft", b.lblSpan.Text)
+            AiscMemberTests.ClickOn(b.img_UDL)
+            b.txt_load_w_1.Text = "1"
+            b.txt_dist_l_0.Text = "0"
+            b.txt_dist_l_1.Text = "10"
+            b.cmd_add_load.PerformClick()
+            Assert.Equal("12.50", b.lbl_moment.Text)
+            Assert.Equal("5.00", b.lbl_dist.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>HSS joints to Chapter K.</summary>
