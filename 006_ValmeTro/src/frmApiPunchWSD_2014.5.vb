@@ -176,6 +176,8 @@ Partial Friend Class frmApiPunchWSD_2014
 
         lblPass_Fail_0.Visible = False
 
+        m_MruList = New cMruList("PunchWSD", "frmApiPunchWSD_2014", mnuFileM, 5)
+
         SetUpScreenForUnits()
 
         txtInput_0.Focus()

@@ -96,9 +96,9 @@ Partial Friend Class frmApiPunchWSD_2014
 		
 		PrintLine(iFreeFile, mJointType)
 		PrintLine(iFreeFile, mChordD)
-		PrintLine(iFreeFile, mChordT)
+		PrintLine(iFreeFile, mChordTnom)
 		PrintLine(iFreeFile, mChordFy)
-		PrintLine(iFreeFile, mChordFut)
+		PrintLine(iFreeFile, mChordTcan)
 		
 		PrintLine(iFreeFile, mChordAx)
 		PrintLine(iFreeFile, mChordMip)
@@ -124,13 +124,17 @@ Partial Friend Class frmApiPunchWSD_2014
 		
 	End Sub
 	
+	Private Sub m_MruList_OpenFile(ByVal file_name As String) Handles m_MruList.OpenFile
+		Call OpenDataFile(file_name)
+		m_MruList.Add(file_name)
+	End Sub
+	
     ''' <summary>
     ''' Reads a file in the layout written by SaveDataFile, line for line.
     ''' </summary>
     Private Sub OpenDataFile(ByRef fname As String)
 		Dim iFreeFile As Short
 		Dim sLine As String
-		Dim indx As Short
         iFreeFile = VB.FreeFile()
 
         FileOpen(iFreeFile, fname, OpenMode.Input)
@@ -151,11 +155,26 @@ Partial Friend Class frmApiPunchWSD_2014
                 optJoint_2.Checked = True
             Case "X with"
         End Select
-        ' Consumes the 16 numeric lines in the order SaveDataFile writes them.
-        For indx = 0 To 15
-            sLine = LineInput(iFreeFile)
-        Next
+        ' The 16 numeric lines go back into their boxes in the order SaveDataFile writes them.
+        txtInput_0.Text = LineInput(iFreeFile)
+        txtInput_1.Text = LineInput(iFreeFile)
+        txtInput_2.Text = LineInput(iFreeFile)
+        txtInput_3.Text = LineInput(iFreeFile)
+        txtInput_4.Text = LineInput(iFreeFile)
+        txtInput_5.Text = LineInput(iFreeFile)
+        txtInput_6.Text = LineInput(iFreeFile)
+        txtInput_7.Text = LineInput(iFreeFile)
+        txtInput_8.Text = LineInput(iFreeFile)
+        txtInput_9.Text = LineInput(iFreeFile)
+        txtInput_10.Text = LineInput(iFreeFile)
+        txtInput_11.Text = LineInput(iFreeFile)
+        txtInput_12.Text = LineInput(iFreeFile)
+        txtInput_13.Text = LineInput(iFreeFile)
+        txtInput_14.Text = LineInput(iFreeFile)
+        txtInput_15.Text = LineInput(iFreeFile)
         FileClose(iFreeFile)
+
+        Recalculate_All()
 	
 	End Sub
 	
@@ -528,6 +547,7 @@ Partial Friend Class frmApiPunchWSD_2014
 			If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 				' The fields are written from the member variables, not from the text boxes.
 				SaveDataFile(.FileName)
+				m_MruList.Add(.FileName)
 			End If
 		End With
 	End Sub

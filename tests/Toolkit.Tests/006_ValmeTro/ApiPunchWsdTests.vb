@@ -149,6 +149,48 @@ Namespace ValmeTroApi
                 CloseAll(f)
             End Try
         End Sub
+
+        ''' <summary>A 2014 joint saved through File, Save comes back, values and ratios, in a new
+        ''' joint form through File, Open, and again from the form's recent-files list.</summary>
+        <Fact>
+        Public Sub Punching2014SavesAndOpensAgain()
+            Dim file = Ui.FileIn("punch2014_test.dat")
+            Dim f = Start()
+            Try
+                f.mnuJoint2007.PerformClick()
+                Ui.Pump()
+                Dim j = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_2014
+                EnterTJoint(j)
+                j.txtInput_3.Text = "40"
+                j.txtInput_11.Text = "20"
+                Ui.Pump()
+                Dim ratios = {j.lblIR1.Text, j.lblIR2.Text, j.lblIR4.Text}
+                Assert.NotEqual("0.00 + ", ratios(0))
+                Ui.WithFile(j.dlgSave, file, Sub() j.mnuFileSave.PerformClick())
+                Assert.True(IO.File.Exists(file))
+                j.Close()
+                Ui.Pump()
+
+                f.mnuJoint2007.PerformClick()
+                Ui.Pump()
+                j = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_2014
+                Ui.WithFile(j.dlgOpen, file, Sub() j.mnuFileOpen.PerformClick())
+                Ui.Pump()
+                Assert.True(j.optJoint_1.Checked)
+                Assert.Equal({1000.0, 25.0, 40.0, 500.0, 12.5, 500.0, 20.0}, {j.txtInput_0, j.txtInput_1, j.txtInput_3, j.txtInput_7, j.txtInput_8, j.txtInput_10, j.txtInput_11}.Select(Function(t) Val(t.Text)))
+                Assert.Equal(90.0, Val(j.txtInput_13.Text), 3)
+                Assert.Equal(ratios, {j.lblIR1.Text, j.lblIR2.Text, j.lblIR4.Text})
+
+                j.txtInput_10.Text = "20000"
+                Ui.Pump()
+                Dim item = j.mnuFileM.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text.Contains("punch2014_test.dat"))
+                item.PerformClick()
+                Ui.Pump()
+                Assert.Equal(ratios, {j.lblIR1.Text, j.lblIR2.Text, j.lblIR4.Text})
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
     End Class
 
     ''' <summary>Api22_Aisc89.exe: the same forms with 003's run object and its API 22nd Ed tubular
