@@ -55,9 +55,9 @@ Partial Friend Class frmMain
         'Show the span analysis form
         Dim frm As New frmSpanAnalysis
         With frm
-            .cmdUseMomentValue.Enabled = True  'true sets moment request
-            .cmdUseShearValue.Enabled = True   'false hides shear request
             .Show()
+            .cmdUseMomentValue.Visible = True  'true sets moment request
+            .cmdUseShearValue.Visible = True   'false hides shear request
             .IsCalledFromExe = True
             .CallingForm = Me
             If mLoadUnits = "US" Then

@@ -229,6 +229,43 @@ Namespace ValmeTroApi
             End Try
         End Sub
 
+        ''' <summary>Continuous beam, one pinned span of 6 m under 10 kN/m: at the cursor x = 1.5 m,
+        ''' M = 30 x 1.5 - 10 x 1.5^2 / 2 = 33.75 kNm and V = 30 - 10 x 1.5 = 15 kN; its "Use value"
+        ''' buttons send them back to Mx and Vy.</summary>
+        <Fact>
+        Public Sub ContinuousBeamSendsTheMomentAndShearAtTheCursorBack()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmdContinuousBeam.PerformClick()
+                Ui.Pump()
+                Dim s = Opened(Of frmSpanAnalysis)()
+                s.cboSpans.SelectedIndex = 0
+                s.txtSpanL1.Text = "6"
+                s.chkSectionAll.Checked = True
+                s.cmdApplySections.PerformClick()
+                Dim fl = BindingFlags.NonPublic Or BindingFlags.Instance
+                GetType(Control).GetMethod("OnClick", fl).Invoke(s.picUDL, {EventArgs.Empty})
+                s.txt_load_w_0.Text = "10"
+                s.txt_dist_l_0.Text = "0"
+                s.txt_dist_l_1.Text = "6"
+                s.cmdAddLoad.PerformClick()
+                s.cmdRunAnalysis.PerformClick()
+                Ui.Pump()
+                s.hscCursor.Value = 2500
+                GetType(ScrollBar).GetMethod("OnScroll", fl).Invoke(s.hscCursor, {New ScrollEventArgs(ScrollEventType.ThumbPosition, 2500)})
+                Assert.Equal("33.75", s.lblMomentValue.Text)
+                Assert.Equal("15.00", s.lblShearValue.Text)
+                s.cmdUseMomentValue.PerformClick()
+                s.cmdUseShearValue.PerformClick()
+                Ui.Pump()
+                Assert.Equal(33.75, Val(f.txtInput_8.Text), 2)
+                Assert.Equal(15.0, Val(f.txtInput_10.Text), 2)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>Batch: UDL 10 kN/m on 6 m, factor 1.0: M = 10 x 36 / 8 = 45 kNm.</summary>
         <Fact>
         Public Sub BatchCombinationGivesTheHandMoment()
