@@ -118,7 +118,7 @@ Partial Friend Class frmApiPunchLRFD_1
 		' The path is written as data only; reading skips it, so a moved file still loads.
 		PrintLine(fnum, fname)
         PrintLine(fnum, "API LRFD punch input")
-        ' mJointType is written as stored. Reading only recognises "K", "T/Y", "X" and "X with".
+        ' mJointType is written as stored: "K", "T/Y", "X" or "Xwith", the values reading recognises.
         PrintLine(fnum, mJointType)
 		PrintLine(fnum, txtInput_0.Text)
 		PrintLine(fnum, txtInput_1.Text)
@@ -165,7 +165,7 @@ Partial Friend Class frmApiPunchLRFD_1
 				optJoint_TY.Checked = True
 			Case "X"
 				optJoint_Xwo.Checked = True
-			Case "X with"
+			Case "Xwith"
 				optJoint_Xwith.Checked = True
 		End Select
 		

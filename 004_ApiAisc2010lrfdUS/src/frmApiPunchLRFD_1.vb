@@ -146,6 +146,7 @@ Partial Class frmApiPunchLRFD_1
 		Me.PrintDialog1 = New System.Windows.Forms.PrintDialog()
 		Me.PrintPreviewDialog1 = New System.Windows.Forms.PrintPreviewDialog()
 		Me.dlgOpen = New System.Windows.Forms.OpenFileDialog()
+		Me.dlgSave = New System.Windows.Forms.SaveFileDialog()
 		Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
 		Me.MainMenu1.SuspendLayout()
 		Me.Frame5.SuspendLayout()

@@ -270,13 +270,13 @@ Friend Class frmHydroData
             ' Marks the data as loaded on the main form and selects its matching option.
             .optHydro_0.Checked = True
         End With
-        ' Hide rather than Close keeps this instance and its entries for the next time the form is
-        ' shown.
-        Me.Hide()
+        ' DialogResult ends ShowDialog and gives the owner back; a form shown modally is hidden,
+        ' not closed, so this instance keeps its entries for the next time it is shown.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         ' Leaves frmMain untouched, but the typed values and stored fields stay as they are.
-        Me.Hide()
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub txtRingInput_4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRingInput_4.KeyPress

@@ -21,21 +21,25 @@ Partial Public Class frmMain
             .Units = mLoadUnits
             Select Case mLoadUnits
                 Case "US"
-                    .YoungsModulus = conv.YoungsModulus
+                    ' The beam form works in feet: E in kip/ft² (144 = 12²) and I in ft⁴ (12⁴).
+                    .YoungsModulus = conv.YoungsModulus * 144.0#
                     ' If mS.Units is none of these three, the section fields on the form are left
                     ' unset.
                     Select Case mS.Units
                         Case "inch"
                             .SectionArea = mS.Area
-                            .SectionIxx = mS.Ixx
+                            .SectionIxx = mS.Ixx / 12 ^ 4
+                            .SectionIyy = mS.Iyy / 12 ^ 4
                         Case "mm"
                             .SectionArea = mS.Area / 645.16
                             ' Converts mm to inch: mm² / 25.4² = mm² / 645.16 and mm⁴ / 25.4⁴. For
                             ' example, 6451.6 mm² gives 10 in².
-                            .SectionIxx = mS.Ixx / 416231.4255999999
+                            .SectionIxx = mS.Ixx / 416231.4255999999 / 12 ^ 4
+                            .SectionIyy = mS.Iyy / 416231.4255999999 / 12 ^ 4
                         Case "m"
                             .SectionArea = mS.Area / 1568.16
-                            .SectionIxx = mS.Ixx / 2459125.7856000005
+                            .SectionIxx = mS.Ixx / 2459125.7856000005 / 12 ^ 4
+                            .SectionIyy = mS.Iyy / 2459125.7856000005 / 12 ^ 4
                     End Select
                 Case "UK"
                     .YoungsModulus = conv.YoungsModulus * 6895

@@ -502,6 +502,9 @@ Partial Public Class frmMain
             .cmdUseMomentValue.Enabled = True  'true sets moment request
             .cmdUseShearValue.Enabled = True   'false hides shear request
             .Show()
+            ' The form hides both buttons on load: shown here, they send the value back.
+            .cmdUseMomentValue.Visible = True
+            .cmdUseShearValue.Visible = True
             .IsCalledFromExe = True
             .CallingForm = Me
             ' Any unit other than US, including UK, is sent to the span form as SI.

@@ -266,14 +266,17 @@ Partial Public Class frmSpanAnalysis
         Dim yp As Single
         Dim str1, str_force, str_moment As String
         Dim SF As Double = 0.001    ' used to scale loading to screen
+        Dim Conv_m_ft As Double     ' deflection to mm or inches, as the form's label shows it
 
         ' multipliers to change units (or not)
         If mUnits = "SI" Then
             str1 = " mm"
+            Conv_m_ft = 1000
             str_force = " kN"
             str_moment = " kNm"
         Else
             str1 = " in"
+            Conv_m_ft = 12
             str_force = " kip"
             str_moment = " kip.ft"
         End If
@@ -399,7 +402,7 @@ Partial Public Class frmSpanAnalysis
             e.Graphics.DrawString("= " + mBM_support_max.ToString("0.00") + str_moment, RegFont, Brushes.Black, Col4X, y)
             y += lineHeight
             e.Graphics.DrawString("Maximum displacement  ", RegFont, Brushes.Black, Col1X, y)
-            e.Graphics.DrawString("= " + (mDy_max * 1000).ToString("0.00") + str1, RegFont, Brushes.Black, Col4X, y)
+            e.Graphics.DrawString("= " + (mDy_max * Conv_m_ft).ToString("0.00") + str1, RegFont, Brushes.Black, Col4X, y)
             y += 2 * lineHeight
 
             ' Draw the image of the shear force

@@ -108,6 +108,17 @@ Partial Public Class frmSpanAnalysis
                 End Select
             End If
         Next i
+        ' The last span's loads run to the end of the file, so its end is marked at the last field.
+        Select Case tmpSpanNum
+            Case 1
+                j = tmpStrArray.GetUpperBound(0)
+            Case 2
+                k = tmpStrArray.GetUpperBound(0)
+            Case 3
+                m = tmpStrArray.GetUpperBound(0)
+            Case 4
+                n = tmpStrArray.GetUpperBound(0)
+        End Select
 
         'OK, read the data for span 1 into the collection...
         For i = 1 To j

@@ -444,22 +444,26 @@ Partial Friend Class frmMain
             .Units = mLoadUnits
             Select Case mLoadUnits
                 Case Is = "US"
-                    .YoungsModulus = ch.YoungsModulus
+                    ' The beam form works in feet: E in kip/ft² (144 = 12²) and I in ft⁴ (12⁴).
+                    .YoungsModulus = ch.YoungsModulus * 144.0#
                     ' Any section unit other than "inch", "mm" or "m" leaves SectionArea and
                     ' SectionIxx unset on the analysis form.
                     Select Case mS.Units
                         Case Is = "inch"
                             .SectionArea = mS.Area
-                            .SectionIxx = mS.Ixx
+                            .SectionIxx = mS.Ixx / 12 ^ 4
+                            .SectionIyy = mS.Iyy / 12 ^ 4
                         Case Is = "mm"
                             ' The section is stored in inches, mm or m, but US loads need in² and
-                            ' in⁴. 1 in = 25.4 mm, so 645.16 mm² becomes 1 in², and Ixx is divided
-                            ' by 25.4 to the fourth power.
+                            ' ft⁴. 1 in = 25.4 mm, so 645.16 mm² becomes 1 in², and Ixx is divided
+                            ' by 25.4 to the fourth power, then by 12 to the fourth power.
                             .SectionArea = mS.Area / 25.4 ^ 2
-                            .SectionIxx = mS.Ixx / 25.4 ^ 4
+                            .SectionIxx = mS.Ixx / 25.4 ^ 4 / 12 ^ 4
+                            .SectionIyy = mS.Iyy / 25.4 ^ 4 / 12 ^ 4
                         Case Is = "m"
                             .SectionArea = mS.Area / 0.0254 ^ 2
-                            .SectionIxx = mS.Ixx / 0.0254 ^ 4
+                            .SectionIxx = mS.Ixx / 0.0254 ^ 4 / 12 ^ 4
+                            .SectionIyy = mS.Iyy / 0.0254 ^ 4 / 12 ^ 4
                     End Select
                 Case Is = "UK"
                     ' 6895 is the factor from psi to Pa, or from ksi to kPa. The UK branch pairs
@@ -529,8 +533,10 @@ Partial Friend Class frmMain
     End Sub
     Private Sub cmdHydroData_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHydroData.Click
 
-        frmHydroData.ShowDialog()
         frmHydroData.InputUnits = mLoadUnits
+        ' ShowDialog blocks, so the inputs are passed only after the hydro form closes.
+        frmHydroData.ShowDialog()
+        PassInputData()
 
     End Sub
 

@@ -78,6 +78,44 @@ Namespace ApiLrfd
             GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p, {EventArgs.Empty})
         End Sub
 
+        ''' <summary>Runs job; the dialog of type T that it opens is worked by work (which presses the
+        ''' dialog's own buttons), every other window is answered OK.</summary>
+        Friend Function Driving(Of T As Form)(job As Action, work As Action(Of T)) As Ui.Answered
+            Dim done As New HashSet(Of Form)
+            Return Ui.Dismissing(Function()
+                                     job()
+                                     Return Nothing
+                                 End Function, answerFor:=Function(d)
+                                                              If Not TypeOf d Is T Then Return DialogResult.OK
+                                                              If done.Add(d) Then d.BeginInvoke(New Action(Sub() work(CType(d, T))))
+                                                              Return DialogResult.None
+                                                          End Function)
+        End Function
+
+        ''' <summary>The continuous beam opened from the main form: two 10 ft spans of W8X31, 2 kip/ft
+        ''' on both, analysed (support moment wL^2/8 = 25 kip-ft, span moment 9wL^2/128 = 14.06).</summary>
+        Friend Function TwoSpanBeam(f As frmMain) As frmSpanAnalysis
+            f.cmdContinuousBeam.PerformClick()
+            Ui.Pump()
+            Dim b = Opened(Of frmSpanAnalysis)()
+            b.cboSpans.Text = "2"
+            b.txtSpanL1.Text = "10"
+            b.txtSpanL2.Text = "10"
+            b.cboSections.SelectedIndex = b.cboSections.FindStringExact("W8X31")
+            b.chkSectionAll.Checked = True
+            b.cmdApplySections.PerformClick()
+            For Each spanTab In {0, 1}
+                b.tabSpanLoads.SelectedIndex = spanTab
+                ClickPicture(b.picUDL)
+                b.txt_load_w_0.Text = "2"
+                b.txt_dist_l_0.Text = "0"
+                b.txt_dist_l_1.Text = "10"
+                b.cmdAddLoad.PerformClick()
+            Next
+            Ui.Dismissing(Sub() b.cmdRunAnalysis.PerformClick())
+            Return b
+        End Function
+
         Friend Function Fails(f As frmMain) As Boolean
             Return {f.lblPass_Fail_0, f.lblPass_Fail_1, f.lblPass_Fail_2, f.lblPass_Fail_3, f.lblPass_Fail_4, f.lblPass_Fail_5}.Any(Function(l) l.Visible AndAlso l.Text = "X")
         End Function
@@ -203,6 +241,39 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>
+        ''' The hydro dialog's own Cancel and Apply give the main form back (usable, not greyed), and
+        ''' after Apply the tubular check shows the hydrostatic forms (D.3.2-2/-3).
+        ''' </summary>
+        <Fact>
+        Public Sub HydroDialogButtonsGiveTheMainFormBack()
+            Dim f = Start()
+            Try
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
+                f.txtInput_4.Text = "10"
+                f.txtInput_5.Text = "10"
+                f.txtInput_7.Text = "100"
+                Ui.Pump()
+                Driving(Of frmHydroData)(Sub() f.cmdHydroData.PerformClick(), Sub(d) d.cmdCancel.PerformClick())
+                Ui.Pump()
+                Assert.True(f.Enabled)
+                Driving(Of frmHydroData)(Sub() f.cmdHydroData.PerformClick(),
+                                         Sub(d)
+                                             d.txtInput_0.Text = "300"
+                                             d.txtInput_1.Text = "250"
+                                             d.txtInput_2.Text = "30"
+                                             d.txtInput_3.Text = "400"
+                                             d.cmdApplyData.PerformClick()
+                                         End Sub)
+                Ui.Pump()
+                Assert.True(f.Enabled)
+                Assert.Equal("(D.3.2-2), fc = fac + 0.5fh.", f.lblCodeCheck_5.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>Single span 20 ft, UDL 2 kip/ft: M = wL^2/8 = 100 kip-ft goes back to the main form.</summary>
         <Fact>
         Public Sub SingleSpanSendsTheMidspanMomentBack()
@@ -223,6 +294,78 @@ Namespace ApiLrfd
                 b.cmd_moment_x.PerformClick()
                 Ui.Pump()
                 Assert.Equal(100.0, Val(f.txtInput_8.Text), 0)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>The cursor over the middle support and "Use value": the continuous beam's moment,
+        ''' wL^2/8 = 25 kip-ft, goes to the main form.</summary>
+        <Fact>
+        Public Sub ContinuousBeamSendsTheMomentAtTheCursorBack()
+            Dim f = Start()
+            Try
+                Dim b = TwoSpanBeam(f)
+                Assert.Equal("-ve M = -25.00", b.lblMaxM1.Text)
+                GetType(ScrollBar).GetMethod("OnScroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.hscCursor, {New ScrollEventArgs(ScrollEventType.ThumbPosition, 5000)})
+                Assert.Equal(25.0, Math.Abs(Val(b.lblMomentValue.Text)), 1)
+                b.cmdUseMomentValue.PerformClick()
+                Ui.Pump()
+                Assert.Equal(25.0, Math.Abs(Val(f.txtInput_8.Text)), 1)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>The two-span beam saved (File > Save) and opened in a new continuous beam window
+        ''' (File > Open) gives the same moments: the last span keeps its loads.</summary>
+        <Fact>
+        Public Sub ContinuousBeamOpensAgainWithTheLastSpansLoads()
+            Dim file = Ui.FileIn("api_lrfd_beam.txt")
+            Dim f = Start()
+            Try
+                Dim b = TwoSpanBeam(f)
+                Dim moments = b.lblMaxM1.Text & " " & b.lblMaxM2.Text
+                Assert.Equal("-ve M = -25.00 +ve M = 14.06", moments)
+                Ui.WithFile(b.dlgSave, file, Sub() b.mnuFileSave.PerformClick())
+                b.Close()
+                f.cmdContinuousBeam.PerformClick()
+                Ui.Pump()
+                Dim b2 = Opened(Of frmSpanAnalysis)()
+                Ui.WithFile(b2.dlgOpen, file, Sub() b2.mnuFileOpen.PerformClick())
+                Ui.Dismissing(Sub() b2.cmdRunAnalysis.PerformClick())
+                Assert.Equal(moments, b2.lblMaxM1.Text & " " & b2.lblMaxM2.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' W8X31 (I = 110 in^4, E = 29000 ksi), 20 ft span, 2 kip/ft plus 10 kip at mid-span: the
+        ''' mid-span deflection is 5wL^4/384EI + PL^3/48EI = 2.26 + 0.90 = 3.16 in.
+        ''' </summary>
+        <Fact>
+        Public Sub SingleSpanDeflectionInInches()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmd_calc_loads.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBeamAnalysisUnits)()
+                b.txt_span.Text = "20"
+                ClickPicture(b.img_UDL)
+                b.txt_load_w_1.Text = "2"
+                b.txt_dist_l_0.Text = "0"
+                b.txt_dist_l_1.Text = "20"
+                Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+                ClickPicture(b.img_point_load)
+                b.txt_load_w_1.Text = "10"
+                b.txt_dist_l_0.Text = "10"
+                Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+                Ui.Pump()
+                Assert.Equal("10.00", b.lbl_dist.Text)
+                Assert.Equal(150.0, Math.Abs(Val(b.lbl_moment.Text)), 0)
+                Assert.Equal(3.16, Math.Abs(Val(b.lbl_deflection.Text)), 2)
             Finally
                 CloseAll(f)
             End Try

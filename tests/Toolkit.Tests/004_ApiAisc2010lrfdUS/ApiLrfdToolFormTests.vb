@@ -148,5 +148,51 @@ Namespace ApiLrfd
                 CloseAll(f)
             End Try
         End Sub
+        ''' <summary>A joint saved through File > Save opens again with its values, through File > Open
+        ''' and from the recent files.</summary>
+        <Fact>
+        Public Sub SavedJointOpensAgainThroughTheFileDialogsAndRecentList()
+            Dim file = Ui.FileIn("api_lrfd_joint.txt")
+            Dim f = Start()
+            Try
+                f.mnuAPIjoints.PerformClick()
+                Ui.Pump()
+                Dim j = ApiAisc2010lrfdUS.My.MyProject.Forms.frmApiPunchLRFD_1
+                j.optJoint_Xwith.Checked = True
+                j.txtInput_0.Text = "24"
+                j.txtInput_1.Text = "0.75"
+                j.txtInput_2.Text = "50"
+                j.txtInput_3.Text = "65"
+                j.txtInput_7.Text = "12"
+                j.txtInput_8.Text = "0.5"
+                j.txtInput_9.Text = "50"
+                j.txtInput_10.Text = "100"
+                j.txtInput_13.Text = "90"
+                Ui.Pump()
+                Dim cap = j.lbl_cap_1.Text
+                Assert.True(Val(cap) > 0, j.lblerror.Text)
+                Ui.WithFile(j.dlgSave, file, Sub() j.mnuSave.PerformClick())
+                Assert.True(IO.File.Exists(file))
+                j.optJoint_K.Checked = True
+                j.txtInput_0.Text = "30"
+                j.txtInput_7.Text = "10"
+                Ui.WithFile(j.dlgOpen, file, Sub() j.mnuOpen.PerformClick())
+                Ui.Pump()
+                Assert.True(j.optJoint_Xwith.Checked)
+                Assert.Equal("24", j.txtInput_0.Text)
+                Assert.Equal("12", j.txtInput_7.Text)
+                Assert.Equal(cap, j.lbl_cap_1.Text)
+                j.optJoint_K.Checked = True
+                j.txtInput_0.Text = "30"
+                Ui.Pump()
+                j.mnuFileM.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text.Contains("api_lrfd_joint.txt")).PerformClick()
+                Ui.Pump()
+                Assert.True(j.optJoint_Xwith.Checked)
+                Assert.Equal("24", j.txtInput_0.Text)
+                Assert.Equal(cap, j.lbl_cap_1.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
     End Class
 End Namespace

@@ -116,6 +116,51 @@ Namespace ApiWsd
             End Try
         End Sub
 
+        ''' <summary>
+        ''' Hydro data Applied (the dialog's own button) reach the tube check, which switches to the
+        ''' hydrostatic 3.3.4 forms, and the main form is usable again.
+        ''' </summary>
+        <Fact>
+        Public Sub HydroDataReachTheTubeCheck()
+            Dim f = Start()
+            Try
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
+                f.txtInput_4.Text = "10"
+                f.txtInput_5.Text = "10"
+                f.txtInput_7.Text = "100"
+                f.optHydro_0.Checked = True
+                Ui.Pump()
+                Assert.Contains("Hydro data not loaded", f.lstErrors.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
+                Dim done As Boolean
+                Ui.Dismissing(Function()
+                                  f.cmdHydroData.PerformClick()
+                                  Return Nothing
+                              End Function, answerFor:=
+                    Function(d)
+                        Dim h = TryCast(d, frmHydroData)
+                        If h Is Nothing Then Return DialogResult.OK
+                        If Not done Then
+                            done = True
+                            h.BeginInvoke(New Action(Sub()
+                                                         h.txtInput_0.Text = "300"
+                                                         h.txtInput_1.Text = "250"
+                                                         h.txtInput_2.Text = "30"
+                                                         h.txtInput_3.Text = "400"
+                                                         h.cmdApplyData.PerformClick()
+                                                     End Sub))
+                        End If
+                        Return DialogResult.None
+                    End Function)
+                Ui.Pump()
+                Assert.True(f.Enabled)
+                Assert.Equal("(3.3.4-1)", f.lblCodeCheck_5.Text)
+                Assert.DoesNotContain("Hydro data not loaded", f.lstErrors.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>Single span (modal) 20 ft, UDL 2 kip/ft: wL^2/8 = 100 kip-ft comes back.</summary>
         <Fact>
         Public Sub SingleSpanSendsTheMidspanMomentBack()
@@ -143,6 +188,41 @@ Namespace ApiWsd
                 Ui.Pump()
                 Assert.Equal(100.0, Math.Abs(Val(moment)), 0)
                 Assert.Equal(100.0, Val(f.txtInput_8.Text), 0)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>W8X31, 20 ft, 2 kip/ft plus 10 kip at mid-span: 5wL^4/384EI + PL^3/48EI = 3.16 in.</summary>
+        <Fact>
+        Public Sub SingleSpanDeflectionInInches()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                Dim deflection As String = ""
+                Ui.Dismissing(Function()
+                                  f.cmd_calc_loads.PerformClick()
+                                  Return Nothing
+                              End Function, answerFor:=
+                    Function(d)
+                        Dim b = TryCast(d, frmBeamAnalysisUnits)
+                        If b Is Nothing Then Return DialogResult.OK
+                        Dim click = GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+                        b.txt_span.Text = "20"
+                        click.Invoke(b.img_UDL, {EventArgs.Empty})
+                        b.txt_load_w_1.Text = "2"
+                        b.txt_dist_l_0.Text = "0"
+                        b.txt_dist_l_1.Text = "20"
+                        b.cmd_add_load.PerformClick()
+                        click.Invoke(b.img_point_load, {EventArgs.Empty})
+                        b.txt_load_w_1.Text = "10"
+                        b.txt_dist_l_0.Text = "10"
+                        b.cmd_add_load.PerformClick()
+                        deflection = b.lbl_dist.Text & " " & b.lbl_deflection.Text
+                        Return DialogResult.OK
+                    End Function)
+                Assert.Equal("10.00", deflection.Split(" "c)(0))
+                Assert.Equal(3.16, Math.Abs(Val(deflection.Split(" "c)(1))), 2)
             Finally
                 CloseAll(f)
             End Try
@@ -179,6 +259,8 @@ Namespace ApiWsd
                 f.cmdContinuousBeam.PerformClick()
                 Ui.Pump()
                 Assert.True(Opened(Of frmSpanAnalysis)().Visible)
+                ' "Use value" is there to send the moment or shear at the cursor back.
+                Assert.True(Opened(Of frmSpanAnalysis)().cmdUseMomentValue.Visible)
             Finally
                 CloseAll(f)
             End Try
