@@ -49,13 +49,16 @@ Partial Public Class frmMain
                             ' fourth power takes that factor twice.
                             .SectionArea = mS.Area * 0.00064516
                             .SectionIxx = mS.Ixx * 0.00064516 * 0.00064516
+                            .SectionIyy = mS.Iyy * 0.00064516 * 0.00064516
                         Case "mm"
                             ' Converts mm to m: mm² / 10⁶ and mm⁴ / 10¹².
                             .SectionArea = mS.Area / 1000000.0
                             .SectionIxx = mS.Ixx / 1000000000000.0
+                            .SectionIyy = mS.Iyy / 1000000000000.0
                         Case "m"
                             .SectionArea = mS.Area
                             .SectionIxx = mS.Ixx
+                            .SectionIyy = mS.Iyy
                     End Select
             End Select
             ' Any other mLoadUnits value reaches this point with no modulus, area or Ixx set on

@@ -475,13 +475,16 @@ Partial Friend Class frmMain
                             ' in⁴ becomes about 4.162E-7 m⁴.
                             .SectionArea = mS.Area * 0.00064516
                             .SectionIxx = mS.Ixx * 0.00064516 ^ 2
+                            .SectionIyy = mS.Iyy * 0.00064516 ^ 2
                         Case Is = "mm"
                             ' mm² to m² divides by 1E6, and mm⁴ to m⁴ divides by 1E12.
                             .SectionArea = mS.Area / 1000000
                             .SectionIxx = mS.Ixx / 1000000000000.0
+                            .SectionIyy = mS.Iyy / 1000000000000.0
                         Case Is = "m"
                             .SectionArea = mS.Area
                             .SectionIxx = mS.Ixx
+                            .SectionIyy = mS.Iyy
                     End Select
             End Select
             .ShowDialog()

@@ -221,24 +221,28 @@ Partial Friend Class frmMain
             ' units in SI =  uconvert.YoungsModulus  * 6895 pa
             Select Case mLoadUnits
                 Case Is = "US"
-                    .YoungsModulus = uconvert.YoungsModulus
+                    ' The beam form works in feet: E in kip/ft² (144 = 12²) and I in ft⁴ (12⁴).
+                    .YoungsModulus = uconvert.YoungsModulus * 144.0#
                     'Section is in inch units
                     '
                     Select Case mS.Units
                         Case Is = "inch"
                             .SectionArea = mS.Area
-                            .SectionIxx = mS.Ixx
+                            .SectionIxx = mS.Ixx / 12 ^ 4
+                            .SectionIyy = mS.Iyy / 12 ^ 4
                         Case Is = "mm"
                             .SectionArea = mS.Area / (25.4 ^ 2)
                             ' Both branches express the section in the load units' length base.
                             ' The US branch converts to inches: a 1000 mm² area becomes 1000 /
                             ' 645.16 = 1.55 in².
-                            .SectionIxx = mS.Ixx / 416231.4256  '(25.4^4)
+                            .SectionIxx = mS.Ixx / 416231.4256 / 12 ^ 4 '(25.4^4)
+                            .SectionIyy = mS.Iyy / 416231.4256 / 12 ^ 4
                         Case Is = "m"
                             '
                             .SectionArea = mS.Area / (39.37 ^ 2)
                             '
-                            .SectionIxx = mS.Ixx / (39.37 ^ 4)
+                            .SectionIxx = mS.Ixx / (39.37 ^ 4) / 12 ^ 4
+                            .SectionIyy = mS.Iyy / (39.37 ^ 4) / 12 ^ 4
                     End Select
 
                 Case Is = "UK"
@@ -251,14 +255,17 @@ Partial Friend Class frmMain
                             ' m².
                             .SectionArea = mS.Area * 25.4 ^ 2 / 1000 ^ 2
                             .SectionIxx = mS.Ixx * 25.4 ^ 4 / 1000 ^ 4
+                            .SectionIyy = mS.Iyy * 25.4 ^ 4 / 1000 ^ 4
                         Case Is = "mm"
                             '
                             .SectionArea = mS.Area / 1000 ^ 2
                             .SectionIxx = mS.Ixx / 1000 ^ 4
+                            .SectionIyy = mS.Iyy / 1000 ^ 4
                         Case Is = "m" 'units in meters are OK
                             '
                             .SectionArea = mS.Area
                             .SectionIxx = mS.Ixx
+                            .SectionIyy = mS.Iyy
                     End Select
 
             End Select

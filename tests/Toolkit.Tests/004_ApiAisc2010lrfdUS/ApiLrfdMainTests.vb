@@ -371,6 +371,38 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>SI units, UB 305x165x40 (Ixx 85.03e6, Iyy 7.64e6 mm4), 6 m under 10 kN/m: bending
+        ''' about the minor axis deflects Ixx/Iyy times as much as about the major axis.</summary>
+        <Fact>
+        Public Sub SingleSpanMinorAxisDeflectionInSI()
+            Dim f = Start()
+            Dim db = f.Combo_sect.SelectedIndex
+            Try
+                f.optUnits_1.Checked = True
+                f.Combo_sect.SelectedIndex = f.Combo_sect.FindStringExact("British")
+                Ui.Pump()
+                Pick(f, "UB 305x165x40")
+                f.cmd_calc_loads.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBeamAnalysisUnits)()
+                b.txt_span.Text = "6"
+                ClickPicture(b.img_UDL)
+                b.txt_load_w_1.Text = "10"
+                b.txt_dist_l_0.Text = "0"
+                b.txt_dist_l_1.Text = "6"
+                Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+                Ui.Pump()
+                Dim major = Math.Abs(Val(b.lbl_deflection.Text))
+                b.optBendingMinor.Checked = True
+                Ui.Pump()
+                Assert.Equal(85.03 / 7.64, Math.Abs(Val(b.lbl_deflection.Text)) / major, 1)
+            Finally
+                f.optUnits_0.Checked = True
+                f.Combo_sect.SelectedIndex = db
+                CloseAll(f)
+            End Try
+        End Sub
+
         <Fact>
         Public Sub ContinuousBeamFormStartsBehindItsLicenceCheck()
             Dim f = Start()

@@ -218,6 +218,11 @@ Namespace ValmeTroApi
                 b.txt_dist_l_1.Text = "6"
                 Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
                 Assert.Equal(45.0, Math.Abs(Val(b.lbl_moment.Text)), 0)
+                ' About the minor axis the beam deflects Ixx/Iyy = 45.785/15.442 times as much.
+                Dim major = Math.Abs(Val(b.lbl_deflection.Text))
+                b.optBendingMinor.Checked = True
+                Ui.Pump()
+                Assert.Equal(45.785 / 15.442, Math.Abs(Val(b.lbl_deflection.Text)) / major, 1)
                 b.cmd_moment_x.PerformClick()
                 Ui.Pump()
                 Assert.Equal(45.0, Val(f.txtInput_8.Text), 0)
