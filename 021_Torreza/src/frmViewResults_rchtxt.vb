@@ -202,7 +202,7 @@ Public Class frmViewResults_rchtxt
         Dim Dir As String
 
         Dir = Application.StartupPath
-        Dir = Dir.Substring(0, Dir.LastIndexOf("\"))
+        Dir = Dir.Substring(0, Dir.LastIndexOf(IO.Path.DirectorySeparatorChar))
         Dim fname As String = fullpathfname
         If IO.File.Exists(fname) Then
 
