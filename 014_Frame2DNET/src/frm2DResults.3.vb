@@ -596,7 +596,6 @@ Partial Friend Class frm2DResults
 			End If
 			
 			.DrawImage(pic_plots.Image, logorect)
-			.Dispose()
 		End With
 		
 	End Sub

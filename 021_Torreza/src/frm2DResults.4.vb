@@ -462,7 +462,6 @@ Partial Friend Class frm2DResults
         rect.Height = rect.Width 'Keep square to maintain the aspect ratio
         With e.Graphics
             .DrawImage(Me.pic_plots.Image, rect)
-            .Dispose()
         End With
     End Sub
     Private Sub cmdMemberDescr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

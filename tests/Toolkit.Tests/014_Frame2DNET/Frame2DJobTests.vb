@@ -128,4 +128,39 @@ Public Class Frame2DJobTests
             Assert.True(mod2D.gMaxCodeIR(i, 1) > 0 And mod2D.gMaxCodeIR(i, 1) < 1, "member " & i & " ratio " & mod2D.gMaxCodeIR(i, 1))
         Next
     End Sub
+
+    ''' <summary>File > plot print on the results screen: the page goes to the PDF printer and the
+    ''' program is still there afterwards.</summary>
+    <Fact>
+    Public Sub PlotPrintsToPdfAndTheProgramStaysUp()
+        Dim r = Analysed()
+        r.chkMoment.Checked = True
+        Ui.Pump()
+        Dim before = Frame2DUi.Pdfs()
+        Ui.Dismissing(Function()
+                          r.mnuPlotPrint.PerformClick()
+                          Return Nothing
+                      End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+        Assert.NotEmpty(Frame2DUi.NewPdfs(before))
+        Assert.True(r.Visible)
+        Assert.NotNull(r.pic_plots.Image)
+    End Sub
+
+    ''' <summary>The results file, saved from its window as .rtf, opens again from the window's
+    ''' recent-files list after File > New.</summary>
+    <Fact>
+    Public Sub ResultsFileSavedAsRtfReopensFromTheRecentList()
+        Dim r = Analysed()
+        r.mnuViewResultsFile.PerformClick()
+        Ui.Pump()
+        Dim w = Frame2D_NET.My.MyProject.Forms.frmViewResults_rchtxt
+        Assert.Contains("REACTIONS", w.txtResults.Text)
+        Dim path = Ui.FileIn("res14.rtf")
+        Ui.WithFile(w.dlgFileSave, path, Sub() w.mnuSaveAs.PerformClick())
+        w.mnuFileNew.PerformClick()
+        Assert.Equal("", w.txtResults.Text)
+        Frame2DUi.OpenRecent(w.mnuRecentFiles, "res14.rtf")
+        Assert.Contains("REACTIONS", w.txtResults.Text)
+        Assert.Equal(path, w.Text)
+    End Sub
 End Class

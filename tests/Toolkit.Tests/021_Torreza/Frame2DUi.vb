@@ -79,6 +79,40 @@ Friend Module Frame2DUi
     End Sub
 
     ''' <summary>
+    ''' Answers a print job's windows as a user does: the print dialog's OK button, then the
+    ''' calculation-sheet header's Print button; other windows OK.
+    ''' </summary>
+    Public Function PressPrint(f As Form) As DialogResult
+        Dim owner = f.GetType().GetField("owner", Flags)
+        Dim ok As Button = Nothing
+        If f.Name = "frmCalcSheetData" Then
+            ok = CObj(f).cmd_print
+        ElseIf owner IsNot Nothing AndAlso TypeOf owner.GetValue(f) Is PrintDialog Then
+            ok = CType(GetType(PrintDialog).GetField("accept_button", Flags).GetValue(owner.GetValue(f)), Button)
+        End If
+        If ok Is Nothing Then Return DialogResult.OK
+        f.BeginInvoke(New Action(Sub() ok.PerformClick()))
+        Return DialogResult.None
+    End Function
+
+    ''' <summary>The PDF files the PDF printer has written so far.</summary>
+    Public Function Pdfs() As String()
+        Dim dir = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Return If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir, "*.pdf"), New String() {})
+    End Function
+
+    ''' <summary>Waits up to 20 s for the PDF printer to write a file not in before.</summary>
+    Public Function NewPdfs(before As String()) As List(Of String)
+        Dim printed As New List(Of String)
+        For i = 1 To 40
+            printed = Pdfs().Except(before).ToList()
+            If printed.Count > 0 Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Return printed
+    End Function
+
+    ''' <summary>
     ''' The portal frame as a TorreZa structure file: UB 203x133x25 members with wave drag and
     ''' inertia coefficients Cd 0.7 and Cm 2, a 3 m 8 s wave in 8 m of water, sea bed at y = -5.
     ''' </summary>
