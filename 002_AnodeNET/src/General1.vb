@@ -367,6 +367,9 @@ PathError:
     End Sub
 
     Public Function PrintCalcSheetHeaderNET(ByVal RegisteredUser As String, ByRef e As PrintPageEventArgs, Optional ByVal IsLandscape As Boolean = False) As Boolean
+        ' Mono's printer page (the one with no visible bounds) takes each unit as a point, where .NET
+        ' gives a page 1/100 inch, and keeps its graphics from page to page: the page is drawn to scale.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 
         ' This header writes direct, no setpen require or page.write to put it on!!
         ' Mono's print preview draws its pages from its own Paint, and starts them again on any
@@ -421,6 +424,9 @@ PathError:
     ''' and shows no dialog, so it belongs on pages after the first.
     ''' </summary>
     Public Function PrintCalcSheetContinuationHeaderNET(ByRef e As PrintPageEventArgs, Optional ByVal IsLandscape As Boolean = False) As Boolean
+        ' Mono's printer page (the one with no visible bounds) takes each unit as a point, where .NET
+        ' gives a page 1/100 inch, and keeps its graphics from page to page: the page is drawn to scale.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         ' This header writes direct, no setpen require or page.write to put it on!!
         Dim s As String
         Dim msg As String

@@ -442,6 +442,9 @@ errtrap:
     ''' </summary>
     Public Function PrintCalcSheetHeaderNET(ByVal RegisteredUser As String, ByRef e As PrintPageEventArgs, _
                         Optional IsLandscape As Boolean = False) As Boolean
+        ' Mono's printer page (the one with no visible bounds) takes each unit as a point, where .NET
+        ' gives a page 1/100 inch, and keeps its graphics from page to page: the page is drawn to scale.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         '-------------------------------------------------------------------------
         'Purpose:  Produce standard document print header. Prompts for details.
         '
@@ -502,6 +505,9 @@ errtrap:
     ''' </summary>
     Public Function PrintCalcSheetContinuationHeaderNET(ByRef e As PrintPageEventArgs, _
                         Optional IsLandscape As Boolean = False) As Boolean
+        ' Mono's printer page (the one with no visible bounds) takes each unit as a point, where .NET
+        ' gives a page 1/100 inch, and keeps its graphics from page to page: the page is drawn to scale.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         '-------------------------------------------------------------------------
         ' Purpose:  Produce standard document print header for subsequent sheet.
         '-------------------------------------------------------------------------

@@ -373,6 +373,9 @@ L1:
         End If
     End Sub
     Public Function PrintCalcSheetHeaderNET(ByVal RegisteredUser As String, ByRef e As Printing.PrintPageEventArgs, Optional ByVal IsLandscape As Boolean = False) As Boolean
+        ' Mono's printer page (the one with no visible bounds) takes each unit as a point, where .NET
+        ' gives a page 1/100 inch, and keeps its graphics from page to page: the page is drawn to scale.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 
         ' Mono's print preview draws its pages from its own Paint, and starts them again on any
         ' paint that comes while this dialog is open: the dialog is shown a second time and the page
@@ -425,6 +428,9 @@ L1:
     ''' Any drawing exception gives False instead of being thrown.
     ''' </summary>
     Public Function PrintCalcSheetContinuationHeaderNET(ByRef e As Printing.PrintPageEventArgs, Optional ByVal IsLandscape As Boolean = False) As Boolean
+        ' Mono's printer page (the one with no visible bounds) takes each unit as a point, where .NET
+        ' gives a page 1/100 inch, and keeps its graphics from page to page: the page is drawn to scale.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 
         PrintCalcSheetContinuationHeaderNET = True
         Try
