@@ -1,6 +1,6 @@
 ''' <summary>
-''' Header-data dialog. The caller reads the properties and PrintCancelled after the form hides
-''' itself.
+''' Header-data dialog. The caller reads the properties and PrintCancelled after the dialog
+''' returns.
 ''' </summary>
 Public Class frmCalcSheetData
 	Inherits System.Windows.Forms.Form
@@ -146,7 +146,7 @@ Public Class frmCalcSheetData
 	''' </summary>
 	Private Sub Cmd_cancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_cancel.Click
 		mPrintCancelled = True
-		Me.Hide()
+		Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 	End Sub 'Cmd_cancel_Click
 	Private Sub cmd_clear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_clear.Click
 		txtin_1.Text = ""
@@ -194,9 +194,9 @@ Public Class frmCalcSheetData
 		For i = 1 To UBound(mProjects)
 			SaveSetting("EngineersToolkit", "PrintData", "Subject" & CStr(i), mSubjects(i))
 		Next 
-		' Hidden rather than closed, so the caller can still read the properties after the dialog
-		' returns.
-		Me.Hide()
+		' Ended through DialogResult rather than closed, so the caller can still read the properties
+		' after the dialog returns.
+		Me.DialogResult = System.Windows.Forms.DialogResult.OK
 		' Lets pending window messages run so the dialog is repainted away before printing starts.
 		System.Windows.Forms.Application.DoEvents()
 	End Sub 'cmd_print_Click

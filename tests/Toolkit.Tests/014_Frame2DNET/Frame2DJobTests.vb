@@ -57,6 +57,23 @@ Public Class Frame2DJobTests
         Assert.True(Frame2D_NET.My.MyProject.Forms.frm2DGeometry.Visible)
     End Sub
 
+    ''' <summary>File > print of the structure (print dialog OK, sheet header's Print), then
+    ''' Next: the member screen opens.</summary>
+    <Fact>
+    Public Sub StructurePrintThenNextOpensTheMemberScreen()
+        Dim f = Frame2D_NET.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.DrawPortal(f)
+        Dim before = Frame2DUi.Pdfs()
+        Ui.Dismissing(Function()
+                          f.mnuPrint.PerformClick()
+                          Return Nothing
+                      End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+        Assert.NotEmpty(Frame2DUi.NewPdfs(before))
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Assert.True(Frame2D_NET.My.MyProject.Forms.frm2DGeometry.Visible)
+    End Sub
+
     <Fact>
     Public Sub MembersTakeTheLibrarySection()
         Dim g = Geometry()
