@@ -161,6 +161,14 @@ Public Class Frame2DJobTests
         Assert.NotEmpty(Frame2DUi.NewPdfs(before))
         Assert.True(r.Visible)
         Assert.NotNull(r.pic_plots.Image)
+        ' The page routine again, on a page whose Graphics is the test's: the printer ends the page
+        ' with that Graphics after the routine, so it must still be usable (a disposed one throws).
+        Using g = Graphics.FromImage(New Bitmap(850, 1100))
+            Dim e As New Printing.PrintPageEventArgs(g, New Rectangle(40, 15, 800, 1075), New Rectangle(0, 0, 850, 1100), New Printing.PageSettings())
+            Ui.Dismissing(Function() GetType(frm2DResults).GetMethod("PrintFrame", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(r, {Nothing, e}),
+                          DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+            g.DrawLine(Pens.Black, 0, 0, 10, 10)
+        End Using
     End Sub
 
     ''' <summary>The results file, saved from its window as .rtf, opens again from the window's
