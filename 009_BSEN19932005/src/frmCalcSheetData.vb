@@ -119,12 +119,12 @@ Public Class frmCalcSheetData
     End Sub
 
     ''' <summary>
-    ''' Hides instead of closing, for the same reason as Print; PrintCancelled stays True until
-    ''' Print is pressed.
+    ''' Ends the dialog without closing it, for the same reason as Print; PrintCancelled stays True
+    ''' until Print is pressed.
     ''' </summary>
     Private Sub Cmd_cancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_cancel.Click
         mPrintCancelled = True
-        Me.Hide()
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
 
@@ -174,9 +174,9 @@ Public Class frmCalcSheetData
         For iCounter = 1 To UBound(mProjects)
             SaveSetting("EngineersToolkit", "PrintData", "Subject" & CStr(iCounter), mSubjects(iCounter))
         Next iCounter
-        ' The dialog is hidden, not closed, so the caller can still read the properties and
-        ' PrintCancelled afterwards.
-        Me.Hide()
+        ' The dialog ends through DialogResult, not closed, so the caller can still read the
+        ' properties and PrintCancelled afterwards.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         ' Processes pending messages so the hidden dialog is repainted away before the caller goes
         ' on to print.
         System.Windows.Forms.Application.DoEvents()

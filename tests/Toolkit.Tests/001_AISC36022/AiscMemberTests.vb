@@ -167,6 +167,8 @@ Public Class AiscMemberTests
                 Threading.Thread.Sleep(250)
             End While
             Assert.True(IO.Directory.Exists(pdfDir) AndAlso IO.Directory.GetFiles(pdfDir).Length > before, "no PDF printed")
+            ' The header form, answered, gives the main form back.
+            Assert.True(f.Enabled)
         Finally
             CloseAll()
         End Try

@@ -171,6 +171,21 @@ Public Class Frame2DJobTests
         End Using
     End Sub
 
+    ''' <summary>Results screen, Output > Print to the PDF printer: the page lists each member's end
+    ''' forces and each support's reactions, as the results file holds them.</summary>
+    <Fact>
+    Public Sub OutputPrintListsMemberForcesAndReactions()
+        Dim r = Analysed()
+        Dim before = Frame2DUi.Pdfs()
+        Ui.Dismissing(Function()
+                          r.mnuOutputPrint.PerformClick()
+                          Return Nothing
+                      End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+        Dim text = Frame2DUi.PdfText(Frame2DUi.NewPdfs(before))
+        Assert.Matches("Member forces \(factored\)\s+Member\s+Node\s+FX\s+FY\s+MZ\s+1\s+1\s+40\.000\s+-12\.176\s+-20\.265", text)
+        Assert.Matches("Reactions \(factored\)\s+Node\s+FX\s+FY\s+MZ\s+1\s+12\.1758\s+40\.0000\s+-20\.2645\s+4\s+-12\.1758\s+40\.0000\s+20\.2645", text)
+    End Sub
+
     ''' <summary>The results file, saved from its window as .rtf, opens again from the window's
     ''' recent-files list after File > New.</summary>
     <Fact>

@@ -101,6 +101,22 @@ Friend Module Frame2DUi
         Return If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir, "*.pdf"), New String() {})
     End Function
 
+    ''' <summary>The text of the printed PDFs (pdftotext -layout, from Debian's poppler-utils), read
+    ''' once the printer has finished writing them.</summary>
+    Public Function PdfText(pdfs As List(Of String)) As String
+        Dim text = ""
+        For Each p In pdfs
+            For i = 1 To 20
+                Dim run = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & p & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim t = run.StandardOutput.ReadToEnd()
+                run.WaitForExit()
+                If run.ExitCode = 0 AndAlso t.Trim() <> "" Then text &= t : Exit For
+                Threading.Thread.Sleep(500)
+            Next
+        Next
+        Return text
+    End Function
+
     ''' <summary>Waits up to 20 s for the PDF printer to write a file not in before.</summary>
     Public Function NewPdfs(before As String()) As List(Of String)
         Dim printed As New List(Of String)
