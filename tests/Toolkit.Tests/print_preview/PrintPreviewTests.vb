@@ -20,6 +20,8 @@ Namespace PrintPreview
             f.Show()
             Pump()
             Try
+                ' US units, whatever the last run saved.
+                f.optUnits_0.Checked = True
                 f.txtInput_3.Text = "3000"
                 f.txtInput_7.Text = "50"
                 f.txtInput_8.Text = "10"
