@@ -41,8 +41,10 @@ Namespace PrintPreview
                                    End If
                                    Dim preview = TryCast(w, PrintPreviewDialog)
                                    If preview Is Nothing Then Return DialogResult.OK           ' the printer dialog
-                                   ' Looked at once the header is answered and the pages are drawn.
-                                   If Application.OpenForms.OfType(Of CSA_S16_09.frmCalcSheetData)().Any(Function(d) d.Visible) Then Return DialogResult.None
+                                   ' Looked at once the preview's own paint has asked for the header and it is
+                                   ' answered: drawn from this timer before that, the page would ask for it
+                                   ' here, where no tick can answer it.
+                                   If asked = 0 OrElse Application.OpenForms.OfType(Of CSA_S16_09.frmCalcSheetData)().Any(Function(d) d.Visible) Then Return DialogResult.None
                                    Dim c = preview.PrintPreviewControl
                                    page = New Bitmap(c.Width, c.Height)
                                    c.DrawToBitmap(page, New Rectangle(0, 0, c.Width, c.Height))
