@@ -509,7 +509,7 @@ Partial Friend Class frmApiPunchWSD_2014
     End Sub
 
     Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click
-
+        DisplayAboutForm(Me, mAppName, frmMain.AppVersion, frmMain.AppVersionDate, mAppAboutMessage, mRegisteredUser)
     End Sub
 
     ''' <summary>

@@ -356,7 +356,8 @@ Namespace ApiWsd
             End Try
         End Sub
 
-        ''' <summary>API 22nd Ed joint punching (the 006 form, reached from this program's menu).</summary>
+        ''' <summary>API 22nd Ed joint punching (the 006 form, reached from this program's menu); its Help,
+        ''' About shows this program's version.</summary>
         <Fact>
         Public Sub JointPunchingFormOpensFromTheMenu()
             Dim f = Start()
@@ -364,6 +365,17 @@ Namespace ApiWsd
                 f.mnuAPIpunch_2007.PerformClick()
                 Ui.Pump()
                 Assert.True(ApiAisc2010wsdUS.My.MyProject.Forms.frmApiPunchWSD_2014.Visible)
+                Dim shown As String = ""
+                Ui.Dismissing(Function()
+                                  ApiAisc2010wsdUS.My.MyProject.Forms.frmApiPunchWSD_2014.mnuHelpAbout.PerformClick()
+                                  Return Nothing
+                              End Function, answerFor:=
+                    Function(d)
+                        Dim a = TryCast(d, ApiAisc2010wsdUS.frmAbout)
+                        If a IsNot Nothing Then shown = a.lblApp.Text & " | " & a.lblVersion.Text
+                        Return DialogResult.OK
+                    End Function)
+                Assert.Equal("API RP2A WSD 22nd Ed 2014, Joint Punching | Version  " & f.AppVersion & " - " & f.AppVersionDate, shown)
             Finally
                 CloseAll(f)
             End Try

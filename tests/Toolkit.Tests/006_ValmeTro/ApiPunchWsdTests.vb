@@ -150,6 +150,30 @@ Namespace ValmeTroApi
             End Try
         End Sub
 
+        ''' <summary>Help, About in the 2014 joint form opens the About box with the program's version.</summary>
+        <Fact>
+        Public Sub Punching2014HelpAboutShowsTheProgram()
+            Dim f = Start()
+            Try
+                f.mnuJoint2007.PerformClick()
+                Ui.Pump()
+                Dim j = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_2014
+                Dim shown As String = ""
+                Ui.Dismissing(Function()
+                                  j.mnuHelpAbout.PerformClick()
+                                  Return Nothing
+                              End Function, answerFor:=
+                    Function(d)
+                        Dim a = TryCast(d, ValmeTro.frmAbout)
+                        If a IsNot Nothing Then shown = a.lblApp.Text & " | " & a.lblVersion.Text
+                        Return DialogResult.OK
+                    End Function)
+                Assert.Equal("API RP2A WSD 22nd Ed 2014, Joint Punching | Version  " & f.AppVersion & " - " & f.AppVersionDate, shown)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>A 2014 joint saved through File, Save comes back, values and ratios, in a new
         ''' joint form through File, Open, and again from the form's recent-files list.</summary>
         <Fact>
