@@ -320,6 +320,11 @@ Namespace AISC_360_16_10
                 ' already be in US units whatever is chosen here.
                 Select Case UCase(value)
                     Case "US"
+                        mcvL = 1
+                        mcvA = 1
+                        mcvP = 1
+                        mcvF = 1
+                        mcvM = 1
                         mLoadUnits = "US"
                     Case Else
                         mcvL = unitsC.inch_mm
@@ -911,7 +916,7 @@ Namespace AISC_360_16_10
                     End If
                     ' With stiffeners at a/h <= 1.5 the web limit is 12√(E/Fy), which is 289 at Fy
                     ' = 50. Wider spacing uses 11600/Fy, and an unstiffened web uses 260.
-                    If mS.WebStiffenerCentres > 0 And mWebXisSL Then
+                    If mS.WebStiffenerCentres > 0 And Lambda > fncLambda15_rw() Then
                         Dim a As Single = mS.WebStiffenerCentres
                         If (a / hwebx) <= 1.5 Then
                             Lambda_r = 12 * msqrE_Fy
@@ -1276,7 +1281,7 @@ Namespace AISC_360_16_10
                 B_or_h = .Bflange1 / 2
                 t = .Tflange1
                 Lambda = B_or_h / t
-                Lambda_r = 0.75 * rootEbyFy
+                Lambda_r = 0.56 * rootEbyFy
                 be = fnc_be_E7_1(e, Lambda, Lambda_r, Fcr, B_or_h)   'b is per side is passed as B_or_h
                 Adelta = Adelta + 2 * (B_or_h - be) * t
                 If Adelta > 0 Then AddCalcDetails("Flange slender in axial compression (E7.)  b = " _
@@ -1320,8 +1325,8 @@ Namespace AISC_360_16_10
                 Dim Kc As Double
                 If .Shape = "I" Then
                     If .Fabricated Then
-                        ' Welded flanges use kc from fncKc on the web h/tw. λr = 0.56√(kc·E/Fy)
-                        ' gives 13.5 at Fy = 50 for a rolled shape with kc = 1.
+                        ' Welded flanges use kc from fncKc on the web h/tw and λr = 0.64√(kc·E/Fy);
+                        ' rolled ones 0.56√(E/Fy), 13.5 at Fy = 50.
                         Kc = fncKc(h, mS.tweb)
                     Else
                         '1.0 if rolled
@@ -1329,7 +1334,7 @@ Namespace AISC_360_16_10
                     End If
                     Dim RayClass As Double
                     RayClass = Math.Sqrt(Kc * lambdaI)
-                    Lambda_r = 0.56 * RayClass
+                    Lambda_r = If(.Fabricated, 0.64, 0.56) * RayClass
                     'top
                     B_or_h = .Bflange1 / 2
                     t = .Tflange1
@@ -1417,7 +1422,7 @@ Namespace AISC_360_16_10
                 'web
                 Lambda = h2 / .tweb
                 be = fnc_be_E7_1(e, Lambda, Lambda_r, Fcr, h2)
-                Adelta = Adelta + 2 * (h2 - be) * .Tflange
+                Adelta = Adelta + 2 * (h2 - be) * .tweb
                 If be < h2 Then AddCalcDetails("Web slender in axial compression (E7.) b = h = " _
                  & (h2 * mcvL).ToString("0.00") & "    be = " & (be * mcvL).ToString("0.00"))
             End With
@@ -1711,7 +1716,7 @@ Namespace AISC_360_16_10
                 lMnxFLB = Mnxp - (Mnxp - 0.7 * mFy * mS.Zxx) * (Lambda - Lambda_p) / (Lambda_r - Lambda_p)
                 FLB_F3_p = "F3-1"
             ElseIf mFlangeXisSL Then
-                lMnxFLB = (26100.0 * fncKc(mS.Bflange / 2, mS.Tflange) * mS.Zxx) / (Lambda ^ 2)
+                lMnxFLB = (26100.0 * fncKc(fnc_hwebx(), mS.tweb) * mS.Zxx) / (Lambda ^ 2)
                 FLB_F3_p = "F3-2"
             Else
                 MsgBox("sub F3, flange compactness not found.", vbCritical)
@@ -2253,8 +2258,8 @@ Namespace AISC_360_16_10
                 Mn_sbm_WLB_x = Fy_S
                 'not slender
             ElseIf C5 Then
-                ' The bracket reaches zero only at 2.42√(E/Fy). Between 2.24 and 2.42 it is
-                ' negative and Mn exceeds Mp, so the cap on the next line holds it to Mp.
+                ' The bracket reaches zero at 2.42√(E/Fy), the compact limit; the cap on the next
+                ' line holds Mn to Mp.
                 Mn_sbm_WLB_x = Fcr_S_FLB - ((Fcr_S_FLB - (mFy * Zc))) * ((0.305 * h / tc * Math.Sqrt(mFy / mE_Young)) - 0.738)
                 If Mn_sbm_WLB_x > Fcr_S_FLB Then Mn_sbm_WLB_x = Fcr_S_FLB
                 WLB_F7 = "F7-6"
@@ -2328,7 +2333,6 @@ Namespace AISC_360_16_10
 
                 End Select
             End If
-            Mn_returned = Math.Min(Mn_returned, Mn_sbm_WLB_x)
             If Mn_sbm_WLB_x < Mn_returned Then
                 Select Case UCase(axisX_Y)
                     Case "X"
@@ -2338,7 +2342,7 @@ Namespace AISC_360_16_10
                 End Select
             Else
             End If
-            Mn_returned = Math.Min(Mn_returned, Mn_sbm_LTB_x)
+            Mn_returned = Math.Min(Mn_returned, Mn_sbm_WLB_x)
             If Mn_sbm_LTB_x < Mn_returned Then
                 Select Case UCase(axisX_Y)
                     Case "X"
@@ -2348,6 +2352,7 @@ Namespace AISC_360_16_10
                 End Select
             Else
             End If
+            Mn_returned = Math.Min(Mn_returned, Mn_sbm_LTB_x)
 
         End Sub
 
@@ -2624,8 +2629,8 @@ Namespace AISC_360_16_10
             mWebXisNC = False
             mWebXisSL = False
 
-            mFlangeXisC = False
-            mFlangeXisNC = False
+            mFlangeYisC = False
+            mFlangeYisNC = False
 
             mFlangeYIsSL = False
             mWebYisC = False
@@ -2680,7 +2685,7 @@ Namespace AISC_360_16_10
                 End If
             End If
 
-            If h_over_tw <= 2.24 * msqrE_Fy Then
+            If h_over_tw <= 2.42 * msqrE_Fy Then
                 mWebXisC = True
                 AddCalcDetails("Web is compact in flexure x-x")
             Else
@@ -2720,7 +2725,7 @@ Namespace AISC_360_16_10
                 End If
             End If
 
-            If h_over_tw <= 2.24 * msqrE_Fy Then
+            If h_over_tw <= 2.42 * msqrE_Fy Then
                 mWebYisC = True
                 AddCalcDetails("Web of RHS is compact in flexure y-y")
             Else
@@ -3089,9 +3094,9 @@ Namespace AISC_360_16_10
                 mMny_cap = 1
             End If
             If mS.Shape = "[]" Or mS.Shape = "O" Then
-                ' Only a positive Mz sends a box or pipe to H3. Zero or negative torque goes
-                ' straight to H1, with torsion not checked.
-                If mMuz > 0 Then
+                ' Only a nonzero Mz sends a box or pipe to H3. Zero torque goes straight to H1,
+                ' with torsion not checked.
+                If mMuz <> 0 Then
                     H3_()
                 Else
                     H1_()
@@ -3146,7 +3151,7 @@ Namespace AISC_360_16_10
                 mIR1 = pr / pc_cap
                 ' Example H1-1a: Pr/Pc = 0.4, Mrx/Mcx = 0.5, no My: 0.4 + 0.444 = 0.84.
                 mIR2 = Math.Abs(0.888888888888888888888 * mB1_Mux / mMnx_cap)
-                mIR3 = 0.888888888888888888888 * mB1_Muy / mMny_cap
+                mIR3 = Math.Abs(0.888888888888888888888 * mB1_Muy / mMny_cap)
                 '
                 mChaptH_eqn = "H1-1a"
                 AddCalcDetails("Pr/Pc >= 0.2. IRs are;")
@@ -3157,8 +3162,8 @@ Namespace AISC_360_16_10
             Else
                 ' H1-1b halves the axial term: Pr/Pc = 0.1 adds 0.05.
                 mIR1 = pr / (2 * pc_cap)
-                mIR2 = mB1_Mux / mMnx_cap
-                mIR3 = mB1_Muy / mMny_cap
+                mIR2 = Math.Abs(mB1_Mux / mMnx_cap)
+                mIR3 = Math.Abs(mB1_Muy / mMny_cap)
                 mChaptH_eqn = "H1-1b"
                 AddCalcDetails("Pr/Pc < 0.2. IRs are;")
                 AddCalcDetails("Pr/2.Pc = " & Format(mIR1, "0.000"))
@@ -3281,7 +3286,7 @@ Namespace AISC_360_16_10
                                     AddCalcDetails("Fcr from (H3-5)")
                                 Else
                                     ' With Fcr = 0, Tn and Tc are zero. Tr/Tc is then infinite for
-                                    ' any positive Mz, so H3-6 is taken and IR3 is infinite.
+                                    ' any nonzero Mz, so H3-6 is taken and IR3 is infinite.
                                     Fcr = 0
                                     AddCalcDetails("h/t > 260, Fcr=0. (H3-5)")
                                 End If
@@ -3325,17 +3330,17 @@ Namespace AISC_360_16_10
 
                     ' Torsion under 20% of capacity is dropped and the check falls back to H1,
                     ' which overwrites mIR1 to mIR3 and mChaptH_eqn.
-                    If (mMuz / mT_cap <= 0.2) Then
+                    If (Math.Abs(mMuz) / mT_cap <= 0.2) Then
                         AddCalcDetails("Tr/Tc <= 0.2. Neglect torsion check. Use H1")
                         H1_()
                     Else
                         'note: mb1 applied to mrx and mry
                         mIR1 = pr / pc_cap
-                        mIR2 = mB1_Mux / mMnx_cap + mB1_Muy / mMny_cap
+                        mIR2 = Math.Abs(mB1_Mux / mMnx_cap) + Math.Abs(mB1_Muy / mMny_cap)
                         ' mIR2 holds both moment ratios and mIR3 the squared shear-plus-torsion
                         ' term, so the H3-6 unity value is mIR1 + mIR2 + mIR3. Example: Pr/Pc =
                         ' 0.3, moments 0.4, Vr/Vc = 0.2, Tr/Tc = 0.5 gives 0.7 + 0.49 = 1.19.
-                        mIR3 = (mVuy / mVn_cap + mMuz / mT_cap) ^ 2
+                        mIR3 = (mVuy / mVn_cap + Math.Abs(mMuz) / mT_cap) ^ 2
                         mChaptH_eqn = "H3-6"
                         AddCalcDetails("(H3-6)  =  (Pr/Pc + Mr/Mc) + (Vr/Vc + Tr/Tc)^2 <= 1.0")
                         AddCalcDetails("Pr/Pc = " & Format(mIR1, "0.000"))
@@ -3464,7 +3469,7 @@ Namespace AISC_360_16_10
             ' The section is modelled as two full-depth webs, a flange at the origin, and the
             ' reduced flange Be at the far face. h_Br is the neutral axis from that origin.
             A = Area_tw_d_over_2 + Area_comp_fl + Area_tf
-            h_Br = (((2 * tw * (d1 ^ 2)) / 2) + (B1 * (Tf ^ 2)) / 2 _
+            h_Br = (((2 * tw * (d1 ^ 2)) / 2) + (Area_comp_fl * Tf) / 2 _
                 + (Be * Tf * (d1 - (Tf / 2)))) / A   'distance from the flange at the origin
 
             Izz_mz = ((2 * tw * (d1 ^ 3)) / 12) + (Area_tw_d_over_2 * ((d1 / 2 - h_Br) ^ 2)) _
