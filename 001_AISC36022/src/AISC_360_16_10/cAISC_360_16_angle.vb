@@ -733,7 +733,7 @@ Public Class cAISC_360_16_angle
 
         Dim Bt As Double
         Dim eqTbyB As Double
-        Bt = mS.Breadth / mS.thickness
+        Bt = Math.Max(mS.Depth, mS.Breadth) / mS.thickness
         eqTbyB = Math.Sqrt(mEyoung / mFy)
         Dim Fcr_E4 As Double
         ' With Fy = 36 ksi, 0.71*sqrt(29000/36) = 20.2. Legs at or below this b/t skip the
@@ -754,7 +754,7 @@ Public Class cAISC_360_16_angle
             Fcr_E4 = fncFcr(Fe)
 
 
-            AddCalcDetails("E5. Getting E4. Fcr.  For Lc/r of " + flamdar.ToString("0.00") + " Fcr (E4.) = " + Fcr_E4.ToString("0.00"))
+            AddCalcDetails("E5. Getting E4. Fcr.  For Lc/r of " + flamdar.ToString("0.00") + " Fcr (E4.) = " + (Fcr_E4 * mcvF).ToString("0.00"))
         End If
 
         'Use the smallest design strength.
@@ -1059,9 +1059,11 @@ Public Class cAISC_360_16_angle
         Mvv2 = Math.Abs(mS.Zvv2 * mFy)
         Mvv3 = Math.Abs(mS.Zvv3 * mFy)
         ' 1.5 times the smallest elastic yield moment among points 1, 2 and 3 on each principal
-        ' axis (F10-1).
-        Mn_YLD1 = 1.5 * Math.Min(Math.Min(Muu1, Muu2), Muu3)
-        Mn_YLD2 = 1.5 * Math.Min(Math.Min(Mvv1, Mvv2), Mvv3)
+        ' axis (F10-1). A zero modulus at point 3 is skipped.
+        Mn_YLD1 = 1.5 * Math.Min(Muu1, Muu2)
+        If Muu3 > 0 Then Mn_YLD1 = Math.Min(Mn_YLD1, 1.5 * Muu3)
+        Mn_YLD2 = 1.5 * Math.Min(Mvv1, Mvv2)
+        If Mvv3 > 0 Then Mn_YLD2 = Math.Min(Mn_YLD2, 1.5 * Mvv3)
 
 
         AddCalcDetails("F10.1 Yielding. principal axes.")
@@ -1241,7 +1243,7 @@ Public Class cAISC_360_16_angle
                         AddCalcDetails("Mn LLB major axis at 1 = " + (Mn_LLB_uu1 * mcvM).ToString("0.00"))
                     Else
                         'leg local buckling. M3,  Slender angle.
-                        Mn_LLB_uu1 = 20590 / (mS.Depth / mS.thickness) * temp
+                        Mn_LLB_uu1 = 20590 / (mS.Depth / mS.thickness) ^ 2 * temp
                         AddCalcDetails("Mn LLB major axis at 1 = " + (Mn_LLB_uu1 * mcvM).ToString("0.00"))
                     End If
                 End If
@@ -1262,7 +1264,7 @@ Public Class cAISC_360_16_angle
                         AddCalcDetails("Mn LLB major axis (xx/ww), at 2 = " + (Mn_LLB_uu2 * mcvM).ToString("0.00"))
                     Else
                         'leg local buckling. M3.
-                        Mn_LLB_uu2 = 20590 / (mS.Breadth / mS.thickness) * temp
+                        Mn_LLB_uu2 = 20590 / (mS.Breadth / mS.thickness) ^ 2 * temp
                         AddCalcDetails("Mn LLB major axis at 2 = " + (Mn_LLB_uu2 * mcvM).ToString("0.00"))
 
                     End If
@@ -1285,7 +1287,7 @@ Public Class cAISC_360_16_angle
                         AddCalcDetails("Mn LLB minor axis at 1 = " + (Mn_LLB_vv1 * mcvM).ToString("0.00"))
                     Else
                         'leg local buckling. M3,  Slender angle.
-                        Mn_LLB_vv1 = 20590 / (mS.Depth / mS.thickness) * temp
+                        Mn_LLB_vv1 = 20590 / (mS.Depth / mS.thickness) ^ 2 * temp
                         AddCalcDetails("Mn LLB minor axis at 1 = " + (Mn_LLB_vv1 * mcvM).ToString("0.00"))
                     End If
                 End If
@@ -1307,7 +1309,7 @@ Public Class cAISC_360_16_angle
                         AddCalcDetails("Mn LLB minor axis at 2 = " + (Mn_LLB_vv2 * mcvM).ToString("0.00"))
                     Else
                         'leg local buckling. M3,  Slender angle.
-                        Mn_LLB_vv2 = 20590 / (mS.Breadth / mS.thickness) * temp
+                        Mn_LLB_vv2 = 20590 / (mS.Breadth / mS.thickness) ^ 2 * temp
                         AddCalcDetails("Mn LLB minor axis at 2 = " + (Mn_LLB_vv2 * mcvM).ToString("0.00"))
                     End If
                 End If
@@ -1320,19 +1322,19 @@ Public Class cAISC_360_16_angle
             'Overall LLB result.
             If Mn_LLB_uu1 <= 0 And Mn_LLB_uu2 <= 0 Then
                 ' Non-applicable points hold -1, so when one point is positive, Max returns that
-                ' point's value. When both points are positive, the larger one is taken.
+                ' point's value. When both points are positive, the smaller one is taken.
                 Mn_LLB_major = -1
             ElseIf Mn_LLB_uu1 > 0 Or Mn_LLB_uu2 > 0 Then
-                'At least one is positive. Take the max. 
-                Mn_LLB_major = Math.Max(Mn_LLB_uu1, Mn_LLB_uu2)
+                'At least one is positive. Take the smallest positive value. 
+                Mn_LLB_major = If(Mn_LLB_uu1 > 0 And Mn_LLB_uu2 > 0, Math.Min(Mn_LLB_uu1, Mn_LLB_uu2), Math.Max(Mn_LLB_uu1, Mn_LLB_uu2))
             End If
 
 
             If Mn_LLB_vv1 <= 0 And Mn_LLB_vv2 <= 0 Then
                 Mn_LLB_minor = -1
             ElseIf Mn_LLB_vv1 > 0 Or Mn_LLB_vv2 > 0 Then
-                'At least one is positive. Take the max. 
-                Mn_LLB_minor = Math.Max(Mn_LLB_vv1, Mn_LLB_vv2)
+                'At least one is positive. Take the smallest positive value. 
+                Mn_LLB_minor = If(Mn_LLB_vv1 > 0 And Mn_LLB_vv2 > 0, Math.Min(Mn_LLB_vv1, Mn_LLB_vv2), Math.Max(Mn_LLB_vv1, Mn_LLB_vv2))
             End If
         End If
     End Sub
