@@ -508,9 +508,9 @@ Public Class cArraySorting
 
             For i = lowBound To numEls - gap
                 temp = arr(i)
-                ' Xor flips the test for descending, so equal neighbours are also swapped and set
-                ' isSwap.
-                If temp > arr(i + gap) Xor descending Then
+                ' Xor flips the test for descending. Equal neighbours are never swapped, so they
+                ' do not set isSwap.
+                If (temp > arr(i + gap) Xor descending) AndAlso temp <> arr(i + gap) Then
                     '' swap the two elements
                     arr(i) = arr(i + gap)
                     arr(i + gap) = temp
