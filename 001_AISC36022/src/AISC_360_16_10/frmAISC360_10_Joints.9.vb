@@ -34,7 +34,7 @@ Partial Public Class frmAISC360_10_joints
         y += lineHeight
 
         ' These start at zero, and a branch that leaves one unassigned leaves it at zero, which
-        ' passes the final test. The 2KT branch assigns none of them.
+        ' passes the final test. The 2KT branch assigns only IR_tot.
         Dim k As Int16, IR_comp As Double, IR_tension As Double, IR_tot As Double
 
         ' Select Case True runs the first Case whose flag is True, so if more than one joint flag
@@ -142,6 +142,7 @@ Partial Public Class frmAISC360_10_joints
                 End If
 
             Case mIs_2KT
+                IR_tot = Max(mIR(1, 1), Max(mIR(1, 4), mIR(1, 5)))
                 e.Graphics.DrawString("Brace " & 1, f1, Brushes.Black, x, y)
                 y += lineHeight
                 e.Graphics.DrawString("N1.Ed/N1.Rd   =", f1, Brushes.Black, tab2, y)
@@ -176,6 +177,7 @@ Partial Public Class frmAISC360_10_joints
             e.Graphics.DrawString(" Joint  FAILS", f2, Brushes.Black, tab4, y)
         End If
         y += lineHeight
+        f1.Dispose() : f2.Dispose() : f3.Dispose()
     End Sub
     Private Function Draw_geometryBMP(ByVal wid As Single, ByVal hgt As Single) As System.Drawing.Bitmap
         'this function draws the tubulars making of up the K-connection
@@ -455,6 +457,9 @@ Partial Public Class frmAISC360_10_joints
         End If
 
         'return graphics element
+        myGraphics.Dispose() : line1.Dispose() : Bline.Dispose() : wline.Dispose() : pr_Border.Dispose()
+        F1.Dispose() : f2.Dispose() : F13.Dispose()
+        Sb1.Dispose() : Sb2.Dispose() : Sb3.Dispose() : Sb4.Dispose() : Sb_white.Dispose()
         Return myBitMap
     End Function
 
