@@ -408,8 +408,8 @@ Partial Public Class frmAISC360_10_joints
 
         If mIs_Kolap Then
             ' Overlap braces
-            mLp_Overlap = mH(1) / Math.Sin(mTheta(1))        ' Compression brace length
-            ' mGap is negative for an overlap, so its magnitude is used. Example: H1 = 4 and Ɵ1 =
+            mLp_Overlap = mH(2) / Math.Sin(mTheta(2))        ' Overlapping brace length
+            ' mGap is negative for an overlap, so its magnitude is used. Example: H2 = 4 and Ɵ2 =
             ' 60° give Lp = 4.62, and a gap of -2 gives 43%, inside the 25 to 100% range.
             mOverlapRatio = Math.Abs(mGap) / mLp_Overlap * 100
             If mOverlapRatio < 25 Or mOverlapRatio > 100 Then
