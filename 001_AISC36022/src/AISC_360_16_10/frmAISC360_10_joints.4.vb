@@ -106,11 +106,11 @@ Partial Public Class frmAISC360_10_joints
                         IsValid = False
                     End If
                 Else        'overlap condition
-                    If bt > 1.15 * Math.Sqrt(29000 / mFy(i)) Then
-                        mcMessages.Add(New cMessageJoint With {.Message = "B(" & CStr(i) & ")/t(" & CStr(i) & ")  = " & bt.ToString("0.00") & " > 1.1(E/Fyb)^0.5 = " & (1.15 * Math.Sqrt(29000 / mFy(i))).ToString("0.00") & "    (C brace)"})
+                    If bt > 1.1 * Math.Sqrt(29000 / mFy(i)) Then
+                        mcMessages.Add(New cMessageJoint With {.Message = "B(" & CStr(i) & ")/t(" & CStr(i) & ")  = " & bt.ToString("0.00") & " > 1.1(E/Fyb)^0.5 = " & (1.1 * Math.Sqrt(29000 / mFy(i))).ToString("0.00") & "    (C brace)"})
                         IsValid = False
-                    ElseIf Ht > 1.15 * Math.Sqrt(29000 / mFy(i)) Then
-                        mcMessages.Add(New cMessageJoint With {.Message = "H (" & CStr(i) & ")/t(" & CStr(i) & ")  = " & Ht.ToString("0.00") & " > 1.1(E/Fyb)^0.5 = " & (1.15 * Math.Sqrt(29000 / mFy(i))).ToString("0.00") & "    (C brace)"})
+                    ElseIf Ht > 1.1 * Math.Sqrt(29000 / mFy(i)) Then
+                        mcMessages.Add(New cMessageJoint With {.Message = "H (" & CStr(i) & ")/t(" & CStr(i) & ")  = " & Ht.ToString("0.00") & " > 1.1(E/Fyb)^0.5 = " & (1.1 * Math.Sqrt(29000 / mFy(i))).ToString("0.00") & "    (C brace)"})
                         IsValid = False
                     End If
                 End If
@@ -314,7 +314,7 @@ Partial Public Class frmAISC360_10_joints
             Qf = 1 - 0.3 * mU_chord * (1 + mU_chord)
         End If
         AddCalcDetails("Qf  O HSS (CHS)")
-        AddCalcDetails("U chord = " & (mU_chord * mcvF).ToString("0.00"))
+        AddCalcDetails("U chord = " & mU_chord.ToString("0.00"))
         AddCalcDetails("Qf calc = " & Qf.ToString("0.00") & "  Qf used = " & Math.Min(Qf, 1).ToString("0.000"))
         AddCalcDetails("")
         Return Math.Min(Qf, 1)
@@ -396,7 +396,8 @@ Partial Public Class frmAISC360_10_joints
             cmsg.Message = "** (K2-4) Qf is negative. Pc = zero."
             mcMessages.Add(cmsg)
             AddCalcDetails("Error (K2-4) is -ve. Pc = zero")
-        ElseIf mP_c(j) <= 0 Then            'exception K2-5
+        End If
+        If mP_c(j) <= 0 Then            'exception K2-5
             mP_c(j) = 0           'exception in K2-5
             cmsg = New cMessageJoint
             cmsg.Message = "** (K2-5) Qf is negative. Pc = zero."
