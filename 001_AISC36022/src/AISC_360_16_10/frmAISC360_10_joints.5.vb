@@ -172,8 +172,8 @@ Partial Public Class frmAISC360_10_joints
 
         AddCalcDetails("Pro = Pr for chord = " & mP_r(0) * mcvP)
         AddCalcDetails("Mro = Mr-ip for chord = " & mMr_ip(0) * mcvM)
-        AddCalcDetails("U stresses  Pro/A= " & (mX * mcvM).ToString("0.00") & "    Mro/El mod = " & (mY * mcvM).ToString("0.00"))
-        AddCalcDetails("U loads  Pro/Fc.Ag= " & (mX / mFyChord * mcvM).ToString("0.00") & "    Mro/Fc.El mod = " & (mY / mFyChord * mcvM).ToString("0.00"))
+        AddCalcDetails("U stresses  Pro/A= " & (mX * mcvF).ToString("0.00") & "    Mro/El mod = " & (mY * mcvF).ToString("0.00"))
+        AddCalcDetails("U loads  Pro/Fc.Ag= " & (mX / mFyChord).ToString("0.00") & "    Mro/Fc.El mod = " & (mY / mFyChord).ToString("0.00"))
 
     End Function
 
@@ -271,6 +271,8 @@ Partial Public Class frmAISC360_10_joints
         lblOut_1.Text = "Chord stress U = " & Format(mU_chord, "0.000")
         If mIsCHS Then
             lblOut_2.Text = "Qf   = " & Format(m_Qf_CHS, "0.000")
+        ElseIf mIs_TY Or mIs_X Then
+            lblOut_2.Text = "Qf = " & Format(mQf_TYX_RHS, "0.000")
         Else
             lblOut_2.Text = "Qf = " & Format(mQf_Kgap_RHS, "0.000")
         End If
