@@ -65,7 +65,7 @@ Partial Public Class frmAISC360_10_joints
                     i = m_CHS_K_CompressionBrace
                     j = m_CHS_K_TensionBrace
                     mIR(i, 1) = Abs(mP_r(i) / mP_c(i))
-                    mIR(j, 2) = Abs(mP_r(j) / mP_c(i))
+                    mIR(j, 1) = Abs(mP_r(j) / mP_c(j))
                     sum = mIR(i, 1)
                     AddCalcDetails("Pr " & CStr(i) & " = " & (mP_r(i) * mcvP).ToString("0.00"))
                     AddCalcDetails("Pr" & CStr(i) & "/Pc" & CStr(i) & " = " & mIR(i, 1).ToString("0.00"))
