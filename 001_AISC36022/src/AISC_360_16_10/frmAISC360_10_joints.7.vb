@@ -17,6 +17,7 @@ Partial Public Class frmAISC360_10_joints
 
         fno = FreeFile()
         FileOpen(fno, fname, OpenMode.Input)
+        Try
 
         datin = LineInput(fno)
         datin = LineInput(fno)
@@ -133,7 +134,9 @@ Partial Public Class frmAISC360_10_joints
         txtIn_gap.Text = Val(datin)
         datin = LineInput(fno)
         txtIn_olap.Text = Val(datin)
-        FileClose(fno)
+        Finally
+            FileClose(fno)
+        End Try
 
     End Sub
 
@@ -148,8 +151,8 @@ Partial Public Class frmAISC360_10_joints
 
         Dim units As New cCodeUnitConvert
 
-        ' ToUpper makes "us" count as US here.
-        Select Case mUnits.ToUpper
+        ' The comparison is exact, the same as for the radio buttons and labels.
+        Select Case mUnits
             Case "US"
                 mcvL = 1
                 mcvA = 1
@@ -484,7 +487,6 @@ Partial Public Class frmAISC360_10_joints
                 Else
                     picCHS_Kolap.Visible = True
                 End If
-                imgJoint_3.Visible = True
                 mJointType = mtype_Kolap
                 mIs_Kolap = True
                 SetUpKoverlap()
@@ -582,7 +584,9 @@ Partial Public Class frmAISC360_10_joints
         PrintCodeCheckResults(e, TopMargin)
 
         ' The 200 by 200 geometry image is drawn at Col2, 10 units above TopMargin.
-        e.Graphics.DrawImage(Draw_geometryBMP(200, 200), Col2, TopMargin - 10)
+        Using bmpGeometry As Image = Draw_geometryBMP(200, 200)
+            e.Graphics.DrawImage(bmpGeometry, Col2, TopMargin - 10)
+        End Using
 
         ' Footers start five lines above the bottom margin; three lines are used.
         Y = e.MarginBounds.Bottom - 5 * fontHeight
@@ -593,6 +597,10 @@ Partial Public Class frmAISC360_10_joints
         Y = Y + fontHeight
         e.Graphics.DrawString(Footer3, fontNormal, Brushes.Black, LeftMargin, Y)
         Y = Y + fontHeight
+
+        fontNormal.Dispose()
+        fontBold.Dispose()
+        fontBoldUnderline.Dispose()
 
     End Sub
 
