@@ -157,19 +157,21 @@ Partial Public Class frmAISC360_10_joints
                 y = y + textHeight
             Case mIs_2KT
                 e.Graphics.DrawString("Brace 2", regularFont, System.Drawing.Brushes.Black, x1, y)
-                e.Graphics.DrawString(mH(2), regularFont, System.Drawing.Brushes.Black, x2, y)
-                e.Graphics.DrawString(mB(2), regularFont, System.Drawing.Brushes.Black, x2a, y)
-                e.Graphics.DrawString(mt(2), regularFont, System.Drawing.Brushes.Black, x3, y)
-                e.Graphics.DrawString(mFy(2), regularFont, System.Drawing.Brushes.Black, x4, y)
+                e.Graphics.DrawString(mH(2) * mcvL, regularFont, System.Drawing.Brushes.Black, x2, y)
+                e.Graphics.DrawString(mB(2) * mcvL, regularFont, System.Drawing.Brushes.Black, x2a, y)
+                e.Graphics.DrawString(mt(2) * mcvL, regularFont, System.Drawing.Brushes.Black, x3, y)
+                e.Graphics.DrawString(mFy(2) * mcvF, regularFont, System.Drawing.Brushes.Black, x4, y)
+                e.Graphics.DrawString(mP_r(2) * mcvP, regularFont, System.Drawing.Brushes.Black, x5, y)
                 e.Graphics.DrawString("n.a", regularFont, System.Drawing.Brushes.Black, x6a, y)
                 e.Graphics.DrawString("n.a", regularFont, System.Drawing.Brushes.Black, x8, y)
 
                 y = y + textHeight
                 e.Graphics.DrawString("Brace 3", regularFont, System.Drawing.Brushes.Black, x1, y)
-                e.Graphics.DrawString(mH(3), regularFont, System.Drawing.Brushes.Black, x2, y)
-                e.Graphics.DrawString(mB(3), regularFont, System.Drawing.Brushes.Black, x2a, y)
-                e.Graphics.DrawString(mt(3), regularFont, System.Drawing.Brushes.Black, x3, y)
-                e.Graphics.DrawString(mFy(3), regularFont, System.Drawing.Brushes.Black, x4, y)
+                e.Graphics.DrawString(mH(3) * mcvL, regularFont, System.Drawing.Brushes.Black, x2, y)
+                e.Graphics.DrawString(mB(3) * mcvL, regularFont, System.Drawing.Brushes.Black, x2a, y)
+                e.Graphics.DrawString(mt(3) * mcvL, regularFont, System.Drawing.Brushes.Black, x3, y)
+                e.Graphics.DrawString(mFy(3) * mcvF, regularFont, System.Drawing.Brushes.Black, x4, y)
+                e.Graphics.DrawString(mP_r(3) * mcvP, regularFont, System.Drawing.Brushes.Black, x5, y)
                 e.Graphics.DrawString("n.a", regularFont, System.Drawing.Brushes.Black, x6a, y)
                 e.Graphics.DrawString("n.a", regularFont, System.Drawing.Brushes.Black, x8, y)
                 y = y + textHeight
@@ -209,6 +211,8 @@ Partial Public Class frmAISC360_10_joints
         e.Graphics.DrawString("Ɣ (B/2T)) = " & Format(mGamma, "0.00"), regularFont, System.Drawing.Brushes.Black, x1, y)
         e.Graphics.DrawString("U chord  = " & Format(mU_chord, "0.000"), regularFont, System.Drawing.Brushes.Black, x4, y)
         y = y + 2 * textHeight
+        regularFont.Dispose()
+        boldFont.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the derived factors, section properties and joint capacities, starting at y and
@@ -407,6 +411,8 @@ Partial Public Class frmAISC360_10_joints
 
         End Select
         y = y + 2 * textHeight
+        regularFont.Dispose()
+        boldFont.Dispose()
     End Sub
 End Class
 End Namespace
