@@ -260,6 +260,19 @@ Partial Public Class frmAISC360_16_joints
             End Try
         End If
 
+        Font1.Dispose()
+        Font2.Dispose()
+        Font3.Dispose()
+        SolidBrush1.Dispose()
+        SolidBrush2.Dispose()
+        SolidBrush3.Dispose()
+        SolidBrush4.Dispose()
+        SolidBrush5.Dispose()
+        Pen1.Dispose()
+        Pen2.Dispose()
+        Pen3.Dispose()
+        PenDash.Dispose()
+        Graphics1.Dispose()
         Return BMP
     End Function
 
@@ -686,6 +699,9 @@ Partial Public Class frmAISC360_16_joints
             e.Graphics.DrawString(" Joint  FAILS", F10, Brushes.Black, x5, y)
         End If
         y = y + k
+        F14.Dispose()
+        F10.Dispose()
+        F9B.Dispose()
     End Sub
 
 #End Region
