@@ -357,9 +357,9 @@ Partial Public Class frmAISC360_16_joints
 
         If mIs_Kolap Then
             ' These are stored in fields, not locals, so this check also sets mLp_Overlap and
-            ' mOverlapRatio. For example, H1 = 6 and θ1 = 60° give Lp = 6.93. An |gap| of 3 then
+            ' mOverlapRatio. For example, H2 = 6 and θ2 = 60° give Lp = 6.93. An |gap| of 3 then
             ' gives a 43% overlap.
-            mLp_Overlap = mH(1) / Math.Sin(mTheta(1))
+            mLp_Overlap = mH(2) / Math.Sin(mTheta(2))
             ' Only the magnitude of mGap is used, so its sign does not affect the ratio.
             mOverlapRatio = Math.Abs(mGap) / mLp_Overlap * 100
             If mOverlapRatio < 25 Or mOverlapRatio > 100 Then
@@ -397,9 +397,9 @@ Partial Public Class frmAISC360_16_joints
             For i = 1 To mNumBraces
                 ' The weld end length must be at least D·(1.25 - β/2). For example, D = 4 and β =
                 ' 0.5 give 4.0. Overlap joints skip this check.
-                If mL_end < mH(i) * (1.25 - mBeta(i) / 2) Then
+                If mL_end < mH(0) * (1.25 - mBeta(i) / 2) Then
                     c = New cMessageJoint
-                    c.Message = "l_end < D(1.25 - β/2)  = " & (mH(i) * (1.25 - mBeta(i) / 2)).ToString("0.00")
+                    c.Message = "l_end < D(1.25 - β/2)  = " & (mH(0) * (1.25 - mBeta(i) / 2)).ToString("0.00")
                     mcMessages.Add(c)
                     IsValid = False
                 End If
