@@ -135,12 +135,12 @@ Partial Public Class frmAISC360_16_joints
                 Else
                     If ratio > 1.1 * Math.Sqrt(mEsteel / mFy(IX)) Then
                         imsg = New cMessageJoint
-                        imsg.Message = "B(" & IX & ")/t(" & IX & ")  = " & ratio.ToString("0.00") & " > 1.1(E/Fyb)^0.5 = " & (1.15 * Math.Sqrt(mEsteel / mFy(IX))).ToString("0.00") & "    (C brace)"
+                        imsg.Message = "B(" & IX & ")/t(" & IX & ")  = " & ratio.ToString("0.00") & " > 1.1(E/Fyb)^0.5 = " & (1.1 * Math.Sqrt(mEsteel / mFy(IX))).ToString("0.00") & "    (C brace)"
                         mcMessages.Add(imsg)
                         IsValid = False
-                    ElseIf Aig > 1.15 * Math.Sqrt(mEsteel / mFy(IX)) Then
+                    ElseIf Aig > 1.1 * Math.Sqrt(mEsteel / mFy(IX)) Then
                         imsg = New cMessageJoint
-                        imsg.Message = "H (" & IX & ")/t(" & IX & ")  = " & Aig.ToString("0.00") & " > 1.1(E/Fyb)^0.5 = " & (1.15 * Math.Sqrt(mEsteel / mFy(IX))).ToString("0.00") & "    (C brace)"
+                        imsg.Message = "H (" & IX & ")/t(" & IX & ")  = " & Aig.ToString("0.00") & " > 1.1(E/Fyb)^0.5 = " & (1.1 * Math.Sqrt(mEsteel / mFy(IX))).ToString("0.00") & "    (C brace)"
                         mcMessages.Add(imsg)
                         IsValid = False
                     End If
@@ -396,6 +396,7 @@ Partial Public Class frmAISC360_16_joints
         ' ratio and Outside still hold brace 1's B1/t1 and H1/t1 from above, so these checks must
         ' stay before ratio is reused for Bb/B. For example, Fy = 46 gives 1.25 * sqrt(29000/46) =
         ' 31.4.
+        IX = 1
         limit = 1.25 * Math.Sqrt(mEsteel / mFy(1))
         If ratio > limit Then
             imsg = New cMessageJoint
