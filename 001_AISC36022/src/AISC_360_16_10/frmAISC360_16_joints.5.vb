@@ -14,7 +14,7 @@ Partial Public Class frmAISC360_16_joints
     Private Function fnc_Qf_CHS() As Double
 
         AddCalcDetails("Qf  O HSS (CHS)")
-        AddCalcDetails("U chord = " & (mU_chord * mcvF).ToString("0.00"))
+        AddCalcDetails("U chord = " & mU_chord.ToString("0.00"))
         Dim Qf As Double
         If mConnectingSurfaceIsTension = True Then
             Qf = 1.0
@@ -95,15 +95,15 @@ Partial Public Class frmAISC360_16_joints
         mP_c(P_Tension_brace) = mP_c(P_Compression_Brace) * Math.Sin(mTheta(P_Compression_Brace)) / Math.Sin(mTheta(P_Tension_brace))
         mP_c_case(P_Tension_brace) = "(K3-5)"
 
-        ' Only one of the two braces can be zeroed and flagged per call, because this is an
-        ' If/ElseIf chain.
+        ' Each brace is zeroed and flagged on its own, so both can be zeroed in one call.
         If mP_c(P_Compression_Brace) <= 0 Then
             mP_c(P_Compression_Brace) = 0
             Dim msg As New cMessageJoint
             msg.Message = "** (K3-4) Qf is negative. Pc = zero."
             mcMessages.Add(msg)
             AddCalcDetails("Error (K3-4) is -ve. Pc = zero")
-        ElseIf mP_c(P_Tension_brace) <= 0 Then
+        End If
+        If mP_c(P_Tension_brace) <= 0 Then
             mP_c(P_Tension_brace) = 0
             Dim msg As New cMessageJoint
             msg.Message = "** (K3-5) Qf is negative. Pc = zero."
