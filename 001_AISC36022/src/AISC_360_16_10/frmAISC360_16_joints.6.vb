@@ -252,7 +252,7 @@ Partial Public Class frmAISC360_16_joints
         AddCalcDetails("Bei (2) = " & (mBe_b(i) * mcvL).ToString("0.00"))
         AddCalcDetails("")
 
-        ' The overlap ratio is in percent. Ratios below 25 or at 100 and above match no branch, so
+        ' The overlap ratio is in percent. Ratios below 25 or above 100 match no branch, so
         ' mP_c(i) and mP_c_case(i) keep whatever they already held.
         If mOverlapRatio >= 25 And mOverlapRatio < 50 Then
             mP_c(i) = fnc_K3_10(CShort(j), CShort(i))
@@ -262,7 +262,7 @@ Partial Public Class frmAISC360_16_joints
             mP_c(i) = fnc_K3_11(CShort(j), CShort(i))
             mP_c_case(i) = "(K3-11)"
             AddCalcDetails("(K3-11) Pc = " & (mP_c(i) * mcvP).ToString("0.00"))
-        ElseIf mOverlapRatio >= 80 And mOverlapRatio < 100 Then
+        ElseIf mOverlapRatio >= 80 And mOverlapRatio <= 100 Then
             mP_c(i) = fnc_K3_12(CShort(j), CShort(i))
             mP_c_case(i) = "(K3-12)"
             AddCalcDetails("(K3-12) Pc = " & (mP_c(i) * mcvP).ToString("0.00"))
