@@ -255,6 +255,7 @@ Partial Public Class frmAISC360_16_joints
 
         IntFile = FreeFile()
         FileOpen(IntFile, fname, OpenMode.Input)
+        Try
 
         'name
         strLine = LineInput(IntFile)
@@ -322,7 +323,9 @@ Partial Public Class frmAISC360_16_joints
 
         strLine = LineInput(IntFile) : txtIn_Lend.Text = CStr(Val(strLine))
 
-        FileClose(IntFile)
+        Finally
+            FileClose(IntFile)
+        End Try
 
     End Sub
 
@@ -546,8 +549,8 @@ Partial Public Class frmAISC360_16_joints
             txtIn_07.Visible = True
         End If
 
-        lbl_Lend.Visible = False
-        txtIn_Lend.Visible = False
+        lbl_Lend.Visible = mIsCHS
+        txtIn_Lend.Visible = mIsCHS
 
     End Sub
 
@@ -714,7 +717,7 @@ Partial Public Class frmAISC360_16_joints
                 Else
                     picCHS_Kolap.Visible = True
                 End If
-                imgJoint_3.Visible = True
+                imgJoint_3.Visible = mIsRHS
                 mJointType = mtype_Kolap
                 mIs_Kolap = True
                 SetUpKoverlap()
