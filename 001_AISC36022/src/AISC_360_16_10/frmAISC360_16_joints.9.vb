@@ -98,6 +98,9 @@ Partial Public Class frmAISC360_16_joints
         Y = Y + lineheight
         e.Graphics.DrawString(General1.Footer3, f1, Brushes.Black, nl, Y)
         Y = Y + lineheight
+        f1.Dispose()
+        fB.Dispose()
+        fBU.Dispose()
 
     End Sub
 
@@ -244,18 +247,20 @@ Partial Public Class frmAISC360_16_joints
 
             Case mIs_2KT
                 e.Graphics.DrawString("Brace " & Chr(50), f1, Brushes.Black, nl, y)
-                e.Graphics.DrawString(mH(2), f1, Brushes.Black, nl1, y)
-                If Not mIsCHS Then e.Graphics.DrawString(mB(2), f1, Brushes.Black, nl2, y)
-                e.Graphics.DrawString(mt(2), f1, Brushes.Black, nl3, y)
-                e.Graphics.DrawString(mFy(2), f1, Brushes.Black, nl4, y)
+                e.Graphics.DrawString(mH(2) * mcvL, f1, Brushes.Black, nl1, y)
+                If Not mIsCHS Then e.Graphics.DrawString(mB(2) * mcvL, f1, Brushes.Black, nl2, y)
+                e.Graphics.DrawString(mt(2) * mcvL, f1, Brushes.Black, nl3, y)
+                e.Graphics.DrawString(mFy(2) * mcvF, f1, Brushes.Black, nl4, y)
+                e.Graphics.DrawString((mP_r(2) * mcvP).ToString("0.00"), f1, Brushes.Black, nl5, y)
                 e.Graphics.DrawString("n.a", f1, Brushes.Black, nl6_5, y)
                 e.Graphics.DrawString("n.a", f1, Brushes.Black, nl8, y)
                 y = y + lineheight
                 e.Graphics.DrawString("Brace " & Chr(51), f1, Brushes.Black, nl, y)
-                e.Graphics.DrawString(mH(3), f1, Brushes.Black, nl1, y)
-                e.Graphics.DrawString(mB(3), f1, Brushes.Black, nl2, y)
-                e.Graphics.DrawString(mt(3), f1, Brushes.Black, nl3, y)
-                e.Graphics.DrawString(mFy(3), f1, Brushes.Black, nl4, y)
+                e.Graphics.DrawString(mH(3) * mcvL, f1, Brushes.Black, nl1, y)
+                If Not mIsCHS Then e.Graphics.DrawString(mB(3) * mcvL, f1, Brushes.Black, nl2, y)
+                e.Graphics.DrawString(mt(3) * mcvL, f1, Brushes.Black, nl3, y)
+                e.Graphics.DrawString(mFy(3) * mcvF, f1, Brushes.Black, nl4, y)
+                e.Graphics.DrawString((mP_r(3) * mcvP).ToString("0.00"), f1, Brushes.Black, nl5, y)
                 e.Graphics.DrawString("n.a", f1, Brushes.Black, nl6_5, y)
                 e.Graphics.DrawString("n.a", f1, Brushes.Black, nl8, y)
                 y = y + lineheight
@@ -292,6 +297,8 @@ Partial Public Class frmAISC360_16_joints
         e.Graphics.DrawString("Ɣ (B/2T)) = " & Format(mGamma, "0.00"), f1, Brushes.Black, nl, y)
         e.Graphics.DrawString("U chord  = " & Format(mU_chord, "0.000"), f1, Brushes.Black, nl4, y)
         y = y + 2 * lineheight
+        f1.Dispose()
+        fB.Dispose()
     End Sub
 
     Private Sub PrintJointProperties(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -467,6 +474,8 @@ Partial Public Class frmAISC360_16_joints
             Case Else
         End Select
         y = y + 2 * lineheight
+        f1.Dispose()
+        fB.Dispose()
     End Sub
 
 
