@@ -60,7 +60,7 @@ Partial Public Class frmAISC_360_16_angle
         Try
 
             mAppVersionDate = "6 October 2018"
-            mUnits = "US"
+            If mUnits = "" Then mUnits = "US"
 
             mF10_LTBcase = 2
 
@@ -96,7 +96,7 @@ Partial Public Class frmAISC_360_16_angle
             cboSection.Text = "British"
             TabControl1.SelectedIndex = 0
         Catch ex As Exception
-            ex.InnerException.ToString()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, mTitle)
         End Try
         ' This is cleared outside the Try, so recalculation works again even if loading threw.
         mLoadingTheForm = False
@@ -568,7 +568,6 @@ Partial Public Class frmAISC_360_16_angle
             Dim Message As New cMessage
             Message.Message = "Warning Cb > 1.5 (F10-4)"
             mcMessages.Add(Message)
-            Return True
         End If
         If mF10_L < 0 Then
             DisplayError("Lb < 0")
