@@ -349,6 +349,10 @@ Partial Public Class frmAISC_360_16_angle
         Y = Y + Line1
         e.Graphics.DrawString(General1.Footer3, pFont10, Brushes.Black, x, Y)
 
+        pFont10.Dispose()
+        pFont10B.Dispose()
+        pFont12.Dispose()
+
     End Sub
     Private Sub PrintCodeCheck(ByRef y As Single, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
@@ -476,6 +480,10 @@ Partial Public Class frmAISC_360_16_angle
             e.Graphics.DrawString("Section FAILS", pFont10B, Brushes.Black, tabStops(2), y)
         End If
         y = y + Line1
+
+        pFont10.Dispose()
+        pFont10B.Dispose()
+        pFont10Bu.Dispose()
     End Sub
 
 #End Region
