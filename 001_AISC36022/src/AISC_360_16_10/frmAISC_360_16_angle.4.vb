@@ -184,6 +184,9 @@ Partial Public Class frmAISC_360_16_angle
 
         y += lineHeight
 
+        fontR.Dispose()
+        fontB.Dispose()
+        fontBUL.Dispose()
     End Sub
 
 #End Region
@@ -256,6 +259,7 @@ Partial Public Class frmAISC_360_16_angle
 
         fnum = FreeFile()
         FileOpen(fnum, fname, OpenMode.Input)
+        Try
 
         'comments
         line = LineInput(fnum)
@@ -339,7 +343,7 @@ Partial Public Class frmAISC_360_16_angle
             Case "C" : optE5_other.Checked = True
         End Select
 
-        If mE5_IsShortlegConnection Then chkE5_shortleg.Checked = True
+        chkE5_shortleg.Checked = mE5_IsShortlegConnection
 
         ' A user section is recalculated from the typed section data; a library section is
         ' restored by its two saved indexes instead.
@@ -356,7 +360,9 @@ Partial Public Class frmAISC_360_16_angle
             lstSections.SelectedIndex = tlstSectionsSelectedIndex
         End If
 
-        FileClose(fnum)
+        Finally
+            FileClose(fnum)
+        End Try
     End Sub
 
 #End Region
