@@ -84,7 +84,7 @@ Public Class frmCalcCb
                 ' while 0.3 gives Rm = 0.5 + 2*0.09 = 0.68.
                 Dim Iyc As Double = Tfc * Bfc ^ 3 / 12
                 Dim Af As Double = Iyc / mS.Iyy
-                Rm = 0.5 + 2 * Af ^ 2
+                Rm = Math.Min(0.5 + 2 * Af ^ 2, 1)
             End If
 
         Else
