@@ -69,7 +69,7 @@ Partial Public Class frmTorsionDev
             CheckPoint.P2 = tod.P2
             CheckPoint.P3 = tod.P3
             If mLoadUnits = "UK" Then
-                CheckPoint.Eyoung = 210000
+                CheckPoint.Eyoung = 200000
             Else
                 CheckPoint.Eyoung = 29000
             End If
