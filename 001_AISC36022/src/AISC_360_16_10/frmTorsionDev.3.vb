@@ -41,9 +41,13 @@ Partial Public Class frmTorsionDev
 
                 ChkPt.key = i + 1   'Counter - MUST be LAST LINE !
 
-                ' The key is the converted distance, so two rows at the same distance make
-                ' Collection.Add throw, and rows at 2.5 and 2.50 share the key "2.5".
-                mcolCheckPoints.Add(ChkPt, CStr(ChkPt.Zdistance))
+                ' The key is the converted distance; a row at a distance already keyed is added
+                ' without a key, and rows at 2.5 and 2.50 share the key "2.5".
+                If mcolCheckPoints.Contains(CStr(ChkPt.Zdistance)) Then
+                    mcolCheckPoints.Add(ChkPt)
+                Else
+                    mcolCheckPoints.Add(ChkPt, CStr(ChkPt.Zdistance))
+                End If
             End If
             ' The counter also advances on the new row; that row is last, so i still matches the
             ' index of every row read.
@@ -396,9 +400,9 @@ Partial Public Class frmTorsionDev
         'Check file is for correct design code
         If InStr(Src, mDesignMethod) <= 0 Then
             Dim msg As String = "This AISC 360 is to " & mDesignMethod & ".  " & vbCrLf
-            ' The header always starts with "AISC 360 " (9 characters), so this shows only the
+            ' A saved header starts with "AISC 360 " (9 characters), so this shows only the
             ' method part after that prefix.
-            msg = msg & "The data file is to " & Src.ToString.Substring(9, Src.Length - 9) & vbCrLf
+            msg = msg & "The data file is to " & Mid(Src, 10) & vbCrLf
             msg = msg & "Do you wish to continue?" & vbCrLf
             Dim ans = MessageBox.Show(msg, "DATA WARNING", MessageBoxButtons.YesNo)
             If ans = DialogResult.No Then
@@ -428,6 +432,10 @@ Partial Public Class frmTorsionDev
         mLcoly = LineInput(fnum).Trim
 
         mLoadUnits = LineInput(fnum).Trim
+        If mLoadUnits = "US" Then
+            mLcolx = mLcolx * 12
+            mLcoly = mLcoly * 12
+        End If
         mDesignMethod = LineInput(fnum).Trim
         mSteelThicknessCode = LineInput(fnum).Trim
         mGrade = LineInput(fnum).Trim
@@ -469,7 +477,7 @@ Partial Public Class frmTorsionDev
                     lblAlphaL.Enabled = True
                     txtAlphaL.Enabled = True
                 Else
-                    lblAlphaL.Enabled = True
+                    lblAlphaL.Enabled = False
                     txtAlphaL.Enabled = False
                 End If
 
@@ -564,7 +572,7 @@ Partial Public Class frmTorsionDev
         'otherwise if name = cls then check whether clear option
 
         If UCase(txt) = "CLEAR" Then
-            lbl.BackColor = System.Drawing.ColorTranslator.ToOle(SystemColors.Control)
+            lbl.BackColor = SystemColors.Control
             lbl.BorderStyle = 0
             lbl.text = ""
         Else
