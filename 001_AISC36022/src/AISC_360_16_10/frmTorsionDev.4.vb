@@ -270,6 +270,8 @@ Partial Public Class frmTorsionDev
         e.Graphics.DrawString(Footer2, Arial10PlainFont, Brushes.Black, left_margin, y)
         y += LineHeight
         e.Graphics.DrawString(Footer3, Arial10PlainFont, Brushes.Black, left_margin, y)
+        Arial10PlainFont.Dispose()
+        Arial10BoldFont.Dispose()
     End Sub
     ''' <summary>
     ''' Prints the load case, the torque and one distance, all converted back to screen units, and
@@ -315,7 +317,7 @@ Partial Public Class frmTorsionDev
 
                 ' This reverses the input scaling: 2,500,000 N-mm × 1e-6 prints as 2.50 kN-m.
                 Moment_Factor = 1.0E-06                 'to convert from N-mm to kN-m
-                Length_Factor = 1.0
+                Length_Factor = 0.001                   'to convert from mm to m
 
             Case Else
                 UnitsLength = "ft"
@@ -356,6 +358,8 @@ Partial Public Class frmTorsionDev
             e.Graphics.DrawImage(picLoadcase.Image, 625, 200)
         Catch
         End Try
+        Arial10PlainFont.Dispose()
+        Arial10BoldFont.Dispose()
 
 
     End Sub
@@ -561,8 +565,12 @@ Partial Public Class frmTorsionDev
         e.Graphics.DrawString(mchrSigma & "w + " & mchrSigma & "b", Arial10PlainFont, Brushes.Black, X3, y)
         e.Graphics.DrawString(mchrtau & "t+" & mchrtau & "w+" & mchrtau & "b", Arial10PlainFont, Brushes.Black, X4, y)
         e.Graphics.DrawString(mchrtau & "t+" & mchrtau & "w+" & mchrtau & "b", Arial10PlainFont, Brushes.Black, X5, y)
-        e.Graphics.DrawString(mchrTheta & " deg", Arial10PlainFont, Brushes.Black, X6, y)
-        e.Graphics.DrawString("IRmax", Arial10PlainFont, Brushes.Black, X7, y)
+        If mUseCheckPointsTable Then
+            e.Graphics.DrawString(mchrTheta & " deg", Arial10PlainFont, Brushes.Black, X6, y)
+            e.Graphics.DrawString("IRmax", Arial10PlainFont, Brushes.Black, X7, y)
+        Else
+            e.Graphics.DrawString("IRmax", Arial10PlainFont, Brushes.Black, X6, y)
+        End If
         y += LineHeight
 
         If mUseCheckPointsTable Then
@@ -620,6 +628,8 @@ Partial Public Class frmTorsionDev
 
         End If
 
+        Arial10PlainFont.Dispose()
+        Arial10BoldFont.Dispose()
 
     End Sub
 
