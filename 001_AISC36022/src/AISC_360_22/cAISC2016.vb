@@ -241,7 +241,7 @@ Friend Class cAISC2016
     ''' <summary>
     ''' Only the report and the read-back properties are scaled. Setters store values unconverted,
     ''' and mE_Young is in ksi, so loads, lengths and Fy must reach this class in kip, inch and ksi.
-    ''' "US" in any letter case exits without touching the factors. Any other string selects the SI
+    ''' "US" in any letter case sets the factors to 1 and exits. Any other string selects the SI
     ''' factors.
     ''' </summary>
     Public WriteOnly Property InputUnits() As String
@@ -249,6 +249,11 @@ Friend Class cAISC2016
             Dim C As New cCodeUnitConvert
             Select Case UCase(value)
                 Case "US"
+                    mcvL = 1
+                    mcvA = 1
+                    mcvP = 1
+                    mcvF = 1
+                    mcvM = 1
                     mLoadUnits = "US"
                     Exit Property
                 Case Else
@@ -900,7 +905,7 @@ Friend Class cAISC2016
                     bf_Af = mS.Bflange * mS.Tflange
                 End If
                 '1 Get the stiffener proportions
-                If mS.WebStiffenerCentres > 0 And mWebXisSL Then
+                If mS.WebStiffenerCentres > 0 And rw_rf_ratio > fncLambda15_rw() Then
                     hx = mS.WebStiffenerCentres
                     If hx / tweb_height <= 1.5 Then
                         h_orCritSL_t = 12 * msqrE_Fy
@@ -1306,7 +1311,7 @@ Friend Class cAISC2016
             bflange_half = .Bflange1 / 2
             tflange = .Tflange1
             Lambda = bflange_half / tflange
-            Lambda_r_flange = 0.75 * sqrE_Fy
+            Lambda_r_flange = 0.56 * sqrE_Fy
             be = fnc_be_E7_1(c11, Lambda, Lambda_r_flange, Fcr, bflange_half)
             ' The tee flange loses area on both outstands, hence 2·(b/2 − be)·t.
             Adelta = Adelta + 2 * (bflange_half - be) * tflange
@@ -1318,7 +1323,7 @@ Friend Class cAISC2016
 
             '2. Get effective area of STEM
             Lambda_r_flange = 0.75 * sqrE_Fy
-            ' The stem is checked over the full depth as its width, with the same λr and c1 as the
+            ' The stem is checked over the full depth as its width, with the same c1 as the
             ' flange.
             Lambda = .Depth / .tweb               'stem dimen
             be = fnc_be_E7_1(c11, Lambda, Lambda_r_flange, Fcr, .Depth)
@@ -1359,7 +1364,7 @@ Friend Class cAISC2016
                     kc = 1
                 End If
                 k_v = Math.Sqrt(kc * mE_Young / mFy)
-                Lambda_r_flange = 0.56 * k_v      'E7-4
+                Lambda_r_flange = If(.Fabricated, 0.64, 0.56) * k_v      'E7-4
                 'Get flange(s) effective area
                 '1.  flange 1
                 bflange_half = .Bflange1 / 2
@@ -1738,7 +1743,7 @@ Friend Class cAISC2016
             lMnxFLB = c10_1 - (c10_1 - 0.7 * mFy * mS.Zxx) * (bt_ - c10_2) / (C - c10_2)    'F3-1
             eqnF3_FLB = "F3-1"
         ElseIf mFlangeXisSL Then
-            lMnxFLB = 26100 * fncKc(mS.Bflange / 2, mS.Tflange) * mS.Zxx / bt_ ^ 2     'F3-2
+            lMnxFLB = 26100 * fncKc(fnc_hwebx(), mS.tweb) * mS.Zxx / bt_ ^ 2     'F3-2
             eqnF3_FLB = "F3-2"
         Else
             MsgBox("sub F3, flange compactness not found.", vbCritical)
@@ -2384,7 +2389,6 @@ Friend Class cAISC2016
                         mChaptF_eqnY = eqn
                 End Select
             End If
-            Mn_returned = Math.Min(Mn_returned, Mn_wlb)
             If Mn_wlb < Mn_returned Then
                 Select Case UCase(axisX_Y)
                     Case "X"
@@ -2393,7 +2397,7 @@ Friend Class cAISC2016
                         mChaptF_eqnY = ncwlb_eq
                 End Select
             End If
-            Mn_returned = Math.Min(Mn_returned, Mn_elast)
+            Mn_returned = Math.Min(Mn_returned, Mn_wlb)
             If Mn_elast < Mn_returned Then  'LTB governs
                 Select Case UCase(axisX_Y)
                     Case "X"
@@ -2402,6 +2406,7 @@ Friend Class cAISC2016
                         mChaptF_eqnY = eqn_elast
                 End Select
             End If
+            Mn_returned = Math.Min(Mn_returned, Mn_elast)
         End If
 
     End Sub
@@ -2657,7 +2662,7 @@ Friend Class cAISC2016
         ' new classification.
         mFlangeXisC = False : mFlangeXisNC = False : mFlangeXisSL = False
         mWebXisC = False : mWebXisNC = False : mWebXisSL = False
-        mFlangeXisC = False : mFlangeXisNC = False : mFlangeYIsSL = False
+        mFlangeYisC = False : mFlangeYisNC = False : mFlangeYIsSL = False
         mWebYisC = False : mWebYisNC = False : mWebYisSL = False
 
         Select Case mS.Shape
@@ -2711,7 +2716,7 @@ Friend Class cAISC2016
         End If
 
         '2 WEB
-        If bt_yy <= 2.24 * msqrE_Fy Then
+        If bt_yy <= 2.42 * msqrE_Fy Then
             mWebXisC = True
             s = "Web is compact in flexure x-x"
             AddCalcDetails(s)
@@ -2752,7 +2757,7 @@ Friend Class cAISC2016
             AddCalcDetails(s)
         End If
         'web in bend about y-y
-        If bt_yy <= 2.24 * msqrE_Fy Then
+        If bt_yy <= 2.42 * msqrE_Fy Then
             mWebYisC = True
             s = "Web of RHS is compact in flexure y-y"
             AddCalcDetails(s)
@@ -3144,9 +3149,9 @@ Friend Class cAISC2016
         ' dividing by zero.
         If mS.Shape = "T" Then mMny_cap = 1
         If mS.Shape = "[]" Or mS.Shape = "O" Then
-            ' Only box and round HSS with a positive Mz go to the torsion check. Zero or negative
-            ' torque on them, and every other shape, uses H1 alone.
-            If mMuz > 0 Then
+            ' Only box and round HSS with a nonzero Mz go to the torsion check. Zero torque on
+            ' them, and every other shape, uses H1 alone.
+            If mMuz <> 0 Then
                 H3_()
             Else
                 H1_()
@@ -3200,7 +3205,7 @@ Friend Class cAISC2016
 
             mIR1 = Pr / Pc
             mIR2 = Math.Abs(8 / 9 * mB1_Mux / mMnx_cap)
-            mIR3 = 8 / 9 * mB1_Muy / mMny_cap
+            mIR3 = Math.Abs(8 / 9 * mB1_Muy / mMny_cap)
             mChaptH_eqn = "H1-1a"
 
             s = "Pr/Pc >= 0.2. IRs are;"
@@ -3215,8 +3220,8 @@ Friend Class cAISC2016
             AddCalcDetails(s)
         Else
             mIR1 = Pr / (2 * Pc)
-            mIR2 = mB1_Mux / mMnx_cap
-            mIR3 = mB1_Muy / mMny_cap
+            mIR2 = Math.Abs(mB1_Mux / mMnx_cap)
+            mIR3 = Math.Abs(mB1_Muy / mMny_cap)
             mChaptH_eqn = "H1-1b"
             s = "Pr/Pc < 0.2. IRs are;"
             AddCalcDetails(s)
@@ -3389,14 +3394,15 @@ Friend Class cAISC2016
                 End If
                 s = eqn_used_x & Format(mT_cap * mcvM, "0.00") & vbNewLine
                 AddCalcDetails(s)
-                If mMuz / mT_cap <= 0.2 Then
+                If Math.Abs(mMuz) / mT_cap <= 0.2 Then
                     s = "Tr/Tc <= 0.2. Neglect torsion check. Use H1"
                     AddCalcDetails(s)
+                    H1_()
                 Else
                     'H3-6
                     mIR1 = Pr / Pc
-                    mIR2 = mB1_Mux / mMnx_cap + mB1_Muy / mMny_cap
-                    mIR3 = ((mVuy / mVn_cap + mMuz / mT_cap)) ^ 2
+                    mIR2 = Math.Abs(mB1_Mux / mMnx_cap) + Math.Abs(mB1_Muy / mMny_cap)
+                    mIR3 = ((mVuy / mVn_cap + Math.Abs(mMuz) / mT_cap)) ^ 2
                     mChaptH_eqn = "H3-6"
                     s = "(H3-6)  =  (Pr/Pc + Mr/Mc) + (Vr/Vc + Tr/Tc)^2 <= 1.0"
                     AddCalcDetails(s)
@@ -3613,6 +3619,8 @@ Friend Class cAISC2016
                     mfbx1 = mMux / mS.ZmajorTop
                     mfbx2 = -mMux / mS.ZmajorBot
                     mfby = mMuy / mS.Zyy
+                    Ld10 = mfby
+                    lb1 = mfby
                     bx1 = mfbx1 + Ld10
                     bx2 = mfbx2 - lb1
                     s = "top flange in compression"
