@@ -230,9 +230,8 @@ Friend Class cAISC2022
         End Set
     End Property
     ''' <summary>
-    ''' Any value other than "US" switches to the SI output factors. "US" returns early without
-    ''' touching the factors, so they keep whatever was set before (1.0 on a new object). Input
-    ''' values are never converted here.
+    ''' Any value other than "US" switches to the SI output factors. "US" sets them to 1.0 and
+    ''' returns early. Input values are never converted here.
     ''' </summary>
     WriteOnly Property InputUnits() As String
         Set(ByVal value As String)
@@ -240,6 +239,11 @@ Friend Class cAISC2022
 
             Select Case UCase(value)
                 Case "US"
+                    mcvL = 1
+                    mcvA = 1
+                    mcvP = 1
+                    mcvF = 1
+                    mcvM = 1
                     mLoadUnits = "US"
                     Exit Property
                 Case Else
@@ -853,11 +857,10 @@ Friend Class cAISC2022
                     Adelta = mS.Bflange * mS.Tflange
                 End If
 
-                ' mWebXisSL is set by Chapt_B, which runs after this check. Here it therefore
-                ' holds the value from the last Codecheck on this object (False on a new one), so
-                ' the 260 limit applies unless that flag is already set. With Fy = 50, a/h <= 1.5
+                ' A slender web with stiffeners takes the stiffened limit; h/tw is tested here
+                ' because Chapt_B runs after this check. With Fy = 50, a/h <= 1.5
                 ' gives 12·24.08 = 289, and the other branch gives 11600/50 = 232.
-                If mS.WebStiffenerCentres > 0 And mWebXisSL Then
+                If mS.WebStiffenerCentres > 0 And Lambda_r > fncLambda15_rw() Then
                     dc = mS.WebStiffenerCentres
                     If (dc / hw) <= 1.5 Then
                         Lambda_rw = 12 * msqrE_Fy
@@ -1276,7 +1279,7 @@ Friend Class cAISC2022
             bfdfT = .Bflange1 / 2.0
             tphpT = .Tflange1
             LambdaT = bfdfT / tphpT
-            LambdarT = 0.75 * fcr_e
+            LambdarT = 0.56 * fcr_e
 
             beT = fnc_be_E7_1(c1T, LambdaT, LambdarT, Fcr, bfdfT)
             Adelta = Adelta + 2 * (bfdfT - beT) * tphpT
@@ -1320,7 +1323,7 @@ Friend Class cAISC2022
                 End If
 
                 Fel = Sqrt(Kc * flangespacing)
-                webSpacinglimit = 0.56 * Fel
+                webSpacinglimit = If(.Fabricated, 0.64, 0.56) * Fel
                 bfc = .Bflange1 / 2.0
                 bft = .Tflange1
                 lambda = bfc / bft
@@ -1406,7 +1409,7 @@ Friend Class cAISC2022
             '   'Web RHS
             LambdaRHS = bwRHS / .tweb
             beRHS = fnc_be_E7_1(c1RHS, LambdaRHS, LambdarRHS, Fcr, bwRHS)
-            Adelta = Adelta + 2 * (bwRHS - beRHS) * .Tflange
+            Adelta = Adelta + 2 * (bwRHS - beRHS) * .tweb
             If beRHS < bwRHS Then
                 cs = "Web slender in axial compression (E7.) b = h = " & (bwRHS * mcvL).ToString("0.00") & _
                      "    be = " & (beRHS * mcvL).ToString("0.00")
@@ -1706,7 +1709,7 @@ Friend Class cAISC2022
                 (Lambda - Lambda_pf) / (Lamdbda_rf - Lambda_pf)
             eqn_flb = "F3-1"
         ElseIf mFlangeXisSL Then
-            lMnxFLB = 26100 * fncKc(mS.Bflange / 2, mS.Tflange) * mS.Zxx / Lambda ^ 2
+            lMnxFLB = 26100 * fncKc(fnc_hwebx(), mS.tweb) * mS.Zxx / Lambda ^ 2
             eqn_flb = "F3-2"
         Else
             MsgBox("sub F3, flange compactness not found.", MsgBoxStyle.Critical)
@@ -2275,9 +2278,9 @@ Friend Class cAISC2022
             If Flange_is_compact Then
                 MnxFLB_q = MxCFY
             ElseIf Flange_is_noncompact Then
-                Dim bt_F7 As Double = mS.Bflange / mS.Tflange1
-                Dim lambda_pf As Double = 0.38 * Sqrt(mE_Young / mFy)
-                Dim lambda_rf As Double = 1.0 * Sqrt(mE_Young / mFy)
+                Dim bt_F7 As Double = db / c
+                Dim lambda_pf As Double = 1.12 * Sqrt(mE_Young / mFy)
+                Dim lambda_rf As Double = 1.4 * Sqrt(mE_Young / mFy)
                 MnxFLB_q = Mx_YLD - (Mx_YLD - mFy * Zx) * (bt_F7 - lambda_pf) / (lambda_rf - lambda_pf)
                 If MnxFLB_q > Mx_YLD Then
                     MnxFLB_q = Mx_YLD
@@ -2294,8 +2297,8 @@ Friend Class cAISC2022
             If web_is_compact Then
                 MnxWLB_q = MxCFY
             ElseIf web_is_noncompact Then
-                Dim htw_F7 As Double = mS.Depth / mS.tweb
-                Dim lambda_pw As Double = 2.24 * Sqrt(mE_Young / mFy)
+                Dim htw_F7 As Double = ts / ee_delta
+                Dim lambda_pw As Double = 2.42 * Sqrt(mE_Young / mFy)
                 Dim lambda_rw As Double = 5.7 * Sqrt(mE_Young / mFy)
                 MnxWLB_q = Mx_YLD - (Mx_YLD - mFy * Zx) * (htw_F7 - lambda_pw) / (lambda_rw - lambda_pw)
                 If MnxWLB_q > Mx_YLD Then
@@ -2352,9 +2355,9 @@ Friend Class cAISC2022
                 MnxLTB = MxCFY
             End If
 
-            ' With a compact flange only yielding and LTB enter Mn. Otherwise yielding, FLB, WLB
+            ' With a compact section only yielding and LTB enter Mn. Otherwise yielding, FLB, WLB
             ' and LTB are taken in turn, and the equation label follows each new minimum.
-            If compact_section Or Flange_is_compact Then
+            If compact_section Then
                 Mn_returned = Min(MxCFY, MnxLTB)
                 If MnxLTB < MxCFY Then
                     Select Case UCase(axisX_Y)
@@ -2700,8 +2703,8 @@ Friend Class cAISC2022
         mWebXisNC = False
         mWebXisSL = False
 
-        mFlangeXisC = False
-        mFlangeXisNC = False
+        mFlangeYisC = False
+        mFlangeYisNC = False
         mFlangeYIsSL = False
         mWebYisC = False
         mWebYisNC = False
@@ -2763,7 +2766,7 @@ Friend Class cAISC2022
         End If
 
         'web
-        If metreRHS_web <= 2.24 * msqrE_Fy Then
+        If metreRHS_web <= 2.42 * msqrE_Fy Then
             mWebXisC = True
             cs = "Web is compact in flexure x-x"
             AddCalcDetails(cs)
@@ -2812,7 +2815,7 @@ Friend Class cAISC2022
 
 
         'web of RHS
-        If metreRHS_web <= 2.24 * msqrE_Fy Then
+        If metreRHS_web <= 2.42 * msqrE_Fy Then
             mWebYisC = True
             cs = "Web of RHS is compact in flexure y-y"
             AddCalcDetails(cs)
@@ -3192,7 +3195,7 @@ Friend Class cAISC2022
         Return cv2
     End Function
     ''' <summary>
-    ''' Combined check. Rectangular or round HSS with positive torsion use H3 in place of H1. Every
+    ''' Combined check. Rectangular or round HSS with nonzero torsion use H3 in place of H1. Every
     ''' other case uses H1.
     ''' </summary>
     Private Sub Chapt_H()
@@ -3206,7 +3209,7 @@ Friend Class cAISC2022
 
 
         If mS.Shape = "[]" Or mS.Shape = "O" Then
-            If mMuz > 0 Then
+            If mMuz <> 0 Then
                 H3_()
             Else
                 H1_()
@@ -3266,7 +3269,7 @@ Friend Class cAISC2022
         If absPu / cPcap >= 0.2 Then
             mIR1 = absPu / cPcap
             mIR2 = Abs(8 / 9 * mB1_Mux / mMnx_cap)
-            mIR3 = 8 / 9 * mB1_Muy / mMny_cap
+            mIR3 = Abs(8 / 9 * mB1_Muy / mMny_cap)
             mChaptH_eqn = "H1-1a"
             cs = "Pr/Pc >= 0.2. IRs are;"
             AddCalcDetails(cs)
@@ -3280,8 +3283,8 @@ Friend Class cAISC2022
             AddCalcDetails(cs)
         Else
             mIR1 = absPu / (2.0 * cPcap)
-            mIR2 = mB1_Mux / mMnx_cap
-            mIR3 = mB1_Muy / mMny_cap
+            mIR2 = Abs(mB1_Mux / mMnx_cap)
+            mIR3 = Abs(mB1_Muy / mMny_cap)
             mChaptH_eqn = "H1-1b"
             cs = "Pr/Pc < 0.2. IRs are;"
             AddCalcDetails(cs)
@@ -3362,7 +3365,7 @@ Friend Class cAISC2022
     Private Sub H3_()
         Dim crc As String
         Dim Fcr, fcrH3, fcrH3b, CS_DEPTH, CS_TWEB, Lcolz, gJ, lby_H3, Lambda_lb, alambda As Double
-        Dim MuzTorsion As Double = mMuz
+        Dim MuzTorsion As Double = Abs(mMuz)
         Dim CS_CA, CS_CT As Double
         Dim absPu As Double = Abs(mPu)
         Dim cPcap As Double
@@ -3473,16 +3476,17 @@ Friend Class cAISC2022
             cs = crc & Format$(mT_cap * mcvM, "0.00") & vbCrLf
             AddCalcDetails(cs)
 
-            If mMuz / mT_cap <= 0.2 Then
+            If MuzTorsion / mT_cap <= 0.2 Then
                 cs = "Tr/Tc <= 0.2. Neglect torsion check. Use H1"
                 AddCalcDetails(cs)
+                H1_()
 
             Else
                 mIR1 = absPu / cPcap
-                mIR2 = mB1_Mux / mMnx_cap + mB1_Muy / mMny_cap
+                mIR2 = Abs(mB1_Mux / mMnx_cap) + Abs(mB1_Muy / mMny_cap)
                 ' H3-6 is IR1 + IR2 + IR3. IR2 is both moment ratios summed, and IR3 = (Vr/Vc +
                 ' Tr/Tc)².
-                mIR3 = (mVuy / mVn_cap + mMuz / mT_cap) ^ 2
+                mIR3 = (mVuy / mVn_cap + MuzTorsion / mT_cap) ^ 2
                 mChaptH_eqn = "H3-6"
                 cs = "(H3-6)  =  (Pr/Pc + Mrx/Mcx + Mry/Mcy) + (Vr/Vc + Tr/Tc)^2 <= 1.0"
                 AddCalcDetails(cs)
@@ -3705,6 +3709,8 @@ Friend Class cAISC2022
                     mfbx1 = mMux / mS.ZmajorTop
                     mfbx2 = -mMux / mS.ZmajorBot
                     mfby = mMuy / mS.Zyy
+                    fby1 = mfby
+                    fby2 = mfby
                     f1 = mfbx1 + fby1
                     f2 = mfbx2 - fby2
                     cs = "top flange in compression"
