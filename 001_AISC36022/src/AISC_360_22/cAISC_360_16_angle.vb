@@ -810,7 +810,7 @@ Public Class cAISC_360_16_angle
         s = " Fcr (E3.) = " & (Fcr_FB * mcvF).ToString("0.00")
         AddCalcDetails(s)
 
-        Dim bt As Double = mS.Breadth / mS.thickness
+        Dim bt As Double = System.Math.Max(mS.Depth, mS.Breadth) / mS.thickness
         Dim lb As Double = Sqrt(29000 / mFy)
 
         If bt <= 0.71 * lb Then '0.71 sqrt(E/Fy) E.5(5)
@@ -826,7 +826,7 @@ Public Class cAISC_360_16_angle
             ' lengths.
             Fe = fncFe_E4_4(L, mS.rxx, L, mS.ryy, L)
             Fcr_TB = fncFcr(Fe)
-            s = "E5. Getting E4. Fcr.  For Lc/r of " & kl_r.ToString("0.00") & " Fcr (E4.) = " & Fcr_TB.ToString("0.00")
+            s = "E5. Getting E4. Fcr.  For Lc/r of " & kl_r.ToString("0.00") & " Fcr (E4.) = " & (Fcr_TB * mcvF).ToString("0.00")
             AddCalcDetails(s)
         End If
 
@@ -1168,10 +1168,11 @@ Public Class cAISC_360_16_angle
         myy_vv3 = Math.Abs(mS.Zvv3 * mFy)
 
         'get smallest and get section resistance 1.5*My
-        Mn_YLD1 = 1.5 * System.Math.Min(System.Math.Min(myy_uu1, myy_uu2), myy_uu3)
-        ' 1.5 times the smallest |Z| x Fy of the three points. Abs allows signed moduli. Example:
+        Mn_YLD1 = 1.5 * System.Math.Min(System.Math.Min(myy_uu1, myy_uu2), If(myy_uu3 = 0, myy_uu1, myy_uu3))
+        ' 1.5 times the smallest |Z| x Fy of the points, skipping a zero modulus at point 3. Abs
+        ' allows signed moduli. Example:
         ' min Z = 1.0 in^3 and Fy = 36 give My = 36 and Mn = 54 kip-in.
-        Mn_YLD2 = 1.5 * System.Math.Min(System.Math.Min(myy_vv1, myy_vv2), myy_vv3)
+        Mn_YLD2 = 1.5 * System.Math.Min(System.Math.Min(myy_vv1, myy_vv2), If(myy_vv3 = 0, myy_vv1, myy_vv3))
 
         Dim s As String
 
@@ -1353,7 +1354,7 @@ Public Class cAISC_360_16_angle
                         s = "Mn LLB major axis at 1 = " & (Mn_LLB_major_1 * mcvM).ToString("0.00")
                         AddCalcDetails(s)
                     Else 'F10-15
-                        Mn_LLB_major_1 = 20590 / (mS.Depth / mS.thickness) * Zx
+                        Mn_LLB_major_1 = 20590 / (mS.Depth / mS.thickness) ^ 2 * Zx
 
                         s = "Mn LLB major axis at 1 = " & (Mn_LLB_major_1 * mcvM).ToString("0.00")
                         AddCalcDetails(s)
@@ -1378,7 +1379,7 @@ Public Class cAISC_360_16_angle
                         s = "Mn LLB major axis (xx/ww), at 2 = " & (Mn_LLB_major_2 * mcvM).ToString("0.00")
                         AddCalcDetails(s)
                     Else 'F10-15
-                        Mn_LLB_major_2 = 20590 / (mS.Breadth / mS.thickness) * Zx
+                        Mn_LLB_major_2 = 20590 / (mS.Breadth / mS.thickness) ^ 2 * Zx
                         s = "Mn LLB major axis at 2 = " & (Mn_LLB_major_2 * mcvM).ToString("0.00")
                         AddCalcDetails(s)
                     End If
@@ -1402,7 +1403,7 @@ Public Class cAISC_360_16_angle
                         s = "Mn LLB minor axis at 1 = " & (Mn_LLB_minor_1 * mcvM).ToString("0.00")
                         AddCalcDetails(s)
                     Else 'F10-15
-                        Mn_LLB_minor_1 = 20590 / (mS.Depth / mS.thickness) * Zx
+                        Mn_LLB_minor_1 = 20590 / (mS.Depth / mS.thickness) ^ 2 * Zx
                         s = "Mn LLB minor axis at 1 = " & (Mn_LLB_minor_1 * mcvM).ToString("0.00")
                         AddCalcDetails(s)
                     End If
@@ -1426,7 +1427,7 @@ Public Class cAISC_360_16_angle
                         s = "Mn LLB minor axis at 2 = " & (Mn_LLB_minor_2 * mcvM).ToString("0.00")
                         AddCalcDetails(s)
                     Else 'F10-15
-                        Mn_LLB_minor_2 = 20590 / (mS.Breadth / mS.thickness) * Zx
+                        Mn_LLB_minor_2 = 20590 / (mS.Breadth / mS.thickness) ^ 2 * Zx
                         s = "Mn LLB minor axis at 2 = " & (Mn_LLB_minor_2 * mcvM).ToString("0.00")
                         AddCalcDetails(s)
                     End If
@@ -1443,13 +1444,17 @@ Public Class cAISC_360_16_angle
             ' one has a value.
             If Mn_LLB_major_1 <= 0 And Mn_LLB_major_2 <= 0 Then
                 Mn_LLB_major = -1
-            ElseIf Mn_LLB_major_1 > 0 Or Mn_LLB_major_2 > 0 Then
+            ElseIf Mn_LLB_major_1 > 0 And Mn_LLB_major_2 > 0 Then
+                Mn_LLB_major = System.Math.Min(Mn_LLB_major_1, Mn_LLB_major_2)
+            Else
                 Mn_LLB_major = System.Math.Max(Mn_LLB_major_1, Mn_LLB_major_2)
             End If
 
             If Mn_LLB_minor_1 <= 0 And Mn_LLB_minor_2 <= 0 Then
                 Mn_LLB_minor = -1
-            ElseIf Mn_LLB_minor_1 > 0 Or Mn_LLB_minor_2 > 0 Then
+            ElseIf Mn_LLB_minor_1 > 0 And Mn_LLB_minor_2 > 0 Then
+                Mn_LLB_minor = System.Math.Min(Mn_LLB_minor_1, Mn_LLB_minor_2)
+            Else
                 Mn_LLB_minor = System.Math.Max(Mn_LLB_minor_1, Mn_LLB_minor_2)
             End If
         End If
