@@ -616,13 +616,14 @@ Class cAisc2016Run
     ''' is negative; otherwise both compression strengths are shown.
     ''' </summary>
     Private Sub DisplayAISCresults()
-
+        Dim UnitFactorLengthSectionData As Single = 1
+        If mUnits = "US" Then UnitFactorLengthSectionData = 12
         With frmMain
             .lbl_res_1.Text = "Chapter F"
             .lbl_res_2.Text = "Mcx ="
-            .lbl_res_3.Text = Format(mCC.Mnx_cap, "0.0")
+            .lbl_res_3.Text = Format(mCC.Mnx_cap / UnitFactorLengthSectionData, "0.0")
             .lbl_res_4.Text = "Mcy  ="
-            .lbl_res_5.Text = Format(mCC.Mny_cap, "0.0")
+            .lbl_res_5.Text = Format(mCC.Mny_cap / UnitFactorLengthSectionData, "0.0")
             .lbl_res_6.Text = "Axial strengths"
             If mPu < 0 Then
                 .lbl_res_7.Text = "Pt ="
@@ -747,6 +748,8 @@ Class cAisc2016Run
         e.Graphics.DrawString(Footer2, prFont, Brushes.Black, x_pos_1, y)
         y += LineHeight
         e.Graphics.DrawString(Footer3, prFont, Brushes.Black, x_pos_1, y)
+        prFont.Dispose()
+        prFont_bold.Dispose()
     End Sub
     Private Sub PrintSectionData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
         Dim Col_Width As Integer = e.MarginBounds.Width / 10
@@ -902,6 +905,8 @@ Class cAisc2016Run
         Else
 
         End If
+        prFont.Dispose()
+        prFont_bold.Dispose()
     End Sub
     ''' <summary>
     ''' The Word version of PrintSectionData. It writes the same values using tab stops instead of
@@ -1118,12 +1123,14 @@ Class cAisc2016Run
         If mUseAppx8 Then
             e.Graphics.DrawString("Required capacity moments (Appendix 8.2.1 for P-" & mchrdelta & " effects). B2 is taken as zero.", prFont, Brushes.Black, x_pos_1, y)
             y += LineHeight
-            e.Graphics.DrawString("Mrx = " & Format(mCC.B1_Mux, "##,##0.00"), prFont, Brushes.Black, x_pos_1, y)
-            e.Graphics.DrawString("Mry = " & Format(mCC.B1_Muy, "##,##0.00"), prFont, Brushes.Black, x_pos_5, y)
+            e.Graphics.DrawString("Mrx = " & Format(mCC.B1_Mux / UnitFactorLengthSectionData, "##,##0.00"), prFont, Brushes.Black, x_pos_1, y)
+            e.Graphics.DrawString("Mry = " & Format(mCC.B1_Muy / UnitFactorLengthSectionData, "##,##0.00"), prFont, Brushes.Black, x_pos_5, y)
             e.Graphics.DrawString(UnitMoment, prFont, Brushes.Black, x_pos_7, y)
             y += 2 * LineHeight
 
         End If
+        prFont.Dispose()
+        prFont_bold.Dispose()
 
     End Sub
     ''' <summary>
@@ -1177,13 +1184,12 @@ Class cAisc2016Run
 
             If mUseAppx8 Then
                 .typetext("Required capacity moments (Appendix 8.2.1 for P-" & mchrdelta & " effects). B2 is taken as zero." & vbCrLf)
-                .typetext(" Mrx = " & Format(mCC.B1_Mux, "##,##0.00") & vbTab)
-                .typetext(" Mry = " & Format(mCC.B1_Muy, "##,##0.00") & vbCrLf & vbTab)
-                .typetext(" Mry = " & Format(mCC.B1_Muy, "##,##0.00"))
+                .typetext(" Mrx = " & Format(mCC.B1_Mux / UnitFactorLengthSectionData, "##,##0.00") & vbTab)
+                .typetext(" Mry = " & Format(mCC.B1_Muy / UnitFactorLengthSectionData, "##,##0.00"))
                 If mUnits = "UK" Then
                     .typetext("   kN-m")
                 Else
-                    .typetext("   kip-in")
+                    .typetext("   kip-ft")
                 End If
             End If
             .typeparagraph()
@@ -1263,6 +1269,8 @@ Class cAisc2016Run
         Else
             e.Graphics.DrawString("Section fails", prFont_underline, Brushes.Black, x_pos_4, y)
         End If
+        prFont.Dispose()
+        prFont_underline.Dispose()
     End Sub
     ''' <summary>
     ''' Prints Cb, the governing interaction equation, its terms and total, and the shear ratio. It
@@ -1343,6 +1351,8 @@ Class cAisc2016Run
         y += LineHeight
 
         e.Graphics.DrawString("Vr/Vc  = " & Format(mCC.ir10, "#0.00"), prFont, Brushes.Black, x_pos_1, y)
+        prFont.Dispose()
+        prFont_1.Dispose()
 
 
     End Sub
@@ -1444,10 +1454,10 @@ Class cAisc2016Run
                 e.Graphics.DrawString(UnitLength, prFont, Brushes.Black, x_pos_7, y)
                 y += LineHeight
             End If
-            e.Graphics.DrawString("Mn(x) = " & Format(.Mnx, "0.0"), prFont, Brushes.Black, x_pos_1, y)
-            e.Graphics.DrawString("Mn(y) = " & Format(.Mny, "0.0"), prFont, Brushes.Black, x_pos_5, y)
+            e.Graphics.DrawString("Mn(x) = " & Format(.Mnx / UnitFactorLengthSectionData, "0.0"), prFont, Brushes.Black, x_pos_1, y)
+            e.Graphics.DrawString("Mn(y) = " & Format(.Mny / UnitFactorLengthSectionData, "0.0"), prFont, Brushes.Black, x_pos_5, y)
             If mS.Shape = "O" Or mS.Shape = "[]" Then
-                e.Graphics.DrawString("Tn(z) = " & Format(.Mnz, "0.0"), prFont, Brushes.Black, x_pos_7, y)
+                e.Graphics.DrawString("Tn(z) = " & Format(.Mnz / UnitFactorLengthSectionData, "0.0"), prFont, Brushes.Black, x_pos_7, y)
                 e.Graphics.DrawString(UnitMoment, prFont, Brushes.Black, x_pos_9, y)
             Else
                 e.Graphics.DrawString(UnitMoment, prFont, Brushes.Black, x_pos_7, y)
@@ -1493,6 +1503,8 @@ Class cAisc2016Run
             e.Graphics.DrawString("Vc = " & Format(.Vn_cap, "0.0") & "     Eqn " & mCC.Vc_eqn, prFont, Brushes.Black, x_pos_1, y)
             y += LineHeight
         End With
+        prFont.Dispose()
+        prFont_1.Dispose()
     End Sub
     ''' <summary>
     ''' The Word version of PrintAISCoutput.
@@ -1528,7 +1540,7 @@ Class cAisc2016Run
             If Not mS.Shape = "O" Then
                 mobjWord.selection.typetext("Lp = " & Format(mCC.Lp, "0.0") & vbTab & "Lr = " & Format(mCC.Lr, "0.0") & UnitLength & vbCrLf)
             End If
-            mobjWord.selection.typetext("Mn(x) = " & Format(.Mnx, "0.0") & vbTab & "Mn(y) = " & Format(.Mny, "0.0") & UnitMoment & vbCrLf)
+            mobjWord.selection.typetext("Mn(x) = " & Format(.Mnx / UnitFactorLengthSectionData, "0.0") & vbTab & "Mn(y) = " & Format(.Mny / UnitFactorLengthSectionData, "0.0") & UnitMoment & vbCrLf)
 
             If mCodeToUse = "LRFD" Then
                 mobjWord.selection.Font.Bold = True
@@ -1537,7 +1549,7 @@ Class cAisc2016Run
                 mobjWord.selection.typetext(mchrPhi & ".t = " & mCC.PhiAISC_t.ToString("0.00") & vbTab)
                 mobjWord.selection.typetext(mchrPhi & ".c = " & mCC.PhiAISC_c.ToString("0.00") & vbTab)
                 mobjWord.selection.typetext(mchrPhi & ".b = " & mCC.PhiAISC_b.ToString("0.00") & vbTab)
-                If mS.Shape = "O" Or mS.Shape = "[]" Then mobjWord.selection.typetext(mchrPhi & ".b = " & mCC.PhiAISC_Tor.ToString("0.00") & vbTab)
+                If mS.Shape = "O" Or mS.Shape = "[]" Then mobjWord.selection.typetext(mchrPhi & ".T = " & mCC.PhiAISC_Tor.ToString("0.00") & vbTab)
                 mobjWord.selection.typetext(mchrPhi & ".v = " & mCC.PhiAISC_v.ToString("0.00") & vbCrLf & vbCrLf)
             Else
                 mobjWord.selection.Font.Bold = True
@@ -1896,7 +1908,7 @@ Class cAisc2016Run
     ''' </summary>
     Private Sub DisplayWarning(ByRef lbl As Object, ByRef txt As String)
         If UCase(txt) = "CLEAR" Then
-            lbl.BackColor = System.Drawing.ColorTranslator.ToOle(SystemColors.Control)
+            lbl.BackColor = SystemColors.Control
             lbl.BorderStyle = System.Windows.Forms.BorderStyle.None
             lbl.text = ""
         Else
