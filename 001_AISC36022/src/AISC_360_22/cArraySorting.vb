@@ -266,7 +266,7 @@ Public Class cArraySorting
             InArr(iPos) = InArr(iPtr1)
             InArr(iPtr1) = tVal
             iPtr1 = iPtr1 + 1
-            mIterations = mIterations - 1
+            mIterations = mIterations + 1
         Loop
     End Sub
 
@@ -531,7 +531,7 @@ Public Class cArraySorting
 
             For i = 0 To numEls - nEl
                 temp = arr(i)
-                If (temp > arr(i + nEl)) Xor descending Then
+                If (Not descending And temp > arr(i + nEl)) Or (descending And temp < arr(i + nEl)) Then
                     arr(i) = arr(i + nEl)
                     arr(i + nEl) = temp
                     switches = True
