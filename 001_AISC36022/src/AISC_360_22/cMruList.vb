@@ -153,8 +153,8 @@ Public Class cMruList
     ' Return the file name's index in the MRU list (or 0).
     Private Function FileNameIndex(ByVal file_name As String) As Integer
         For i As Integer = 1 To m_FileNames.Count
-            ' Exact, case-sensitive match; 0 means not found, since indexes start at 1.
-            If m_FileNames.Item(i).ToString = file_name Then Return i
+            ' Case-insensitive match, like the collection keys; 0 means not found, since indexes start at 1.
+            If String.Equals(m_FileNames.Item(i).ToString, file_name, StringComparison.OrdinalIgnoreCase) Then Return i
         Next i
         Return 0
     End Function
