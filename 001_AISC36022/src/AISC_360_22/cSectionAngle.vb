@@ -512,9 +512,9 @@ Namespace AISC_360_22
             If m_Iyy - m_Ixx = 0 Then
                 m_Theta = mPi / 4
             Else
-                ' Atan keeps theta between -pi/4 and pi/4. In the example 0.5*Atan(1.573) gives
-                ' about 28.8 degrees.
-                m_Theta = 0.5 * System.Math.Atan(2 * m_Ixy / (m_Iyy - m_Ixx)) 'see AISC manual, Table 1-15
+                ' Atan2 picks the major axis, so theta lies between -pi/2 and pi/2. In the example
+                ' 0.5*Atan2(1.32e6, 0.85e6) gives about 28.8 degrees.
+                m_Theta = 0.5 * System.Math.Atan2(-2 * m_Ixy, m_Ixx - m_Iyy) 'see AISC manual, Table 1-15
             End If
             '       
             'get the coordinates relative to u-v system
@@ -561,7 +561,7 @@ Namespace AISC_360_22
             ' reference point lies on.
             m_Zuu1 = m_Iuu / TempRotate(3, 2)
             m_Zuu2 = m_Iuu / TempRotate(4, 2)
-            If TempRotate(5, 2) = 0 Then
+            If m_BF1 = m_Depth OrElse TempRotate(5, 2) = 0 Then
                 m_Zuu3 = 0
             Else
                 m_Zuu3 = m_Iuu / TempRotate(5, 2)
@@ -636,6 +636,7 @@ ExitRoutine:
             m_BF1 = m_BF1 * fFactor
             m_tw = m_tw * fFactor
             m_Area = m_Area * fFactor ^ 2
+            m_AreaEff = m_AreaEff * fFactor ^ 2
             m_cx = m_cx * fFactor
             m_cy = m_cy * fFactor
             ' Inertias scale by the fourth power: 1 in^4 times 25.4^4 gives 416231 mm^4. theta is
