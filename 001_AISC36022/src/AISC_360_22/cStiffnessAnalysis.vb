@@ -170,9 +170,9 @@ Friend Class cStiffnessAnalysis ' FEA solver for structural analysis
         Dim k1 As Short
         Dim KK As Short, jk2 As Short
         Dim A As Double, B As Double, w As Double, x As Double, z As Double, DD As Double, DW As Double, JY As Double
-        Dim KM1 As Short, KM2 As Short, KM3 As Short
+        Dim KM1 As Double, KM2 As Double, KM3 As Short
         Dim CX As Double, CW As Double, CY As Double
-        Dim KM4 As Short, K4 As Short, K5 As Short
+        Dim KM4 As Double, K4 As Short, K5 As Short
         Dim K6 As Short, D1r As Short, iDebug As Boolean = False
         Dim n1 As Double, N2 As Double, u As Double, wd As Double, a1 As Double, DF As Double
         Dim DT As Double, DD2 As Double, DW2 As Double, DT2 As Double
@@ -460,6 +460,7 @@ Friend Class cStiffnessAnalysis ' FEA solver for structural analysis
             ' 10 and JY = 4, rows 8, 9 and 10 use 3, 2 and 1 columns.
             If J > NDOF - JY + 1 Then K1 = NDOF - J + 1
             DD = GSM(J, 1)
+            If DD = 0 Then GoTo 3000
             ' This handler covers only the pivot scaling loop. Label 3000 shows a message, and the
             ' result arrays keep the zeros from the ReDim at the start.
             On Error GoTo 3000
