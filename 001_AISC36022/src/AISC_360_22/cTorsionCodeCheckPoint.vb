@@ -217,6 +217,7 @@ Public Class cTorsionCodeCheckPoint
         ' Pure torsion shear G·t·theta' grows with plate thickness, so flange and web differ only
         ' through tf and tw.
         mtau_tf1 = mP1 * mS.Tflange * mG
+        mtau_tf2 = mP1 * mS.Tflange * mG
         mtau_tw = mP1 * mS.tweb * mG
         mfw0 = mP2 * Eyoung * mS.AISCtorsion_Wn0
         ' fw2 takes the opposite sign to fw0. Only the non-I branch reads it.
