@@ -224,10 +224,10 @@ Public Class cTorsionDerivatives
             AddCalcDetails("  P1.G.It/T = " & a1.ToString("0.0000"))
             mP1 = mT / (mG * mIt) * (-alpha + Math.Sinh(alpha * mL / mA) * Math.Cosh(x / mA) / Math.Tanh(mL / mA) - Math.Sinh(alpha * mL / mA) * Math.Sinh(x / mA))
             a1 = Math.Sinh(alpha * mL / mA) * Math.Sinh(x / mA) / Math.Tanh(mL / mA) - Math.Sinh(alpha * mL / mA) * Math.Cosh(x / mA)
-            AddCalcDetails("  P1.G.It.a/T = " & a1.ToString("0.0000"))
+            AddCalcDetails("  P2.G.It.a/T = " & a1.ToString("0.0000"))
             mP2 = mT / (mG * mIt * mA) * (Math.Sinh(alpha * mL / mA) * Math.Sinh(x / mA) / Math.Tanh(mL / mA) - Math.Sinh(alpha * mL / mA) * Math.Cosh(x / mA))
             a1 = Math.Sinh(alpha * mL / mA) * Math.Cosh(x / mA) / Math.Tanh(mL / mA) - Math.Sinh(alpha * mL / mA) * Math.Sinh(x / mA)
-            AddCalcDetails("  P1.G.It.a^2/T = " & a1.ToString("0.0000"))
+            AddCalcDetails("  P3.G.It.a^2/T = " & a1.ToString("0.0000"))
             mP3 = mT / (mG * mIt * mA ^ 2) * (Math.Sinh(alpha * mL / mA) * Math.Cosh(x / mA) / Math.Tanh(mL / mA) - Math.Sinh(alpha * mL / mA) * Math.Sinh(x / mA))
             '-------------------------------------------------------------------------------------------------------------
         Else
