@@ -160,19 +160,21 @@ Partial Public Class frmAISC360_22_joints
 
             Case mIs_2KT
                 e.Graphics.DrawString("Brace 2", Font, Brushes.Black, col1X, y)
-                e.Graphics.DrawString(mH(2), Font, Brushes.Black, col2X, y)
-                If Not mIsCHS Then e.Graphics.DrawString(mB(2), Font, Brushes.Black, col3X, y)
-                e.Graphics.DrawString(mt(2), Font, Brushes.Black, col4X, y)
-                e.Graphics.DrawString(mFy(2), Font, Brushes.Black, col5X, y)
+                e.Graphics.DrawString(mH(2) * mcvL, Font, Brushes.Black, col2X, y)
+                If Not mIsCHS Then e.Graphics.DrawString(mB(2) * mcvL, Font, Brushes.Black, col3X, y)
+                e.Graphics.DrawString(mt(2) * mcvL, Font, Brushes.Black, col4X, y)
+                e.Graphics.DrawString(mFy(2) * mcvF, Font, Brushes.Black, col5X, y)
+                e.Graphics.DrawString((mP_r(2) * mcvP).ToString("0.00"), Font, Brushes.Black, col6X, y)
                 e.Graphics.DrawString("n.a", Font, Brushes.Black, col7Xhalf, y)
                 e.Graphics.DrawString("n.a", Font, Brushes.Black, col9X, y)
                 y = y + Height
 
                 e.Graphics.DrawString("Brace 3", Font, Brushes.Black, col1X, y)
-                e.Graphics.DrawString(mH(3), Font, Brushes.Black, col2X, y)
-                e.Graphics.DrawString(mB(3), Font, Brushes.Black, col3X, y)
-                e.Graphics.DrawString(mt(3), Font, Brushes.Black, col4X, y)
-                e.Graphics.DrawString(mFy(3), Font, Brushes.Black, col5X, y)
+                e.Graphics.DrawString(mH(3) * mcvL, Font, Brushes.Black, col2X, y)
+                If Not mIsCHS Then e.Graphics.DrawString(mB(3) * mcvL, Font, Brushes.Black, col3X, y)
+                e.Graphics.DrawString(mt(3) * mcvL, Font, Brushes.Black, col4X, y)
+                e.Graphics.DrawString(mFy(3) * mcvF, Font, Brushes.Black, col5X, y)
+                e.Graphics.DrawString((mP_r(3) * mcvP).ToString("0.00"), Font, Brushes.Black, col6X, y)
                 e.Graphics.DrawString("n.a", Font, Brushes.Black, col7Xhalf, y)
                 e.Graphics.DrawString("n.a", Font, Brushes.Black, col9X, y)
                 y = y + Height
@@ -226,6 +228,8 @@ Partial Public Class frmAISC360_22_joints
         Next ib
 
         y = y + (2 * Height)
+        Font.Dispose()
+        FontBold.Dispose()
     End Sub
 
     ''' <summary>
@@ -395,6 +399,8 @@ Partial Public Class frmAISC360_22_joints
         End Select
 
         y = y + ((2 * Height))
+        Font.Dispose()
+        FontBold.Dispose()
 
 
     End Sub
