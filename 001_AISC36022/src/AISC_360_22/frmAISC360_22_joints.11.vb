@@ -164,8 +164,8 @@ Partial Public Class frmAISC360_22_joints
                     y = y + lineHt
 
                     'brace 1
-                    e.Graphics.DrawString("Brace 1", f_normal, Brushes.Black, x0, y)
-                    brace = 1
+                    e.Graphics.DrawString("Brace " & m_CHS_K_CompressionBrace, f_normal, Brushes.Black, x0, y)
+                    brace = m_CHS_K_CompressionBrace
                     ir_brace_1 = mIR(brace, 1)
                     e.Graphics.DrawString(mIR(brace, 1).ToString("0.00"), f_normal, Brushes.Black, x2, y)
 
@@ -180,9 +180,9 @@ Partial Public Class frmAISC360_22_joints
                     y = y + lineHt
 
                     'brace 2
-                    e.Graphics.DrawString("Brace 2", f_normal, Brushes.Black, x0, y)
+                    e.Graphics.DrawString("Brace " & brace, f_normal, Brushes.Black, x0, y)
                     ' This row reads the index held in m_CHS_K_TensionBrace, while the brace 1 row
-                    ' reads index 1.
+                    ' reads the index held in m_CHS_K_CompressionBrace.
                     ir_brace_2 = mIR(brace, 1)
                     e.Graphics.DrawString(mIR(brace, 1).ToString("0.00"), f_normal, Brushes.Black, x2, y)
 
@@ -229,6 +229,10 @@ Partial Public Class frmAISC360_22_joints
             e.Graphics.DrawString(" Joint  FAILS", f_normal_bold, Brushes.Black, x4, y)
         End If
         y = y + lineHt
+
+        f_normal.Dispose()
+        f_normal_bold.Dispose()
+        f_normal_bold_underline.Dispose()
 
     End Sub
 
@@ -544,6 +548,20 @@ Partial Public Class frmAISC360_22_joints
             End Try
 
         End If
+
+        gr.Dispose()
+        penLine.Dispose()
+        penLine_Black.Dispose()
+        penLine_White.Dispose()
+        centreLinePen.Dispose()
+        norm_arial_10.Dispose()
+        bold_arial_10.Dispose()
+        bold_arial_12.Dispose()
+        myBrush_memb.Dispose()
+        myBrush_memb_2.Dispose()
+        myBrush_memb_3.Dispose()
+        myBrush_memb_4.Dispose()
+        myBrush_memb_white.Dispose()
 
         Return bmap
 
