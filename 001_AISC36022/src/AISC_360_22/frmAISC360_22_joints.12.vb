@@ -420,6 +420,7 @@ Partial Public Class frmAISC360_22_joints
                 FilePath = "Sect_US.dat"
         End Select
         mSectPropData.Read_Input_File(FilePath, dlgOpen, False)
+        mReverseOrder = False
         ' Passing False for the order reloads the lists unreversed.
         mSectPropData.LoadSectionsComboBoxByShape("[]", cboSectionChord, False, False)
         mSectPropData.LoadSectionsComboBoxByShape("[]", cboSectionBrace1, False, False)
