@@ -258,8 +258,9 @@ Partial Public Class frmAISC360_22_joints
 
         AddCalcDetails("Check End distance to (K1-7) For rectangular Or (K1-8) For round.")
 
-        ' Each brace overwrites mEndDistanceFactor, so after the loop it holds the value set for
-        ' the last brace checked.
+        ' The factor starts at 1.0 and any brace that fails the check lowers it to 0.5 for the
+        ' joint.
+        mEndDistanceFactor = 1.0
         If mIsRHS = True Then
 
             For i = 1 To mNumBraces
@@ -272,7 +273,7 @@ Partial Public Class frmAISC360_22_joints
                         objMessage.Message = "Brace " & i & ".  l_end >= B(1-β)^0.5  = " & (mB(0) * Math.Sqrt(1 - mBeta(i)) * mcvL).ToString("0.00") & "  OK"
                         mcMessages.Add(objMessage)
                         AddCalcDetails(objMessage.Message)
-                        mEndDistanceFactor = 1.0
+                        mEndDistanceFactor = Math.Min(mEndDistanceFactor, 1.0)
                     Else
                         objMessage = New cMessageJoint
                         objMessage.Message = "Brace " & i & ".  l_end < B(1-β)^0.5  = " & (mB(0) * Math.Sqrt(1 - mBeta(i)) * mcvL).ToString("0.00") & "  0.5 strength factor applied"
@@ -285,23 +286,23 @@ Partial Public Class frmAISC360_22_joints
                     objMessage.Message = "Brace " & i & "  β >= 0.85.  No check required"
                     mcMessages.Add(objMessage)
                     AddCalcDetails(objMessage.Message)
-                    mEndDistanceFactor = 1.0
+                    mEndDistanceFactor = Math.Min(mEndDistanceFactor, 1.0)
                 End If
             Next
 
         Else
             For i = 1 To mNumBraces
-                ' The round form uses the brace dimension mH(i). For example, D = 6 and β = 0.5
+                ' The round form uses the chord diameter mH(0). For example, D = 6 and β = 0.5
                 ' give a required l_end of 6 x (1.25 - 0.25) = 6.
-                If mL_end >= mH(i) * (1.25 - mBeta(i) / 2) Then
+                If mL_end >= mH(0) * (1.25 - mBeta(i) / 2) Then
                     objMessage = New cMessageJoint
-                    objMessage.Message = " l_end >= H(1.25 - β/2)  = " & (mH(i) * (1.25 - mBeta(i) / 2) * mcvL).ToString("0.00") & "  OK"
+                    objMessage.Message = " l_end >= H(1.25 - β/2)  = " & (mH(0) * (1.25 - mBeta(i) / 2) * mcvL).ToString("0.00") & "  OK"
                     mcMessages.Add(objMessage)
                     AddCalcDetails(objMessage.Message)
-                    mEndDistanceFactor = 1.0
+                    mEndDistanceFactor = Math.Min(mEndDistanceFactor, 1.0)
                 Else
                     objMessage = New cMessageJoint
-                    objMessage.Message = "  l_end <H,D(1.25 - β/2)  = " & (mH(i) * (1.25 - mBeta(i) / 2) * mcvL).ToString("0.00") & "  0.5 strength factor applied"
+                    objMessage.Message = "  l_end <H,D(1.25 - β/2)  = " & (mH(0) * (1.25 - mBeta(i) / 2) * mcvL).ToString("0.00") & "  0.5 strength factor applied"
                     mcMessages.Add(objMessage)
                     AddCalcDetails(objMessage.Message)
                     mEndDistanceFactor = 0.5
@@ -333,12 +334,12 @@ Partial Public Class frmAISC360_22_joints
             '-0.55 <= e/D&b <=0.25
             If -0.55 <= Blong And Blong <= 0.25 Then
                 objMessage = New cMessageJoint
-                objMessage.Message = " -0.55 <=   e/D = " & Format(Blong * mcvL, "0.00") & "  <= 0.25 OK"
+                objMessage.Message = " -0.55 <=   e/D = " & Format(Blong, "0.00") & "  <= 0.25 OK"
                 mcMessages.Add(objMessage)
                 AddCalcDetails(objMessage.Message)
             Else
                 objMessage = New cMessageJoint
-                objMessage.Message = " -0.55 <=   e/D = " & Format(Blong * mcvL, "0.00") & "  <= 0.25 XX"
+                objMessage.Message = " -0.55 <=   e/D = " & Format(Blong, "0.00") & "  <= 0.25 XX"
                 mcMessages.Add(objMessage)
                 AddCalcDetails(objMessage.Message)
                 IsValid = False
@@ -541,7 +542,7 @@ Partial Public Class frmAISC360_22_joints
         End If
     End Sub
 
-    Public Sub Check_K4_1A_CHS_limits(ByVal IsValid As Object)
+    Public Sub Check_K4_1A_CHS_limits(ByRef IsValid As Object)
         Dim objMessage As cMessageJoint
         Dim Blong As Double
 
