@@ -20,7 +20,7 @@ Partial Public Class frmAISC360_22_joints
         Dim cMsg As cMessageJoint
         Dim rat, ratz, beta, cls1, eo As Double
         Dim btens, htens, btcomp, htcomp As Double
-        Dim tcls1, tcls2 As Short
+        Dim tcls1 As Short = 1, tcls2 As Short = 1
         Dim Str As String
         If mIs_Kgap Or mIs_Kolap Then 'K table
             'Axis offset as ratio
@@ -45,12 +45,12 @@ Partial Public Class frmAISC360_22_joints
             eo = mexOffset / mH(0)
             If -0.55 <= eo And eo <= 0.25 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = " -0.55 <=   e/D = " + Format(eo * mcvL, "0.00") + "  <= 0.25 OK"
+                cMsg.Message = " -0.55 <=   e/D = " + Format(eo, "0.00") + "  <= 0.25 OK"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = " -0.55 <=   e/D = " + Format(eo * mcvL, "0.00") + "  <= 0.25 XX"
+                cMsg.Message = " -0.55 <=   e/D = " + Format(eo, "0.00") + "  <= 0.25 XX"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
                 IsValid = False
@@ -72,7 +72,7 @@ Partial Public Class frmAISC360_22_joints
                 AddCalcDetails(Str)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t = " + ratz.ToString("0.00") + " > 35   XX"
+                cMsg.Message = "B/t = " + rat.ToString("0.00") + " > 35   XX"
                 mcMessages.Add(cMsg)
                 Str = " B/t  > 35 XX"
                 AddCalcDetails(Str)
@@ -81,7 +81,7 @@ Partial Public Class frmAISC360_22_joints
 
             If ratz <= 35 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "H/t  = " + rat.ToString("0.00") + " <= 35   OK"
+                cMsg.Message = "H/t  = " + ratz.ToString("0.00") + " <= 35   OK"
                 mcMessages.Add(cMsg)
                 Str = " H/t  <= 35 OK"
                 AddCalcDetails(Str)
@@ -106,7 +106,7 @@ Partial Public Class frmAISC360_22_joints
                 AddCalcDetails(Str)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t (o'lap) = " + ratz.ToString("0.00") + " > 30   XX"
+                cMsg.Message = "B/t (o'lap) = " + rat.ToString("0.00") + " > 30   XX"
                 mcMessages.Add(cMsg)
                 Str = " B/t (o'lap)  > 30 XX"
                 AddCalcDetails(Str)
@@ -115,15 +115,15 @@ Partial Public Class frmAISC360_22_joints
 
             If ratz <= 35 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "H/t (o'lap) = " + rat.ToString("0.00") + " <= 35   OK"
+                cMsg.Message = "H/t (o'lap) = " + ratz.ToString("0.00") + " <= 35   OK"
                 mcMessages.Add(cMsg)
                 Str = " H/t (o'lap) <= 35 OK"
                 AddCalcDetails(Str)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t (o'lap) = " + ratz.ToString("0.00") + " > 35   XX"
+                cMsg.Message = "H/t (o'lap) = " + ratz.ToString("0.00") + " > 35   XX"
                 mcMessages.Add(cMsg)
-                Str = " B/t (o'lap) > 35 XX"
+                Str = " H/t (o'lap) > 35 XX"
                 AddCalcDetails(Str)
                 IsValid = False
             End If
@@ -137,13 +137,13 @@ Partial Public Class frmAISC360_22_joints
 
         If btens <= 35 Then
             cMsg = New cMessageJoint
-            cMsg.Message = "B/t (tension) = " + rat.ToString("0.00") + " <= 35   OK  "
+            cMsg.Message = "B/t (tension) = " + btens.ToString("0.00") + " <= 35   OK  "
             mcMessages.Add(cMsg)
             Str = " B/t (tension) <= 35 OK"
             AddCalcDetails(Str)
         Else
             cMsg = New cMessageJoint
-            cMsg.Message = "B/t (tension) = " + rat.ToString("0.00") + " > 35   XX  "
+            cMsg.Message = "B/t (tension) = " + btens.ToString("0.00") + " > 35   XX  "
             mcMessages.Add(cMsg)
             Str = " B/t (tension) > 35 XX"
             AddCalcDetails(Str)
@@ -152,13 +152,13 @@ Partial Public Class frmAISC360_22_joints
 
         If htens <= 35 Then
             cMsg = New cMessageJoint
-            cMsg.Message = "H/t (tension) = " + rat.ToString("0.00") + " <= 35   OK  "
+            cMsg.Message = "H/t (tension) = " + htens.ToString("0.00") + " <= 35   OK  "
             mcMessages.Add(cMsg)
             Str = " H/t (tension) <= 35 OK"
             AddCalcDetails(Str)
         Else
             cMsg = New cMessageJoint
-            cMsg.Message = "H/t (tension) = " + rat.ToString("0.00") + " > 35   XX  "
+            cMsg.Message = "H/t (tension) = " + htens.ToString("0.00") + " > 35   XX  "
             mcMessages.Add(cMsg)
             Str = " H/t (tension) > 35 XX"
             AddCalcDetails(Str)
@@ -174,12 +174,12 @@ Partial Public Class frmAISC360_22_joints
             cls1 = 1.25 * Math.Sqrt(mEsteel / mFy(tcls1))
             If btcomp <= cls1 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t (comp)  = " + rat.ToString("0.00") + " <= 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
+                cMsg.Message = "B/t (comp)  = " + btcomp.ToString("0.00") + " <= 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t (comp)  = " + rat.ToString("0.00") + " > 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   XX"
+                cMsg.Message = "B/t (comp)  = " + btcomp.ToString("0.00") + " > 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   XX"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
                 IsValid = False
@@ -187,12 +187,12 @@ Partial Public Class frmAISC360_22_joints
 
             If htcomp <= cls1 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "H/t (comp)  = " + rat.ToString("0.00") + " <= 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
+                cMsg.Message = "H/t (comp)  = " + htcomp.ToString("0.00") + " <= 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "H/t (comp)  = " + rat.ToString("0.00") + " > 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   XX"
+                cMsg.Message = "H/t (comp)  = " + htcomp.ToString("0.00") + " > 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   XX"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
                 IsValid = False
@@ -200,12 +200,12 @@ Partial Public Class frmAISC360_22_joints
 
             If btcomp <= 35 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t (comp) = " + rat.ToString("0.00") + " <= 35   OK  "
+                cMsg.Message = "B/t (comp) = " + btcomp.ToString("0.00") + " <= 35   OK  "
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t (comp) = " + rat.ToString("0.00") + " > 35   XX  "
+                cMsg.Message = "B/t (comp) = " + btcomp.ToString("0.00") + " > 35   XX  "
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
                 IsValid = False
@@ -213,12 +213,12 @@ Partial Public Class frmAISC360_22_joints
 
             If htcomp <= 35 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "H/t (comp) = " + rat.ToString("0.00") + " <= 35   OK  "
+                cMsg.Message = "H/t (comp) = " + htcomp.ToString("0.00") + " <= 35   OK  "
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "H/t (comp) = " + rat.ToString("0.00") + " > 35   XX  "
+                cMsg.Message = "H/t (comp) = " + htcomp.ToString("0.00") + " > 35   XX  "
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
                 IsValid = False
@@ -232,12 +232,12 @@ Partial Public Class frmAISC360_22_joints
             cls1 = 1.1 * Math.Sqrt(mEsteel / mFy(tcls1))
             If btcomp <= cls1 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t (comp. o'lap)  = " + rat.ToString("0.00") + " <= 1.1(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
+                cMsg.Message = "B/t (comp. o'lap)  = " + btcomp.ToString("0.00") + " <= 1.1(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "B/t (comp. o'lap)  = " + rat.ToString("0.00") + " > 1.1(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   XX"
+                cMsg.Message = "B/t (comp. o'lap)  = " + btcomp.ToString("0.00") + " > 1.1(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   XX"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
                 IsValid = False
@@ -245,12 +245,12 @@ Partial Public Class frmAISC360_22_joints
 
             If htcomp <= cls1 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "H/t (comp o'lap) = " + rat.ToString("0.00") + " <= 1.1(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
+                cMsg.Message = "H/t (comp o'lap) = " + htcomp.ToString("0.00") + " <= 1.1(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "H/t (comp o'lap)  = " + rat.ToString("0.00") + " > 1.1(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   XX"
+                cMsg.Message = "H/t (comp o'lap)  = " + htcomp.ToString("0.00") + " > 1.1(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   XX"
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
                 IsValid = False
@@ -273,12 +273,12 @@ Partial Public Class frmAISC360_22_joints
 
             If ratz >= 0.25 Then
                 cMsg = New cMessageJoint
-                cMsg.Message = "Hb/B (brace 1) = " + rat.ToString("0.00") + " >= 0.25   OK  "
+                cMsg.Message = "Hb/B (brace 1) = " + ratz.ToString("0.00") + " >= 0.25   OK  "
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
             Else
                 cMsg = New cMessageJoint
-                cMsg.Message = "Hb/B (brace 1) = " + rat.ToString("0.00") + " < 0.25  XX  "
+                cMsg.Message = "Hb/B (brace 1) = " + ratz.ToString("0.00") + " < 0.25  XX  "
                 mcMessages.Add(cMsg)
                 AddCalcDetails(cMsg.Message)
                 IsValid = False
@@ -302,12 +302,12 @@ Partial Public Class frmAISC360_22_joints
 
                 If ratz >= 0.25 Then
                     cMsg = New cMessageJoint
-                    cMsg.Message = "Hb/B (brace 2) = " + rat.ToString("0.00") + " >= 0.25   OK  "
+                    cMsg.Message = "Hb/B (brace 2) = " + ratz.ToString("0.00") + " >= 0.25   OK  "
                     mcMessages.Add(cMsg)
                     AddCalcDetails(cMsg.Message)
                 Else
                     cMsg = New cMessageJoint
-                    cMsg.Message = "Hb/B (brace 2) = " + rat.ToString("0.00") + " < 0.25  XX  "
+                    cMsg.Message = "Hb/B (brace 2) = " + ratz.ToString("0.00") + " < 0.25  XX  "
                     mcMessages.Add(cMsg)
                     AddCalcDetails(cMsg.Message)
                     IsValid = False
@@ -483,7 +483,7 @@ Partial Public Class frmAISC360_22_joints
                     AddCalcDetails(cMsg.Message)
                 Else
                     cMsg = New cMessageJoint
-                    cMsg.Message = "H " + i.ToString + ")/B = " + Format(rat, "0.00") + " < 0.1 + Ɣ/50 (K gap)  XX"
+                    cMsg.Message = "H " + i.ToString + ")/B = " + Format(ratz, "0.00") + " < 0.1 + Ɣ/50 (K gap)  XX"
                     mcMessages.Add(cMsg)
                     AddCalcDetails(cMsg.Message)
                     IsValid = False
@@ -636,6 +636,7 @@ Partial Public Class frmAISC360_22_joints
         End If
 
         ' The brace limit uses brace 1's Fy, for example 31.39 when Fy = 46.
+        i = 1
         cls1 = 1.25 * Math.Sqrt(mEsteel / mFy(1))
         If rat < cls1 Then
             cMsg = New cMessageJoint
@@ -650,11 +651,11 @@ Partial Public Class frmAISC360_22_joints
 
         If ratz < cls1 Then
             cMsg = New cMessageJoint
-            cMsg.Message = "H(" + i.ToString + ")/t(" + i.ToString + ") = " + rat.ToString("0.00") + " <= 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
+            cMsg.Message = "H(" + i.ToString + ")/t(" + i.ToString + ") = " + ratz.ToString("0.00") + " <= 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
             mcMessages.Add(cMsg)
         Else
             cMsg = New cMessageJoint
-            cMsg.Message = "H(" + i.ToString + ")/t(" + i.ToString + ") = " + rat.ToString("0.00") + " > 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
+            cMsg.Message = "H(" + i.ToString + ")/t(" + i.ToString + ") = " + ratz.ToString("0.00") + " > 1.25(E/Fyb)^0.5 = " + cls1.ToString("0.00") + "   OK"
             mcMessages.Add(cMsg)
             IsValid = False
         End If
@@ -677,22 +678,34 @@ Partial Public Class frmAISC360_22_joints
         ratw = mH(0) / mB(0) 'depth of chord
         If 0.5 <= ratz And ratz <= 2.0 Then
             cMsg = New cMessageJoint
-            cMsg.Message = " 0.5 <= Hb/Bb = " + rat.ToString("0.00") + " <= 2.0  OK"
+            cMsg.Message = " 0.5 <= Hb/Bb = " + ratz.ToString("0.00") + " <= 2.0  OK"
             mcMessages.Add(cMsg)
         Else
             cMsg = New cMessageJoint
-            cMsg.Message = " 0.5 <= Hb/Bb = " + rat.ToString("0.00") + " <= 2.0  XX"
+            cMsg.Message = " 0.5 <= Hb/Bb = " + ratz.ToString("0.00") + " <= 2.0  XX"
             mcMessages.Add(cMsg)
             IsValid = False
         End If
 
         If 0.5 <= ratw And ratw <= 2.0 Then
             cMsg = New cMessageJoint
-            cMsg.Message = " 0.5 <= H/B = " + rat.ToString("0.00") + " <= 2.0  OK"
+            cMsg.Message = " 0.5 <= H/B = " + ratw.ToString("0.00") + " <= 2.0  OK"
             mcMessages.Add(cMsg)
         Else
             cMsg = New cMessageJoint
-            cMsg.Message = " 0.5 <= H/B = " + rat.ToString("0.00") + " <= 2.0  XX"
+            cMsg.Message = " 0.5 <= H/B = " + ratw.ToString("0.00") + " <= 2.0  XX"
+            mcMessages.Add(cMsg)
+            IsValid = False
+        End If
+
+        'Yield strength limit of the chord
+        If mFy(0) <= 52 Then
+            cMsg = New cMessageJoint
+            cMsg.Message = "Fy <= " + (52 * mcvF).ToString("0.00") + "  OK"
+            mcMessages.Add(cMsg)
+        Else
+            cMsg = New cMessageJoint
+            cMsg.Message = "Fy > " + (52 * mcvF).ToString("0.00") + "  XX"
             mcMessages.Add(cMsg)
             IsValid = False
         End If
