@@ -258,11 +258,11 @@ Partial Public Class frmAISC360_22_joints
             End If
 
             'Comparing K3-1, K3-2, K3-3 with K3-4 and K3-5
-            If K3_1 < mP_c(ic) Then
+            If K3_1 >= 0 AndAlso K3_1 < mP_c(ic) Then
                 mP_c(ic) = K3_1
                 mP_c_case(ic) = "(K3-1)"
             End If
-            If K3_4B < mP_c(it) Then
+            If K3_4B >= 0 AndAlso K3_4B < mP_c(it) Then
                 mP_c(it) = K3_4B
                 mP_c_case(it) = "(K3-1)"
             End If
@@ -315,6 +315,8 @@ Partial Public Class frmAISC360_22_joints
             mMc_ip(i) = M2
             mMc_ip_case(i) = "(K4-2)"
         End If
+        'Adjust mMc_ip for end distance
+        mMc_ip(i) *= mEndDistanceFactor
         msMessage = "In-plane"
         AddCalcDetails(msMessage)
 
