@@ -306,7 +306,7 @@ Partial Public Class frmAISC360_22_joints
             mP_c_case(i) = "(K3-11)"
             str = "(K3-11) Pc = " & (mP_c(i) * mcvP).ToString("0.00")
             AddCalcDetails(str)
-        ElseIf OV >= 80 And OV < 100 Then
+        ElseIf OV >= 80 And OV <= 100 Then
             mP_c(i) = fnc_K3_12(j, i)
             mP_c_case(i) = "(K3-12)"
             str = "(K3-12) Pc = " & (mP_c(i) * mcvP).ToString("0.00")
