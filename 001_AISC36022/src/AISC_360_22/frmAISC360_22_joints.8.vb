@@ -82,18 +82,18 @@ Partial Public Class frmAISC360_22_joints
                         PassFail(lblPassFail_1, sum)
                     Else
                         lblOut_6.Text = "Pc 2  = " & Format(mP_c(2) * mcvP, "0.00") & "   " & mP_c_case(2)
-                        sum = mIR(2, 1)
+                        sum = mIR(1, 1)
                         lblRes_20.Text = "Brace 2"
-                        lblRes_21.Text = mIR(2, 1).ToString("0.00  +")
+                        lblRes_21.Text = mIR(1, 1).ToString("0.00  +")
                         lblRes_22.Text = "n.a"
                         lblRes_23.Text = "n.a    ="
                         lblRes_24.Text = sum.ToString("0.00")
                         PassFail(lblPassFail_1, sum)
 
                         lblOut_5.Text = "Pc 1  = " & Format(mP_c(1) * mcvP, "0.00") & "   " & mP_c_case(1)
-                        sum = mIR(1, 1)
+                        sum = mIR(2, 1)
                         lblRes_10.Text = "Brace 1"
-                        lblRes_11.Text = mIR(1, 1).ToString("0.00  +")
+                        lblRes_11.Text = mIR(2, 1).ToString("0.00  +")
                         lblRes_12.Text = "n.a"
                         lblRes_13.Text = "n.a    ="
                         lblRes_14.Text = sum.ToString("0.00")
