@@ -69,6 +69,7 @@ Partial Public Class frmAISC360_22_joints
         Dim BoxPts As String
         F = FreeFile()
         FileOpen(F, fname, OpenMode.Input)
+        Try
         ' The first two lines (path and header text) are read and discarded without being checked.
         Strng = LineInput(F)
         Strng = LineInput(F)
@@ -168,7 +169,9 @@ Partial Public Class frmAISC360_22_joints
         txtIn_gap.Text = Val(Strng)
         Strng = LineInput(F)
         txtIn_Lend.Text = Val(Strng)
+        Finally
         FileClose(F)
+        End Try
     End Sub
 
     Private Sub m_MruList_OpenFile(ByVal file_name As String) Handles m_MruList.OpenFile
@@ -602,6 +605,9 @@ Partial Public Class frmAISC360_22_joints
                               Brushes.Black, c0, Y)
         ' HasMorePages is never set, so the calculation sheet is always a single page.
         Y = Y + hite
+        reg_font.Dispose()
+        bold_font.Dispose()
+        Bold_U_Font.Dispose()
 
     End Sub
 End Class
