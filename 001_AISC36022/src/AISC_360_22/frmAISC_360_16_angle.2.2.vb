@@ -87,6 +87,7 @@ Partial Public Class frmAISC_360_16_angle
 
         a = FreeFile()
         FileOpen(a, fname, OpenMode.Input)
+        Try
         mystr = LineInput(a)   ''# file name
         mystr = LineInput(a)   ''# code version            
         mystr = LineInput(a)   ''# units
@@ -181,6 +182,8 @@ Partial Public Class frmAISC_360_16_angle
         End Select
         If mE5_IsShortlegConnection Then
             chkE5_shortleg.Checked = True
+        Else
+            chkE5_shortleg.Checked = False
         End If
 
         ' A user section is rebuilt from the saved dimensions and run through cmdRun_Click. A
@@ -198,7 +201,9 @@ Partial Public Class frmAISC_360_16_angle
             lstSections.SelectedIndex = lstSectionsSelectedIndex
         End If
 
+        Finally
         FileClose(a)
+        End Try
 
     End Sub
     ''' <summary>
