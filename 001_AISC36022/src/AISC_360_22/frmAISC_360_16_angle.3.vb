@@ -62,7 +62,7 @@ Partial Public Class frmAISC_360_16_angle
             mAppVersionDate = " 11 December 2024 "
 
             ''''''''''''''''''''' FORMS VARIABLES '''''''''''''''''''''
-            mUnits = "US"
+            If String.IsNullOrEmpty(mUnits) Then mUnits = "US"
             mF10_LTBcase = 2
             ''''''''''''''' DISPLAY FORM PREFERENCES '''''''''''''''''
             mLoadingTheForm = True
@@ -97,9 +97,10 @@ Partial Public Class frmAISC_360_16_angle
             cboSection.Text = "British"
             TabControl1.SelectedIndex = 0
         Catch ex As Exception
-            ex.InnerException.ToString()
+            MsgBox(ex.ToString, vbCritical)
+            Exit Sub
         End Try
-        ' Cleared after End Try, so it is reset even if loading throws. While it is set,
+        ' Cleared after End Try, only once loading has succeeded. While it is set,
         ' RecalculateAll returns at once, so filling the controls above does not start a check on
         ' a half-built form.
         mLoadingTheForm = False
@@ -209,6 +210,10 @@ Partial Public Class frmAISC_360_16_angle
         End If
 
         Call CreateSection()
+        If mS.Area <= 0 Then
+            DisplayError("Section not found")
+            Exit Sub
+        End If
 
 
         '''''''''''''''''''''''''''''''''''' CHAPTER E5
@@ -649,8 +654,6 @@ Partial Public Class frmAISC_360_16_angle
             Dim MR As New cMessage
             MR.Message = "Warning Cb > 1.5 (F10-4)"
             mcMessages.Add(MR)
-
-            Return True
         End If
 
         ' Zero lengths are allowed. Only negative ones are rejected.
