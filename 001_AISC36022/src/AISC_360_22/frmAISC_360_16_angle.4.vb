@@ -290,6 +290,7 @@ Partial Public Class frmAISC_360_16_angle
         e.Graphics.DrawString(General1.Footer1, pf10CR, Brushes.Black, i1, y) : y += hC
         e.Graphics.DrawString(General1.Footer2, pf10CR, Brushes.Black, i1, y) : y += hC
         e.Graphics.DrawString(General1.Footer3, pf10CR, Brushes.Black, i1, y)
+        pf10CR.Dispose() : pf10CB.Dispose() : pf12CR.Dispose()
 
     End Sub
 
@@ -399,6 +400,7 @@ Partial Public Class frmAISC_360_16_angle
             e.Graphics.DrawString("Section FAILS", pf10CB, Brushes.Black, i4, y)
         End If
         y += hC
+        pf10CR.Dispose() : pf10CB.Dispose() : pf10CU.Dispose()
 
 
     End Sub
