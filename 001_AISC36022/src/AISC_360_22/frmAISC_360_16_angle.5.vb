@@ -192,6 +192,10 @@ Partial Public Class frmAISC_360_16_angle
         y = y + lf
 
 
+        fnt_regular.Dispose()
+        fnt_bold.Dispose()
+        fnt_under.Dispose()
+
     End Sub
 End Class
 End Namespace
