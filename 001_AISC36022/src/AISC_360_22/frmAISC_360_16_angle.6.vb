@@ -55,7 +55,7 @@ Partial Public Class frmAISC_360_16_angle
                     ByVal e As System.EventArgs) _
                 Handles mnuPrint.Click
 
-        PrintOutput(True)
+        PrintOutput(False)
 
     End Sub
 
