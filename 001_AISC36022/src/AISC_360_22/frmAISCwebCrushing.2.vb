@@ -29,9 +29,13 @@ Partial Friend Class frmAISCwebCrushing
             Dim U As New cCodeUnitConvert
 
             Select Case UCase(Value)
-                ' US exits before the factors are assigned, so the mcv factors keep whatever
-                ' values they already had.
+                ' US sets every factor to 1 and exits before the SI factors are assigned.
                 Case "US"
+                    mcvL = 1.0#
+                    mcvA = 1.0#
+                    mcvP = 1.0#
+                    mcvF = 1.0#
+                    mcvM = 1.0#
                     mLoadUnits = "US"
                     Exit Property
                 Case Else
@@ -445,7 +449,7 @@ Partial Friend Class frmAISCwebCrushing
                 lblIR_WSB.Text = Format(mIR_WSB1, "IR = 0.00")
                 DisplayPassFail(lblPassFail_WSB, mIR_WSB1)
             Else
-                lblWSB1.Text = "Web capacity (J10-7) ="
+                lblWSB1.Text = "Web capacity (J10-6) ="
                 lblWSB2.Text = Format(mPlimWSB1 * mcvP, "0.00")
                 lblIR_WSB.Text = Format(mIR_WSB1, "IR = 0.00")
                 DisplayPassFail(lblPassFail_WSB, mIR_WSB1)
