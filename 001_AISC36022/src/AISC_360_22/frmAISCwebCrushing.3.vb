@@ -431,8 +431,8 @@ Partial Class frmAISCwebCrushing
 
         Dim temp As String
 
-        ' Val returns 0 for text it cannot parse and stops at the first non-numeric character, so
-        ' a short or corrupt file loads zeros rather than failing on those lines.
+        ' ParseSavedNumber returns 0 for text it cannot parse, so a short or corrupt file loads
+        ' zeros rather than failing on those lines.
         Using reader As New System.IO.StreamReader(FileName)
             temp = reader.ReadLine  ' Vb version details
             mLoadUnits = reader.ReadLine
@@ -457,16 +457,16 @@ Partial Class frmAISCwebCrushing
                 .ID = reader.ReadLine
                 .Shape = reader.ReadLine
 
-                .Depth = Val(reader.ReadLine)
-                .Bflange1 = Val(reader.ReadLine)
-                .Bflange2 = Val(reader.ReadLine)
-                .Tflange1 = Val(reader.ReadLine)
-                .Tflange2 = Val(reader.ReadLine)
-                .tweb = Val(reader.ReadLine)
+                .Depth = ParseSavedNumber(reader.ReadLine)
+                .Bflange1 = ParseSavedNumber(reader.ReadLine)
+                .Bflange2 = ParseSavedNumber(reader.ReadLine)
+                .Tflange1 = ParseSavedNumber(reader.ReadLine)
+                .Tflange2 = ParseSavedNumber(reader.ReadLine)
+                .tweb = ParseSavedNumber(reader.ReadLine)
 
-                .Area = Val(reader.ReadLine)
-                .Ixx = Val(reader.ReadLine)
-                .Iyy = Val(reader.ReadLine)
+                .Area = ParseSavedNumber(reader.ReadLine)
+                .Ixx = ParseSavedNumber(reader.ReadLine)
+                .Iyy = ParseSavedNumber(reader.ReadLine)
                 .Zmajor = reader.ReadLine
                 .Zminor = reader.ReadLine
                 .Smajor = reader.ReadLine
@@ -480,13 +480,13 @@ Partial Class frmAISCwebCrushing
 
             ' The file holds internal units. Multiplying by the mcv factors gives the display
             ' units shown in the text boxes.
-            txtFyf.Text = (Val(reader.ReadLine) * mcvF).ToString("0.00")
-            txtFyw.Text = (Val(reader.ReadLine) * mcvF).ToString("0.00")
-            txtBearingN.Text = (Val(reader.ReadLine) * mcvL).ToString("0.00")
-            txtDistanceK.Text = (Val(reader.ReadLine) * mcvL).ToString("0.00")
-            txtUnbracedL.Text = (Val(reader.ReadLine) * mcvL).ToString("0.00")
-            txtFBForce.Text = (Val(reader.ReadLine) * mcvP).ToString("0.00")
-            txtMua_WSB.Text = (Val(reader.ReadLine) * mcvM).ToString("0.00")
+            txtFyf.Text = (ParseSavedNumber(reader.ReadLine) * mcvF).ToString("0.00")
+            txtFyw.Text = (ParseSavedNumber(reader.ReadLine) * mcvF).ToString("0.00")
+            txtBearingN.Text = (ParseSavedNumber(reader.ReadLine) * mcvL).ToString("0.00")
+            txtDistanceK.Text = (ParseSavedNumber(reader.ReadLine) * mcvL).ToString("0.00")
+            txtUnbracedL.Text = (ParseSavedNumber(reader.ReadLine) * mcvL).ToString("0.00")
+            txtFBForce.Text = (ParseSavedNumber(reader.ReadLine) * mcvP).ToString("0.00")
+            txtMua_WSB.Text = (ParseSavedNumber(reader.ReadLine) * mcvM).ToString("0.00")
 
             ' Each line must read True or False. Any other text fails the String to Boolean
             ' conversion.
@@ -505,6 +505,11 @@ Partial Class frmAISCwebCrushing
         'Recalculate
         Call RecalculateAll()
     End Sub
+    Private Function ParseSavedNumber(ByVal text As String) As Double
+        Dim value As Double
+        Double.TryParse(text, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.CurrentCulture, value)
+        Return value
+    End Function
     ''' <summary>
     ''' Returns without printing if the printer dialog is cancelled. Margins are in hundredths of an
     ''' inch.
@@ -650,6 +655,14 @@ Partial Class frmAISCwebCrushing
         e.Graphics.DrawString(Footer2, font10Normal, System.Drawing.Brushes.Black, xleftmargin, ysng)
         ysng = ysng + singlelinespacing
         e.Graphics.DrawString(Footer3, font10Normal, System.Drawing.Brushes.Black, xleftmargin, ysng)
+
+        font10Normal.Dispose()
+        font10Bold.Dispose()
+        penBlack.Dispose()
+        penRed.Dispose()
+        font8Regularc.Dispose()
+        redBrush.Dispose()
+        blackBrush.Dispose()
 
     End Sub
 End Class
