@@ -143,7 +143,7 @@ Partial Friend Class frmAISCwebCrushing
         y = y + 2 * FontHeight
         If chkCBW.CheckState = CheckState.Checked Then
             e.Graphics.DrawString("J10.5. Web compression buckling ", FontPrint, Brushes.Black, x0, y) : y = y + FontHeight
-            If chkLWYend.Checked = True Then
+            If chkCBWend.Checked = True Then
                 e.Graphics.DrawString("Load is with d/2 of beam end", FontPrint, Brushes.Black, x0, y) : y = y + FontHeight
             Else
                 e.Graphics.DrawString("Load is further than d/2 from beam end", FontPrint, Brushes.Black, x0, y) : y = y + FontHeight
@@ -153,6 +153,14 @@ Partial Friend Class frmAISCwebCrushing
             If mIR_CBW <= 1 Then e.Graphics.DrawString("OK", Printfont_Bold, Brushes.Black, x3, y) Else e.Graphics.DrawString("XX", Printfont_Bold, Brushes.Black, x3, y)
 
         End If
+
+        FontPrint.Dispose()
+        Printfont_Bold.Dispose()
+        drawPen.Dispose()
+        drawPen_Err.Dispose()
+        Font.Dispose()
+        drawBrush_Err.Dispose()
+        drawBrush_OK.Dispose()
 
 
     End Sub
