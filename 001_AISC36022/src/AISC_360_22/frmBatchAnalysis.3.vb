@@ -177,15 +177,15 @@ Partial Friend Class frmBatchAnalysis
 		With grdLoads
 			For i = 0 To .RowCount - 1
 				current = New cGridContents
-				current.t1 = General1.DGV_GetCellContents(grdLoads, i, 1)
-				current.t2 = General1.DGV_GetCellContents(grdLoads, i, 2)
-				current.t3 = General1.DGV_GetCellContents(grdLoads, i, 3)
-				current.t4 = General1.DGV_GetCellContents(grdLoads, i, 4)
-				current.t5 = General1.DGV_GetCellContents(grdLoads, i, 5)
-				current.t6 = General1.DGV_GetCellContents(grdLoads, i, 6)
-				current.t7 = General1.DGV_GetCellContents(grdLoads, i, 7)
-				current.t8 = General1.DGV_GetCellContents(grdLoads, i, 8)
-				current.t9 = General1.DGV_GetCellContents(grdLoads, i, 9)
+				current.t1 = General1.DGV_GetCellContents(grdLoads, i, 0)
+				current.t2 = General1.DGV_GetCellContents(grdLoads, i, 1)
+				current.t3 = General1.DGV_GetCellContents(grdLoads, i, 2)
+				current.t4 = General1.DGV_GetCellContents(grdLoads, i, 3)
+				current.t5 = General1.DGV_GetCellContents(grdLoads, i, 4)
+				current.t6 = General1.DGV_GetCellContents(grdLoads, i, 5)
+				current.t7 = General1.DGV_GetCellContents(grdLoads, i, 6)
+				current.t8 = General1.DGV_GetCellContents(grdLoads, i, 7)
+				current.t9 = General1.DGV_GetCellContents(grdLoads, i, 8)
 				' Each row is keyed by its index as text, so keys are unique even when rows hold
 				' duplicate data.
 				col.Add(current, CStr(i), Nothing, Nothing)
@@ -272,7 +272,7 @@ Partial Friend Class frmBatchAnalysis
 						End If
 					End If
 					If current.LoadType.ToUpper = "U" Then
-						If current.LoadDistance_a = current.LoadDistance_b Then
+						If current.LoadDistance_a = current.LoadDistance_b And current.LoadDistance_b <> 0 Then
 							DisplayListError(lstErrors, "Row " & current.Row_i & ". Load dist a = dist b")
 							HaveError = True
 						End If
