@@ -409,7 +409,8 @@ Partial Friend Class frmBatchAnalysis
                 Area = mS.Area / 1000000
                 Izz = mS.Ixx / 1000000000000
             Case "M"
-                'do nothing
+                Area = mS.Area
+                Izz = mS.Ixx
             Case "INCH"
                 Area = mS.Area * 0.00064516
                 Izz = mS.Ixx * 0.0000004162314256
@@ -654,7 +655,7 @@ Partial Friend Class frmBatchAnalysis
                 ' A distributed load counts one row for every element it overlaps. For example, a
                 ' = 0.5 to b = 2.5 over nodes at 0, 1, 2, 3 gives 3 rows.
                 Case 3, 4
-                    If c.LoadValue1 = 0 And c.LoadValue2 = 0 Then Exit Select
+                    If c.LoadValue1 = 0 And (c.LoadValue2 = 0 Or c.LoadKey = 3) Then Exit Select
                     For tlc_renamed = 1 To m_i_points - 1
                         If (ta >= ND(tlc_renamed, 1)) And (ta < ND(tlc_renamed + 1, 1)) Then
                             If (tb <= ND(tlc_renamed + 1, 1)) Then
