@@ -40,6 +40,7 @@ Partial Friend Class frmBatchAnalysis
         End Try
 
         'read data from file 
+        Try
         strInput = LineInput(intResponse)
         ' The line before this one is discarded. The second line must equal the header text
         ' exactly, with no trimming or case folding.
@@ -130,6 +131,11 @@ Partial Friend Class frmBatchAnalysis
             grdLoadCombs.Rows.Insert(i, line(0), line(1), line(2))
             i += 1
         Loop
+        Catch exc As Exception
+            FileClose(intResponse)
+            MsgBox(exc.ToString, MsgBoxStyle.Critical, "File read error")
+            Return False
+        End Try
 
         FileClose(intResponse)
 
@@ -217,7 +223,7 @@ Partial Friend Class frmBatchAnalysis
             ' then runs again for each further page and must set mPageCount back to 0 on its last
             ' page, or HasMorePages stays True and printing never ends.
             If mPageCount = 0 Then
-                mPageNumber += 1
+                mPageNumber = 0
                 e.HasMorePages = False
             Else
                 e.HasMorePages = True
@@ -369,6 +375,14 @@ Partial Friend Class frmBatchAnalysis
 
         mPageCount = 0
 
+        fixedFont.Dispose()
+        boldFont.Dispose()
+        blackpen.Dispose()
+        redpen.Dispose()
+        smallFont.Dispose()
+        Redbrush.Dispose()
+        blackbrush.Dispose()
+
     End Sub
     Private Sub PrintResultsSummary(ByRef y As Single, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
@@ -423,6 +437,14 @@ Partial Friend Class frmBatchAnalysis
         Next
         y += 2 * intSPACE
         e.Graphics.DrawLine(System.Drawing.Pens.Black, e.MarginBounds.X, y, e.MarginBounds.Width, y)
+
+        fixedFont.Dispose()
+        boldFont.Dispose()
+        blackpen.Dispose()
+        redpen.Dispose()
+        smallFont.Dispose()
+        Redbrush.Dispose()
+        blackbrush.Dispose()
 
     End Sub
     Private Sub PrintBasicLoads(ByRef y As Single, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -565,6 +587,14 @@ Partial Friend Class frmBatchAnalysis
         y = y + intSPACE
         e.Graphics.DrawLine(System.Drawing.Pens.Black, e.MarginBounds.X, y, e.MarginBounds.Width, y)
         y = y + intSPACE
+
+        fixedFont.Dispose()
+        boldFont.Dispose()
+        blackpen.Dispose()
+        redpen.Dispose()
+        smallFont.Dispose()
+        Redbrush.Dispose()
+        blackbrush.Dispose()
 
     End Sub
 End Class
