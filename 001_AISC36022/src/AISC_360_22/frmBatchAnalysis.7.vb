@@ -151,7 +151,9 @@ Partial Friend Class frmBatchAnalysis
             ' size.
             r.Height = 0.5 * r.Width
 
-            e.Graphics.DrawImage(PrintLoadingPlotBMP(r.Width, r.Height, lcomb), r.X, r.Y)
+            Using plotBmp As Bitmap = PrintLoadingPlotBMP(r.Width, r.Height, lcomb)
+                e.Graphics.DrawImage(plotBmp, r.X, r.Y)
+            End Using
 
             'output shear and moment plots
             If y > r.Y + r.Height + 10 Then
@@ -168,11 +170,15 @@ Partial Friend Class frmBatchAnalysis
 
             'left graphic for shear
             r.X = ix1
-            e.Graphics.DrawImage(PrintShearforcePlotBMP(r.Width, r.Height, zero_limit, lcomb), r.X, r.Y)
+            Using plotBmp As Bitmap = PrintShearforcePlotBMP(r.Width, r.Height, zero_limit, lcomb)
+                e.Graphics.DrawImage(plotBmp, r.X, r.Y)
+            End Using
 
             'right graphic for moment
             r.X = ix7
-            e.Graphics.DrawImage(PrintBendingMomentPlotBMP(r.Width, r.Height, zero_limit, lcomb), r.X, r.Y)
+            Using plotBmp As Bitmap = PrintBendingMomentPlotBMP(r.Width, r.Height, zero_limit, lcomb)
+                e.Graphics.DrawImage(plotBmp, r.X, r.Y)
+            End Using
 
             ' Leave 60 below the plots before the results heading.
             y = r.Y + r.Height + 60
@@ -287,7 +293,7 @@ Partial Friend Class frmBatchAnalysis
         Dim loadValue1, loadValue2 As Double
         Dim delta As Single = wid / m_i_points
         Dim j As Short
-        Dim iarr As Single
+        Dim iarr As Single = 10
         Dim r As Rectangle
         Dim partHgt As Single
 
@@ -307,14 +313,9 @@ Partial Friend Class frmBatchAnalysis
         If loadSpacing > 6 Then loadSpacing = 6
         startY = startOffset
         For Each lcase As cBatchAnalysisLoad In lcomb.GetLoadsCollection
-            'load factors below 1 reverse the direction of the load
-            If lcase.LoadFactor < 1 Then
-                loadValue1 = -lcase.LoadValue1
-                loadValue2 = -lcase.LoadValue2
-            Else
-                loadValue1 = lcase.LoadValue1
-                loadValue2 = lcase.LoadValue2
-            End If
+            ' The values already carry the load factor, so a negative factor has reversed them.
+            loadValue1 = lcase.LoadValue1
+            loadValue2 = lcase.LoadValue2
 
             Select Case lcase.LoadKey
                 Case 1  'point load
@@ -493,6 +494,7 @@ Partial Friend Class frmBatchAnalysis
                 g.FillRectangle(Brushes.Black, r)
         End Select
 
+        DisposeAll(g, prntPenDash, prntPenBeam, prntPenLoadmarker, prntPenLoadline, prntPenMoment, prntFontSmall, prntPenRed, solidBrushRed, solidBrushBalck, solidBrushLggray, prntPenLtGrayfill, solidBrushGray, prntPenSuppFill, prntPenThickLine, prntPen1Line)
         Return bmp
     End Function
 
@@ -559,6 +561,7 @@ Partial Friend Class frmBatchAnalysis
             g.DrawLine(prntPenLinePlot, wid - 1, 0, wid - 1, y2)
         End If
 
+        DisposeAll(g, prntPenDash, prntPenLinePlot, prntPenBeamline, prntPenLoadmarker, prntPenValueLine, prntFontSmall, solidBrushRed, solidBrushBalck, solidBrushLggray, solidBrushGray)
         Return bmp
     End Function
 
@@ -619,8 +622,15 @@ Partial Friend Class frmBatchAnalysis
             g.DrawLine(prntPenLinePlot, wid - 1, 0, wid - 1, y2)
         End If
 
+        DisposeAll(g, prntPenDash, prntPenLinePlot, prntPenBeamline, prntPenLoadmarker, prntPenValueLine, prntFontSmall, solidBrushRed, solidBrushBalck, solidBrushLggray, solidBrushGray)
         Return bmp
     End Function
+
+    Private Sub DisposeAll(ByVal ParamArray items() As IDisposable)
+        For Each item As IDisposable In items
+            If item IsNot Nothing Then item.Dispose()
+        Next item
+    End Sub
 
 #Region "Menu handles"
 
