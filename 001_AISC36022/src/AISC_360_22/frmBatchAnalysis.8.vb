@@ -87,9 +87,10 @@ Partial Friend Class frmBatchAnalysis
     End Function
 
     Private Function ClipboardValues(ByVal clipboardvalue As String) As Dictionary(Of Integer, Dictionary(Of Integer, String))
-        ' Splitting keeps empty entries, so a trailing newline adds an empty last line that counts
-        ' as a row.
+        ' Splitting keeps empty entries, so a trailing newline leaves an empty last line, which
+        ' is dropped so it does not count as a row.
         Dim copyValues() As String = clipboardvalue.Split(New String() {Environment.NewLine}, StringSplitOptions.None)
+        If copyValues.Length > 1 AndAlso copyValues(copyValues.Length - 1).Length = 0 Then ReDim Preserve copyValues(copyValues.Length - 2)
         Dim returnValues As New Dictionary(Of Integer, Dictionary(Of Integer, String))
 
         For i As Integer = 0 To copyValues.Length - 1
