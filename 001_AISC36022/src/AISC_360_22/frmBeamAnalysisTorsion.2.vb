@@ -32,8 +32,8 @@ Partial Class frmBeamAnalysisTorsion
                     mwSteel = 0.0002835
                 Case "UK"
                     mcvL = 1 / 1000
-                    mcvL2 = mcvL4 ^ 2
-                    mcvL4 = mcvL4 ^ 4
+                    mcvL2 = mcvL ^ 2
+                    mcvL4 = mcvL ^ 4
                     mGravity = 9.81
                     mcvMass = 1000
                     mwSteel = 77
@@ -116,17 +116,17 @@ Partial Class frmBeamAnalysisTorsion
                         mIxx = mS.Ixx / (25.4 ^ 4)
                         mIyy = mS.Iyy / (25.4 ^ 4)
                     Case "m"
-                        mArea = mS.Area / 1568.16
-                        mIxx = mS.Ixx / 2459125.7856000005
-                        mIyy = mS.Iyy / 2459125.7856000005
+                        mArea = mS.Area / (0.0254 ^ 2)
+                        mIxx = mS.Ixx / (0.0254 ^ 4)
+                        mIyy = mS.Iyy / (0.0254 ^ 4)
                 End Select
             Case "UK"
 
                 Select Case mS.Units
                     Case "inch"
                         mArea = mS.Area * 6.4516 * 10 ^ -4 'units = m2
-                        mIxx = mS.Ixx * 6.4516 * 10 ^ -4
-                        mIyy = mS.Iyy * 6.4516 * 10 ^ -4
+                        mIxx = mS.Ixx * (0.0254 ^ 4)
+                        mIyy = mS.Iyy * (0.0254 ^ 4)
                     Case "mm"
                         ' mm² to m² divides by 10^6, and mm^4 to m^4 divides by 10^12. For
                         ' example, 10^8 mm^4 becomes 10^-4 m^4.
