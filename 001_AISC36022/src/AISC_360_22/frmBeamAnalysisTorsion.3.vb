@@ -47,7 +47,7 @@ Partial Friend Class frmBeamAnalysisTorsion
 			Span = ND(i + 1, 1) - ND(i, 1)
 			L1_Renamed = ND(i, 1)
 			If (A >= ND(i, 1)) And (A < ND(i + 1, 1)) Then
-				If (B < ND(i + 1, 1)) Then 
+				If (B <= ND(i + 1, 1)) Then 
 					mLoadcount = mLoadcount + 1
 					MLD(mLoadcount, 1) = i
 					MLD(mLoadcount, 2) = i + 1
@@ -606,7 +606,7 @@ Partial Friend Class frmBeamAnalysisTorsion
 							GC.FillRectangle(slBrush, rf)
 						Else
 							'Draw UDL from Bottom of beam
-							rf.Y = -rf.Y
+							rf.Y = 0
 							GC.FillRectangle(slBrush, rf)
 						End If
 						
@@ -721,6 +721,17 @@ Next_Load:
 			DrawDeflectedShape(wid, hgt, CSng(Load_incr), GC)
 			
 		End If
+		
+		GC.Dispose()
+		Font.Dispose()
+		solBrush.Dispose()
+		pnLine.Dispose()
+		slBrush.Dispose()
+		PtBrush.Dispose()
+		pnLoad.Dispose()
+		pnMoment.Dispose()
+		pnSupport.Dispose()
+		pnCenterLine.Dispose()
 		
 		Return mBM
 		
@@ -867,8 +878,11 @@ Next_Load:
 			' pixel.
 			If loc <= 0 Then loc = 0
 			GD.DrawLine(Pens.Red, loc, 0, loc, .Height)
+			GD.Dispose()
 			
+			Dim oldImage As Image = .Image
 			.Image = mBM
+			If oldImage IsNot Nothing Then oldImage.Dispose()
 			
 		End With
 		
