@@ -302,6 +302,9 @@ Partial Friend Class frmBeamAnalysisTorsion
             Next i
         End If
 
+        g.Dispose()
+        font1.Dispose() : solidBrush1.Dispose() : solidBrush3.Dispose()
+        pen0.Dispose() : pen1.Dispose() : pen2.Dispose() : pen3.Dispose()
         Return bmp
     End Function
 
@@ -376,6 +379,10 @@ Partial Friend Class frmBeamAnalysisTorsion
         If blnDrawDeflectedShape Then
             DrawDeflectedShape(wid, hgt, skalex, g)
         End If
+
+        g.Dispose()
+        font1.Dispose() : solidBrush1.Dispose() : solidBrush3.Dispose()
+        pen0.Dispose() : pen1.Dispose() : pen2.Dispose() : pen3.Dispose()
 
 
         Return bmp
@@ -500,6 +507,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         If blnIsPrinted Then
             y1 = 180
         Else
+            pfont.Dispose() : headerfont.Dispose()
             Exit Sub
         End If
 
@@ -547,7 +555,9 @@ Partial Friend Class frmBeamAnalysisTorsion
 
         rectF1.Y = y1
 
-        e.Graphics.DrawImage(CombinationsBMP(rectF1.Width, rectF1.Height, True, True, True), rectF1)
+        Using bmpComb As Image = CombinationsBMP(rectF1.Width, rectF1.Height, True, True, True)
+            e.Graphics.DrawImage(bmpComb, rectF1)
+        End Using
 
         y1 = y1 + rectF1.Height + 3 * i_height
         y2 = y1
@@ -574,7 +584,9 @@ Partial Friend Class frmBeamAnalysisTorsion
 
         ' This call recomputes mMaxSF and lbl_max_shear. The "Max shear force" line above printed
         ' the value left by the previous call.
-        e.Graphics.DrawImage(ShearForceBMP(rectF1.Width, rectF1.Height, True), rectF1)
+        Using bmpSF As Image = ShearForceBMP(rectF1.Width, rectF1.Height, True)
+            e.Graphics.DrawImage(bmpSF, rectF1)
+        End Using
         y1 = y1 + rectF1.Height
         y1 = y1 + 3 * i_height
 
@@ -594,7 +606,9 @@ Partial Friend Class frmBeamAnalysisTorsion
 
         ' This call rescales BM_tot after the end moments and the cursor moment above were printed
         ' from the unscaled values.
-        e.Graphics.DrawImage(BendingMomentBMP(rectF1.Width, rectF1.Height, True, True), rectF1)
+        Using bmpBM As Image = BendingMomentBMP(rectF1.Width, rectF1.Height, True, True)
+            e.Graphics.DrawImage(bmpBM, rectF1)
+        End Using
 
         ' Footers are placed from the bottom margin, whatever the height of the body.
         y1 = e.MarginBounds.Bottom - 4 * i_height
@@ -603,6 +617,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         e.Graphics.DrawString(Footer2, pfont, Brushes.Black, lngX1, y1)
         y1 = y1 + i_height
         e.Graphics.DrawString(Footer3, pfont, Brushes.Black, lngX1, y1)
+        pfont.Dispose() : headerfont.Dispose()
 
 
     End Sub
@@ -709,6 +724,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         ' The summation comes from the end shears of the analysis, not from adding the "load"
         ' column, so it reflects everything the analysis included.
         e.Graphics.DrawString(Format((SF_tot(1) - SF_tot(i_points)), "0.00"), pfont, Brushes.Black, X8, y1)
+        pfont.Dispose() : headerfont.Dispose()
 
     End Sub
 
