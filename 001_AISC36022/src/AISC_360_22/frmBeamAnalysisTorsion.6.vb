@@ -449,9 +449,9 @@ Partial Friend Class frmBeamAnalysisTorsion
                     Case 2
                         GoTo point_fem
                 End Select
+trap_fem:
                 IlluMCalc = load_right ^ 3 * (4 * l_t - 3 * load_right) - load_rest ^ 3 * (4 * l_t - 3 * load_rest)
                 UMCalc = load_rest ^ 3 * (15 * load_rest * l_t - 20 * load_right * l_t - 12 * load_rest ^ 2 + 15 * load_rest * load_right) + load_right ^ 4 * (5 * l_t - 3 * load_right)
-trap_fem:
                 ' Type 1 divides by load_len, so a distributed load needs a non-zero length.
                 MLD(count, 9) = -w_start / 12 / l_t ^ 2 * IlluMCalc - w_diff / 60 / load_len / l_t ^ 2 * UMCalc 'fixed end moment at the start
                 IlluMCalc = load_end ^ 3 * (4 * l_t - 3 * load_end) - load_start ^ 3 * (4 * l_t - 3 * load_start)
