@@ -82,6 +82,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         Dim iFile As Short
         Dim bl As BeamLoad
 
+        On Error GoTo SaveError
         iFile = FreeFile()
         FileOpen(iFile, fname, OpenMode.Output, OpenAccess.Default, OpenShare.Default)
         ' On error the routine leaves before mCurrentInputDataFile and the title are changed, so
@@ -129,6 +130,9 @@ Partial Friend Class frmBeamAnalysisTorsion
         FileClose(iFile)
         Exit Sub
 
+SaveError:
+        FileClose(iFile)
+
     End Sub
 
     Private Function RestoreLoadData(ByRef fname As String) As Boolean
@@ -143,6 +147,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         Dim s_in As String
 
         iFile = FreeFile()
+        On Error Resume Next
         FileOpen(iFile, fname, OpenMode.Input, OpenAccess.Default, OpenShare.Default)
         If Err.Number > 0 Then
             RestoreLoadData = False
@@ -150,6 +155,7 @@ Partial Friend Class frmBeamAnalysisTorsion
 
             'read the complete run from file
         Else
+            On Error GoTo 0
             ' The first line holds the path the file was saved under and is discarded; only the
             ' second line is checked as the signature.
             s_in = LineInput(iFile)
