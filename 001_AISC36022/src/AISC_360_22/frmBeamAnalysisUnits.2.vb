@@ -376,9 +376,9 @@ Partial Class frmBeamAnalysisUnits
                         mIyy = mS.Iyy / 416231.4255999999
 
                     Case "m"
-                        mArea = mS.Area / 1568.16  '(2023W1 2021W6)
-                        mIxx = mS.Ixx / 2459125.7856000005
-                        mIyy = mS.Iyy / 2459125.7856000005
+                        mArea = mS.Area / 0.00064516  '(2023W1 2021W6)
+                        mIxx = mS.Ixx / 0.00064516 ^ 2
+                        mIyy = mS.Iyy / 0.00064516 ^ 2
 
                 End Select
 
