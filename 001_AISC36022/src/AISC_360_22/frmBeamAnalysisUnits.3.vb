@@ -145,7 +145,7 @@ Partial Friend Class frmBeamAnalysisUnits
             x2 = ND(i + 1, 1) - ND(i, 1)
             x1 = ND(i, 1)
             If A >= ND(i, 1) And A < ND(i + 1, 1) Then 'condition when distance a measured from left end of member
-                If B < ND(i + 1, 1) Then 'condition when distance b measured from left end of member
+                If B <= ND(i + 1, 1) Then 'condition when distance b measured from left end of member
                     ' Columns: 1 and 2 are the element end nodes, 3 the type, 4 and 5 the
                     ' intensity at the start and end of the loaded length, 6 the offset of the
                     ' load start from node i, 7 the loaded length.
@@ -728,6 +728,16 @@ Partial Friend Class frmBeamAnalysisUnits
             ' Drawn last so it lies over the loads and supports.
             DrawDeflectedShape(wid, hgt, CSng(scalex), cg) 'draw the deflected shape last
         End If
+        cg.Dispose()
+        fnt.Dispose()
+        fontbrush.Dispose()
+        memberpen.Dispose()
+        load_brush.Dispose()
+        solid_brush.Dispose()
+        arrow_pen.Dispose()
+        arrow_pen2.Dispose()
+        arrow_pen3.Dispose()
+        axispen.Dispose()
         Return cw
     End Function
 
