@@ -79,9 +79,11 @@ Partial Friend Class frmBeamAnalysisUnits
 
             'draw red line
             g.DrawLine(Pens.Red, intX, 0, intX, .Height)
+            g.Dispose()
 
-
+            Dim oldImage As System.Drawing.Image = .Image
             .Image = bitMap
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End With
 
         'update values in labels
@@ -89,7 +91,7 @@ Partial Friend Class frmBeamAnalysisUnits
         ' The arrays are indexed 1 to i_points, and the scroll value is used as the index
         ' directly.
         lbl_shear.Text = Format(SF_tot(newScrollValue), "#0.00")
-        lbl_moment.Text = Format(BM_tot(newScrollValue), "#0.00")
+        lbl_moment.Text = Format(mBMplot * BM_tot(newScrollValue), "#0.00")
         lbl_deflection.Text = Format(delta_tot(newScrollValue) / mcvL, "#0.00")
         lbl_rotation.Text = Format(rotation_tot(newScrollValue), "#0.000E+00")
 
@@ -466,6 +468,15 @@ Partial Friend Class frmBeamAnalysisUnits
             Next i
         End If
 
+        font.Dispose()
+        brush.Dispose()
+        ArrowBrush.Dispose()
+        brHatch.Dispose()
+        ArrowPen.Dispose()
+        RedPen.Dispose()
+        DimPen.Dispose()
+        g.Dispose()
+
         Return bitMap
 
     End Function
@@ -483,6 +494,7 @@ Partial Friend Class frmBeamAnalysisUnits
 
         Dim intXa As Single
         Dim intYa As Single
+        Dim BM_plot(i_points) As Double
         Dim font As New Font("Arial", CType(10, Single), FontStyle.Regular)
         Dim brush As New SolidBrush(Color.Red)
         Dim ArrowBrush As New Pen(Color.DarkGray, 2)
@@ -530,10 +542,9 @@ Partial Friend Class frmBeamAnalysisUnits
         'conventions differ depending on who is using it
         'in the end it is user choice which is used
         For i = 1 To i_points
-            ' BM_tot is changed in place here, so every call multiplies the stored moments by
-            ' mBMplot again, and the labels, the report and any later reader see the values left
-            ' by the last call.
-            BM_tot(i) = mBMplot * (BM_tot(i))
+            ' The sign is applied to a local copy, so the stored moments in BM_tot stay as
+            ' calculated and every call plots the same values.
+            BM_plot(i) = mBMplot * (BM_tot(i))
         Next i
 
         ' max_mom_loc holds the first index of the largest absolute moment, because the test is
@@ -559,11 +570,11 @@ Partial Friend Class frmBeamAnalysisUnits
             For i = 1 To i_points - 1
 
                 intX1 = i * skale_x
-                ' Unlike shear, moment is not negated, so positive values of BM_tot plot below the
+                ' Unlike shear, moment is not negated, so positive values of BM_plot plot below the
                 ' beam line.
-                intY1 = BM_tot(i) * skale_y
+                intY1 = BM_plot(i) * skale_y
                 intX2 = (i + 1) * skale_x
-                intY2 = BM_tot(i + 1) * skale_y
+                intY2 = BM_plot(i + 1) * skale_y
                 g.DrawLine(RedPen, intX1, intY1, intX2, intY2)
 
             Next i
@@ -573,6 +584,15 @@ Partial Friend Class frmBeamAnalysisUnits
         'draw deflected shape
         'add up defns
         If blnDrawDeflectedShape Then DrawDeflectedShape(wid, hgt, skale_x, g)
+
+        font.Dispose()
+        brush.Dispose()
+        ArrowBrush.Dispose()
+        brHatch.Dispose()
+        ArrowPen.Dispose()
+        DimPen.Dispose()
+        RedPen.Dispose()
+        g.Dispose()
 
         Return bitMap
 
@@ -821,9 +841,9 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString(tstr, stHeaderFont, Brushes.Black, leftMargin, YPos)
         YPos += fontHeight
 
-        ' This position divides by i_points while the on-screen distance label divides by
-        ' (i_points - 1), so the two can differ for the same cursor.
-        tstr = "Shear at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
+        ' This position uses the same formula as the on-screen distance label, so the two agree
+        ' for the same cursor.
+        tstr = "Shear at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(tstr, stHeaderFont, Brushes.Black, leftMargin, YPos)
         'shear values at start and end of beam
         YPos = sngSF_Y_Pos + boxWrap.Height / 2
@@ -855,13 +875,13 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString(tstr, stHeaderFont, Brushes.Black, leftMargin, YPos)
         YPos += fontHeight
 
-        tstr = "Moment at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
+        tstr = "Moment at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(tstr, stHeaderFont, Brushes.Black, leftMargin, YPos)
 
         YPos = sngBM_Y_Pos + boxWrap.Height / 2
 
-        e.Graphics.DrawString(Format(BM_tot(1), "0.00"), stHeaderFont, Brushes.Black, X4, YPos)
-        e.Graphics.DrawString(Format(BM_tot(i_points), "0.00"), stHeaderFont, Brushes.Black, boxWrap.X + boxWrap.Width, YPos)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(1), "0.00"), stHeaderFont, Brushes.Black, X4, YPos)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(i_points), "0.00"), stHeaderFont, Brushes.Black, boxWrap.X + boxWrap.Width, YPos)
         'reset
         boxWrap.Y = sngBM_Y_Pos
 
