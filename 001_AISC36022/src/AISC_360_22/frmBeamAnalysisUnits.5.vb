@@ -90,6 +90,8 @@ Partial Friend Class frmBeamAnalysisUnits
         ' The drop in shear from the first point to the last equals the net vertical load, which
         ' checks the totals above.
         e.Graphics.DrawString(Format(SF_tot(1) - SF_tot(i_points), "0.00"), FontSmall, Brushes.Black, x9, y)
+        FontSmall.Dispose()
+        Fonttitle.Dispose()
 
 
     End Sub
@@ -236,7 +238,7 @@ Partial Friend Class frmBeamAnalysisUnits
         ' span gives 3.00.
         Me.lbl_dist.Text = Format(((hsc_cursor.Value - 1) / (Me.i_points - 1)) * mSpan, "#0.00")
         Me.lbl_shear.Text = Format(Me.SF_tot(Me.hsc_cursor.Value), "#0.00")
-        Me.lbl_moment.Text = Format(Me.BM_tot(Me.hsc_cursor.Value), "#0.00")
+        Me.lbl_moment.Text = Format(mBMplot * Me.BM_tot(Me.hsc_cursor.Value), "#0.00")
         Me.lbl_deflection.Text = Format(Me.delta_tot(Me.hsc_cursor.Value) / mcvL, "#0.00")
         Me.lbl_rotation.Text = Format(Me.rotation_tot(Me.hsc_cursor.Value), "#0.000E+00")
 
