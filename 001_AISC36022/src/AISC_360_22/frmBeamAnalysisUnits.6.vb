@@ -283,7 +283,7 @@ Partial Friend Class frmBeamAnalysisUnits
 				idx = CShort(dof(idx))
 				' Plain assignment relies on the merge above, which leaves at most one load per
 				' node and direction.
-				pglob(idx) = NLD(i, 3)
+				If idx <> 0 Then pglob(idx) = NLD(i, 3)
 			Next
 			For i = 1 To n_memb_loads
 				node1 = MLD(i, 1)
@@ -306,10 +306,11 @@ Partial Friend Class frmBeamAnalysisUnits
 					Case Is < 0
 						Error 5
 					Case 1
-						GoTo fem_ends
+						GoTo fem_dist
 					Case 2
 						GoTo fem_point
 				End Select
+fem_dist:
 				fem_a = dist_bc ^ 3 * (4 * elen - 3 * dist_bc) - dist_c ^ 3 * (4 * elen - 3 * dist_c)
 				fem_b = dist_c ^ 3 * (15 * dist_c * elen - 20 * dist_bc * elen - 12 * dist_c ^ 2 + 15 * dist_c * dist_bc) + dist_bc ^ 4 * (5 * elen - 3 * dist_bc)
 fem_ends:
