@@ -64,7 +64,11 @@ Partial Friend Class frmBeamAnalysisUnits
         Dim t1 As BeamLoad
 
         ic = FreeFile()
-        FileOpen(ic, fname, OpenMode.Output)
+        Try
+            FileOpen(ic, fname, OpenMode.Output)
+        Catch ex As Exception
+            Exit Sub
+        End Try
         If Err.Number > 0 Then Exit Sub
         mCurrentInputDataFile = fname
         Me.Text = "Calculate member forces.   File: " & fname
@@ -110,7 +114,11 @@ Partial Friend Class frmBeamAnalysisUnits
         Dim t1 As BeamLoad
 
         ic = FreeFile()
-        FileOpen(ic, fname, OpenMode.Input)
+        Try
+            FileOpen(ic, fname, OpenMode.Input)
+        Catch ex As Exception
+            Return False
+        End Try
         If Err.Number > 0 Then
             RestoreLoadData = False
         Else
@@ -171,26 +179,33 @@ Partial Friend Class frmBeamAnalysisUnits
 
                 mcLoads = New Collection
 
-                ' CShort throws on a line that is not a whole number in Short range, and the file
-                ' is then left open.
-                nLoads = CShort(LineInput(ic))
-                For i = 1 To nLoads
-                    t1 = New BeamLoad
-                    With t1
-                        .Index = CShort(LineInput(ic))
-                        .Description = LineInput(ic)
-                        .Key = CShort(LineInput(ic))
-                        .PointValue = CDbl(LineInput(ic))
-                        .UDL1 = CDbl(LineInput(ic))
-                        .UDL2 = CDbl(LineInput(ic))
-                        .Dist_a = CDbl(LineInput(ic))
-                        .Dist_b = CDbl(LineInput(ic))
-                    End With
-                    ' Each load is keyed by CStr(Index), so two loads in the file with the same
-                    ' Index make Collection.Add throw an ArgumentException part way through the
-                    ' read.
-                    mcLoads.Add(t1, CStr(t1.Index))
-                Next
+                ' CShort throws on a line that is not a whole number in Short range; the file
+                ' is then closed and the loads are cleared.
+                Try
+                    nLoads = CShort(LineInput(ic))
+                    For i = 1 To nLoads
+                        t1 = New BeamLoad
+                        With t1
+                            .Index = CShort(LineInput(ic))
+                            .Description = LineInput(ic)
+                            .Key = CShort(LineInput(ic))
+                            .PointValue = CDbl(LineInput(ic))
+                            .UDL1 = CDbl(LineInput(ic))
+                            .UDL2 = CDbl(LineInput(ic))
+                            .Dist_a = CDbl(LineInput(ic))
+                            .Dist_b = CDbl(LineInput(ic))
+                        End With
+                        ' Each load is keyed by CStr(Index), so two loads in the file with the same
+                        ' Index make Collection.Add throw an ArgumentException part way through the
+                        ' read.
+                        mcLoads.Add(t1, CStr(t1.Index))
+                    Next
+                Catch ex As Exception
+                    FileClose(ic)
+                    mcLoads = New Collection
+                    MsgBox("File is incompatible with this application.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "DATA ERROR")
+                    Return False
+                End Try
                 FileClose(ic)
                 ' Load the load data grid
                 LoadGridFromCollection()
@@ -272,6 +287,8 @@ Partial Friend Class frmBeamAnalysisUnits
         If (PrintCalcSheetHeaderNET(mRegisteredUser, e, False) = False) Then
             ' When the header cannot be printed, nothing else goes on the page. Otherwise the body
             ' starts at y = 180.
+            MyFont.Dispose()
+            bFont.Dispose()
             Return
         Else
             yc = 180
@@ -321,10 +338,10 @@ Partial Friend Class frmBeamAnalysisUnits
 
         e.Graphics.DrawString("Max shear force = " & Format(mMaxSF, "0.00"), MyFont, System.Drawing.Brushes.Black, i_col(0), yc)
         yc = yc + ht
-        ' The scrollbar value indexes SF_tot directly and maps to a distance as value / i_points *
-        ' span. Example: value 25, i_points 100, span 8 gives 2.0. The scrollbar range must stay
-        ' within the array bounds.
-        str = "Shear at " & Format(CDbl(hsc_cursor.Value) / CDbl(i_points) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
+        ' The scrollbar value indexes SF_tot directly and maps to a distance as (value - 1) /
+        ' (i_points - 1) * span, as the screen label does. Example: value 26, i_points 101, span 8
+        ' gives 2.0. The scrollbar range must stay within the array bounds.
+        str = "Shear at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(str, MyFont, System.Drawing.Brushes.Black, i_col(0), yc)
 
         ' The end values are centred vertically on the diagram: R1 at column 3, left of the
@@ -339,7 +356,9 @@ Partial Friend Class frmBeamAnalysisUnits
 
 
         PrintRect.Y = topVal
-        e.Graphics.DrawImage(ShearForceBMP(PrintRect.Width, PrintRect.Height, True), PrintRect)
+        Using sfBmp As Image = ShearForceBMP(PrintRect.Width, PrintRect.Height, True)
+            e.Graphics.DrawImage(sfBmp, PrintRect)
+        End Using
         yc = topVal + PrintRect.Height
 
         yc = yc + 2 * ht
@@ -349,7 +368,7 @@ Partial Friend Class frmBeamAnalysisUnits
 
         e.Graphics.DrawString("Max moment = " & Format(mMaxBM, "0.00"), MyFont, System.Drawing.Brushes.Black, i_col(0), yc)
         yc = yc + ht
-        str = "Moment at " & Format(CDbl(hsc_cursor.Value) / CDbl(i_points) * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
+        str = "Moment at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(str, MyFont, System.Drawing.Brushes.Black, i_col(0), yc)
         yc = yc + 3 * ht
 
@@ -370,10 +389,12 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString(str, MyFont, Brushes.Black, i_col(0), yc)
 
         yc = topVal + (PrintRect.Height / 2)
-        e.Graphics.DrawString(Format(BM_tot(1), "0.00"), MyFont, System.Drawing.Brushes.Black, i_col(3), yc)
-        e.Graphics.DrawString(Format(BM_tot(i_points), "0.00"), MyFont, System.Drawing.Brushes.Black, PrintRect.X + PrintRect.Width, yc)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(1), "0.00"), MyFont, System.Drawing.Brushes.Black, i_col(3), yc)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(i_points), "0.00"), MyFont, System.Drawing.Brushes.Black, PrintRect.X + PrintRect.Width, yc)
         PrintRect.Y = topVal
-        e.Graphics.DrawImage(BendingMomentBMP(PrintRect.Width, PrintRect.Height, True, True), PrintRect)
+        Using bmBmp As Image = BendingMomentBMP(PrintRect.Width, PrintRect.Height, True, True)
+            e.Graphics.DrawImage(bmBmp, PrintRect)
+        End Using
         yc = topVal + PrintRect.Height
         yc = yc + 2 * ht
 
@@ -423,6 +444,8 @@ Partial Friend Class frmBeamAnalysisUnits
 
         yc = yc + ht
         mCallingObject.PrintCodeCheckInterActionRatios(e, yc)
+        MyFont.Dispose()
+        bFont.Dispose()
 
 
 
@@ -545,6 +568,8 @@ Partial Friend Class frmBeamAnalysisUnits
         ' The last remaining load goes through the full clear rather than Remove.
         If mcLoads.Count = 1 Then
             cmd_clear_loads_Click()
+        ElseIf mgrdLoading_row + 1 > mcLoads.Count Then
+            Beep()
         Else
             ' Grid rows count from 0 and Collection items from 1, hence the +1. For example,
             ' selected grid row 2 removes item 3. The row is the last one clicked and defaults to
