@@ -106,7 +106,7 @@ Public Class frmBoltPryingForces_360
 		ElseIf mDhole >= mP Then
 			DisplayError(lblError, "Bolt hole D >= trib length of flange.")
 			Exit Sub
-		Else
+		ElseIf aDist <= 1.25 * mBoltOffset Then
 			DisplayError(lblError, "CLEAR")
 		End If
 
@@ -151,7 +151,7 @@ Public Class frmBoltPryingForces_360
 		If mAlpha < 0 Then
 			mAlphaUsed = 0
 		Else
-			mAlphaUsed = mAlpha
+			mAlphaUsed = Math.Min(mAlpha, 1.0)
 		End If
 
 		Select Case mDesignMethod
@@ -234,6 +234,7 @@ Public Class frmBoltPryingForces_360
 		If mD <= 0 Then DataError = True
 		If mDhole <= 0 Then DataError = True
 		If mT <= 0 Then DataError = True
+		If mB <= 0 Then DataError = True
 		If mP <= 0 Then DataError = True
 
 		If DataError Then
@@ -405,6 +406,8 @@ Public Class frmBoltPryingForces_360
 		e.Graphics.DrawImage(picTee.Image, CInt(x2), ypic)
 		e.Graphics.DrawImage(picAngle.Image, CInt(x5), ypic)
 
+		mNumFont.Dispose()
+		mBoldFont.Dispose()
 		Cursor.Current = Cursors.Default
 
 	End Sub
