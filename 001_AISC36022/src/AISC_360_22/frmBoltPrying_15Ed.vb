@@ -383,6 +383,7 @@ Public Class frmBoltPrying_15Ed
         'font
         Dim MyFont As New Font("Courier New", 10, FontStyle.Regular)
         Dim MyFontBold As New Font("Courier New", 10, FontStyle.Bold)
+        Try
 
 
         Dim FontHeight As Single = MyFont.GetHeight(e.Graphics)
@@ -545,6 +546,11 @@ Public Class frmBoltPrying_15Ed
         ThisLine += FontHeight
         e.Graphics.DrawString(Footer3, MyFont, Brushes.Black, XL, ThisLine)
 
+        Finally
+            MyFont.Dispose()
+            MyFontBold.Dispose()
+        End Try
+
         Cursor.Current = Cursors.Default
 
     End Sub
@@ -630,19 +636,25 @@ Public Class frmBoltPrying_15Ed
         ' The lines must be in the order FileSave writes them. Each Text assignment fires
         ' TextChanged, so Recalculateall runs after every line, and errors may show until the last
         ' value is read.
+        Try
         Using sr As IO.StreamReader = New IO.StreamReader(fname)
-            txtInput_0.Text = CDbl(sr.ReadLine.Trim) 'Flange Fu
-            txtInput_1.Text = CDbl(sr.ReadLine.Trim) 'Required bolt strength Tr (ASD or LRFD)
-            txtInput_2.Text = CDbl(sr.ReadLine.Trim) 'Web to CL of bolt
-            txtInput_3.Text = CDbl(sr.ReadLine.Trim) 'Bolt diameter db
-            txtInput_4.Text = CDbl(sr.ReadLine.Trim) 'trib length of flange per bolt
-            txtInput_5.Text = CDbl(sr.ReadLine.Trim) 'bolt spacing
-            txtInput_6.Text = CDbl(sr.ReadLine.Trim) 'Distance bolt CL to edge of flange
-            txtInput_7.Text = CDbl(sr.ReadLine.Trim) 'Diameter of bolt hole
-            txtInput_8.Text = CDbl(sr.ReadLine.Trim) 'Available tension per bolt
-            txtInput_9.Text = CDbl(sr.ReadLine.Trim) 'Flange thickness
+            txtInput_0.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'Flange Fu
+            txtInput_1.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'Required bolt strength Tr (ASD or LRFD)
+            txtInput_2.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'Web to CL of bolt
+            txtInput_3.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'Bolt diameter db
+            txtInput_4.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'trib length of flange per bolt
+            txtInput_5.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'bolt spacing
+            txtInput_6.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'Distance bolt CL to edge of flange
+            txtInput_7.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'Diameter of bolt hole
+            txtInput_8.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'Available tension per bolt
+            txtInput_9.Text = CDbl(sr.ReadLine.Trim).ToString(Globalization.CultureInfo.InvariantCulture) 'Flange thickness
 
         End Using
+        Catch ex As Exception
+            msg = "Could not read data file " & fname & vbNewLine & ex.Message
+            MsgBox(msg, MsgBoxStyle.Exclamation, "Open")
+            Exit Sub
+        End Try
 
         m_MruList.Add(fname)
 
