@@ -367,6 +367,8 @@ Partial Public Class frmMain
                 If mS.Shape = "O" Then
                     ' lblG5_Lv is enabled only for shape "O".
                     lblG5_Lv.Enabled = True
+                Else
+                    lblG5_Lv.Enabled = False
                 End If
             Else
                 txtMz_Torsion.Enabled = False
