@@ -70,6 +70,7 @@ Partial Public Class frmMain
         Dim fmsg As Short
         fmsg = FreeFile()
         FileOpen(fmsg, fname, OpenMode.Input)
+        Try
 
         'Check the design method. Do not want ASD data in LRFD method and vice versa
         inpLine = LineInput(fmsg)
@@ -78,8 +79,8 @@ Partial Public Class frmMain
         If InStr(inpLine, mDesignMethod) <= 0 Then 'check the design criteria
             msgline = "This AISC 360 is to " & mDesignMethod & "." & vbCrLf
             ' The file's method is shown as the text after the first nine characters of its first
-            ' line.
-            msgline = msgline & "The data file is to " & inpLine.ToString.Substring(9, inpLine.Length - 9) & vbCrLf
+            ' line (none when the line is shorter).
+            msgline = msgline & "The data file is to " & Mid(inpLine, 10) & vbCrLf
             msgline = msgline & "Do you wish to continue?" & vbCrLf
             response = MessageBox.Show(msgline, "DATA WARNING", MessageBoxButtons.YesNo)
             If response = System.Windows.Forms.DialogResult.No Then
@@ -155,6 +156,11 @@ Partial Public Class frmMain
         ' mDesignMethod has just been replaced by the value in the file. After a Yes at the method
         ' warning, the file's method is used from here on.
         mSteelThicknessCode = LineInput(fmsg).Trim
+
+        Catch
+            FileClose(fmsg)
+            Throw
+        End Try
 
         FileClose(fmsg)
 
@@ -662,9 +668,9 @@ Partial Public Class frmMain
                             .SectionIxx = mS.Ixx / 25.4 ^ 4 / 12 ^ 4
                             .SectionIyy = mS.Iyy / 25.4 ^ 4 / 12 ^ 4
                         Case "m"
-                            .SectionArea = mS.Area / 39.6 ^ 2 / 144.0#
-                            .SectionIxx = mS.Ixx / 39.6 ^ 4 / 12 ^ 4
-                            .SectionIyy = mS.Iyy / 39.6 ^ 4 / 12 ^ 4
+                            .SectionArea = mS.Area * (1000 / 25.4) ^ 2 / 144.0#
+                            .SectionIxx = mS.Ixx * (1000 / 25.4) ^ 4 / 12 ^ 4
+                            .SectionIyy = mS.Iyy * (1000 / 25.4) ^ 4 / 12 ^ 4
                     End Select
 
                 Case "UK"
