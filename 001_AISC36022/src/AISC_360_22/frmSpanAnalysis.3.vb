@@ -377,7 +377,7 @@ Partial Public Class frmSpanAnalysis
 
             y = y + sizfAnalysisOutput
             e.Graphics.DrawString("Maximum displacement  ", fontAnalysisOutput, Brushes.Black, xGridCol0, y)
-            e.Graphics.DrawString("= " & (mDy_max * 1000).ToString("0.00") & SF_u, fontAnalysisOutput, Brushes.Black, xGridCol3, y)
+            e.Graphics.DrawString("= " & (mDy_max * If(mUnits = "SI", 1000, 12)).ToString("0.00") & SF_u, fontAnalysisOutput, Brushes.Black, xGridCol3, y)
 
             y = y + 2.0 * sizfAnalysisOutput
             e.Graphics.DrawString("Shear Force", fontAnalysisOutput, Brushes.Black, xGridCol0, y)
@@ -483,6 +483,7 @@ Partial Public Class frmSpanAnalysis
                 e.Graphics.DrawString(ld.Dist_b - bm.StartOffset, fontAnalysisOutput, Brushes.Black, xGridCol6, y)
         End Select
         y = y + sizfAnalysisOutput
+        fontAnalysisOutput.Dispose()
 
     End Sub
 
