@@ -77,7 +77,7 @@ Partial Public Class frmSpanAnalysis
         Dim r As Int16
 
         For Each o In col
-            r = o.Index + 1
+            r = o.Index
 
             Select Case o.Key
                 Case Is = 1, 2 ' point load, moment
@@ -372,6 +372,11 @@ Partial Public Class frmSpanAnalysis
             DrawDeflectedShape(wid, hgt, x0, g)
         End If
 
+        g.Dispose()
+        LineBlack0.Dispose() : LineBlue2.Dispose() : LineGrid0.Dispose() : LineSpring3.Dispose() : LineSpring1.Dispose()
+        TextFont8.Dispose()
+        BrushRed.Dispose() : BrushBlack.Dispose() : BrushPinned.Dispose() : BrushSpringEnd.Dispose()
+
         Return bmp
 
     End Function
@@ -389,7 +394,7 @@ Partial Public Class frmSpanAnalysis
 
         ' Find max deflection
         mDy_max = Abs(mDy(1))
-        For i = 1 To mNumbNodesTotal - 1
+        For i = 1 To mNumbNodesTotal
             If Abs(mDy(i)) > mDy_max Then
                 mDy_max = Abs(mDy(i))
             End If
@@ -544,6 +549,11 @@ Partial Public Class frmSpanAnalysis
             upwardOffset = g.MeasureString(-(c.EndShear.ToString("0.0")), TextFont8).Width
             g.DrawString(-(c.EndShear.ToString("0.0")), TextFont8, Drawing.Brushes.Black, x1 - upwardOffset, y1)
         Next
+
+        g.Dispose()
+        LineBlack0.Dispose() : LineBlue2.Dispose() : LineGrid0.Dispose() : LineSpring3.Dispose() : LineSpring1.Dispose()
+        TextFont8.Dispose()
+        BrushRed.Dispose() : BrushBlack.Dispose() : BrushPinned.Dispose() : BrushSpringEnd.Dispose()
 
         Return bmp
 
