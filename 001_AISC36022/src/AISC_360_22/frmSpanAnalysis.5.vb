@@ -271,6 +271,17 @@ Partial Public Class frmSpanAnalysis
             End Select
         End If
 
+        gr.Dispose()
+        f1.Dispose()
+        dPenRed.Dispose()
+        dpen.Dispose()
+        dPenGray.Dispose()
+        dpenWhite.Dispose()
+        penLoad.Dispose()
+        dpenArrowred.Dispose()
+        dpenArrow.Dispose()
+        dpenLine.Dispose()
+
         Return bm
     End Function
 
