@@ -26,6 +26,7 @@ Partial Public Class frmSpanAnalysis
         Dim beam As cBeam
         Dim ld As cBeamLoad
 
+        Try
         s = LineInput(FileNm) 'run Date
         mUnits = LineInput(FileNm) 'metric or US Units
         mNumbSpans = CShort(Val(LineInput(FileNm)))
@@ -81,7 +82,9 @@ Partial Public Class frmSpanAnalysis
         Loop
         txt = txt.Substring(1)
 
-        FileClose(FileNm)
+        Finally
+            FileClose(FileNm)
+        End Try
 
         aa = txt.Split(",")
         ' These starting values are all 900 or more. Every later "< 900" test treats such a value
