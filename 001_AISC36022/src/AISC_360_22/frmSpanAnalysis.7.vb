@@ -57,7 +57,7 @@ Partial Public Class frmSpanAnalysis
             'Segments found to the left of the load
             If A >= ND(j, 1) And A < ND(j + 1, 1) Then
                 'Start and end points within one beam segment
-                If B < ND(j + 1, 1) Then
+                If B <= ND(j + 1, 1) Then
                     'Increment array
                     ArrayCount = ArrayCount + 1
 
