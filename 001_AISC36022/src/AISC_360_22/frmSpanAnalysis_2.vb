@@ -71,6 +71,7 @@ Partial Public Class frmSpanAnalysis
             sa.Solve2D()
         Catch ex As Exception
             s = "An error has occurred in the 2D analysis; " & vbCrLf & vbCrLf
+            Me.Cursor = Cursors.Arrow
             MsgBox(s & ex.ToString, MsgBoxStyle.Exclamation, "ERROR") : Exit Sub
         End Try
 
@@ -194,7 +195,7 @@ Partial Public Class frmSpanAnalysis
                 End If
             Next
             'check for negative end moment greater than mid span positive moment
-            If BmNegMax < 0 Then
+            If BmNegMax < 0 And Math.Abs(BmNegMax) > Math.Abs(BmPosMax) Then
                 beam.BM_span_i = indexMin
                 beam.BM_span = mBM_plot(indexMin)
             Else
