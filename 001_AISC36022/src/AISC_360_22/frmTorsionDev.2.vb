@@ -489,7 +489,7 @@ Partial Public Class frmTorsionDev
             g.P3 = objTD.P3
 
             If mLoadUnits = "UK" Then
-                g.Eyoung = 210000
+                g.Eyoung = mE_Young
             Else
                 g.Eyoung = 29000
             End If
