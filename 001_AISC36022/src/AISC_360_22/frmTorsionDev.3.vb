@@ -254,9 +254,13 @@ Partial Public Class frmTorsionDev
 
                 ' key is the grid row number counted from 1, and the new-entry row is skipped.
                 XX.key = r + 1
-                ' The collection key is the position as text. Two rows at the same position make
-                ' Collection.Add throw.
-                mcolCheckPoints.Add(XX, CStr(XX.Zdistance))
+                ' The collection key is the position as text. A row at a position already present
+                ' is added without a key.
+                If mcolCheckPoints.Contains(CStr(XX.Zdistance)) Then
+                    mcolCheckPoints.Add(XX)
+                Else
+                    mcolCheckPoints.Add(XX, CStr(XX.Zdistance))
+                End If
             End If
             r += 1
         Next
@@ -576,7 +580,7 @@ Partial Public Class frmTorsionDev
         If InStr(msg, mDesignMethod) <= 0 Then
             datamsg = "This AISC 360 is to " & mDesignMethod & "." & vbCrLf
             ' Skips the 9-character "AISC 360 " prefix, leaving the design method text.
-            datamsg = datamsg & "The data file is to " & msg.ToString.Substring(9, msg.Length - 9) & vbCrLf
+            datamsg = datamsg & "The data file is to " & Mid(msg, 10) & vbCrLf
             datamsg = datamsg & "Do you wish to continue?" & vbCrLf
             Dim dr As DialogResult = MessageBox.Show(datamsg, "DATA WARNING", MessageBoxButtons.YesNo)
             If dr = System.Windows.Forms.DialogResult.No Then
@@ -647,7 +651,7 @@ Partial Public Class frmTorsionDev
                     lblAlphaL.Enabled = True
                     txtAlphaL.Enabled = True
                 Else
-                    lblAlphaL.Enabled = True
+                    lblAlphaL.Enabled = False
                     txtAlphaL.Enabled = False
 
                 End If
