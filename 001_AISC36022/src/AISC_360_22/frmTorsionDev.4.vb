@@ -306,6 +306,8 @@ Partial Public Class frmTorsionDev
         yPos += lineHeight
         e.Graphics.DrawString(General1.Footer3, fontRegular, System.Drawing.Brushes.Black, xLeft, yPos)
         Dim strLine As String
+        fontRegular.Dispose()
+        fontBold.Dispose()
     End Sub
 
     ''' <summary>
@@ -365,6 +367,8 @@ Partial Public Class frmTorsionDev
             e.Graphics.DrawImage(picLoadcase.Image, 625, 200)
         Catch ex As Exception
         End Try
+        fontRegular.Dispose()
+        fontBold.Dispose()
     End Sub
 
 End Class
