@@ -215,8 +215,12 @@ Partial Public Class frmTorsionDev
         e.Graphics.DrawString(mchrSigma & "w + " & mchrSigma & "b", f9, Brushes.Black, x23, y)
         e.Graphics.DrawString(mchrtau & "t+" & mchrtau & "w+" & mchrtau & "b", f9, Brushes.Black, x24, y)
         e.Graphics.DrawString(mchrtau & "t+" & mchrtau & "w+" & mchrtau & "b", f9, Brushes.Black, x25, y)
-        e.Graphics.DrawString(mchrTheta & " deg", f9, Brushes.Black, x26, y)
-        e.Graphics.DrawString("IRmax", f9, Brushes.Black, x27, y)
+        If mUseCheckPointsTable Then
+            e.Graphics.DrawString(mchrTheta & " deg", f9, Brushes.Black, x26, y)
+            e.Graphics.DrawString("IRmax", f9, Brushes.Black, x27, y)
+        Else
+            e.Graphics.DrawString("IRmax", f9, Brushes.Black, x26, y)
+        End If
         y = y + fH
 
         If mUseCheckPointsTable Then
@@ -264,6 +268,9 @@ Partial Public Class frmTorsionDev
 
 
         End If
+
+        f9.Dispose()
+        f10.Dispose()
 
 
     End Sub
