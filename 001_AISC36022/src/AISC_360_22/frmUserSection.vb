@@ -120,8 +120,8 @@ Friend Class frmUserSection
 				'Check for []  RHS section
 				If mSectionShape = "[]" Then
 					' For example, a 100 wide RHS with tw = 60 gives 120 > 100 and is rejected,
-					' while tw = 50 gives 100, which is not > 100, and passes.
-					If (2 * mtw > mBf1) Then
+					' and tw = 50 gives 100, which is >= 100, and is also rejected.
+					If (2 * mtw >= mBf1) Then
 						Msg = "Web thickness >= (flange breadth) / 2 " & vbCrLf
 					End If
 				End If
@@ -308,14 +308,19 @@ Friend Class frmUserSection
                             optSymmetry_1.Checked = True
                             txtIn_5.Text = cP.Bflange2
                             txtIn_6.Text = cP.Tflange2
+                        Else
+                            optSymmetry_0.Checked = True
                         End If
                     End If
-                    ' A zero spacing leaves txtIn_7 with whatever text it already held.
+                    ' A zero spacing clears txtIn_7.
                     If cP.WebStiffenerCentres > 0 Then
                         txtIn_7.Text = cP.WebStiffenerCentres
+                    Else
+                        txtIn_7.Text = ""
                     End If
 
             End Select
+            cboPreviousSections.Text = mUserDescription
             cP = Nothing
 
         End If
@@ -388,15 +393,19 @@ Friend Class frmUserSection
 		
 		'As new sections are made, they are saved in a memory collection for re-use.
 
-        'Check that this isn't already there
+        'Check whether this is already there
         Dim FoundYet As Boolean
+		Dim FoundIndex As Integer
+		Dim Idx As Integer
 		' The user description is the lookup key. If an entry with the same description already
-		' exists, nothing is stored, and the older dimensions stay under that name.
+		' exists, it is replaced so the current dimensions are kept under that name.
 		For Each PS As cPreviousSection In mcPreviousSections
+			Idx += 1
 			If mUserDescription = PS.UniqueID Then
-				FoundYet = True
+				FoundIndex = Idx
 			End If
 		Next 
+		If FoundIndex > 0 Then mcPreviousSections.Remove(FoundIndex)
 		
 		If Not (FoundYet) Then
 			Dim PreviousSection As New cPreviousSection
@@ -647,11 +656,27 @@ Friend Class frmUserSection
                     myFont.Dispose()
                     mybrush.Dispose()
                 End If
+                P.Dispose()
 
         End Select
 		
+		myPen.Dispose()
+		myFont.Dispose()
+		mybrush.Dispose()
+		myblackbrush.Dispose()
+		RedBrush.Dispose()
+		GreenBrush.Dispose()
+		whitebrush.Dispose()
+		GR.Dispose()
+		
 		Return BM
 	End Function
+	
+	Private Sub RedrawSection()
+		Dim OldImage As System.Drawing.Image = Pic_draw.Image
+		Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+		If OldImage IsNot Nothing Then OldImage.Dispose()
+	End Sub
 	
 	
 	''' <summary>
@@ -665,7 +690,7 @@ Friend Class frmUserSection
 		' the form, so earlier entries stay available the next time it is shown.
 		mcPreviousSections = New Collection
 		
-		mUnits = "mm" 'default
+		If optUnits_in.Checked Then mUnits = "in" Else mUnits = "mm" 'default
 		
 		'Load a blank bitmap
 		optShape_UB_CheckedChanged() 'to set the screen defaults and draw the proper image.
@@ -907,7 +932,7 @@ Friend Class frmUserSection
 	End Sub
 	
     Private Sub txtIn_1_TextChanged() Handles txtIn_1.TextChanged
-		Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+		RedrawSection()
 	End Sub
 	
     Private Sub txtIn_2_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtIn_2.GotFocus
@@ -923,7 +948,7 @@ Friend Class frmUserSection
 	End Sub
 	
     Private Sub txtIn_2_TextChanged() Handles txtIn_2.TextChanged
-		Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+		RedrawSection()
 	End Sub
 	
     Private Sub txtIn_3_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtIn_3.GotFocus
@@ -941,7 +966,7 @@ Friend Class frmUserSection
     Private Sub txtIn_3_TextChanged() Handles txtIn_3.TextChanged
 		' A CHS uses only boxes 1 and 2, so changes in the other boxes do not redraw.
 		If mSectionShape <> "O" Then
-			Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+			RedrawSection()
 		End If
 	End Sub
 	
@@ -959,7 +984,7 @@ Friend Class frmUserSection
 	
     Private Sub txtIn_4_TextChanged() Handles txtIn_4.TextChanged
 		If mSectionShape <> "O" Then
-			Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+			RedrawSection()
 		End If
 	End Sub
 	
@@ -977,7 +1002,7 @@ Friend Class frmUserSection
 	
     Private Sub txtIn_5_TextChanged() Handles txtIn_5.TextChanged
 		If mSectionShape <> "O" Then
-			Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+			RedrawSection()
 		End If
 	End Sub
 	
@@ -995,7 +1020,7 @@ Friend Class frmUserSection
 	
     Private Sub txtIn_6_TextChanged() Handles txtIn_6.TextChanged
 		If mSectionShape <> "O" Then
-			Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+			RedrawSection()
 		End If
 	End Sub
 	
