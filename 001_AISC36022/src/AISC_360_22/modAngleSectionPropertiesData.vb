@@ -36,14 +36,20 @@ Module modAngleSectionPropertiesData
             FileOpen(sFile, fname, OpenMode.Input)
         Catch Res As Exception
             MsgBox(Res.ToString, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "File loading error")
+            lFileError = True
+            Exit Sub
         End Try
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
+        Try
         i = 0
         Do
 nextline:
             strFfila = LineInput(sFile)
-            If Left(strFfila, 1) = "*" Or Len(strFfila) = 0 Then GoTo nextline
+            If Left(strFfila, 1) = "*" Or Len(strFfila) = 0 Then
+                If EOF(sFile) Then Exit Do
+                GoTo nextline
+            End If
             i = i + 1
         Loop Until EOF(sFile)
         ' i now holds the last index, so ReDim sizes the arrays to exactly the counted data lines.
@@ -56,7 +62,10 @@ nextline:
         Do
 nextline2:
             strFfila = LineInput(sFile)
-            If Left(strFfila, 1) = "*" Then GoTo nextline2 'for lines starting with an astherisk
+            If Left(strFfila, 1) = "*" Or Len(strFfila) = 0 Then 'for lines starting with an astherisk
+                If EOF(sFile) Then Exit Do
+                GoTo nextline2
+            End If
             mSectID(i) = Mid(strFfila, 1, 16) 'Section label
             ' Fields are fixed-width columns. Val returns 0 for a blank field, which
             ' CalculateSectionProps treats as no table value.
@@ -77,7 +86,10 @@ nextline2:
 
             i = i + 1
         Loop Until EOF(sFile)
+        Finally
         FileClose(sFile)
+        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+        End Try
         GenerateCollection()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
