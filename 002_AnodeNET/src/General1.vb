@@ -86,9 +86,9 @@ Module General1
             ' Only the length of FilterString matters, not its text. FilterIndex is 1-based, so
             ' the first filter listed is preselected.
             If (Len(FilterString) <= 0) Then
-                .Filter = "All Files (*.*)|*.*|Text Files(*.txt)|*.txt|Batch Files (*.bat)|*.bat|Data files (*.dat)|*.dat|"
+                .Filter = "All Files (*.*)|*.*|Text Files(*.txt)|*.txt|Batch Files (*.bat)|*.bat|Data files (*.dat)|*.dat"
             Else
-                .Filter = "Section data files (*.dat)|*.dat|All files (*.*)|*.*|"
+                .Filter = "Section data files (*.dat)|*.dat|All files (*.*)|*.*"
             End If
             .FilterIndex = 1
 
@@ -168,8 +168,8 @@ Module General1
 
         ext = System.IO.Path.GetExtension(fname)
 
-        If ext = "pdf" Then
-            Shell(fname)
+        If String.Compare(ext, ".pdf", True) = 0 Then
+            ShowAnyFile(fname)
         Else
             ' Opens the compiled help file at its table of contents.
             Help.ShowHelp(frm, fname, HelpNavigator.TableOfContents)
@@ -275,11 +275,14 @@ PathError:
         Exit Sub
 TryAppFolder:
         s = My.Application.Info.DirectoryPath + "\notepad.exe"
+        On Error GoTo NotFound
         i = Shell(s, AppWinStyle.NormalFocus)
         On Error GoTo 0
         Exit Sub
 PathError:
         Resume TryAppFolder
+NotFound:
+        MsgBox("Cannot find NOTEPAD.EXE", MsgBoxStyle.Critical, "Path Error")
     End Sub
 
     Public Function SetFramePlottingScale(ByVal FrameWidth As Long, ByVal FrameHeight As Long, ByVal BorderWidthRatio As Double, ByVal CoordsArray As Double(,)) As Double
@@ -501,7 +504,7 @@ PathError:
         If FileExists(My.Application.Info.DirectoryPath + "\userlogo.bmp") Then
             MyUserImage = Image.FromFile(My.Application.Info.DirectoryPath + "\userlogo.bmp")
             e.Graphics.DrawImage(MyUserImage, LeftEdge, lineX)
-            MyUserImage = Nothing
+            MyUserImage.Dispose()
         Else
             e.Graphics.DrawString(RegisteredUser, f14b, Brushes.Black, LeftEdge, lineX)
         End If
@@ -525,7 +528,7 @@ PathError:
         e.Graphics.DrawString("Checked : ", f11, Brushes.Black, col6start, lineX)
         e.Graphics.DrawString("Date     :", f11, Brushes.Black, col3start, lineX)
         lineX += v14
-        e.Graphics.DrawLine(Pens.Black, LeftEdge, lineX, PageWidth, lineX)
+        e.Graphics.DrawLine(Pens.Black, LeftEdge, lineX, LeftEdge + PageWidth, lineX)
         lineX += v14
         e.Graphics.DrawString(mOutputTitle, f10b, Brushes.Black, LeftEdge + 10, lineX)
     End Sub
@@ -584,7 +587,7 @@ PathError:
         If FileExists(My.Application.Info.DirectoryPath + "\userlogo.bmp") Then
             MyUserImage = Image.FromFile(My.Application.Info.DirectoryPath + "\userlogo.bmp")
             e.Graphics.DrawImage(MyUserImage, LeftEdge, lineX)
-            MyUserImage = Nothing
+            MyUserImage.Dispose()
         Else
             e.Graphics.DrawString(RegisteredUser, f14b, Brushes.Black, LeftEdge, lineX)
         End If
@@ -608,7 +611,7 @@ PathError:
         e.Graphics.DrawString("Checked : ", f11, Brushes.Black, col6start, lineX)
         e.Graphics.DrawString("Date     :", f11, Brushes.Black, col3start, lineX)
         lineX += v14
-        e.Graphics.DrawLine(Pens.Black, LeftEdge, lineX, PageWidth, lineX)
+        e.Graphics.DrawLine(Pens.Black, LeftEdge, lineX, LeftEdge + PageWidth, lineX)
         lineX += v14
         e.Graphics.DrawString(mOutputTitle, f10b, Brushes.Black, LeftEdge + 10, lineX)
     End Sub
