@@ -195,6 +195,7 @@ Partial Friend Class frm_struct
         Catch ex As System.Exception
             Dim msg As String
             msg = "An error has occurred in the 2D analysis - x load; " + vbCrLf + vbCrLf
+            Me.Cursor = Cursors.Arrow
             MsgBox(msg & ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERROR")
             Exit Sub
         End Try
@@ -250,6 +251,7 @@ Partial Friend Class frm_struct
         Catch ex As System.Exception
             Dim msg As String
             msg = "An error has occurred in the 2D analysis - y load; " + vbCrLf + vbCrLf
+            Me.Cursor = Cursors.Arrow
             MsgBox(msg & ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERROR")
             Exit Sub
         End Try
