@@ -14,8 +14,8 @@ Partial Class frm_struct
 
     ''' <summary>
     ''' Only rows whose height, period and occurrence cells are all positive by Val become waves,
-    ''' packed into arrays from index 1 with no gaps; numb_waves is only assigned when a row is
-    ''' accepted.
+    ''' packed into arrays from index 1 with no gaps; numb_waves counts the rows accepted, 0 when
+    ''' none is.
     ''' </summary>
     Sub ReadFatigueWaveGrid()
         '10/9/98 Translated to Save heights and periods into arrays known to program
@@ -23,6 +23,7 @@ Partial Class frm_struct
         Dim iWave As Short
         Dim numbRows As Short
         numbRows = CShort(grid_fatigue.RowCount)
+        numb_waves = 0
         iWave = 1
         For gridIndex = 0 To numbRows
             If (Val(fncCellContents(gridIndex, 0)) > 0) And (Val(fncCellContents(gridIndex, 1)) > 0) And (Val(fncCellContents(gridIndex, 2)) > 0) Then
@@ -42,7 +43,7 @@ Partial Class frm_struct
         ReDim Preserve w_d(numb_waves + 1)
         ' Runs after numb_waves holds its final count.
         Redim_sec_arrays()
-        If numb_waves > 2 Then
+        If numb_waves >= 2 Then
             ' For example, with w_d(1) = 30 and four waves, w_d(2) to w_d(4) all become 30.
             For iWave = 2 To numb_waves
                 w_d(iWave) = w_d(1)
