@@ -255,7 +255,7 @@ Module modAnode
 
         wave.WaveHeight = w_H(i)
         wave.WavePeriod = w_T(i)
-        wave.StillWaterDepth = w_d(i)
+        wave.StillWaterDepth = w_d(If(i = 0, 0, 1))
         wave.Uposition = 0 ' not used, but no default values for Uposition, Vposition, so set to zero or blank error msg shows up
         wave.Vposition = a_depth
         wave.CalculateWaveData()
@@ -279,6 +279,8 @@ Module modAnode
             'u, u* is horizontal to the right +ve
             If wave.PointIsAboveSurface Then
                 AnodeInAir = True
+            Else
+                AnodeInAir = False
             End If
             u_vel(i) = wave.Uvelocity
             v_vel(i) = wave.Vvelocity
@@ -434,6 +436,7 @@ Module modAnode
                         ' Every row is compared with w_d(1), the fatigue water depth.
                         If a_depth > w_d(1) Then
                             frm_struct.DisplayError(frm_struct.lbl_error_L, "Anode is above SWL")
+                            Exit Sub
                         Else
                             calc_hydro(i, Cd_f, Cm_f)
                         End If
@@ -946,6 +949,9 @@ zzz:
         Loop Until EOF(w)
         FileClose(w)
         numb_waves = i
+        ReDim w_H(numb_waves)
+        ReDim w_T(numb_waves)
+        ReDim w_occur(numb_waves)
 
         FileOpen(w, fname, OpenMode.Input)             '  open file
         i = 0
@@ -958,18 +964,18 @@ zzz:
             End If
 
             j = j + 1
-            hydro_data = in_word.Split(" "c)
+            hydro_data = in_word.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
 
-            w_H(j) = Val(hydro_data(1))
-            w_T(j) = Val(hydro_data(2))
-            w_occur(j) = Val(hydro_data(3))
+            w_H(j) = Val(hydro_data(0))
+            w_T(j) = Val(hydro_data(1))
+            w_occur(j) = Val(hydro_data(2))
 
         Loop Until EOF(w)
         FileClose(w)
         'w_occur has to be a double variable (.5 etc in subs, but counted as an int for plotting)
 
-        ReDim w_H(numb_waves)
-        ReDim w_T(numb_waves)
+        ReDim Preserve w_H(numb_waves)
+        ReDim Preserve w_T(numb_waves)
         ReDim w_d(numb_waves)
         ReDim u_vel(numb_waves)
         ReDim v_vel(numb_waves)
@@ -983,7 +989,7 @@ zzz:
         ReDim F_v(numb_waves)
         ReDim S_b_c(numb_waves)
         ReDim S_b_d(numb_waves)
-        ReDim w_occur(numb_waves)
+        ReDim Preserve w_occur(numb_waves)
         ReDim w_damage_c(numb_waves)
         ReDim w_damage_d(numb_waves)
 
@@ -1195,7 +1201,7 @@ zzz:
             Exit Function
         End If
 
-        If t < 22 Then
+        If t < 32 Then
             Sb_cor = Sb
         Else
             Sb_cor = Sb / (32 / t) ^ 0.25
@@ -1971,7 +1977,7 @@ zzz:
         Dim lineheight As Single = myFont.GetHeight(e.Graphics)
         Dim pos As New SizeF(e.MarginBounds.X, e.MarginBounds.Y)
         mPageNumber = 0
-        e.Graphics.DrawString("Depth below still water level (m) = " & CStr(w_d(0)), myFont, Brushes.Black, Left_margin, y)
+        e.Graphics.DrawString("Depth below still water level (m) = " & CStr(w_d(1)), myFont, Brushes.Black, Left_margin, y)
         y = y + lineheight
         e.Graphics.DrawString("Depth below anode             (m) = " & CStr(a_depth), myFont, Brushes.Black, Left_margin, y)
         y = y + lineheight
@@ -1984,8 +1990,8 @@ zzz:
             e.Graphics.DrawString("not set.", myFont, Brushes.Black, w_SpaceTwo, y)
         End If
         y = y + lineheight
-        e.Graphics.DrawString("Cd = " & CStr(Cd_s), myFont, Brushes.Black, Left_margin, y)
-        e.Graphics.DrawString("Cm = " & CStr(Cm_s), myFont, Brushes.Black, w_SpaceTwo, y)
+        e.Graphics.DrawString("Cd = " & CStr(Cd_f), myFont, Brushes.Black, Left_margin, y)
+        e.Graphics.DrawString("Cm = " & CStr(Cm_f), myFont, Brushes.Black, w_SpaceTwo, y)
         e.Graphics.DrawString("Marine growth = " & CStr(a_growth) & " mm", myFont, Brushes.Black, w_SpaceFour, y)
         y = y + lineheight
         Dim vel_string As String = "Horizontal (u) velocity increase {1 + (Rtube/Rtotal)^2} = " & Format(vel_enhancement, "0.00")
@@ -2072,6 +2078,7 @@ zzz:
 
         Next
         y = y + lineheight
+        mPageCount = 0
         Print_fatigue_damage(e, y)
     End Sub
     Private Sub Print_fatigue_damage(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal y As Single)
@@ -2151,6 +2158,7 @@ zzz:
             End If
 
         Next
+        mPageCount = 0
         y = y + lineheight * 2
         e.Graphics.DrawString("Total damage", myFontb, Brushes.Black, Left_margin, y)
         e.Graphics.DrawString(Format(damage_tot_c, "0.000"), myFont, Brushes.Black, w_SpaceFive, y)
