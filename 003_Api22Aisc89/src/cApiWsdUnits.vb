@@ -566,10 +566,10 @@ Class cApiWsdUnits
       fb_allow = (0.72 - (0.58 * mFy * mS.depth) / (29000 * mS.tweb)) * mFy
       mFbxeqn = "(6.8)"
     Else
-      ' Above D/t 300 the message is shown and End stops the whole program, so no result is
+      ' Above D/t 300 the message is shown and an error is recorded, so no valid allowable is
       ' returned.
       MsgBox("Fall through in GetFbAllow, CHS", , "ERROR")
-      End
+      AddError("D/t > 300, allowable bending stress not defined. Invalid result")
     End If
     GetFbAllow = fb_allow
 
@@ -802,11 +802,11 @@ Class cApiWsdUnits
         If (mfac / fcr > 0.15) Then
             mIR4 = mfac / fcr
             ' At a ratio of 1 or more, the amplifier Cm/(1 - ratio) is infinite or negative.
-            ' Positive bending then raises an error and the 999 marker; zero or negative bending
+            ' Nonzero bending then raises an error and the 999 marker; zero bending
             ' only raises a warning and contributes nothing.
             If fcx >= 1 Then
                 mfac_Fex_warn = true
-                If mfbx > 0 Then
+                If mfbx <> 0 Then
                     fbx_max = 999
                   'error message is produced here for the calculations
                   ss = "fa / F'ex > 1  (6.23). Invalid result"
@@ -825,7 +825,7 @@ Class cApiWsdUnits
 
             If fcy >= 1 Then
                 mfac_Fey_warn = true
-                If mfby > 0 Then
+                If mfby <> 0 Then
                     fby_max = 999
                   'error message is produced here for the calculations
                   ss = "fa / F'ey > 1  (6.23). Invalid result"
@@ -1163,7 +1163,7 @@ L0:  MsgBox("Wave data inconsistant (length too short)", vbCritical, "ERROR")
       ' The axial factor here is SFx from Section3_2, the lower of the two axes.
       Sfa = (mSFx / mAllowSF)
       Sfr = 2 / mAllowSF
-      Sfb = (mFy / (mFbxAllow * mAllowSF))
+      Sfb = (mFy / mFbxAllow)
       ss="SFx = " & Format(Sfa, "0.00") & "    SFh = " & Format(Sfr, "0.00") & "    SFb = " & Format(Sfb, "0.00") & vbCrLf
       AddCalcDetails(ss)
 
@@ -1206,7 +1206,7 @@ L0:  MsgBox("Wave data inconsistant (length too short)", vbCritical, "ERROR")
     ' In compression, (6.26) is checked only when bending exceeds axial stress plus end thrust.
     ' Otherwise IR1 to IR3 keep earlier values.
     If fb > Math.Abs(mfac) + fh_end Then
-      fa = (mfac + fb - fh_end) * Sfa / (mFy)
+      fa = (fb - mfac - fh_end) * Sfa / (mFy)
       fr = (mfh / mFhc) * Sfr
 
       mIR1 = fa ^ 2
