@@ -269,6 +269,10 @@ Friend Class cValmeTroRun
             .lblCodeCheck_22.Text = ""
             .lblCodeCheck_23.Text = ""
             .lblCodeCheck_24.Text = ""
+            frmMain.lblMemberStresses_1.Text = ""
+            frmMain.lblMemberStresses_2.Text = ""
+            frmMain.lblMemberStresses_3.Text = ""
+            frmMain.lblMemberStresses_4.Text = ""
             '...........................section force ratio................................
             If mPax <> 0 Or mMxx <> 0 Or mMyy <> 0 Or mVy <> 0 Then
                 PassFail(.lblPass_Fail_0, mCC.ir10)
@@ -543,7 +547,7 @@ Friend Class cValmeTroRun
             .lbl_res_6.Text = "Allowable axial stresses (MPa)"
             .lbl_res_7.Text = "Facx" 'capital letter
             .lbl_res_8.Text = Format(mCC.FcxAllow, "0.0")
-            .lbl_res_9.Text = "Pcy ="
+            .lbl_res_9.Text = "Facy"
             .lbl_res_10.Text = Format(mCC.FcyAllow, "0.0")
         End With
     End Sub
@@ -940,8 +944,8 @@ Friend Class cValmeTroRun
         y += lineHeight
         e.Graphics.DrawString(" Shear (y)::          fv / Fv   = " & Format(mCC.ir10, "#0.00"), f10, Brushes.Black, X0, y)
         y = y + 2 * lineHeight
-        ' The verdict uses the first two sums and the shear ratio. A ratio of exactly 1.0 passes.
-        If ir1 <= 1 And ir2 <= 1 And mCC.ir10 <= 1 Then
+        ' The verdict uses all four sums and the shear ratio. A ratio of exactly 1.0 passes.
+        If ir1 <= 1 And ir2 <= 1 And ir3 <= 1 And ir4 <= 1 And mCC.ir10 <= 1 Then
             e.Graphics.DrawString("Section O.K.    use  " & mS.UserDescription, f10b, Brushes.Black, X30, y)
         Else
             e.Graphics.DrawString("Section fails", f10b, Brushes.Black, X30, y)
@@ -1177,6 +1181,7 @@ Friend Class cValmeTroRun
         fnum = FreeFile()
         FileOpen(fnum, fname, OpenMode.Input)
         count = 0
+        Try
         Do
             ' A blank line is not skipped, and CDbl raises an error on it.
             Do
@@ -1200,6 +1205,8 @@ Friend Class cValmeTroRun
                         frmMain.txtInput_4.Text = CDbl(Mid(rec, 10, 20))
                     Case 5
                         frmMain.txtInput_5.Text = CDbl(Mid(rec, 10, 20))
+                    Case 6
+                        frmMain.txtInput_6.Text = CDbl(Mid(rec, 10, 20))
                     Case 7
                         frmMain.txtInput_7.Text = CDbl(Mid(rec, 10, 20))
                     Case 8
@@ -1216,7 +1223,9 @@ Friend Class cValmeTroRun
                 If count = 11 Then mFy = CDbl(Mid(rec, 10, 20))
             End If
         Loop While Not EOF(fnum)
-        FileClose(fnum)
+        Finally
+            FileClose(fnum)
+        End Try
     End Sub
 
     ''' <summary>
