@@ -98,8 +98,8 @@ Friend Class frmBoltPryingForces_89
             Exit Sub
         End If
 
-        ' This hides the label, including any warning set above.
-        DisplayError(lblError, "CLEAR")
+        ' This hides the label, unless the a > 1.25b warning was set above.
+        If A <= 1.25 * mBoltOffset Then DisplayError(lblError, "CLEAR")
 
         ' Delta must stay above zero, because it divides into alpha' and alpha. The check above
         ' ensures this. With d' 0.8125 and p 3.25, delta = 0.75.
@@ -133,13 +133,13 @@ Friend Class frmBoltPryingForces_89
         ' and tf/tc 0.875/1.491 (squared 0.344): alpha = 1.333 * (2.178 - 1) = 1.57.
         mAlpha = (1 / mDelta) * ((mT / mB) / ((mTf / mtc) ^ 2) - 1)
 
-        ' A negative alpha is taken as zero, which makes Q zero. Alpha is not capped at 1 here.
+        ' A negative alpha is taken as zero, which makes Q zero. Alpha above 1 is taken as 1.
         If mAlpha < 0 Then
             mAlphaUsed = 0
-        Else : mAlphaUsed = mAlpha
+        Else : mAlphaUsed = Math.Min(mAlpha, 1)
         End If
 
-        ' With B 20, delta 0.75, alpha 1.57, rho 0.684 and (tf/tc)^2 0.344, Q is about 5.55.
+        ' With B 20, delta 0.75, alpha used 1, rho 0.684 and (tf/tc)^2 0.344, Q is about 3.53.
         mQ = mB * mDelta * mAlphaUsed * Lambda * (mTf / mtc) ^ 2
 
         '-------------------------------
@@ -202,6 +202,7 @@ Friend Class frmBoltPryingForces_89
     Private Sub DataCheck(ByRef DataError As Boolean)
 
         lblError.Text = ""
+        lblError.Visible = True
 
         If mFy <= 0 Then DataError = True
         If mFlangeOutstand <= 0 Then DataError = True
@@ -210,6 +211,7 @@ Friend Class frmBoltPryingForces_89
         If mD <= 0 Then DataError = True
         If mDhole <= 0 Then DataError = True
         If mT <= 0 Then DataError = True
+        If mB <= 0 Then DataError = True
         If mP <= 0 Then DataError = True
 
         If DataError = True Then
@@ -442,6 +444,9 @@ Friend Class frmBoltPryingForces_89
         yFigureStart = 800
         e.Graphics.DrawImage(picTee.Image, CInt(C0), yFigureStart)
         e.Graphics.DrawImage(picAngle.Image, CInt(C4), yFigureStart)
+
+        PrintFont.Dispose()
+        Printfont_bold.Dispose()
 
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
 
