@@ -315,9 +315,9 @@ Public Class cAISC_360_angle
         End If
         AddCalcDetails("")
 
-        ' Legs within 2% of each other count as equal; 4.05 x 4.00 gives 1.0125. The flag is only
-        ' ever set True here.
-        If (mS.Breadth / mS.Depth > 0.98) And (mS.Breadth / mS.Depth < 1.02) Then mIsEqualLeg = True
+        ' Legs within 2% of each other count as equal; 4.05 x 4.00 gives 1.0125. The flag is set
+        ' afresh here on each call.
+        mIsEqualLeg = (mS.Breadth / mS.Depth > 0.98) And (mS.Breadth / mS.Depth < 1.02)
 
         ' Order matters: GetSectionStresses fills the point stresses that F10 reads for LTB and
         ' LLB, and Chapter_H reads the strengths set by D, E5, F10 and G.
@@ -439,18 +439,16 @@ Public Class cAISC_360_angle
         ' length by its own radius of gyration.
         Select Case mE5_case
             Case "a"
-                If Not mE5_shortleg Then
                     ' L1/rxx picks the formula; the limit is 80 for case a and 75 for case b.
                     If mE5_L1 / mS.rxx <= 80 Then
                         Lcy = 72 + 0.75 * (mE5_L1 / mS.ryy)
                     Else
                         Lcy = 72 + 1.25 * (mE5_L1 / mS.ryy)
                     End If
-                End If
-                ' For a short-leg connection, or Depth/Breadth under 1.7, a term in
+                ' For a short-leg connection with Depth/Breadth under 1.7, a term in
                 ' ((Depth/Breadth)^2 - 1) is added and the result is kept at no less than a
                 ' fraction of L1/rzz.
-                If mE5_shortleg Or mS.Depth / mS.Breadth < 1.7 Then
+                If mE5_shortleg And mS.Depth / mS.Breadth < 1.7 Then
                     Lcy = Lcy + 4 * (((mS.Depth / mS.Breadth) ^ 2) - 1)
                     Lcy = Math.Max(Lcy, 0.9 * mE5_L1 / mS.rzz)
                 End If
@@ -458,14 +456,12 @@ Public Class cAISC_360_angle
 
 
             Case "b"
-                If Not mE5_shortleg Then
                     If mE5_L1 / mS.rxx <= 75 Then
                         Lcy = 60 + 0.8 * (mE5_L1 / mS.ryy)
                     Else
                         Lcy = 45 + 1 * (mE5_L1 / mS.ryy)
                     End If
-                End If
-                If mE5_shortleg Or mS.Depth / mS.Breadth < 1.7 Then
+                If mE5_shortleg And mS.Depth / mS.Breadth < 1.7 Then
                     Lcy = Lcy + 6 * (((mS.Depth / mS.Breadth) ^ 2) - 1)
                     Lcy = Math.Max(Lcy, 0.82 * mE5_L1 / mS.rzz)
                 End If
@@ -509,7 +505,7 @@ Public Class cAISC_360_angle
             If Lcy <= 4.71 * Math.Sqrt(mEyoung / (E7_Q * mFy)) Then
                 mFcr_1 = E7_Q * ((0.658) ^ (E7_Q * mFy / nyy)) * mFy
             Else
-                mFcr_1 = 0.877 * mFy
+                mFcr_1 = 0.877 * nyy
             End If
 
             'Buckling in the z plane
@@ -517,14 +513,14 @@ Public Class cAISC_360_angle
             If Lcz <= 4.71 * Math.Sqrt(mEyoung / (E7_Q * mFy)) Then
                 mFcr_2 = E7_Q * ((0.658) ^ (E7_Q * mFy / nzz)) * mFy
             Else
-                mFcr_2 = 0.877 * mFy
+                mFcr_2 = 0.877 * nzz
             End If
         Else
             nzz = 286218.52763159137 / (Lcy ^ 2)
             If Lcy <= 4.71 * Math.Sqrt(mEyoung / (E7_Q * mFy)) Then
                 mFcr_1 = E7_Q * ((0.658) ^ (E7_Q * mFy / nzz)) * mFy
             Else
-                mFcr_1 = 0.877 * mFy
+                mFcr_1 = 0.877 * nzz
             End If
             mFcr_2 = mFcr_1
         End If
@@ -635,9 +631,11 @@ Public Class cAISC_360_angle
             fMnz3 = Math.Abs(mS.Zvv3 * mFy)
 
             ' Principal axes: 1.5 x the smallest of the three point yield moments, point 3
-            ' included.
-            Mn_YLD1 = 1.5 * Math.Min(Math.Min(fMnw1, fMnw2), fMnw3)
-            Mn_YLD2 = 1.5 * Math.Min(Math.Min(fMnz1, fMnz2), fMnz3)
+            ' included where its modulus is not zero.
+            Mn_YLD1 = 1.5 * Math.Min(fMnw1, fMnw2)
+            If mS.Zuu3 <> 0 Then Mn_YLD1 = Math.Min(Mn_YLD1, 1.5 * fMnw3)
+            Mn_YLD2 = 1.5 * Math.Min(fMnz1, fMnz2)
+            If mS.Zvv3 <> 0 Then Mn_YLD2 = Math.Min(Mn_YLD2, 1.5 * fMnz3)
 
             AddCalcDetails("F10.1 Yeilding. principal axes.")
             AddCalcDetails(" Mny  to points   1          2         3")
@@ -878,16 +876,20 @@ Public Class cAISC_360_angle
             My2 = -1
         End If
 
-        ' The larger of the two point values is returned, so a -1 from one point never wins over a
+        ' The smaller positive point value is returned, so a -1 from one point never wins over a
         ' positive value. When both are -1, LLB does not apply.
         If Mn_LLB1 < 0 And Mn_LLB2 < 0 Then
             Mn_LLB_major = -1
+        ElseIf Mn_LLB1 > 0 And Mn_LLB2 > 0 Then
+            Mn_LLB_major = Math.Min(Mn_LLB1, Mn_LLB2)
         ElseIf Mn_LLB1 > 0 Or Mn_LLB2 > 0 Then
             Mn_LLB_major = Math.Max(Mn_LLB1, Mn_LLB2)
         End If
 
         If My1 < 0 And My2 < 0 Then
             Mn_LLB_minor = -1
+        ElseIf My1 > 0 And My2 > 0 Then
+            Mn_LLB_minor = Math.Min(My1, My2)
         ElseIf My1 > 0 Or My2 > 0 Then
             Mn_LLB_minor = Math.Max(My1, My2)
         End If
