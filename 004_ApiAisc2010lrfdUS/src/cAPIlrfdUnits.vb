@@ -699,7 +699,7 @@ Friend Class cAPIlrfdUnits
 
         AddCalcDetails("Av = " & Format(asv * mcvA, "0.00") & _
                        "      fv = " & Format(mFv * mcvF, "0.00") & _
-                       "    Fv = " & Format(mFvn * mcvP, "0.00"))
+                       "    Fv = " & Format(mFvn * mcvF, "0.00"))
         AddCalcDetails("fv/" & Chr(248) & "Fv = " & Format(mIR10, "0.00") & vbCrLf)
 
         ' Clamped after the report line, so the report can show a value above 99.99.
@@ -769,8 +769,8 @@ Friend Class cAPIlrfdUnits
 
         AddCalcDetails("LambdaX = " & Format(mLambdaX, "0.00") & _
                        "    LambdaY = " & Format(mLambdaY, "0.00"))
-        AddCalcDetails("Fcnx = " & Format(mFcnx * mcvP, "0.00") & _
-                       "   Fcny = " & Format(mFcny * mcvP, "0.00"))
+        AddCalcDetails("Fcnx = " & Format(mFcnx * mcvF, "0.00") & _
+                       "   Fcny = " & Format(mFcny * mcvF, "0.00"))
         ' The smaller axis capacity governs IR1 in eqn_D_3_2_1.
         If mFcnx < mFcny Then
             mFcn_min = mFcnx
@@ -808,7 +808,7 @@ Friend Class cAPIlrfdUnits
         fbx_cap = fby_cap
 
         ' Round section: the same moment capacity is used for both axes.
-        mMnx = mFbn * mS.Sxx
+        mMnx = mFbn * mS.Zxx
         mMny = mMnx
 
         AddCalcDetails("D/t = " & Format(mS.Depth / mS.tweb, "0.00"))
