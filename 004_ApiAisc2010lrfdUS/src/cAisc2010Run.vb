@@ -607,12 +607,14 @@ Friend Class cAisc2010Run
     End Sub
     Private Sub DisplayAISCresults()
         Dim Const_block As Single
+        Dim denom As Single = 1
+        If mUnits = "US" Then denom = 12
         With frmMain
             .lbl_res_1.Text = "Chapter F"
             .lbl_res_2.Text = "Mcx ="
-            .lbl_res_3.Text = Format(mCC.Mnx_cap, "0.0")
+            .lbl_res_3.Text = Format(mCC.Mnx_cap / denom, "0.0")
             .lbl_res_4.Text = "Mcy  ="
-            .lbl_res_5.Text = Format(mCC.Mny_cap, "0.0")
+            .lbl_res_5.Text = Format(mCC.Mny_cap / denom, "0.0")
 
             .lbl_res_6.Text = "Axial strengths"
             If mPu < 0 Then                                                     'tension
@@ -1145,8 +1147,8 @@ Friend Class cAisc2010Run
 
             e.Graphics.DrawString("Required capacity moments (Appendix 8.2.1 for P-" & mchrdelta & " effects). B2 is taken as zero.", font10, Brushes.Black, x_left, y)
             y = y + Lineheigth
-            e.Graphics.DrawString("Mrx = " & Format(mCC.B1_Mux, "##,##0.00"), font10, Brushes.Black, x_left, y)
-            e.Graphics.DrawString("Mry = " & Format(mCC.B1_Muy, "##,##0.00"), font10, Brushes.Black, x_5, y)
+            e.Graphics.DrawString("Mrx = " & Format(mCC.B1_Mux / denom, "##,##0.00"), font10, Brushes.Black, x_left, y)
+            e.Graphics.DrawString("Mry = " & Format(mCC.B1_Muy / denom, "##,##0.00"), font10, Brushes.Black, x_5, y)
             e.Graphics.DrawString(uni3, font10, Brushes.Black, X_7, y)
             y = y + 2 * Lineheigth
 
@@ -1444,10 +1446,10 @@ ByRef y As Single)
                 Brushes.Black, X_7, y)
                 y = y + Lineheigth
             End If
-            e.Graphics.DrawString("Mn(x) = " & Format(.Mnx, "0.0"), font10, _
+            e.Graphics.DrawString("Mn(x) = " & Format(.Mnx / denom, "0.0"), font10, _
             Brushes.Black, x_left, y)
 
-            e.Graphics.DrawString("Mn(y) = " & Format(.Mny, "0.0"), font10, _
+            e.Graphics.DrawString("Mn(y) = " & Format(.Mny / denom, "0.0"), font10, _
           Brushes.Black, x_5, y)
             e.Graphics.DrawString(uni_m, font10, _
                 Brushes.Black, X_7, y)
@@ -1545,7 +1547,7 @@ ByRef y As Single)
                 mobjWord.selection.typetext("Lp = " & Format(mCC.Lp, "0.0") & vbTab & "Lr = " & Format(mCC.Lr, "0.0") & uni & vbCrLf)
 
             End If
-            mobjWord.selection.typetext("Mn(x) = " & Format(.Mnx, "0.0") & vbTab & "Mn(y) = " & Format(.Mny, "0.0") & uni_m & vbCrLf)
+            mobjWord.selection.typetext("Mn(x) = " & Format(.Mnx / denom, "0.0") & vbTab & "Mn(y) = " & Format(.Mny / denom, "0.0") & uni_m & vbCrLf)
             If mCodeToUse = "LRFD" Then
 
                 mobjWord.selection.font.Bold = True
