@@ -81,6 +81,9 @@ Partial Friend Class cApiLrfdRunUS
         y = y + fonth
         e.Graphics.DrawString(Footer3, normFont, Brushes.Black, x1, y)
 
+        normFont.Dispose()
+        boldFont.Dispose()
+
     End Sub
     ''' <summary>
     ''' Builds the same sheet in a new Word document based on the toolkit.dot template in the
@@ -340,6 +343,8 @@ Partial Friend Class cApiLrfdRunUS
         y = y + fonth
 
 
+        normFont.Dispose()
+        boldFont.Dispose()
     End Sub
 
 
