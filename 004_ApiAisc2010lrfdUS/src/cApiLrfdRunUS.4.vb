@@ -37,14 +37,14 @@ Partial Friend Class cApiLrfdRunUS
                 .typetext(vbTab & strForce & vbTab & "       kip-ft" & vbCrLf)
             End If
             .typetext(" Axial load (P)  = " & Format(mPu, "##,##0.00") & vbTab)
-            .typetext(" Moment x-x (Mx) = " & Format(mMux, "##,##0.00") & vbCrLf)
+            .typetext(" Moment x-x (Mx) = " & Format(mMux / UnitConvertion, "##,##0.00") & vbCrLf)
             If mS.Shape = "O" Then
                 .typetext(" Shear (vect sum) = " & Format(mVuy, "##,##0.00") & vbTab)
             Else
                 .typetext(" Shear load (Vy) = " & Format(mVuy, "##,##0.00") & vbTab)
             End If
-            ' Only My is divided by UnitConvertion, so with US units a stored kip-in value prints
-            ' in kip-ft under the header, e.g. 1200 becomes 100.00. P, Mx and the shear print as
+            ' Mx and My are divided by UnitConvertion, so with US units a stored kip-in value prints
+            ' in kip-ft under the header, e.g. 1200 becomes 100.00. P and the shear print as
             ' stored.
             .typetext(" Moment y-y (My) = " & Format(mMuy / UnitConvertion, "##,##0.00") & vbCrLf & vbCrLf)
             If mApplyAPIhydro Then
@@ -107,6 +107,9 @@ Partial Friend Class cApiLrfdRunUS
         Else
             e.Graphics.DrawString("Section fails", n10FontBoldUnderline, Brushes.Black, col3, y)
         End If
+        n10FontPlain.Dispose()
+        n10FontBold.Dispose()
+        n10FontBoldUnderline.Dispose()
 
     End Sub
 
