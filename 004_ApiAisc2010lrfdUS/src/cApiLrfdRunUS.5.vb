@@ -43,9 +43,9 @@ Partial Friend Class cApiLrfdRunUS
 				sum1 = .ir1 + .ir2 + .ir3
                 If mCC.D_3_3_1_A_negative = True Then
                     e.Graphics.DrawString("(D.3.4-1)  tension, A is -ve, fx = fb - ft + 0.5fh", print_font, Brushes.Black, column1_x, y)
-                    e.Graphics.DrawString(Format(.ir1, "#0.00") & " + ", print_font, Brushes.Black, column1_x, y)
-                    e.Graphics.DrawString(Format(.ir2, "#0.00") & " = ", print_font, Brushes.Black, column1_x, y)
-                    e.Graphics.DrawString(Format(sum1, "#0.00"), print_font, Brushes.Black, column1_x, y)
+                    y += text_height
+                    line = Format(.ir1, "#0.00") & " + " & Format(.ir2, "#0.00") & " = " & Format(sum1, "#0.00")
+                    e.Graphics.DrawString(line, print_font, Brushes.Black, column5_x, y)
                 Else
 
                     e.Graphics.DrawString("(D.3.3-1)   tension", print_font, Brushes.Black, column1_x, y)
@@ -94,6 +94,8 @@ Partial Friend Class cApiLrfdRunUS
 		End With
 		' Leaves a blank line after the block.
 		y += text_height
+		print_font.Dispose()
+		header_font.Dispose()
 	End Sub
 	
 	''' <summary>
