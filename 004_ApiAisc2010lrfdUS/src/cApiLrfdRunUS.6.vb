@@ -118,6 +118,8 @@ Partial Friend Class cApiLrfdRunUS
         ' units.
         e.Graphics.DrawString("Lx/rx = " & Format(mLcolx / mS.rxx, "###0.0 "), printFont, System.Drawing.Brushes.Black, x0, y)
         e.Graphics.DrawString("Ly/ry = " & Format(mLcoly / mS.ryy, "###0.0 "), printFont, System.Drawing.Brushes.Black, x4, y)
+        printFont.Dispose()
+        printFontbld.Dispose()
 
 
     End Sub
@@ -208,6 +210,8 @@ Partial Friend Class cApiLrfdRunUS
             ' Adds a blank line after either branch, so the next block starts clear of the checks.
             y = y + dy
         End With
+        printFont.Dispose()
+        printFontbld.Dispose()
 
 
     End Sub
