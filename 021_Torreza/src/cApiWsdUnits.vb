@@ -520,7 +520,7 @@ Friend Class cApiWsdUnits
             mFbxeqn = "(3.2.3-1c)"
         Else
             MsgBox("Fall through in GetFbAllow, CHS", MsgBoxStyle.OkOnly, "ERROR")
-            End
+            AddError("D/t > 300, allowable bending stress not defined. Invalid result")
         End If
     End Function
     Private Sub Section3_2()
@@ -712,7 +712,7 @@ Friend Class cApiWsdUnits
                 ' From section 3.3.1-3&4      One degree of freedom vibration mode
                 If fa_Fex >= 1 Then
                     mfac_Fex_warn = True
-                    If mfbx > 0 Then
+                    If mfbx <> 0 Then
                         Cmx_fbx_1_less_fa_Fex = 999
                         AddError("fa / F'ex > 1  (3.3.1-4). Invalid result")
                         AddCalcDetails("ERROR 3.3.1-4, fa/F'ex > 1. Invalid result")
@@ -727,7 +727,7 @@ Friend Class cApiWsdUnits
                 End If
                 If fa_Fey >= 1 Then
                     mfac_Fey_warn = True
-                    If mfby > 0 Then
+                    If mfby <> 0 Then
                         Cmy_fby_1_less_fa_Fey = 999
                         AddError("fa / F'ey > 1  (3.3.1-4). Invalid result")
                         AddCalcDetails("ERROR 3.3.1-4, fa/F'ey > 1. Invalid result")
@@ -993,7 +993,7 @@ ErrHandler:
             SFx = mSFx / mAllowSF
             SFh = 2 / mAllowSF
             ' SFb = Fy/Fb. For example, Fb = 0.75*Fy gives SFb = 1.333.
-            SFb_DofT_over_Db = mFy / (mFbxAllow * mAllowSF)
+            SFb_DofT_over_Db = mFy / mFbxAllow
             AddCalcDetails("SFx = " & Format(SFx, "0.00") & "    SFh = " & Format(SFh, "0.00") & "    SFb = " & Format(SFb_DofT_over_Db, "0.00") & vbCrLf)
             mIR4 = (mfac + Coef_fhe_div_fhc) * SFx / mFxc
             mIR5 = fb_StarStar / mFy * SFb_DofT_over_Db
@@ -1020,7 +1020,7 @@ ErrHandler:
             '*******************Now the code for checking equation 3.3.3-1 for CYL ************************************
 
             If fb_StarStar > Abs(mfac) + Coef_fhe_div_fhc Then
-                StressIC = (mfac + fb_StarStar - Coef_fhe_div_fhc) * SFx / mFy
+                StressIC = (fb_StarStar - mfac - Coef_fhe_div_fhc) * SFx / mFy
                 Tensile_test = mfh / mFhc * SFh
                 mIR1 = StressIC ^ 2
                 mIR2 = Tensile_test ^ 2
