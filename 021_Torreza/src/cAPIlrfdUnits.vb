@@ -671,7 +671,7 @@ Class cAPIlrfdUnits
         ' Allowable compressive stress
         Fallow = mPhi_b * mFbn
         Flocal = Fallow
-        mMnx = mFbn * mS.Sxx 'Nominal M for x-x axis
+        mMnx = mFbn * mS.Zxx 'Nominal M for x-x axis
         ' A round tube has the same section about both axes, so the y capacity copies the x one.
         mMny = mMnx
         AddCalcDetails("D/t = " & Format(mS.Depth / mS.tweb, "0.00"))
@@ -812,9 +812,9 @@ Class cAPIlrfdUnits
         Dim fac_b As Single = (1.0 / (mPhi_b * mFbn))
         '
         If mfac_Fey_warn Then
-            If mfby > 0.0 Then
-                ' 99 forces a failing bending ratio when there is positive bending stress to
-                ' amplify; zero or negative stress gives 0.
+            If mfby <> 0.0 Then
+                ' 99 forces a failing bending ratio when there is bending stress to
+                ' amplify; zero stress gives 0.
                 Fby = 99.0
             Else
                 Fby = 0.0
@@ -824,7 +824,7 @@ Class cAPIlrfdUnits
         End If
         '
         If mfac_Fex_warn Then
-            If mfbx > 0.0 Then
+            If mfbx <> 0.0 Then
                 Fbx = 99.0
             Else
                 Fbx = 0.0
