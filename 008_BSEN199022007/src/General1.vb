@@ -104,9 +104,9 @@ Module General1
             .Title = "Select section data file, " & fname
             fname = ""
             If Len(FilterString) <= 0 Then
-                .Filter = "All Files (*.*)|*.*|Text Files(*.txt)|*.txt|Batch Files (*.bat)|*.bat|Data files (*.dat)|*.dat|"
+                .Filter = "All Files (*.*)|*.*|Text Files(*.txt)|*.txt|Batch Files (*.bat)|*.bat|Data files (*.dat)|*.dat"
             Else
-                .Filter = "Section data files (*.dat)|*.dat|All files (*.*)|*.*|"
+                .Filter = "Section data files (*.dat)|*.dat|All files (*.*)|*.*"
             End If
             ' FilterIndex counts from 1, so this selects the first filter pair.
             .FilterIndex = 1
@@ -183,8 +183,8 @@ Module General1
 
             Dim ext As String
             ext = Path.GetExtension(fname)
-            If ext = "pdf" Then
-                Shell(fname, AppWinStyle.MinimizedFocus)
+            If String.Compare(ext, ".pdf", True) = 0 Then
+                ShowAnyFile(fname)
             Else
                 'Options are .Index, .KeywordSearch, .TableOfContents
                 Help.ShowHelp(frm, fname, HelpNavigator.TableOfContents)
@@ -591,7 +591,7 @@ errtrap:
             fname2 = My.Application.Info.DirectoryPath & "\userlogo.bmp"
             img = System.Drawing.Image.FromFile(fname2)
             e.Graphics.DrawImage(img, leftPrintAreaborder, YPos)
-            img = Nothing
+            img.Dispose()
         Else
             e.Graphics.DrawString(RegisteredUser, fof, Brushes.Black, leftPrintAreaborder, YPos)
         End If
@@ -616,7 +616,7 @@ errtrap:
         e.Graphics.DrawString("Date     :", fontstyle2, Brushes.Black, rev_left_margin, YPos)
         YPos = YPos + FontHeight1
         ' Create pen and draw line. 
-        e.Graphics.DrawLine(Pens.Black, leftPrintAreaborder, YPos, PrintAreaWidth, YPos)
+        e.Graphics.DrawLine(Pens.Black, leftPrintAreaborder, YPos, leftPrintAreaborder + PrintAreaWidth, YPos)
         YPos = YPos + FontHeight1
         e.Graphics.DrawString(mOutputTitle, fontstyle4, Brushes.Black, leftPrintAreaborder + 10, YPos)
 
@@ -677,7 +677,7 @@ errtrap:
             fname2 = My.Application.Info.DirectoryPath & "\userlogo.bmp"
             img = System.Drawing.Image.FromFile(fname2)
             e.Graphics.DrawImage(img, leftPrintAreaborder, YPos)
-            img = Nothing
+            img.Dispose()
         Else
             e.Graphics.DrawString(RegisteredUser, fof, Brushes.Black, leftPrintAreaborder, YPos)
         End If
@@ -702,7 +702,7 @@ errtrap:
         e.Graphics.DrawString("Date     :", fontstyle2, Brushes.Black, rev_left_margin, YPos)
         YPos = YPos + FontHeight1
         ' Create pen and draw line. 
-        e.Graphics.DrawLine(Pens.Black, leftPrintAreaborder, YPos, PrintAreaWidth, YPos)
+        e.Graphics.DrawLine(Pens.Black, leftPrintAreaborder, YPos, leftPrintAreaborder + PrintAreaWidth, YPos)
         YPos = YPos + FontHeight1
         e.Graphics.DrawString(mOutputTitle, fontstyle4, Brushes.Black, leftPrintAreaborder + 10, YPos)
 
