@@ -97,9 +97,9 @@ Module General1
             fname = ""
             ' Only whether FilterString is empty matters; its text is never used as the filter.
             If Len(FilterString) <= 0 Then
-                .Filter = "All Files (*.*)|*.*|Text Files(*.txt)|*.txt|Batch Files (*.bat)|*.bat|Data files (*.dat)|*.dat|"
+                .Filter = "All Files (*.*)|*.*|Text Files(*.txt)|*.txt|Batch Files (*.bat)|*.bat|Data files (*.dat)|*.dat"
             Else
-                .Filter = "Section data files (*.dat)|*.dat|All files (*.*)|*.*|"
+                .Filter = "Section data files (*.dat)|*.dat|All files (*.*)|*.*"
             End If
             ' FilterIndex is 1-based, so the first filter pair is preselected.
             .FilterIndex = 1
@@ -157,8 +157,8 @@ Module General1
         If FileExists(fname) Then
             Dim Extension As String
             Extension = System.IO.Path.GetExtension(fname)
-            If Extension = "pdf" Then
-                Shell(fname, AppWinStyle.MinimizedFocus)
+            If String.Compare(Extension, ".pdf", True) = 0 Then
+                ShowAnyFile(fname)
             Else
                 System.Windows.Forms.Help.ShowHelp(frm, fname, System.Windows.Forms.HelpNavigator.TableOfContents)
             End If
@@ -273,11 +273,14 @@ ErrHandler:
 L0:
         Dim FileName As String
         FileName = My.Application.Info.DirectoryPath & "\notepad.exe"
+        On Error GoTo L2
         pid = Shell(FileName, AppWinStyle.NormalFocus)
         Exit Sub
 
 L1:
         Resume L0
+L2:
+        MsgBox("Cannot find NOTEPAD.EXE", MsgBoxStyle.Critical, "Path Error")
 
     End Sub
 
@@ -493,6 +496,7 @@ L1:
         If FileExists(My.Application.Info.DirectoryPath & "\userlogo.bmp") Then
             logo = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\userlogo.bmp")
             e.Graphics.DrawImage(logo, Lmargin, ypos)
+            logo.Dispose()
         Else
             e.Graphics.DrawString(RegisteredUser, sectionheadingfont, Brushes.Black, Lmargin, ypos)
         End If
@@ -523,7 +527,7 @@ L1:
         e.Graphics.DrawString("Checked : ", BodyFont, Brushes.Black, LineYbot, ypos)
         e.Graphics.DrawString("Date     :", BodyFont, Brushes.Black, LineXpos3, ypos)
         ypos = ypos + cline
-        e.Graphics.DrawLine(System.Drawing.Pens.Black, Lmargin, ypos, pagewidth, ypos)
+        e.Graphics.DrawLine(System.Drawing.Pens.Black, Lmargin, ypos, Lmargin + pagewidth, ypos)
         ypos = ypos + cline
 
         e.Graphics.DrawString(mOutputTitle, MainTitleFont, Brushes.Black, Lmargin + 10, ypos)
@@ -570,6 +574,7 @@ L1:
         If FileExists(My.Application.Info.DirectoryPath & "\userlogo.bmp") Then
             logo = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\userlogo.bmp")
             e.Graphics.DrawImage(logo, Lmargin, ypos)
+            logo.Dispose()
         Else
             e.Graphics.DrawString(RegisteredUser, sectionheadingfont, Brushes.Black, Lmargin, ypos)
         End If
@@ -600,7 +605,7 @@ L1:
         e.Graphics.DrawString("Checked : ", BodyFont, Brushes.Black, LineYbot, ypos)
         e.Graphics.DrawString("Date     :", BodyFont, Brushes.Black, LineXpos3, ypos)
         ypos = ypos + cline
-        e.Graphics.DrawLine(System.Drawing.Pens.Black, Lmargin, ypos, pagewidth, ypos)
+        e.Graphics.DrawLine(System.Drawing.Pens.Black, Lmargin, ypos, Lmargin + pagewidth, ypos)
         ypos = ypos + cline
 
         e.Graphics.DrawString(mOutputTitle, MainTitleFont, Brushes.Black, Lmargin + 10, ypos)
