@@ -251,7 +251,7 @@ Partial Public Class frmAISC360_16_joints
                     i = m_CHS_K_CompressionBrace
                     bi = m_CHS_K_TensionBrace
                     mIR(i, 1) = Math.Abs(mP_r(i) / mP_c(i))
-                    mIR(bi, 2) = Math.Abs(mP_r(bi) / mP_c(i))
+                    mIR(bi, 1) = Math.Abs(mP_r(bi) / mP_c(bi))
                     Dim dblsum As Double = mIR(i, 1)
                     AddCalcDetails("Pr " & i & " = " & (mP_r(i) * mcvP).ToString("0.00"))
                     AddCalcDetails("Pr" & i & "/Pc" & i & " = " & mIR(i, 1).ToString("0.00"))
