@@ -250,5 +250,101 @@ Namespace ValmeTroApi
                 Next
             End Try
         End Sub
+
+        ''' <summary>
+        ''' A user tube 1000 x 12 (A = 37247 mm2, Z = 9.091e6 mm3, D/t 83.3, grade 43: Fy 275), 10 m
+        ''' long, allowable stress factor 1.33, Mx 1800 kNm (fb = 198.0 MPa), 20 m under water
+        ''' (still water 100 m, wave 2 m x 150 m: head 20.43 m, fh = 8.56 MPa, 0.5 fh = 4.28).
+        ''' </summary>
+        Private Shared Function TubeUnderWater(pax As String) As Api22_Aisc89.frmMain
+            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            Dim f = Api22_Aisc89.My.MyProject.Forms.frmMain
+            f.Show()
+            Ui.Pump()
+            f.cmdUserSection.PerformClick()
+            Ui.Pump()
+            Dim u = Api22_Aisc89.My.MyProject.Forms.frmUserSection
+            u.optShape_CHS.Checked = True
+            u.txtIn_1.Text = "1000"
+            u.txtIn_2.Text = "12"
+            Ui.Dismissing(Sub() u.cmdApply.PerformClick())
+            f.txtInput_3.Text = "10000"
+            f.txtInput_4.Text = "10000"
+            f.txtInput_5.Text = "10000"
+            f.txtInput_6.Text = "1.33"
+            f.txtInput_7.Text = pax
+            f.txtInput_8.Text = "1800"
+            Ui.Pump()
+            Dim done As Boolean
+            Ui.Dismissing(Function()
+                              f.cmdHydroData.PerformClick()
+                              Return Nothing
+                          End Function, answerFor:=
+                Function(d)
+                    Dim h = TryCast(d, Api22_Aisc89.frmHydroData)
+                    If h Is Nothing Then Return DialogResult.OK
+                    If Not done Then
+                        done = True
+                        h.BeginInvoke(New Action(Sub()
+                                                     h.txtInput_0.Text = "100"
+                                                     h.txtInput_1.Text = "20"
+                                                     h.txtInput_2.Text = "2"
+                                                     h.txtInput_3.Text = "150"
+                                                     h.cmdApplyData.PerformClick()
+                                                 End Sub))
+                    End If
+                    Return DialogResult.None
+                End Function)
+            Ui.Pump()
+            Assert.Equal("(6.27)", f.lblCodeCheck_5.Text)
+            Return f
+        End Function
+
+        ''' <summary>
+        ''' Fb = (0.72 - 0.58 Fy D/(E t)) Fy x 1.33 = 239.0 (6.8) already holds the factor, so
+        ''' SFb = Fy/Fb and the bending term of (6.27) is fb/Fb = 198.0/239.0 = 0.83 (not 0.62).
+        ''' With 2000 kN compression (fa = 53.70) the tension side of (6.26) takes fb - fa - 0.5 fh =
+        ''' 140.0: SFx = 1.756/1.33 = 1.320, A = 140.0 x 1.320/275 = 0.672, A^2 = 0.45 (not 1.41).
+        ''' </summary>
+        <Fact>
+        Public Sub HydrostaticChecksTakeTheStressFactorOnceAndTheNetTension()
+            Dim f = TubeUnderWater("2000")
+            Try
+                Assert.Equal("fbx = 198.00", f.lblMemberStresses_2.Text)
+                Assert.Equal("239.0", f.lbl_res_3.Text)
+                Assert.Equal("0.83", f.lblCodeCheck_7.Text)
+                Assert.Equal("0.45 +", f.lblCodeCheck_1.Text)
+            Finally
+                For Each g In Application.OpenForms.Cast(Of Form)().ToList()
+                    g.Close()
+                Next
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' With no axial load (6.27) 0.85, (6.28) 0.51 and (6.29) 0.44 pass, but (6.26) fails:
+        ''' A = (198.0 - 4.28) x 1.320/275 = 0.93, B = 8.56 x 1.504/25.34 = 0.51, 0.86 + 0.26 + 0.28
+        ''' = 1.41. The screen marks it failed, so the printed sheet must not say Section O.K.
+        ''' </summary>
+        <Fact>
+        Public Sub PrintedSheetFailsWhenAHydrostaticCheckFails()
+            Dim f = TubeUnderWater("0")
+            Try
+                Assert.Equal("1.41", f.lblCodeCheck_4.Text)
+                Assert.True(f.lblPass_Fail_1.Visible AndAlso f.lblPass_Fail_1.Text = "X")
+                Dim before = Frame2DUi.Pdfs()
+                Ui.Dismissing(Function()
+                                  f.mnuPrint.PerformClick()
+                                  Return Nothing
+                              End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+                Dim text = Frame2DUi.PdfText(Frame2DUi.NewPdfs(before))
+                Assert.Contains("0.86 + 0.26 + 0.28 = 1.41", text)
+                Assert.Contains("Section fails", text)
+            Finally
+                For Each g In Application.OpenForms.Cast(Of Form)().ToList()
+                    g.Close()
+                Next
+            End Try
+        End Sub
     End Class
 End Namespace
