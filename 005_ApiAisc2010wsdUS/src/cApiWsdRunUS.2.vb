@@ -314,6 +314,8 @@ Partial Friend Class cApiWsdRunUS
         e.Graphics.DrawString(Footer3, ArialFont, Brushes.Black, dLeft, dLine)
 
 
+        ArialFont.Dispose()
+        ArialFontBold.Dispose()
     End Sub
 
 
