@@ -190,6 +190,8 @@ Partial Friend Class cApiWsdRunUS
         End If
 
 
+        prnFont.Dispose()
+        prnFontBold.Dispose()
     End Sub
     ''' <summary>
     ''' Unlike the printer version, this writes fv and fh even when the hydro check is off. Only the
