@@ -96,6 +96,8 @@ Partial Friend Class cApiWsdRunUS
         e.Graphics.DrawString("Elastic Mod x,y   = " & Format(mS.Zxx, "###,###,###"), fontRegular, Brushes.Black, myXCol5, y)
 
         y += rowHeight * 2
+        fontRegular.Dispose()
+        fontBold.Dispose()
     End Sub
 
     Private Sub PrintSectionDataWord()
@@ -262,6 +264,8 @@ Partial Friend Class cApiWsdRunUS
             y += rowHeight
         End If
         y += rowHeight
+        fontRegular.Dispose()
+        fontBold.Dispose()
     End Sub
 
     Public Sub PrintDesignLoadsWord()
