@@ -52,6 +52,9 @@ Partial Friend Class cApiWsdRunUS
             e.Graphics.DrawString("Section fails", oneBoldFont, Brushes.Black, x4, y)
         End If
         y = y + 2 * lineHeight
+        drgFont.Dispose()
+        oneBoldFont.Dispose()
+        underlineFont.Dispose()
         Exit Sub
     End Sub
     Public Sub PrintCodeCheckInterActionRatiosWord()
@@ -155,6 +158,8 @@ Partial Friend Class cApiWsdRunUS
             End If
         End If
         y = y + lineHeight
+        drgFont.Dispose()
+        oneBoldFont.Dispose()
     End Sub
 #End Region
     
