@@ -230,6 +230,8 @@ Partial Class cApiWsdRunUS
         y = y + 2 * fontheight
 
 
+        printfont.Dispose()
+        boldfont.Dispose()
     End Sub
     ''' <summary>
     ''' The interaction sums are returned ByRef for the caller. Only those assigned on the chosen
@@ -322,5 +324,7 @@ Partial Class cApiWsdRunUS
         End If
 
 
+        printfont.Dispose()
+        boldfont.Dispose()
     End Sub
 End Class
