@@ -66,6 +66,31 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>L4X4X1/2 strut, 240 in about both principal axes (E5 case c): its Euler load
+        ''' pi^2 x 29000 x 2.251 / 240^2 = 11.2 kip, so 50 kip fails, axial ratio 50 / (0.9 x 0.877 x 11.2) = 5.66.</summary>
+        <Fact>
+        Public Sub SlenderAngleStrutFailsAboveItsEulerLoad()
+            Dim f = Start()
+            Try
+                f.mnuAngleSection.PerformClick()
+                Ui.Pump()
+                Dim a = Opened(Of frmAISC_360_angle)()
+                a.cboSection.SelectedIndex = a.cboSection.FindStringExact("American")
+                Ui.Pump()
+                a.lstSections.SelectedIndex = a.lstSections.FindStringExact("L4X4X1/2")
+                a.optE5_c.Checked = True
+                a.txtE5_L1.Text = "240"
+                a.txtE5_L2.Text = "240"
+                a.txtPax.Text = "50"
+                a.cmdRun.PerformClick()
+                Ui.Pump()
+                Assert.Equal(5.66, Val(a.lblOut_12.Text), 1)
+                Assert.True(AnyFail(a, "lblPassFail"))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         <Fact>
         Public Sub TeeSectionPassesAndFailsOnMoment()
             Dim f = Start()
