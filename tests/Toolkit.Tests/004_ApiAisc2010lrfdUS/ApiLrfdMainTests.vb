@@ -169,6 +169,64 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>W8X31 fully braced, as above: phi.Mnx = 82.08 kip-ft shows alike in the Chapter F
+        ''' results and in the capacities.</summary>
+        <Fact>
+        Public Sub AiscMomentCapacityShowsInKipFeetInBothPanels()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.txtInput_3.Text = "0"
+                f.txtInput_8.Text = "41.04"
+                Ui.Pump()
+                Assert.Equal("82.1", f.lbl_Mx_dat.Text)
+                Assert.Equal("82.1", f.lbl_res_3.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>A tubular bent, with no axial load, by exactly the phi.Mnx it shows reaches a
+        ''' (D.3.2-2) bending ratio of 1.00: the ratio takes fb = M / elastic modulus against phi.Fbn.</summary>
+        <Fact>
+        Public Sub ApiTubularBentByItsShownCapacityGivesARatioOfOne()
+            Dim f = Start()
+            Try
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
+                Ui.Pump()
+                f.txtInput_7.Text = "0"
+                f.txtInput_8.Text = "10"
+                Ui.Pump()
+                f.txtInput_8.Text = f.lbl_Mx_dat.Text.Replace(",", "")
+                Ui.Pump()
+                Assert.Equal("1.00", f.lblCodeCheck_9.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>The Word report of a tubular check gives Mx in kip-ft as typed.</summary>
+        <Fact>
+        Public Sub ApiTubularWordReportGivesTheMomentAsTyped()
+            Dim f = Start()
+            Try
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
+                Ui.Pump()
+                f.txtInput_7.Text = "10"
+                f.txtInput_8.Text = "10"
+                Ui.Pump()
+                Dim t0 = Now.AddSeconds(-1)
+                Ui.Dismissing(Sub() f.mnuPrintWord.PerformClick())
+                Dim doc = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Word_*.txt").Select(Function(p) New IO.FileInfo(p)).Where(Function(i) i.LastWriteTime >= t0).OrderBy(Function(i) i.LastWriteTime).LastOrDefault()
+                Assert.NotNull(doc)
+                Assert.Contains("Moment x-x (Mx) = 10.00", IO.File.ReadAllText(doc.FullName))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         <Fact>
         Public Sub ShapeFiltersPropertiesPlotAndUserSection()
             Dim f = Start()
