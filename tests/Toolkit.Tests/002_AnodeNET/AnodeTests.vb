@@ -105,6 +105,36 @@ Public Class AnodeTests
     End Sub
 
     <Fact>
+    Public Sub FatigueWavesOpenedFromFileThenAnodeChanged()
+        Dim f = OpenAnode()
+        f.tabLoading.SelectedIndex = 2
+        f.txt_hydro_8.Text = "100"
+        f.txt_hydro_9.Text = "0.7"
+        f.txt_hydro_10.Text = "2.0"
+        f.txt_hydro_11.Text = "80"
+        f.txt_hydro_12.Text = "50"
+        Ui.Pump()
+        Dim file = Ui.FileIn("anode_three_waves.dat")
+        IO.File.WriteAllText(file, "* Comment.  program Anode, fatigue wave data" & vbCrLf &
+                             "* Height (m), T (sec), occurrances......." & vbCrLf &
+                             "2   6   1000000" & vbCrLf & "5   9   10000" & vbCrLf & "8   11   100" & vbCrLf)
+        Ui.WithFile(f.dlgOpen, file, Sub() f.cmd_load_restore.PerformClick())
+        Ui.Pump()
+        Assert.Equal(3, f.grid_fatigue.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+        ' Every fatigue wave stands in the one fatigue water depth (100 m), the third one too.
+        f.txt_a_in_6.Text = "250"
+        Ui.Pump()
+        Assert.Equal("", f.lbl_error_L.Text.Trim())
+        Assert.Equal("Fatigue wave loading", f.lbl_results_0.Text)
+        Assert.Equal(3, f.lst_results.Items.Count)
+        ' Stress range of the core (third column): the 8 m wave loads the anode more than the 5 m one.
+        Dim sb = Function(row As Integer) Val(CStr(f.lst_results.Items(row)).Split(ControlChars.Tab)(2))
+        Assert.True(sb(2) > sb(1) AndAlso sb(1) > 0)
+        IO.File.Delete(file)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub AnodeDataSavedAndOpenedAgain()
         Dim f = OpenAnode()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "anode_test.dat")
