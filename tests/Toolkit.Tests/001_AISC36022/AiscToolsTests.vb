@@ -181,4 +181,88 @@ Public Class AiscJointTests
             AiscMemberTests.CloseAll()
         End Try
     End Sub
+
+    ''' <summary>Opens the joint form for a round-section K gap joint in US units.</summary>
+    Private Shared Function OpenCircularKGap() As AISC_360_22.frmAISC360_22_joints
+        Dim f = AiscMemberTests.StartForm()
+        f.mnuChaptK_joints.PerformClick()
+        Dim j = AiscMemberTests.Opened(Of AISC_360_22.frmAISC360_22_joints)()
+        j.optUnits_US.Checked = True
+        j.optSectionCHS.Checked = True
+        j.optUserSection.Checked = True
+        j.optJoint_2.Checked = True
+        Return j
+    End Function
+
+    ''' <summary>
+    ''' A round K gap joint whose brace 2 is the compression brace: the brace 2 row shows brace 2's
+    ''' own ratio, Pr 2 / Pc 2, and the brace 1 row brace 1's (Pc values as listed beside them).
+    ''' </summary>
+    <Fact>
+    Public Sub CircularKGapBraceTwoInCompressionShowsItsOwnRatio()
+        Try
+            Dim j = OpenCircularKGap()
+            j.txtIn_01.Text = "10" : j.txtIn_03.Text = "0.5" : j.txtIn_04.Text = "46"
+            j.txtIn_11.Text = "5" : j.txtIn_13.Text = "0.25" : j.txtIn_15.Text = "45" : j.txtIn_16.Text = "-10"
+            j.txtIn_21.Text = "8" : j.txtIn_23.Text = "0.4" : j.txtIn_25.Text = "45" : j.txtIn_26.Text = "50"
+            j.txtIn_gap.Text = "1"
+            j.txtIn_Lend.Text = "30"
+            Dim pc1 = Val(j.lblOut_5.Text.Split("="c)(1))
+            Dim pc2 = Val(j.lblOut_6.Text.Split("="c)(1))
+            Assert.True(pc1 > 0 And pc2 > 0, j.lblOut_5.Text & " / " & j.lblOut_6.Text)
+            Assert.Equal("Brace 2", j.lblRes_20.Text)
+            Assert.Equal((50 / pc2).ToString("0.00  +"), j.lblRes_21.Text)
+            Assert.Equal("Brace 1", j.lblRes_10.Text)
+            Assert.Equal((10 / pc1).ToString("0.00  +"), j.lblRes_11.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' K1.3 end distance of a round chord, l_end >= D (1.25 - beta / 2) with D the chord diameter:
+    ''' with D = 10, brace 1 (beta 0.5) needs 10 and brace 2 (beta 0.8) needs 8.5. An end distance
+    ''' of 9 fails brace 1 only, and the joint's strengths are halved.
+    ''' </summary>
+    <Fact>
+    Public Sub CircularKGapShortEndDistanceHalvesStrength()
+        Try
+            Dim j = OpenCircularKGap()
+            j.txtIn_01.Text = "10" : j.txtIn_03.Text = "0.5" : j.txtIn_04.Text = "46"
+            j.txtIn_11.Text = "5" : j.txtIn_13.Text = "0.25" : j.txtIn_15.Text = "45" : j.txtIn_16.Text = "20"
+            j.txtIn_21.Text = "8" : j.txtIn_23.Text = "0.4" : j.txtIn_25.Text = "45" : j.txtIn_26.Text = "-20"
+            j.txtIn_gap.Text = "1"
+            j.txtIn_Lend.Text = "30"
+            Dim pc1 = Val(j.lblOut_5.Text.Split("="c)(1))
+            Dim pc2 = Val(j.lblOut_6.Text.Split("="c)(1))
+            Assert.True(pc1 > 0 And pc2 > 0, j.lblOut_5.Text & " / " & j.lblOut_6.Text)
+            j.txtIn_Lend.Text = "9"
+            Assert.Equal(pc1 / 2, Val(j.lblOut_5.Text.Split("="c)(1)), 2)
+            Assert.Equal(pc2 / 2, Val(j.lblOut_6.Text.Split("="c)(1)), 2)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Round K gap joint with braces wider than the chord less two walls (Db = 9.5 > D - 2t = 9):
+    ''' punching shear (K3-1) does not apply, so each brace keeps its positive K3-4/K3-5 strength.
+    ''' </summary>
+    <Fact>
+    Public Sub CircularKGapWideBracesKeepPositiveStrength()
+        Try
+            Dim j = OpenCircularKGap()
+            j.txtIn_01.Text = "10" : j.txtIn_03.Text = "0.5" : j.txtIn_04.Text = "46"
+            j.txtIn_11.Text = "9.5" : j.txtIn_13.Text = "0.5" : j.txtIn_15.Text = "45" : j.txtIn_16.Text = "20"
+            j.txtIn_21.Text = "9.5" : j.txtIn_23.Text = "0.5" : j.txtIn_25.Text = "45" : j.txtIn_26.Text = "-20"
+            j.txtIn_gap.Text = "1.2"
+            j.txtIn_Lend.Text = "30"
+            Assert.StartsWith("Pc 1", j.lblOut_5.Text)
+            Assert.True(Val(j.lblOut_5.Text.Split("="c)(1)) > 0, j.lblOut_5.Text)
+            Assert.True(Val(j.lblOut_6.Text.Split("="c)(1)) > 0, j.lblOut_6.Text)
+            Assert.DoesNotContain("(K3-1)", j.lblOut_5.Text & j.lblOut_6.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
 End Class
