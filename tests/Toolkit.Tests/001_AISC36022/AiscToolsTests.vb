@@ -265,4 +265,30 @@ Public Class AiscJointTests
             AiscMemberTests.CloseAll()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Table K3.2A limits the brace walls of an RHS T joint to B/t <= 35: a 8 x 8 x 0.2 brace
+    ''' (B/t = 40) on a stocky chord makes the check invalid and no strength is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub RhsTJointSlenderBraceIsOutsideTableLimits()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            f.mnuChaptK_joints.PerformClick()
+            Dim j = AiscMemberTests.Opened(Of AISC_360_22.frmAISC360_22_joints)()
+            j.optUnits_US.Checked = True
+            j.optSectionRHS.Checked = True
+            j.optUserSection.Checked = True
+            j.optJoint_0.Checked = True
+            j.txtIn_01.Text = "10" : j.txtIn_02.Text = "10" : j.txtIn_03.Text = "0.5" : j.txtIn_04.Text = "46"
+            j.txtIn_11.Text = "8" : j.txtIn_12.Text = "8" : j.txtIn_13.Text = "0.2" : j.txtIn_15.Text = "90"
+            j.txtIn_Lend.Text = "20"
+            j.txtIn_16.Text = "-10"
+            Assert.Equal("Table K3.2A. Some limits exceeded", j.lblerror.Text)
+            Assert.Contains("B/t (tension) = 40.00 > 35", j.txtMessages.Text)
+            Assert.Equal("", j.lblOut_5.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
 End Class
