@@ -123,6 +123,31 @@ Public Class AiscTorsionTests
     End Sub
 
     ''' <summary>
+    ''' Two check points at one distance, each side of a point load (shear +1 and -1 kip): the
+    ''' check runs and lists both.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoCheckPointsAtOneDistance()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            Ui.Dismissing(Sub() f.mnuTorsionUBChannel.PerformClick())
+            Dim t = AiscMemberTests.Opened(Of AISC_360_22.frmTorsionDev)()
+            Dim item = t.lsvLoadCases.Items(1)
+            t.lsvLoadCases.FocusedItem = item
+            item.Selected = True
+            t.txtSpan.Text = "10"
+            t.txtTorque.Text = "1"
+            t.dgvFlexPoints.Rows.Add("5", "0", "1")
+            t.dgvFlexPoints.Rows.Add("5", "0", "-1")
+            Ui.Dismissing(Sub() AiscMemberTests.Press(t.btnRunCheck))
+            Assert.Equal(2, t.dgvResults.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+            Assert.InRange(MaxIR(t), 0.01, 0.99)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' "Run 2D analysis" opens the beam form with the span (10 ft); a UDL of 1 kip/ft over it
     ''' gives the largest moment wL^2/8 = 12.50 kip-ft at mid-span.
     ''' </summary>
