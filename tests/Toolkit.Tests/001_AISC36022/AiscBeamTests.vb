@@ -51,6 +51,37 @@ Public Class AiscBeamTests
     End Sub
 
     ''' <summary>
+    ''' A 10 ft beam fixed at the start, UDL 1 kip/ft, and a 10 kip-ft moment applied at the fixed
+    ''' end: the support takes that moment, so the beam does not deflect at the support.
+    ''' </summary>
+    <Fact>
+    Public Sub MomentAtFixedEndLeavesSupportUndeflected()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            AiscMemberTests.PickSection(f, "W8X31")
+            Ui.Dismissing(Sub() AiscMemberTests.Press(f.cmd_calc_loads))
+            Dim b = AiscMemberTests.Opened(Of AISC_360_22.frmBeamAnalysisUnits)()
+            b.txt_span.Text = "10"
+            b.opt_ec_start_1.Checked = True
+            AiscMemberTests.ClickOn(b.img_UDL)
+            b.txt_load_w_1.Text = "1"
+            b.txt_dist_l_0.Text = "0"
+            b.txt_dist_l_1.Text = "10"
+            Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+            AiscMemberTests.ClickOn(b.img_moment)
+            b.txt_load_w_1.Text = "10"
+            b.txt_dist_l_0.Text = "0"
+            Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+            b.hsc_cursor.Value = 2
+            b.hsc_cursor.Value = 1
+            Assert.Equal("0.00", b.lbl_dist.Text)
+            Assert.Equal("0.00", b.lbl_deflection.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' One basic load (UDL 1 kip/ft over a 10 ft span, M = 12.5 kip-ft) in two combinations,
     ''' factors 1.0 and 2.0: the results grid gives 12.50 and 25.00 kip-ft.
     ''' </summary>
