@@ -82,6 +82,36 @@ Public Class AiscBeamTests
     End Sub
 
     ''' <summary>
+    ''' A simply supported 10 ft beam, UDL 1 kip/ft, shown with the negative moment convention:
+    ''' the mid-span moment reads -wL^2/8 = -12.50 kip-ft, and still does after the full report
+    ''' is printed.
+    ''' </summary>
+    <Fact>
+    Public Sub NegativeMomentConventionKeptAfterPrinting()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            AiscMemberTests.PickSection(f, "W8X31")
+            Ui.Dismissing(Sub() AiscMemberTests.Press(f.cmd_calc_loads))
+            Dim b = AiscMemberTests.Opened(Of AISC_360_22.frmBeamAnalysisUnits)()
+            b.txt_span.Text = "10"
+            AiscMemberTests.ClickOn(b.img_UDL)
+            b.txt_load_w_1.Text = "1"
+            b.txt_dist_l_0.Text = "0"
+            b.txt_dist_l_1.Text = "10"
+            Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+            Ui.Dismissing(Sub() b.mnuBMplot_1.PerformClick())
+            Dim mid = b.hsc_cursor.Value
+            Assert.Equal("-12.50", b.lbl_moment.Text)
+            AiscMemberTests.Printing(Sub() b.mnuFullPrint.PerformClick())
+            b.hsc_cursor.Value = 1
+            b.hsc_cursor.Value = mid
+            Assert.Equal("-12.50", b.lbl_moment.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' One basic load (UDL 1 kip/ft over a 10 ft span, M = 12.5 kip-ft) in two combinations,
     ''' factors 1.0 and 2.0: the results grid gives 12.50 and 25.00 kip-ft.
     ''' </summary>
