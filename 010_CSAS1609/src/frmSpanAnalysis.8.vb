@@ -539,7 +539,7 @@ Line1000:
                 ' column 6 and the loaded length in column 7.
                 If A >= ND(n, 1) And A < ND(n + 1, 1) Then
                     'Load starts here
-                    If B < ND(n + 1, 1) Then
+                    If B <= ND(n + 1, 1) Then
                         'Load ends here, within one mespan
                         ArrayCount += 1
                         MLD(ArrayCount, 1) = n
