@@ -361,6 +361,11 @@ Partial Public Class frmSpanAnalysis
 
         If blnDrawDeflectedShape Then DrawDeflectedShape(wid, hgt, CSng(skalex), g)
 
+        g.Dispose()
+        pb.Dispose() : pb0.Dispose() : pbl.Dispose() : pb3.Dispose() : pr.Dispose()
+        fnt.Dispose()
+        brRed.Dispose() : brBlack.Dispose() : brGray1.Dispose() : brGray2.Dispose()
+
         Return bmp
     End Function
 
@@ -371,7 +376,7 @@ Partial Public Class frmSpanAnalysis
         Dim pb As New Pen(System.Drawing.Color.Black, 0)
         Dim pdr As New Pen(System.Drawing.Color.DarkRed, 2)
         mDy_max = Math.Abs(mDy(1))
-        For i As Integer = 1 To mNumbNodesTotal - 1
+        For i As Integer = 1 To mNumbNodesTotal
             If Math.Abs(mDy(i)) > mDy_max Then mDy_max = Math.Abs(mDy(i)) 'find maximum deflection
         Next i
         If mUnits = "SI" Then
