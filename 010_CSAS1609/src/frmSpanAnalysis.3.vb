@@ -387,8 +387,7 @@ Partial Public Class frmSpanAnalysis
             e.Graphics.DrawString("= " & mBM_support_max.ToString("0.00") & chrUnit_M, fnt, Brushes.Black, X3, y)
             y += lineheight
             e.Graphics.DrawString("Maximum displacement  ", fnt, Brushes.Black, e.MarginBounds.X, y)
-            ' The displacement is multiplied by 1000 for both unit systems.
-            e.Graphics.DrawString("= " & (mDy_max * 1000).ToString("0.00") & chrUnit_Dist, fnt, Brushes.Black, X3, y)
+            e.Graphics.DrawString("= " & (mDy_max * If(mUnits = "SI", 1000, 12)).ToString("0.00") & chrUnit_Dist, fnt, Brushes.Black, X3, y)
             y += 2 * lineheight ' -------------------------------------------------------
             e.Graphics.DrawString("Shear Force", fnt, Brushes.Black, e.MarginBounds.X, y)
             y += 2 * lineheight '-------------------------------------------------------------------
@@ -485,6 +484,7 @@ Partial Public Class frmSpanAnalysis
                 e.Graphics.DrawString(ld.Dist_b - bm.StartOffset, fnt, Brushes.Black, X6, y)
         End Select
         y += lineheight
+        fnt.Dispose()
         Return
     End Sub
     Private Function DrawLoading() As Collection
