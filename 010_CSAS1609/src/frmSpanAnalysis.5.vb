@@ -162,6 +162,11 @@ Partial Public Class frmSpanAnalysis
             g.DrawString(CStr(-CDbl(c.EndShear.ToString("0.0"))), f, Brushes.Black, x0 - wtext, y0)
         Next
 
+        g.Dispose()
+        penBorder.Dispose() : penAxis.Dispose() : penGrid.Dispose() : penHatch.Dispose() : penX.Dispose()
+        f.Dispose()
+        brLoadText.Dispose() : brBlack.Dispose() : brGray.Dispose() : brBackground.Dispose()
+
         Return SFBMP
     End Function
 
@@ -434,6 +439,11 @@ Partial Public Class frmSpanAnalysis
                     g.FillRectangle(Brushes.Black, RectSym)
             End Select
         End If
+
+        g.Dispose()
+        FontArial8.Dispose()
+        brLoadText.Dispose() : brLoadFill.Dispose() : brBlack.Dispose()
+        penBear.Dispose() : penLoadFill.Dispose() : penload.Dispose() : penShear.Dispose() : penMom.Dispose()
 
         Return BMPbm
 
