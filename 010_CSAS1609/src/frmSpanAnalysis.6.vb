@@ -4,6 +4,8 @@ Partial Public Class frmSpanAnalysis
     Private Sub OpenFile(ByVal fname As String)
         Dim fi As Int16 = FreeFile()
         FileOpen(fi, fname, OpenMode.Input)
+        Dim s() As String, idx As Int16, ln As String
+        Try
         Dim mVersion As String = LineInput(fi)
         mUnits = LineInput(fi)
         ' The file is read strictly in order: version, units, span count, five span lengths, five
@@ -15,7 +17,7 @@ Partial Public Class frmSpanAnalysis
         txtSpanL3.Text = Val(LineInput(fi))
         txtSpanL4.Text = Val(LineInput(fi))
         txtSpanL5.Text = Val(LineInput(fi))
-        Dim s() As String = LineInput(fi).Split(",")
+        s = LineInput(fi).Split(",")
         ' mcBeams is a VB Collection, so it is 1-based. Each section line needs at least four
         ' comma-separated fields, and a comma inside the description shifts the later fields.
         mcBeams(1).ax = Val(s(0))
@@ -44,13 +46,14 @@ Partial Public Class frmSpanAnalysis
         mcBeams(5).Notes = s(3).Trim
 
         'Load loading information into the selected members
-        Dim idx As Int16 = Val(LineInput(fi))
-        Dim ln As String
+        idx = Val(LineInput(fi))
         Do Until EOF(fi)
             ln = ln & "," & LineInput(fi)
         Loop
         ln = ln.Substring(1)
-        FileClose(fi)
+        Finally
+            FileClose(fi)
+        End Try
         ' Each load uses seven consecutive fields after its "span" marker: description, key, point
         ' value, UDL1, UDL2, a, b. For example, with "span1" at 0, loads sit at 1–7 and 8–14, and
         ' "span2" sits at 15.
@@ -81,6 +84,13 @@ Partial Public Class frmSpanAnalysis
                 End Select
             End If
         Next j
+        ' The last span has no closing marker: its loads run to the end of the list.
+        Select Case idx
+            Case 1 : sb1st = s.GetUpperBound(0)
+            Case 2 : sb2nd = s.GetUpperBound(0)
+            Case 3 : sb3rd = s.GetUpperBound(0)
+            Case 4 : sb4th = s.GetUpperBound(0)
+        End Select
 
         'read span 1 loading
         For j = 1 To sb1st
