@@ -232,9 +232,8 @@ Partial Public Class frmSpanAnalysis
                 If mBM_plot(j) < M_min Then M_min = mBM_plot(j) : iMin = j
             Next
 
-            ' Any negative interior moment is reported instead of the positive maximum, whatever
-            ' their sizes.
-            If M_min < 0 Then
+            ' A negative interior moment is reported when it is larger than the positive maximum.
+            If M_min < 0 And Abs(M_min) > Abs(M_max) Then
                 mBeam.BM_span_i = iMin
                 mBeam.BM_span = mBM_plot(iMin)
             Else
