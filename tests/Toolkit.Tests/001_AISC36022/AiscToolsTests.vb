@@ -39,6 +39,33 @@ Public Class AiscToolsTests
     End Sub
 
     ''' <summary>
+    ''' J10.4 web sidesway buckling, flange restrained (J10-6): Cr is 960,000 ksi while Mu stays
+    ''' below the yield moment My = Sx Fy and 480,000 ksi from there on, so a Mu between Sx Fy
+    ''' and Zx Fy gives half the capacity found with no moment.
+    ''' </summary>
+    <Fact>
+    Public Sub WebSideswayBucklingCapacityHalvesAboveYieldMoment()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            AiscMemberTests.PickSection(f, "W8X31")
+            f.mnuWebCrippling.PerformClick()
+            Dim w = AiscMemberTests.Opened(Of AISC_360_22.frmAISCwebCrushing)()
+            Dim s = w.SectionObject
+            w.chkWSBrestrained.Checked = True
+            w.txtUnbracedL.Text = "60"
+            w.txtFBForce.Text = "10"
+            w.txtMua_WSB.Text = "0"
+            Assert.Equal("Web capacity (J10-6) =", w.lblWSB1.Text)
+            Dim elastic = CDbl(w.lblWSB2.Text)
+            Assert.True(elastic > 0)
+            w.txtMua_WSB.Text = Format((s.Smajor + s.Zmajor) / 2 * CDbl(w.txtFyf.Text), "0.0")
+            Assert.InRange(CDbl(w.lblWSB2.Text), elastic / 2 - 0.02, elastic / 2 + 0.02)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Tee 250 x 200 mm, flange 12, stem 10, Fy 345 MPa: the shear ratio is Vr/Vc, so 100 kN
     ''' passes and ten times that fails with ten times the ratio.
     ''' </summary>
