@@ -131,6 +131,14 @@ Public Class AiscBeamTests
             r.Cells(5).Value = "1"
             r.Cells(6).Value = "0"
             r.Cells(8).Value = "10"
+            ' A second basic load, a full-span UDL typed as the instructions allow: a = 0, b blank.
+            b.cmdNewLoad.PerformClick()
+            r = b.grdLoads.Rows(1)
+            r.Cells(0).Value = "L"
+            r.Cells(1).Value = "live"
+            r.Cells(4).Value = "U"
+            r.Cells(5).Value = "1"
+            r.Cells(6).Value = "0"
             AiscMemberTests.Press(b.cmdSaveBasicLoads)
             Assert.Equal(Color.Lime, b.lblBasicLoadsApplied.BackColor)
             b.grdLoadCombs.Rows.Add("C1", "D", "1.0")
