@@ -70,7 +70,7 @@ Public Class frmCalcCb
                 ' 0.5 and bf = 8 give 21.33. With Iyy = 42.67, yc = 0.5 and Rm = 1.0.
                 Iyc = Tf * Bf ^ 3 / 12
                 yc = Iyc / mS.Iyy
-                Rm = 0.5 + 2 * yc ^ 2
+                Rm = Math.Min(0.5 + 2 * yc ^ 2, 1)
             End If
         Else
             Rm = 1      'double-channel
