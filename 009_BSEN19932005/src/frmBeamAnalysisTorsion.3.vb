@@ -27,7 +27,7 @@ Partial Class frmBeamAnalysisTorsion
 			If A >= ND(i, 1) And A < ND(i + 1, 1) Then
 				
 				'Does the load cover the end node
-				If B < ND(i + 1, 1) Then
+				If B <= ND(i + 1, 1) Then
 					
 					'Update member load data
 					mLoadcount = mLoadcount + 1
