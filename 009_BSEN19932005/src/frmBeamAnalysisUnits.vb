@@ -28,7 +28,7 @@ Partial Friend Class frmBeamAnalysisUnits
             ' belongs to the segment to its right.
             If (A >= ND(i, 1) And A < ND(i + 1, 1)) Then
 
-                If (B < ND(i + 1, 1)) Then
+                If (B <= ND(i + 1, 1)) Then
                     'load starts and ends on same member
                     'determine loading data for masterloaddata array
                     mLoadcount = mLoadcount + 1
