@@ -320,7 +320,7 @@ Partial Public Class frmSpanAnalysis
         Dim x2 As Single, y2 As Single
 
         mDy_max = System.Math.Abs(mDy(1))
-        For i = 1 To mNumbNodesTotal - 1
+        For i = 1 To mNumbNodesTotal
             If System.Math.Abs(mDy(i)) > mDy_max Then
                 mDy_max = System.Math.Abs(mDy(i))
             End If
