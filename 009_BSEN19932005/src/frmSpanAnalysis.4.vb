@@ -172,9 +172,9 @@ Partial Public Class frmSpanAnalysis
             e.Graphics.DrawString("= " & mBM_support_max.ToString("0.00") & BMUnits, printFont, Brushes.Black, col3, yPos)
             yPos = yPos + LineHeight
             e.Graphics.DrawString("Maximum displacement  ", printFont, Brushes.Black, LeftMargin, yPos)
-            ' The stored displacement is multiplied by 1000 before the unit label, so 0.0125
-            ' prints as 12.50.
-            e.Graphics.DrawString("= " & (mDy_max * 1000).ToString("0.00") & LengthUnits, printFont, Brushes.Black, col3, yPos)
+            ' The stored displacement (m or ft) is shown in mm or in, so 0.0125 m prints as 12.50
+            ' in SI.
+            e.Graphics.DrawString("= " & (mDy_max * If(mUnits = "SI", 1000, 12)).ToString("0.00") & LengthUnits, printFont, Brushes.Black, col3, yPos)
             yPos = yPos + 2 * LineHeight
             '
             'draw the shear force diagram
