@@ -80,6 +80,7 @@ Partial Public Class frmSpanAnalysis
                     Dim str_error As String = "An error has occurred in the 2D analysis; " & vbCrLf & vbCrLf
                     ' An exception from Solve2D is shown, and the run ends before any result array
                     ' is filled.
+                    Me.Cursor = Cursors.Arrow
                     MsgBox(str_error & ex.ToString, MsgBoxStyle.Exclamation, "ERROR")
                     Exit Sub
                 End Try
