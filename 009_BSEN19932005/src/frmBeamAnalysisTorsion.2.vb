@@ -32,8 +32,8 @@ Partial Friend Class frmBeamAnalysisTorsion
                     mwSteel = 0.0002835!
                 Case "UK"
                     mcvL = 0.001
-                    mcvL2 = mcvL4 ^ 2
-                    mcvL4 = mcvL4 ^ 4
+                    mcvL2 = mcvL ^ 2
+                    mcvL4 = mcvL ^ 4
                     mGravity = 9.81
                     mcvMass = 1000.0!
                     mwSteel = 77
@@ -130,9 +130,9 @@ Partial Friend Class frmBeamAnalysisTorsion
                         mIxx = mS.Ixx / (25.4) ^ 4
                         mIyy = mS.Iyy / (25.4) ^ 4
                     Case "m"
-                        mArea = mS.Area / (39.6) ^ 2
-                        mIxx = mS.Ixx / (39.6) ^ 4
-                        mIyy = mS.Iyy / (39.6) ^ 4
+                        mArea = mS.Area / (0.0254) ^ 2
+                        mIxx = mS.Ixx / (0.0254) ^ 4
+                        mIyy = mS.Iyy / (0.0254) ^ 4
                 End Select
             Case "UK"
                 Select Case mS.Units
