@@ -62,9 +62,11 @@ Partial Friend Class frmBeamAnalysisTorsion
 
         fn = FreeFile()
 
+        On Error Resume Next
         FileOpen(fn, fname, OpenMode.Output)
 
         If Err.Number > 0 Then Exit Sub
+        On Error GoTo 0
 
         mCurrentInputDataFile = fname
         Me.Text = "Calculate member forces.   File: " & fname
@@ -111,12 +113,14 @@ Partial Friend Class frmBeamAnalysisTorsion
 
         fn = FreeFile()
 
+        On Error Resume Next
         FileOpen(fn, fname, OpenMode.Input)
 
         If Err.Number > 0 Then
             RestoreLoadData = False
             Exit Function
         End If
+        On Error GoTo 0
 
         ' The first line holds the name the file was saved under and is ignored, so a renamed or
         ' moved file still loads.
