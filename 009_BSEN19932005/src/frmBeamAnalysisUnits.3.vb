@@ -49,8 +49,10 @@ Partial Friend Class frmBeamAnalysisUnits
         Dim bLoad As BeamLoad               ' For accessing collection members
 
         Fnum = FreeFile()                                   ' Allocate output file number
+        On Error Resume Next
         FileOpen(Fnum, fname, OpenMode.Output, OpenAccess.Default, OpenShare.Default) ' Open file for output
         If Err.Number > 0 Then Exit Sub
+        On Error GoTo 0
 
 
         mCurrentInputDataFile = fname
@@ -104,10 +106,12 @@ Partial Friend Class frmBeamAnalysisUnits
         Fnum = FreeFile()
 
         ' Open file for input
+        On Error Resume Next
         FileOpen(Fnum, fname, OpenMode.Input, OpenAccess.Default, OpenShare.Default)
         If Err.Number > 0 Then   'No file of that name, so exit
             Return False
         End If
+        On Error GoTo 0
 
         inLine = LineInput(Fnum)
         ' The first line holds the saved file name and is skipped. The second line must be the
