@@ -102,4 +102,34 @@ Public Class ScreensTests1993
         t.Close()
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' The continuous beam form as a 3 m cantilever, fixed at the start and free at the end, under
+    ''' 10 kN/m: the largest deflection is at the free end, so the maximum shown equals the
+    ''' deflection the cursor reads at the tip.
+    ''' </summary>
+    <Fact>
+    Public Sub CantileverMaximumDeflectionIsAtTheFreeEnd()
+        Dim f = MemberCheckTests1993.OpenMain()
+        f.cmdContinuousBeam.PerformClick()
+        Dim b = Opened(Of BS_EN_1993_2005.frmSpanAnalysis)()
+        b.cboSpans.SelectedIndex = 0
+        b.txtSpanL1.Text = "3"
+        b.cboSections.SelectedIndex = 3
+        b.chkSectionAll.Checked = True
+        b.cmdApplySections.PerformClick()
+        b.opt_ec_start_1.Checked = True
+        b.opt_ec_end_2.Checked = True
+        ToolFormsTests19902.ClickPicture(b.picUDL)
+        b.txt_load_w_0.Text = "10"
+        b.txt_dist_l_0.Text = "0"
+        b.txt_dist_l_1.Text = "3"
+        b.cmdAddLoad.PerformClick()
+        Ui.Dismissing(Sub() b.cmdRunAnalysis.PerformClick())
+        GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b.hscCursor, {New ScrollEventArgs(ScrollEventType.ThumbPosition, b.hscCursor.Maximum)})
+        Assert.NotEqual(0.0, Val(b.lblDeflection.Text))
+        Assert.Equal(Format(Math.Abs(Val(b.lblDeflection.Text)), "#0.000"), b.lblDeflectionMax.Text)
+        b.Close()
+        f.Close()
+    End Sub
 End Class
