@@ -191,7 +191,7 @@ Partial Public Class frmSpanAnalysis
             Next
             ' ----------------------------------------------------------------------------
             ' -------------------- set the member variables and pull out the greatest bml
-            If BM_Min_Temp < 0 Then
+            If BM_Min_Temp < 0 And Math.Abs(BM_Min_Temp) > Math.Abs(BM_max_temp) Then
                 beam.BM_span_i = BM_min_i
                 beam.BM_span = mBM_plot(BM_min_i)
             Else
