@@ -45,9 +45,9 @@ Partial Public Class frmSpanAnalysis
             ' The load starts inside this element. A node exactly at A counts as this element's
             ' start, so the later branches only see loads that began in an earlier element.
             If A >= ND(NodeCount, 1) And A < ND(NodeCount + 1, 1) Then
-                ' The load ends before the next node, so one row covers it all, and Wa works out
-                ' to w2.
-                If B < ND(NodeCount + 1, 1) Then
+                ' The load ends before or on the next node, so one row covers it all, and Wa
+                ' works out to w2.
+                If B <= ND(NodeCount + 1, 1) Then
                     ArrayCount = ArrayCount + 1
                     MLD(ArrayCount, 1) = NodeCount
                     MLD(ArrayCount, 2) = NodeCount + 1
@@ -130,7 +130,7 @@ Partial Public Class frmSpanAnalysis
             x = ND(NodeCount, 1)
 
             If A >= ND(NodeCount, 1) And A < ND(NodeCount + 1, 1) Then
-                ' Unlike calc_trap, a load ending exactly on the next node is treated here as
+                ' As in calc_trap, a load ending exactly on the next node is treated here as
                 ' lying within this element.
                 If B <= ND(NodeCount + 1, 1) Then
                     ArrayCount = ArrayCount + 1
