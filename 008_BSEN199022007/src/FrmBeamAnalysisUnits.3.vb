@@ -103,7 +103,7 @@ Partial Friend Class frmBeamAnalysisUnits
 			' The If/ElseIf order matters. A load starting exactly on node i is taken here with
 			' zero offset, not by the full-span branch below.
 			If A >= ND(i, 1) And A < ND(i + 1, 1) Then
-				If B < ND(i + 1, 1) Then
+				If B <= ND(i + 1, 1) Then
 					'GD
 					mLoadcount = mLoadcount + 1
 					MLD(mLoadcount, 1) = i
