@@ -394,8 +394,8 @@ Partial Public Class frmSpanAnalysis
         Dim skaley As Single
         mDy_max = Math.Abs(mDy(1))
         Dim node_i As Integer
-        ' The peak is taken over nodes 1 to mNumbNodesTotal - 1; the last node is not included.
-        For node_i = 1 To mNumbNodesTotal - 1
+        ' The peak is taken over all nodes, 1 to mNumbNodesTotal.
+        For node_i = 1 To mNumbNodesTotal
             If Math.Abs(mDy(node_i)) > mDy_max Then mDy_max = Math.Abs(mDy(node_i))
         Next
         If mUnits = "SI" Then
