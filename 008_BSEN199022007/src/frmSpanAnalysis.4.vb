@@ -339,7 +339,7 @@ Partial Public Class frmSpanAnalysis
             y = y + lineheight
 
             e.Graphics.DrawString("Maximum displacement  ", FontCourProp, Brushes.Black, Xa, y)
-            e.Graphics.DrawString("= " & (mDy_max * 1000).ToString("0.00") & unit_length, FontCourProp, Brushes.Black, Xd, y)
+            e.Graphics.DrawString("= " & (mDy_max * If(mUnits = "SI", 1000, 12)).ToString("0.00") & unit_length, FontCourProp, Brushes.Black, Xd, y)
             y = y + 2 * lineheight
             e.Graphics.DrawString("Shear Force", FontCourProp, Brushes.Black, Xa, y)
             y = y + 2 * lineheight
