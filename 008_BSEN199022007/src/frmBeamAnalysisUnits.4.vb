@@ -70,7 +70,7 @@ Partial Friend Class frmBeamAnalysisUnits
             ' value 51, it shows 0.5 * mSpan.
             lbl_dist.Text = Format(((newScrollValue - 1) / (i_points - 1)) * mSpan, "#0.00")
             lbl_shear.Text = Format(SF_tot(newScrollValue), "#0.00")
-            lbl_moment.Text = Format(BM_tot(newScrollValue), "#0.00")
+            lbl_moment.Text = Format(mBMplot * BM_tot(newScrollValue), "#0.00")
 
             ' Deflection is shown divided by mcvL. The stored delta_tot values are not changed.
             lbl_deflection.Text = Format(delta_tot(newScrollValue) / mcvL, "#0.00")
@@ -269,7 +269,7 @@ Partial Friend Class frmBeamAnalysisUnits
     End Sub
 
     ''' <summary>
-    ''' mBMplot is only ever 1 or -1. It is the sign BendingMomentBMP multiplies into BM_tot.
+    ''' mBMplot is only ever 1 or -1. It is the sign the moment diagram and labels apply to BM_tot.
     ''' </summary>
     Public Sub mnuBMplot_Click(ByVal index As Short)
 
@@ -492,21 +492,21 @@ Partial Friend Class frmBeamAnalysisUnits
         ymargin = 0.1 * hgt
         sx1 = wid / i_points
 
-        ' This changes the stored BM_tot in place. Each call multiplies by mBMplot again, so with
-        ' -1 the sign alternates on every call, and everything that reads BM_tot afterwards sees
-        ' the flipped values.
+        ' The sign goes into a local copy, so BM_tot keeps the analysed moments and every call
+        ' plots the same values.
+        Dim BM_plot(i_points) As Double
         For i = 1 To i_points
-            BM_tot(i) = mBMplot * BM_tot(i)
+            BM_plot(i) = mBMplot * BM_tot(i)
         Next i
 
 
         ' max_mom_loc is the 1-based index of the largest absolute moment. Ties keep the first
         ' occurrence.
         max_mom_loc = 1
-        mMaxBM = Abs(BM_tot(1))
+        mMaxBM = Abs(BM_plot(1))
         For sy = 1 To i_points
-            If Abs(BM_tot(sy)) > mMaxBM Then
-                mMaxBM = Abs(BM_tot(sy))
+            If Abs(BM_plot(sy)) > mMaxBM Then
+                mMaxBM = Abs(BM_plot(sy))
                 max_mom_loc = sy
             End If
         Next sy
@@ -520,9 +520,9 @@ Partial Friend Class frmBeamAnalysisUnits
             For sy = 1 To i_points - 1
                 x1 = sy * sx1
                 ' Moment is not negated, unlike shear, so positive values plot below the axis.
-                y1 = BM_tot(sy) * s1
+                y1 = BM_plot(sy) * s1
                 x2 = (sy + 1) * sx1
-                y2 = BM_tot(sy + 1) * s1
+                y2 = BM_plot(sy + 1) * s1
 
                 g.DrawLine(p4, x1, y1, x2, y2)
 
@@ -751,13 +751,13 @@ Partial Friend Class frmBeamAnalysisUnits
         y_current = y_current + t_height
 
 
-        mVal = "Moment at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
+        mVal = "Moment at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(mVal, p1, Brushes.Black, pos_left, y_current)
 
         y_current = y_save + rect.Height / 2
-        ' These end moments are read before BendingMomentBMP applies the mBMplot sign to BM_tot.
-        e.Graphics.DrawString(Format(BM_tot(1), "0.00"), p1, Brushes.Black, pos_3, y_current)
-        e.Graphics.DrawString(Format(BM_tot(i_points), "0.00"), p1, Brushes.Black, rect.X + rect.Width, y_current)
+        ' The end moments take the mBMplot sign, as the moment diagram does.
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(1), "0.00"), p1, Brushes.Black, pos_3, y_current)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(i_points), "0.00"), p1, Brushes.Black, rect.X + rect.Width, y_current)
 
         rect.Y = y_save
         e.Graphics.DrawImage(BendingMomentBMP(rect.Width, rect.Height, True), rect)
