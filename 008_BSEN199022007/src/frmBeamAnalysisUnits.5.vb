@@ -229,7 +229,7 @@ Partial Friend Class frmBeamAnalysisUnits
         ' 51 of 101 on a 6 m span sits at 3.00.
         lbl_dist.Text = Format(((hsc_cursor.Value - 1) / (i_points - 1)) * mSpan, "#0.00")
         lbl_shear.Text = Format(SF_tot(hsc_cursor.Value), "#0.00")
-        lbl_moment.Text = Format(BM_tot(hsc_cursor.Value), "#0.00")
+        lbl_moment.Text = Format(mBMplot * BM_tot(hsc_cursor.Value), "#0.00")
         lbl_deflection.Text = Format((delta_tot(hsc_cursor.Value)) / mcvL, "#0.00")
         lbl_rotation.Text = Format(rotation_tot(hsc_cursor.Value), "#0.000E+00")
 
