@@ -62,8 +62,10 @@ Partial Friend Class frmBeamAnalysisUnits
         Dim Ld As BeamLoad
 
         fid = FreeFile()
+        On Error Resume Next
         FileOpen(fid, fname, OpenMode.Output)
         If Err().Number > 0 Then Exit Sub
+        On Error GoTo 0
 
         mCurrentInputDataFile = fname
         Me.Text = "Calculate member forces.   File: " & fname
@@ -107,8 +109,10 @@ Partial Friend Class frmBeamAnalysisUnits
         Dim Ld As BeamLoad
 
         fid = FreeFile()
+        On Error Resume Next
         FileOpen(fid, fname, OpenMode.Input)
         If Err().Number > 0 Then Return False
+        On Error GoTo 0
 
         ln_text = LineInput(fid)
         ln_text = LineInput(fid)
@@ -342,7 +346,7 @@ Partial Friend Class frmBeamAnalysisUnits
         last_y = y
         e.Graphics.DrawString("Max moment = " & Format(mMaxBM, "0.00"), fnt_reg, Brushes.Black, c0, y)
         y += line_h
-        txt = "Moment at " & Format(CDbl(hsc_cursor.Value) / CDbl(i_points) * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
+        txt = "Moment at " & Format(CDbl(hsc_cursor.Value) / CDbl(i_points) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(txt, fnt_reg, Brushes.Black, c0, y)
         y += 3 * line_h
 
@@ -366,8 +370,8 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString(txt, fnt_reg, Brushes.Black, c0, y)
 
         y = last_y + r1.Height / 2.0#
-        e.Graphics.DrawString(Format(BM_tot(1), "0.00"), fnt_reg, Brushes.Black, c3, y)
-        e.Graphics.DrawString(Format(BM_tot(i_points), "0.00"), fnt_reg, Brushes.Black, r1.X + r1.Width, y)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(1), "0.00"), fnt_reg, Brushes.Black, c3, y)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(i_points), "0.00"), fnt_reg, Brushes.Black, r1.X + r1.Width, y)
 
         r1.Y = last_y
         e.Graphics.DrawImage(BendingMomentBMP(r1.Width, r1.Height, True, True), r1)
