@@ -114,6 +114,53 @@ Public Class ToolFormsTests19902
     End Sub
 
     ''' <summary>
+    ''' Simply supported 6 m span, 10 kN/m, shown with the negative moment convention: the
+    ''' mid-span moment reads -wL²/8 = -45.00 kNm, and still does after the full report is printed
+    ''' (the printer dialog accepted, the sheet header answered by its Print button).
+    ''' </summary>
+    <Fact>
+    Public Sub NegativeMomentConventionKeptAfterPrinting()
+        Dim f = MemberCheckTests19902.OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        f.cmdBeamAnalysis.PerformClick()
+        Ui.Pump()
+        Dim b = Opened(Of BS_EN_19902_2007.frmBeamAnalysisUnits)()
+        b.txt_span.Text = "6"
+        ClickPicture(b.img_UDL)
+        b.txt_load_w_1.Text = "10"
+        b.txt_dist_l_0.Text = "0"
+        b.txt_dist_l_1.Text = "6"
+        b.cmd_add_load.PerformClick()
+        b.mnuBMplot_1.PerformClick()
+        Ui.Pump()
+        Dim mid = b.hsc_cursor.Value
+        Assert.Equal("-45.00", b.lbl_moment.Text)
+        Dim pressing As Boolean
+        Ui.Dismissing(Function()
+                          b.mnuFullPrint.PerformClick()
+                          Return Nothing
+                      End Function, answerFor:=Function(x)
+                                                   Dim sheet = TryCast(x, BS_EN_19902_2007.frmCalcSheetData)
+                                                   If sheet Is Nothing Then Return DialogResult.OK
+                                                   If Not pressing Then
+                                                       pressing = True
+                                                       sheet.BeginInvoke(New Action(Sub()
+                                                                                        If Not sheet.IsDisposed AndAlso sheet.Visible Then sheet.cmd_print.PerformClick()
+                                                                                        pressing = False
+                                                                                    End Sub))
+                                                   End If
+                                                   Return DialogResult.None
+                                               End Function)
+        Ui.Pump()
+        b.hsc_cursor.Value = 1
+        b.hsc_cursor.Value = mid
+        Assert.Equal("-45.00", b.lbl_moment.Text)
+        b.Close()
+        f.Close()
+    End Sub
+
+    ''' <summary>
     ''' EN 1993-1-1 Table B.3 through the Cm screen: UDL with ends -100/-100 and centre 50 gives
     ''' alpha_s = -0.5, 0.1 + 0.4 = 0.50; ends -20/-20 and centre 100 give alpha_h = -0.2,
     ''' 0.95 - 0.01 = 0.94; ends 0/0 and centre 80 give 0.95 (UDL) and 0.90 (point load); an
