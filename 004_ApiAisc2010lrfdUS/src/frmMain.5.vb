@@ -37,9 +37,9 @@ Partial Public Class frmMain
                             .SectionIxx = mS.Ixx / 416231.4255999999 / 12 ^ 4
                             .SectionIyy = mS.Iyy / 416231.4255999999 / 12 ^ 4
                         Case "m"
-                            .SectionArea = mS.Area / 1568.16
-                            .SectionIxx = mS.Ixx / 2459125.7856000005 / 12 ^ 4
-                            .SectionIyy = mS.Iyy / 2459125.7856000005 / 12 ^ 4
+                            .SectionArea = mS.Area / 0.00064516
+                            .SectionIxx = mS.Ixx / 0.00064516 ^ 2 / 12 ^ 4
+                            .SectionIyy = mS.Iyy / 0.00064516 ^ 2 / 12 ^ 4
                     End Select
                 Case "UK"
                     .YoungsModulus = conv.YoungsModulus * 6895
@@ -83,9 +83,9 @@ Partial Public Class frmMain
         If InStr(gg, mDesignMethod) <= 0 Then
             Dim msg As String
             msg = "This AISC 360 is to " & mDesignMethod & "." & vbCrLf
-            ' The text after the first nine characters is shown as the file's method. A header
-            ' shorter than nine characters makes Substring throw.
-            msg = msg & "The data file is to " & gg.ToString.Substring(9, gg.Length - 9) & vbCrLf
+            ' The text after the first nine characters is shown as the file's method; a shorter
+            ' header shows none.
+            msg = msg & "The data file is to " & Mid(gg, 10) & vbCrLf
             msg = msg & "Do you wish to continue?" & vbCrLf
             Dim iMsg As DialogResult = MessageBox.Show(msg, "DATA WARNING", MessageBoxButtons.YesNo)
             If iMsg = DialogResult.No Then
