@@ -32,8 +32,8 @@ Partial Friend Class frmMain
             sMess = "This AISC 360 is to " + mDesignMethod + "." & vbCrLf
 
             ' The text after the first 9 characters of the first line is shown as the file's
-            ' method, so that line must be at least 9 characters long.
-            sMess = sMess + "The data file is to " + line.ToString.Substring(9, line.Length - 9) & vbCrLf
+            ' method; a shorter line shows none.
+            sMess = sMess + "The data file is to " + Mid(line, 10) & vbCrLf
 
             sMess = sMess + "Do you wish to continue?" & vbCrLf
 
