@@ -144,7 +144,7 @@ Partial Friend Class frmBeamAnalysisUnits
             L_i = ND(i + 1, 1) - ND(i, 1)
             a_con = ND(i, 1)
             If A >= ND(i, 1) And A < ND(i + 1, 1) Then
-                If B < ND(i + 1, 1) Then ' A to B on this segment
+                If B <= ND(i + 1, 1) Then ' A to B on this segment
                     mLoadcount = mLoadcount + 1
                     MLD(mLoadcount, 1) = i
                     MLD(mLoadcount, 2) = i + 1
