@@ -366,7 +366,7 @@ Partial Friend Class frmBeamAnalysisUnits
             ' 251 reads 10.00.
             lbl_dist.Text = Format(((newScrollValue - 1) / (i_points - 1)) * mSpan, "#0.00")
             lbl_shear.Text = Format((SF_tot(newScrollValue)), "#0.0")
-            lbl_moment.Text = Format((BM_tot(newScrollValue)), "#0.0")
+            lbl_moment.Text = Format(mBMplot * (BM_tot(newScrollValue)), "#0.0")
             ' Deflection is divided by mcvL for display, so mcvL has to be set to a nonzero value
             ' before the cursor moves.
             lbl_deflection.Text = Format((delta_tot(newScrollValue) / mcvL), "#0.00")
