@@ -53,11 +53,11 @@ Partial Friend Class frmBeamAnalysisUnits
         ' step in from the left edge.
         skalex = wid / i_points
 
+        Dim BM_plot(i_points) As Double
         For i = 1 To i_points
-            ' BM_tot is scaled in place, not copied, so each call applies mBMplot to the stored
-            ' values again, and every later reader of BM_tot, such as the labels and the printout,
-            ' sees the scaled figures.
-            BM_tot(i) = mBMplot * BM_tot(i)
+            ' The sign is applied to a local copy, so the stored moments in BM_tot stay as
+            ' calculated and every call plots the same values.
+            BM_plot(i) = mBMplot * BM_tot(i)
         Next i
 
         'find the max moment, set sKale_ypositive, so that max moment reaches 4/5 of space between horiz axis and edge of plot area
@@ -87,9 +87,9 @@ Partial Friend Class frmBeamAnalysisUnits
             Dim x1 As Integer, y1 As Integer, x2 As Integer, y2 As Integer
             For i = 1 To i_points - 1
                 x1 = CInt(i * skalex)
-                y1 = CInt(BM_tot(i) * sKale_ypositive)
+                y1 = CInt(BM_plot(i) * sKale_ypositive)
                 x2 = CInt((i + 1) * skalex)
-                y2 = CInt(BM_tot(i + 1) * sKale_ypositive)
+                y2 = CInt(BM_plot(i + 1) * sKale_ypositive)
                 gr.DrawLine(pnr, x1, y1, x2, y2)
             Next i
         End If
@@ -309,15 +309,14 @@ Partial Friend Class frmBeamAnalysisUnits
 
         y = y + LineHeight
 
-        mystring = "Moment at " & Format(((hsc_cursor.Value / (i_points))) * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
+        mystring = "Moment at " & Format(((hsc_cursor.Value / (i_points))) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(mystring, PrintFont, Brushes.Black, leftMargin0, y)
         y = yMyDataTop3 + 0.5 * myRect.Height
-        e.Graphics.DrawString(Format(BM_tot(1), "0.00"), PrintFont, Brushes.Black, leftMargin3, y)
-        e.Graphics.DrawString(Format(BM_tot(i_points), "0.00"), PrintFont, Brushes.Black, myRect.X + myRect.Width, y)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(1), "0.00"), PrintFont, Brushes.Black, leftMargin3, y)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(i_points), "0.00"), PrintFont, Brushes.Black, myRect.X + myRect.Width, y)
 
         myRect.Y = yMyDataTop3
-        ' This is drawn after the moment text is printed, because this call rescales BM_tot in
-        ' place and recomputes mMaxBM and max_mom_loc.
+        ' This call recomputes mMaxBM and max_mom_loc.
         e.Graphics.DrawImage(BendingMomentBMP(myRect.Width, myRect.Height, True, True), myRect)
 
 
@@ -565,7 +564,7 @@ Partial Friend Class frmBeamAnalysisUnits
         ' 101 with a value of 51 gives 0.5 × mSpan.
         lbl_dist.Text = Format((((hsc_cursor.Value - 1) / (i_points - 1))) * mSpan, "#0.00")
         lbl_shear.Text = Format(SF_tot(hsc_cursor.Value), "#0.0")
-        lbl_moment.Text = Format(BM_tot(hsc_cursor.Value), "#0.0")
+        lbl_moment.Text = Format(mBMplot * BM_tot(hsc_cursor.Value), "#0.0")
         lbl_deflection.Text = Format(delta_tot(hsc_cursor.Value) / mcvL, "#0.00")
         lbl_rotation.Text = Format(rotation_tot(hsc_cursor.Value), "#0.000E+00")
 Ending:
