@@ -101,7 +101,11 @@ Partial Friend Class frmBeamAnalysisUnits
 
         ff = CShort(FreeFile())
 
-        FileOpen(ff, fname, OpenMode.Output)
+        Try
+            FileOpen(ff, fname, OpenMode.Output)
+        Catch ex As Exception
+            Exit Sub
+        End Try
         If Err.Number > 0 Then
             Exit Sub
         End If
@@ -147,7 +151,11 @@ Partial Friend Class frmBeamAnalysisUnits
 
         ff = CShort(FreeFile())
 
-        FileOpen(ff, fname, OpenMode.Input)
+        Try
+            FileOpen(ff, fname, OpenMode.Input)
+        Catch ex As Exception
+            Return False
+        End Try
         If Err.Number > 0 Then
             RestoreLoadData = False
             Exit Function
@@ -429,7 +437,7 @@ Partial Friend Class frmBeamAnalysisUnits
 
         'display bending moment at cursor
         '--------------------------------------------------
-        msg = "Moment at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
+        msg = "Moment at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(msg, ff, Brushes.Black, x0, r)
 
         r = r + 3 * CSng(y1)
@@ -450,8 +458,8 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString(msg, ff, Brushes.Black, x0, r)
 
         r = ur + rect_image.Height / 2
-        e.Graphics.DrawString(Format(BM_tot(1), "0.00"), ff, Brushes.Black, x3, r)
-        e.Graphics.DrawString(Format(BM_tot(CInt(i_points)), "0.00"), ff, Brushes.Black, rect_image.X + rect_image.Width, r)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(1), "0.00"), ff, Brushes.Black, x3, r)
+        e.Graphics.DrawString(Format(mBMplot * BM_tot(CInt(i_points)), "0.00"), ff, Brushes.Black, rect_image.X + rect_image.Width, r)
 
         rect_image.Y = ur
         e.Graphics.DrawImage(BendingMomentBMP(rect_image.Width, rect_image.Height, True, True), rect_image)
