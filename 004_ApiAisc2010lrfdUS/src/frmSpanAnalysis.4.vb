@@ -481,7 +481,7 @@ Partial Public Class frmSpanAnalysis
         Dim pb_Structure As New Pen(Color.Black, 0)
         Dim pen2 As New Pen(Color.DarkRed, 2)  ' Set up the pen.
         mDy_max = Math.Abs(mDy(1))
-        For m = 1 To mNumbNodesTotal - 1
+        For m = 1 To mNumbNodesTotal
             If Math.Abs(mDy(m)) > mDy_max Then mDy_max = Math.Abs(mDy(m))
         Next
 
