@@ -106,6 +106,7 @@ Partial Public Class frmSpanAnalysis
             oStiffnessAnalysis.Solve2D()
         Catch ex As Exception
             strMsg = "An error has occurred in the 2D analysis; " + vbNewLine + vbNewLine
+            Me.Cursor = Cursors.Arrow
             MsgBox(strMsg & ex.ToString, 48, "ERROR")
             Exit Sub
         End Try
