@@ -357,6 +357,37 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>Single span 10 ft, UDL 1 kip/ft, moments plotted on the compression side: the
+        ''' mid-span moment reads -wL^2/8 = -12.5 kip-ft, and still does after the full report is
+        ''' printed.</summary>
+        <Fact>
+        Public Sub NegativeMomentConventionKeptAfterPrinting()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmd_calc_loads.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBeamAnalysisUnits)()
+                b.txt_span.Text = "10"
+                ClickPicture(b.img_UDL)
+                b.txt_load_w_1.Text = "1"
+                b.txt_dist_l_0.Text = "0"
+                b.txt_dist_l_1.Text = "10"
+                Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+                Ui.Dismissing(Sub() b.mnuBMplot_1.PerformClick())
+                Ui.Pump()
+                Dim mid = b.hsc_cursor.Value
+                Assert.Equal("-12.5", b.lbl_moment.Text)
+                Driving(Of frmCalcSheetData)(Sub() b.mnuFullPrint.PerformClick(), Sub(d) d.cmd_print.PerformClick())
+                Ui.Pump()
+                b.hsc_cursor.Value = 1
+                b.hsc_cursor.Value = mid
+                Assert.Equal("-12.5", b.lbl_moment.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>The cursor over the middle support and "Use value": the continuous beam's moment,
         ''' wL^2/8 = 25 kip-ft, goes to the main form.</summary>
         <Fact>
