@@ -106,9 +106,9 @@ Partial Friend Class frmBeamAnalysisUnits
                         mIxx = mS.Ixx / (25.4 ^ 4)
                         mIyy = mS.Iyy / (25.4 ^ 4)
                     Case "m"  'Convert to in
-                        mArea = mS.Area / (39.6 ^ 2)
-                        mIxx = mS.Ixx / (39.6 ^ 4)
-                        mIyy = mS.Iyy / (39.6 ^ 4)
+                        mArea = mS.Area / 0.00064516
+                        mIxx = mS.Ixx / 0.00064516 ^ 2
+                        mIyy = mS.Iyy / 0.00064516 ^ 2
                 End Select
 
             Case "UK"
