@@ -405,15 +405,15 @@ Imports ValmeTro.modCodeCheckPage
             Dim Lc As cGridContents
             For i = 0 To (.RowCount - 1)
                 Lc = New cGridContents
-                Lc.t1 = DGV_GetCellContents(grdLoads, i, 1)
-                Lc.t2 = DGV_GetCellContents(grdLoads, i, 2)
-                Lc.t3 = DGV_GetCellContents(grdLoads, i, 3)
-                Lc.t4 = DGV_GetCellContents(grdLoads, i, 4)
-                Lc.t5 = DGV_GetCellContents(grdLoads, i, 5)
-                Lc.t6 = DGV_GetCellContents(grdLoads, i, 6)
-                Lc.t7 = DGV_GetCellContents(grdLoads, i, 7)
-                Lc.t8 = DGV_GetCellContents(grdLoads, i, 8)
-                Lc.t9 = DGV_GetCellContents(grdLoads, i, 9)
+                Lc.t1 = DGV_GetCellContents(grdLoads, i, 0)
+                Lc.t2 = DGV_GetCellContents(grdLoads, i, 1)
+                Lc.t3 = DGV_GetCellContents(grdLoads, i, 2)
+                Lc.t4 = DGV_GetCellContents(grdLoads, i, 3)
+                Lc.t5 = DGV_GetCellContents(grdLoads, i, 4)
+                Lc.t6 = DGV_GetCellContents(grdLoads, i, 5)
+                Lc.t7 = DGV_GetCellContents(grdLoads, i, 6)
+                Lc.t8 = DGV_GetCellContents(grdLoads, i, 7)
+                Lc.t9 = DGV_GetCellContents(grdLoads, i, 8)
                 ' Keys are the row indexes "0", "1", ... so a Collection that already holds one of
                 ' these keys makes Add throw ArgumentException; pass an empty collection.
                 col.Add(Lc, CStr(i))
