@@ -123,7 +123,7 @@ Partial Friend Class frmBatchAnalysis
                 End If
 
                 If oLoad.LoadType.ToUpper = "U" Then
-                    If oLoad.LoadDistance_a = oLoad.LoadDistance_b Then
+                    If oLoad.LoadDistance_a = oLoad.LoadDistance_b And oLoad.LoadDistance_b <> 0 Then
                         DisplayListError(lstErrors, "Row " & oLoad.Row_i & ". Load dist a = dist b")
                         HaveError = True
                     End If
