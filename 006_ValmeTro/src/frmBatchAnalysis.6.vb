@@ -440,12 +440,7 @@ Partial Friend Class frmBatchAnalysis
                 'EXTERNAL MAJOR AXIS  (ie up is down in space)
                 loadvalue1 = .LoadValue1
                 loadvalue2 = .LoadValue2
-                ' A factor below 1 flips the sign, so the load is drawn on the opposite side of
-                ' the beam line.
-                If .LoadFactor < 1 Then
-                    loadvalue1 = -loadvalue1
-                    loadvalue2 = -loadvalue2
-                End If
+                ' The values already carry the load factor, so a negative factor has reversed them.
 
 
                 Select Case .LoadKey
