@@ -570,8 +570,9 @@ Friend Class cSectionAngle
         If m_Iyy - m_Ixx = 0 Then
             m_Theta = mPi / 4
         Else
-            ' Atan keeps Theta within ±pi/4. It must be set before the points are rotated below.
-            m_Theta = 1 / 2 * Math.Atan(2 * m_Ixy / (m_Iyy - m_Ixx))
+            ' Atan2 picks the major axis, so Theta lies within ±pi/2. It must be set before the
+            ' points are rotated below.
+            m_Theta = 1 / 2 * Math.Atan2(-2 * m_Ixy, m_Ixx - m_Iyy)
         End If
 
         'move centroid to origin
@@ -633,9 +634,9 @@ Friend Class cSectionAngle
         m_Zuu1 = m_Iuu / c(3, 2)
         m_Zuu2 = m_Iuu / c(4, 2)
 
-        ' The heel can lie on the v axis, giving c(5,2) = 0. Zuu3 is then reported as 0 rather
-        ' than divided by zero.
-        If c(5, 2) = 0 Then
+        ' The heel lies on the v axis of an equal-leg angle (the truncated pi leaves c(5,2) tiny
+        ' but not 0), or c(5,2) = 0. Zuu3 is then reported as 0 rather than divided by zero.
+        If m_BF1 = m_Depth OrElse c(5, 2) = 0 Then
             m_Zuu3 = 0
         Else
             m_Zuu3 = m_Iuu / c(5, 2)
