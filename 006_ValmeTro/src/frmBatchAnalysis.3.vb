@@ -820,7 +820,7 @@ Partial Friend Class frmBatchAnalysis
                 'Start is in this span,
                 '(one load must be added to this span and each span
                 'until the end span is found)
-                If B < ND(i_udl_span + 1, 1) Then
+                If B <= ND(i_udl_span + 1, 1) Then
                     ' The start and end both lie in this span, so the load line is evaluated at B
                     ' over length B - A.
                     ArrayCount += 1
