@@ -300,4 +300,43 @@ Public Class AiscMemberTests
             CloseAll()
         End Try
     End Sub
+    ''' <summary>
+    ''' A thin equal angle, 6 x 6 x 0.2 in (b/t = 30, over 0.91 sqrt(E/Fy) = 25.8 at 36 ksi), bent
+    ''' with its toes in compression: leg local buckling governs with Fcr = 0.71 E / (b/t)^2 = 22.9
+    ''' ksi (F10-8), which does not depend on Fy, so raising Fy from 36 to 50 ksi leaves the ratio
+    ''' as it is. With the heel in compression yielding governs and the ratio falls with Fy.
+    ''' </summary>
+    <Fact>
+    Public Sub SlenderAngleLegBucklingDoesNotGrowWithFy()
+        Dim f = StartForm()
+        Try
+            f.mnuAngleSection.PerformClick()
+            Dim a = Opened(Of AISC_360_22.frmAISC_360_16_angle)()
+            a.optUnits_0.Checked = True
+            a.optDesignMethodLRFD.Checked = True
+            a.txtE5_L1.Text = "0"
+            a.txtF10_L.Text = "0"
+            a.txtPax.Text = "0"
+            a.txtUserData_0.Text = "6"
+            a.txtUserData_1.Text = "6"
+            a.txtUserData_2.Text = "0.2"
+            Press(a.cmdRun)
+            Assert.Equal("6x6x0.2 RSA", a.lblSection.Text)
+            a.txtMyy.Text = "0"
+            a.txtFy.Text = "36"
+            a.txtMxx.Text = "-20"
+            Dim toes36 = CDbl(a.lblOut_18.Text)
+            a.txtMxx.Text = "20"
+            Dim heel36 = CDbl(a.lblOut_18.Text)
+            a.txtFy.Text = "50"
+            Dim heel50 = CDbl(a.lblOut_18.Text)
+            a.txtMxx.Text = "-20"
+            Dim toes50 = CDbl(a.lblOut_18.Text)
+            Assert.Equal(toes36, toes50)
+            Assert.True(heel50 < heel36)
+            Assert.True(toes36 > heel36)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
 End Class
