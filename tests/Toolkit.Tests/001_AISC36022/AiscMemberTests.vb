@@ -339,4 +339,29 @@ Public Class AiscMemberTests
             CloseAll()
         End Try
     End Sub
+    ''' <summary>
+    ''' HSS 6x6x3/8 with Mrx = 100 kip-ft fails H1-1b at 2.34. A small torque of 5 kip-ft (Tr/Tc
+    ''' about 0.1, under 0.2) may be neglected (H3.2), so H1 alone must still give 2.34 and a fail,
+    ''' in the 360-22 check and in the 360-16 one.
+    ''' </summary>
+    <Fact>
+    Public Sub HssWithSmallTorqueIsStillCheckedByH1()
+        Dim f = StartForm()
+        Try
+            For Each spec In {f.optSpec_1, f.optSpec_2}
+                spec.Checked = True
+                PickSection(f, "HSS6X6X3/8")
+                f.txtInput_3.Text = "0"
+                f.txtMz_Torsion.Text = "0"
+                f.txtInput_8.Text = "100"
+                Assert.Equal("2.34", f.lblCodeCheck_4.Text)
+                f.txtMz_Torsion.Text = "5"
+                Assert.Equal("H1-1b - Compression", f.lblCodeCheck_0.Text)
+                Assert.Equal("2.34", f.lblCodeCheck_4.Text)
+                Assert.Equal("X", f.lblPass_Fail_1.Text)
+            Next
+        Finally
+            CloseAll()
+        End Try
+    End Sub
 End Class
