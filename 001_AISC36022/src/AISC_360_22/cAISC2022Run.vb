@@ -554,12 +554,14 @@ Public Class cAISC2022Run
 
     Private Sub DisplayAISCresults()
         ' AISC 360 section quantities and design strengths
+        Dim cvl As Single
+        If mUnits = "US" Then cvl = 12 Else cvl = 1
         With frmMain
             .lbl_res_1.Text = "Chapter F"
             .lbl_res_2.Text = "Mcx ="
-            .lbl_res_3.Text = Format(mCC.Mnx_cap, "0.0")
+            .lbl_res_3.Text = Format(mCC.Mnx_cap / cvl, "0.0")
             .lbl_res_4.Text = "Mcy  ="
-            .lbl_res_5.Text = Format(mCC.Mny_cap, "0.0")
+            .lbl_res_5.Text = Format(mCC.Mny_cap / cvl, "0.0")
 
 
             .lbl_res_6.Text = "Axial strengths"
@@ -993,12 +995,12 @@ Public Class cAISC2022Run
         e.Graphics.DrawString("Moment z-z (Tr)  = " & Format(mMuz / cvl, "##,##0.00"), myfont, Brushes.Black, x4, y)
 
         y = y + 2 * height
-        ' The Appendix 8 moments are printed as mCC returns them.
+        ' The Appendix 8 moments are printed divided by cvl, as the moments above.
         If mUseAppx8 Then
             e.Graphics.DrawString("Required capacity moments (Appendix 8.2.1 for P-" & mchrdelta & " effects). B2 is taken as zero.", myfont, Brushes.Black, X, y)
             y = y + height
-            e.Graphics.DrawString("Mrx = " + Format(mCC.B1_Mux, "##,##0.00"), myfont, Brushes.Black, X, y)
-            e.Graphics.DrawString("Mry = " + Format(mCC.B1_Muy, "##,##0.00"), myfont, Brushes.Black, x4, y)
+            e.Graphics.DrawString("Mrx = " + Format(mCC.B1_Mux / cvl, "##,##0.00"), myfont, Brushes.Black, X, y)
+            e.Graphics.DrawString("Mry = " + Format(mCC.B1_Muy / cvl, "##,##0.00"), myfont, Brushes.Black, x4, y)
             e.Graphics.DrawString(s1, myfont, Brushes.Black, x6, y)
             y = y + 2 * height
         End If
@@ -1032,11 +1034,9 @@ Public Class cAISC2022Run
             .typetext(" Moment z-z (Tr)  = " + Format(mMuz / cvL, "##,##0.00") + vbCrLf)
             If mUseAppx8 Then
                 .typetext("Required capacity moments (Appendix 8.2.1 for P-" & mchrdelta & " effects). B2 is taken as zero." + vbCrLf)
-                .typetext(" Mrx = " + Format(mCC.B1_Mux, "##,##0.00") + vbTab)
-                .typetext(" Mry = " + Format(mCC.B1_Muy, "##,##0.00") + vbCrLf + vbTab)
-
-                .typetext(" Mry = " + Format(mCC.B1_Muy, "##,##0.00"))
-                If mUnits = "UK" Then .typetext("   kN-m") Else .typetext("   kip-in")
+                .typetext(" Mrx = " + Format(mCC.B1_Mux / cvL, "##,##0.00") + vbTab)
+                .typetext(" Mry = " + Format(mCC.B1_Muy / cvL, "##,##0.00"))
+                If mUnits = "UK" Then .typetext("   kN-m") Else .typetext("   kip-ft")
             End If
             .typeparagraph()
 
@@ -1279,11 +1279,11 @@ Public Class cAISC2022Run
                 e.Graphics.DrawString(u4, myfont, Brushes.Black, x6, y)
                 y = y + height
             End If
-            e.Graphics.DrawString("Mn(x) = " + Format(.Mnx, "0.0"), myfont, Brushes.Black, X, y)
-            e.Graphics.DrawString("Mn(y) = " + Format(.Mny, "0.0"), myfont, Brushes.Black, x4, y)
+            e.Graphics.DrawString("Mn(x) = " + Format(.Mnx / cvl, "0.0"), myfont, Brushes.Black, X, y)
+            e.Graphics.DrawString("Mn(y) = " + Format(.Mny / cvl, "0.0"), myfont, Brushes.Black, x4, y)
             ' Torsion strength appears only for "O" and "[]" shapes.
             If mS.Shape = "O" Or mS.Shape = "[]" Then
-                e.Graphics.DrawString("Tn(z) = " + Format(.Mnz, "0.0"), myfont, Brushes.Black, x6, y)
+                e.Graphics.DrawString("Tn(z) = " + Format(.Mnz / cvl, "0.0"), myfont, Brushes.Black, x6, y)
                 e.Graphics.DrawString(s1, myfont, Brushes.Black, x8, y)
             Else
                 e.Graphics.DrawString(s1, myfont, Brushes.Black, x6, y)
@@ -1363,8 +1363,8 @@ Public Class cAISC2022Run
                     mobjWord.selection.typetext("Lp = " + Format(mCC.Lp, "0.0") + vbTab)
                     mobjWord.selection.typetext("Lr = " + Format(mCC.Lr, "0.0") + u4 + vbCrLf)
                 End If
-                mobjWord.selection.typetext("Mn(x) = " + Format(.Mnx, "0.0") + vbTab)
-                mobjWord.selection.typetext("Mn(y) = " + Format(.Mny, "0.0") + u3 + vbCrLf)
+                mobjWord.selection.typetext("Mn(x) = " + Format(.Mnx / cvl, "0.0") + vbTab)
+                mobjWord.selection.typetext("Mn(y) = " + Format(.Mny / cvl, "0.0") + u3 + vbCrLf)
 
                 If mCodeToUse = "LRFD" Then
                     mobjWord.selection.font.Bold = True
@@ -1752,7 +1752,7 @@ Public Class cAISC2022Run
 
     Private Sub DisplayWarning(ByRef lbl As Object, ByRef txt As String)
         If UCase(txt) = "CLEAR" Then
-            lbl.BackColor = ColorTranslator.ToOle(SystemColors.Control)
+            lbl.BackColor = SystemColors.Control
             lbl.BorderStyle = 0
             lbl.text = ""
         Else
