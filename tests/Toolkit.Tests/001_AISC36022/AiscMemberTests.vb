@@ -64,7 +64,8 @@ Public Class AiscMemberTests
 
     ''' <summary>
     ''' W8X31, A36, LRFD, fully braced: phi.Mnx = 0.9 x 36 ksi x 30.4 in3 = 984.96 kip-in = 82.08
-    ''' kip-ft, so Mrx = 41.04 kip-ft gives H1-1b ratio 0.50 (pass) and 100 kip-ft fails.
+    ''' kip-ft (the results panel's Mcx), so Mrx = 41.04 kip-ft gives H1-1b ratio 0.50 (pass) and 100
+    ''' kip-ft fails.
     ''' </summary>
     <Fact>
     Public Sub BracedWBeamInBendingGivesTheHandRatio()
@@ -74,6 +75,7 @@ Public Class AiscMemberTests
             f.txtInput_3.Text = "0"
             f.txtInput_8.Text = "41.04"
             Assert.Equal("0.50", f.lblCodeCheck_4.Text)
+            Assert.Equal("82.1", f.lbl_res_3.Text)
             Assert.Equal("", f.lblPass_Fail_1.Text)
             f.txtInput_8.Text = "100"
             Assert.Equal("X", f.lblPass_Fail_1.Text)
@@ -96,6 +98,7 @@ Public Class AiscMemberTests
             f.txtInput_3.Text = "0"
             f.txtInput_8.Text = "27.31"
             Assert.Equal("0.50", f.lblCodeCheck_4.Text)
+            Assert.Equal("54.6", f.lbl_res_3.Text)
         Finally
             CloseAll()
         End Try
