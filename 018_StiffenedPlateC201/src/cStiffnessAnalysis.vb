@@ -599,6 +599,7 @@ NextMSearch: Next i
             ' A zero here means the dof has no stiffness, as when every member end at a node is
             ' pinned; the GaussError message names that case.
             v = u(n, 1)
+            If v = 0 Then GoTo GaussError
             ' leading coefficent in matrix must == unity
 
             On Error GoTo GaussError
