@@ -673,11 +673,11 @@ Public Class cAngleStiffener
         m_Ivv = part1 - part2 'Ivv Imin
 
         ' Equal Ixx and Iyy would divide by zero inside Atan, so 45 degrees is used instead.
-        ' Otherwise Theta is in radians within (-pi/4, pi/4).
+        ' Otherwise Atan2 picks the major axis, so Theta is in radians within (-pi/2, pi/2).
         If m_Iyy - m_Ixx = 0 Then
             m_Theta = Math.PI / 4
         Else
-            m_Theta = 1 / 2 * Math.Atan((2 * m_Ixy) / (m_Iyy - m_Ixx)) 'Inclination angle of principal axes
+            m_Theta = 1 / 2 * Math.Atan2(-2 * m_Ixy, m_Ixx - m_Iyy) 'Inclination angle of principal axes
 
         End If
 
