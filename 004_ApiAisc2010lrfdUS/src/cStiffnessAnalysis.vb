@@ -643,6 +643,7 @@ Friend Class cStiffnessAnalysis
             ' gives ERX=3.
             If M > EW - TI + 1 Then ERX = EW - M + 1
             Piv = QX(M, 1)
+            If Piv = 0 Then GoTo 4065
 
         On Error GoTo 4065  ' if Piv is zero we have a singular matrix because of node count
 
