@@ -164,7 +164,7 @@ Public Class cMruList
     Private Function FileNameIndex(ByVal file_name As String) As Integer
         ' Find the file name in the list.
         For i As Integer = 1 To m_FileNames.Count
-            If m_FileNames(i).ToString = file_name Then Return i
+            If String.Equals(m_FileNames(i).ToString, file_name, StringComparison.OrdinalIgnoreCase) Then Return i
         Next i
 
         ' If we didn't find the file name, return 0.
