@@ -455,9 +455,8 @@ Friend Class cSectionAngle
         If m_Iyy - m_Ixx = 0 Then
             m_Theta = 45 * mPi / 180
         Else
-            ' Atan returns radians in (-pi/2, pi/2), so theta stays within ±45 degrees. Its sign
-            ' follows Ixy and Iyy - Ixx.
-            m_Theta = 0.5 * Math.Atan(2 * m_Ixy / (m_Iyy - m_Ixx))
+            ' Atan2 picks the major axis, so theta lies within ±90 degrees.
+            m_Theta = 0.5 * Math.Atan2(-2 * m_Ixy, m_Ixx - m_Iyy)
         End If
 
         ' Points measured from the centroid: 3 is the outer tip of the Depth leg, 4 the outer tip
@@ -503,8 +502,9 @@ Friend Class cSectionAngle
         'set rotational axes section modulus 
         m_Zuu1 = m_Iuu / Coor2(3, 2)
         m_Zuu2 = m_Iuu / Coor2(4, 2)
-        ' The heel can fall on the u axis. Zero is then stored instead of dividing by zero.
-        If Coor2(5, 2) = 0 Then
+        ' The heel falls on the u axis of an equal-leg angle (the truncated pi leaves Coor2(5,2)
+        ' tiny but not 0). Zero is then stored instead of dividing by zero.
+        If m_BF1 = m_Depth OrElse Coor2(5, 2) = 0 Then
             m_Zuu3 = 0
         Else
             m_Zuu3 = m_Iuu / Coor2(5, 2)
