@@ -657,7 +657,7 @@ Friend Class cSectionAngle
         If (m_Iyy - m_Ixx) = 0 Then
             m_Theta = mPi / 4
         Else
-            m_Theta = (1 / 2) * Atan(2 * m_Ixy / (m_Iyy - m_Ixx))
+            m_Theta = (1 / 2) * Atan2(-2 * m_Ixy, m_Ixx - m_Iyy)
 
         End If
 
@@ -712,9 +712,9 @@ Friend Class cSectionAngle
         'Temporary Fix To Account For The Case When Web May Be Vertical
         m_Zuu1 = m_Iuu / c(3, 2)
         m_Zuu2 = m_Iuu / c(4, 2)
-        ' The heel can lie exactly on the u axis. A zero distance then gives a modulus of 0
-        ' instead of infinity.
-        If c(5, 2) = 0 Then
+        ' The heel lies on the u axis of an equal-leg angle (the truncated pi leaves c(5,2) tiny
+        ' but not 0). A zero distance then gives a modulus of 0 instead of infinity.
+        If m_BF1 = m_Depth OrElse c(5, 2) = 0 Then
             m_Zuu3 = 0
         Else
             m_Zuu3 = m_Iuu / c(5, 2)
