@@ -73,7 +73,7 @@ Partial Class frmAISCwebCrushing
                 lblIR_WSB.Text = Format(mIR_WSB1, "IR = 0.00")
                 DisplayPassFail(lblPassFail_WSB, mIR_WSB1)
             Else
-                lblWSB1.Text = "Web capacity (J10-7) ="
+                lblWSB1.Text = "Web capacity (J10-6) ="
                 lblWSB2.Text = Format((mPlimWSB1 * mcvP), "0.00")
                 lblIR_WSB.Text = Format(mIR_WSB1, "IR = 0.00")
                 DisplayPassFail(lblPassFail_WSB, mIR_WSB1)
