@@ -623,7 +623,7 @@ Partial Friend Class frmAISCwebCrushing
         If chkCBW.CheckState = CheckState.Checked Then
             e.Graphics.DrawString("J10.5. Web compression buckling ", drawfont1, System.Drawing.Brushes.Black, tab0, y)
             y = y + k
-            If chkLWYend.Checked = True Then
+            If chkCBWend.Checked = True Then
                 e.Graphics.DrawString("Load is with d/2 of beam end", drawfont1, System.Drawing.Brushes.Black, tab0, y)
                 y = y + k
             Else
