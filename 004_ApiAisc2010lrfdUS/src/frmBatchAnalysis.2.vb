@@ -37,17 +37,17 @@ Partial Friend Class frmBatchAnalysis
             For i As Int16 = 0 To .RowCount - 1
                 LoadItem = New cGridContents
 
-                LoadItem.t1 = DGV_GetCellContents(Me.grdLoads, i, 1)
-                LoadItem.t2 = DGV_GetCellContents(Me.grdLoads, i, 2)
-                LoadItem.t3 = DGV_GetCellContents(Me.grdLoads, i, 3)
-                LoadItem.t4 = DGV_GetCellContents(Me.grdLoads, i, 4)
-                LoadItem.t5 = DGV_GetCellContents(Me.grdLoads, i, 5)
-                LoadItem.t6 = DGV_GetCellContents(Me.grdLoads, i, 6)
-                LoadItem.t7 = DGV_GetCellContents(Me.grdLoads, i, 7)
-                LoadItem.t8 = DGV_GetCellContents(Me.grdLoads, i, 8)
-                LoadItem.t9 = DGV_GetCellContents(Me.grdLoads, i, 9)
+                LoadItem.t1 = DGV_GetCellContents(Me.grdLoads, i, 0)
+                LoadItem.t2 = DGV_GetCellContents(Me.grdLoads, i, 1)
+                LoadItem.t3 = DGV_GetCellContents(Me.grdLoads, i, 2)
+                LoadItem.t4 = DGV_GetCellContents(Me.grdLoads, i, 3)
+                LoadItem.t5 = DGV_GetCellContents(Me.grdLoads, i, 4)
+                LoadItem.t6 = DGV_GetCellContents(Me.grdLoads, i, 5)
+                LoadItem.t7 = DGV_GetCellContents(Me.grdLoads, i, 6)
+                LoadItem.t8 = DGV_GetCellContents(Me.grdLoads, i, 7)
+                LoadItem.t9 = DGV_GetCellContents(Me.grdLoads, i, 8)
 
-                ' Columns 1 to 9 go to t1 to t9, and column 0 is not stored. The key is the row
+                ' Columns 0 to 8 go to t1 to t9. The key is the row
                 ' index, so col must not already hold those keys or Add throws.
                 col.Add(LoadItem, CStr(i), Nothing, Nothing)
 
@@ -135,7 +135,7 @@ Partial Friend Class frmBatchAnalysis
                             DisplayListError(lstErrors, "Row " & newLoad.Row_i & ". Load dist b not set")
                             HaveError = True
                         End If
-                        ' Blank a and b both read as 0, so a trapezoidal or uniform load with no
+                        ' Blank a and b both read as 0, so a trapezoidal load with no
                         ' distances is reported here. BuildBasicLoadsCollection would otherwise
                         ' extend it to the full span.
                         If newLoad.LoadDistance_a = newLoad.LoadDistance_b Then
@@ -145,7 +145,7 @@ Partial Friend Class frmBatchAnalysis
                     End If
 
                     If newLoad.LoadType.ToUpper = "U" Then
-                        If newLoad.LoadDistance_a = newLoad.LoadDistance_b Then
+                        If newLoad.LoadDistance_a = newLoad.LoadDistance_b And newLoad.LoadDistance_b <> 0 Then
                             DisplayListError(lstErrors, "Row " & newLoad.Row_i & ". Load dist a = dist b")
                             HaveError = True
                         End If
