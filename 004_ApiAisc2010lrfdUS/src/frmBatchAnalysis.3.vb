@@ -344,7 +344,8 @@ Partial Friend Class frmBatchAnalysis
                 A = mS.Area / 1000 ^ 2
                 Izz = mS.Ixx / 1000 ^ 4
             Case "M"
-
+                A = mS.Area
+                Izz = mS.Ixx
             Case "INCH"
                 A = mS.Area * 0.0254 ^ 2
                 Izz = mS.Ixx * 0.0254 ^ 4
@@ -620,7 +621,7 @@ Partial Friend Class frmBatchAnalysis
 
                     ' UDLs and trapezoids in batch analysis
                 Case LoadType.mUDL, LoadType.mTrapezoid
-                    If lod.LoadValue1 = 0 And lod.LoadValue2 = 0 Then GoTo SkipMember
+                    If lod.LoadValue1 = 0 And (lod.LoadValue2 = 0 Or lod.LoadKey = LoadType.mUDL) Then GoTo SkipMember
                     ' A UDL or trapezoid adds one member load for each member it overlaps. For
                     ' example, with nodes 0, 1, 2, 3 and a load from 0.5 to 2.5, it adds three:
                     ' start inside member 1, full cover of member 2, end inside member 3.
