@@ -257,7 +257,7 @@ Partial Class frmBatchAnalysis
             ' While PrintCombsOutput leaves mPageCount nonzero, the page number stays at 1 and
             ' each further page calls PrintCombsOutput again.
             If mPageCount = 0 Then
-                mPageNumber += 1
+                mPageNumber = 0
                 e.HasMorePages = False
             Else
                 e.HasMorePages = True
