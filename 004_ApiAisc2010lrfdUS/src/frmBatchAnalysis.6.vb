@@ -887,7 +887,7 @@ Partial Friend Class frmBatchAnalysis
         Dim loadValue1, loadValue2 As Double
         Dim delta As Single = wid / m_i_points
         Dim j As Short
-        Dim iarr As Single
+        Dim iarr As Single = 10
         Dim r As Rectangle
         Dim partHgt As Single
 
@@ -907,14 +907,9 @@ Partial Friend Class frmBatchAnalysis
         If loadSpacing > 6 Then loadSpacing = 6
         startY = startOffset
         For Each lcase As cBatchAnalysisLoad In lcomb.GetLoadsCollection
-            'load factors below 1 reverse the direction of the load
-            If lcase.LoadFactor < 1 Then
-                loadValue1 = -lcase.LoadValue1
-                loadValue2 = -lcase.LoadValue2
-            Else
-                loadValue1 = lcase.LoadValue1
-                loadValue2 = lcase.LoadValue2
-            End If
+            ' The values already carry the load factor, so a negative factor has reversed them.
+            loadValue1 = lcase.LoadValue1
+            loadValue2 = lcase.LoadValue2
 
             Select Case lcase.LoadKey
                 Case 1  'point load
