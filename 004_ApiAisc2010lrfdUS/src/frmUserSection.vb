@@ -104,9 +104,9 @@ Friend Class frmUserSection
                     End If
                 End If
                 If mSectionShape = "[]" Then
-                    ' The two webs must fit within the breadth: BF 200 with tw 100 passes, tw 101
-                    ' is rejected.
-                    If 2 * mtw > mBf1 Then
+                    ' The two webs must leave a void within the breadth: BF 200 with tw 99 passes,
+                    ' tw 100 is rejected.
+                    If 2 * mtw >= mBf1 Then
                         mesg = "Web thickness >= (flange breadth) / 2 " & vbNewLine
                     End If
                 End If
