@@ -517,6 +517,8 @@ Namespace ApiLrfd
                 Dim b = Opened(Of frmBatchAnalysis)()
                 b.txt_span.Text = "6"
                 b.grdLoads.Rows.Add("L1", "dead", "0", "0", "U", "10", "0", "", "6")
+                ' A second basic load, a full-span UDL typed as the instructions allow: a = 0, b blank.
+                b.grdLoads.Rows.Add("L2", "live", "0", "0", "U", "1", "0", "", "")
                 Ui.Dismissing(Sub() b.cmdSaveBasicLoads.PerformClick())
                 b.tabLoading.SelectedIndex = 1
                 Ui.Pump()
