@@ -27,9 +27,9 @@ Partial Friend Class frmAISCwebCrushing
         End Set
     End Property
     ''' <summary>
-    ''' Any value other than "US", in any letter case, is treated as SI. Only the SI branch sets the
-    ''' mcv conversion factors; "US" leaves them as they already were. Stored values stay in US
-    ''' units and are only multiplied by these factors for display.
+    ''' Any value other than "US", in any letter case, is treated as SI. "US" sets the mcv
+    ''' conversion factors to 1, SI to its factors. Stored values stay in US units and are only
+    ''' multiplied by these factors for display.
     ''' </summary>
     Public WriteOnly Property Units_US_UK() As String
         Set(ByVal Value As String)
@@ -38,6 +38,11 @@ Partial Friend Class frmAISCwebCrushing
 
             Select Case UCase(Value)
                 Case Is = "US"
+                    mcvL = 1.0#
+                    mcvA = 1.0#
+                    mcvP = 1.0#
+                    mcvF = 1.0#
+                    mcvM = 1.0#
                     mLoadUnits = "US"
                 Case Else
                     mcvL = modUnit.inch_mm
