@@ -244,6 +244,11 @@ Class cAISC2010
             Dim uc As New cCodeUnitConvert
             Select Case UCase(value)
                 Case "US"
+                    mcvL = 1
+                    mcvA = 1
+                    mcvP = 1
+                    mcvF = 1
+                    mcvM = 1
                     mLoadUnits = "US"
                 Case Else           'SI or MKS
                     mcvL = uc.inch_mm
@@ -757,9 +762,7 @@ Class cAISC2010
                 End If
                 'Calc stiffener
                 Dim a_rw, c As Single
-                ' mWebXisSL is set by Chapt_B, which runs later in Codecheck. Here it holds the
-                ' value left from an earlier call, which is False on a new instance.
-                If mS.WebStiffenerCentres > 0 And mWebXisSL = True Then
+                If mS.WebStiffenerCentres > 0 And h_T > fncLambda15_rw() Then
                     c = mS.WebStiffenerCentres
                     ' Example with Fy = 50: a/h <= 1.5 allows h/tw up to 12*24.08 = 289, otherwise
                     ' 11600/50 = 232.
@@ -1663,8 +1666,7 @@ Class cAISC2010
             lMnxFLB = Mnc_FLB2 - (Mnc_FLB2 - 0.7 * mFy * mS.Zxx) * (lamda - lambda_pc) / (lamda_rc - lambda_pc)
             FLBEqn = "F3-1"
         ElseIf mFlangeXisSL Then
-            ' kc here is taken from the half flange width and the flange thickness.
-            lMnxFLB = 26100 * fncKc(mS.Bflange / 2, mS.Tflange) * mS.Zxx / (lamda ^ 2)
+            lMnxFLB = 26100 * fncKc(fnc_hwebx(), mS.tweb) * mS.Zxx / (lamda ^ 2)
             FLBEqn = "F3-2"
         Else
             MsgBox("sub F3, flange compactness not found.", MsgBoxStyle.Critical)
@@ -2397,8 +2399,8 @@ Class cAISC2010
         mWebXisNC = False
         mWebXisSL = False
 
-        mFlangeXisC = False
-        mFlangeXisNC = False
+        mFlangeYisC = False
+        mFlangeYisNC = False
         mFlangeYIsSL = False
         mWebYisC = False
         mWebYisNC = False
@@ -2419,7 +2421,7 @@ Class cAISC2010
 
     End Sub
     ''' <summary>
-    ''' Box compactness in flexure. Flange limits are 1.12 and 1.4*sqrt(E/Fy); web limits are 2.24
+    ''' Box compactness in flexure. Flange limits are 1.12 and 1.4*sqrt(E/Fy); web limits are 2.42
     ''' and 5.7*sqrt(E/Fy). For y-y the widths swap roles.
     ''' </summary>
     Private Sub GetFlexuralCompactness_RHS()
@@ -2449,7 +2451,7 @@ Class cAISC2010
                 .EffZxx = Zeff_RHS(.Depth, .Bflange, .Tflange, .tweb)
                 AddCalcDetails("Mod x-x eff = " & Format((.EffZxx * mcvL ^ 3), "#,0.00") & "      [ Mod x-x = " & Format((.Zxx * mcvL ^ 3), "#,0.00") & " ]" & vbCrLf)
             End If
-            If d_t <= 2.24 * msqrE_Fy Then
+            If d_t <= 2.42 * msqrE_Fy Then
                 mWebXisC = True
                 AddCalcDetails("Web is compact in flexure x-x")
             ElseIf d_t <= 5.7 * msqrE_Fy Then
@@ -2484,7 +2486,7 @@ Class cAISC2010
                 .EffZyy = Zeff_RHS(.Bflange, .Depth, .tweb, .Tflange)
                 AddCalcDetails("Mod y-y eff = " & Format((.EffZyy * mcvL ^ 3), "#,0.00") & "      [ Mod y-y = " & Format((.Zyy * mcvL ^ 3), "#,0.00") & " ]" & vbCrLf)
             End If
-            If d_t <= 2.24 * msqrE_Fy Then
+            If d_t <= 2.42 * msqrE_Fy Then
                 mWebYisC = True
                 AddCalcDetails("Web of RHS is compact in flexure y-y")
             ElseIf d_t <= 5.7 * msqrE_Fy Then
@@ -2866,7 +2868,7 @@ Class cAISC2010
         If ((Pr / Pc) >= 0.2) Then
             mIR1 = Pr / Pc                         'Interaction ratio
             mIR2 = Math.Abs(8 / 9 * mB1_Mux / mMnx_cap)
-            mIR3 = 8 / 9 * mB1_Muy / mMny_cap
+            mIR3 = Math.Abs(8 / 9 * mB1_Muy / mMny_cap)
             mChaptH_eqn = "H1-1a"
             AddCalcDetails("Pr/Pc >= 0.2. IRs are;")
             AddCalcDetails("Pr/Pc = " & Format(mIR1, "0.000"))
@@ -2875,8 +2877,8 @@ Class cAISC2010
             AddCalcDetails("sum = " & Format(mIR1 + mIR2 + mIR3, "0.000"))
         Else
             mIR1 = Pr / (2 * Pc)                         'Interaction ratio
-            mIR2 = mB1_Mux / mMnx_cap
-            mIR3 = mB1_Muy / mMny_cap
+            mIR2 = Math.Abs(mB1_Mux / mMnx_cap)
+            mIR3 = Math.Abs(mB1_Muy / mMny_cap)
             mChaptH_eqn = "H1-1b"
             AddCalcDetails("Pr/Pc < 0.2. IRs are;")
             AddCalcDetails("Pr/2.Pc = " & Format(mIR1, "0.000"))
@@ -3016,7 +3018,7 @@ Class cAISC2010
         A_eff = Be * Tf
         ' -------------------------  Now get effective area
         alpha = Aw + Af + A_eff
-        y_offset = (2 * tw * d1 ^ 2 / 2 + B1 * Tf ^ 2 / 2 + Be * Tf * (d1 - Tf / 2)) / alpha
+        y_offset = (2 * tw * d1 ^ 2 / 2 + Af * Tf / 2 + Be * Tf * (d1 - Tf / 2)) / alpha
         Iz = 2 * tw * d1 ^ 3 / 12 + Aw * (d1 / 2 - y_offset) ^ 2 +
                     Af * Tf ^ 2 / 12 + Af * (Tf / 2 - y_offset) ^ 2 +
                     A_eff * Tf ^ 2 / 12 + A_eff * ((d1 - Tf / 2) - y_offset) ^ 2
@@ -3069,6 +3071,8 @@ Class cAISC2010
                     mfbx1 = (mMux / mS.ZmajorTop)
                     mfbx2 = -(mMux / mS.ZmajorBot)
                     mfby = (mMuy / mS.Zyy)
+                    fbx_comp_a = mfby
+                    fbx_comp_b = mfby
                     fbx_temp = mfbx1 + fbx_comp_a
                     fbz_temp = mfbx2 - fbx_comp_b
                     AddCalcDetails("top flange in compression")
