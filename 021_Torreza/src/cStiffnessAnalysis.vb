@@ -222,9 +222,9 @@ Friend Class cStiffnessAnalysis
         Dim nFree As Short
         Dim piv As Double
         Dim Cy As Double
-        Dim hl2 As Short
-        Dim fl2 As Short
-        Dim mh1 As Short
+        Dim hl2 As Double
+        Dim fl2 As Double
+        Dim mh1 As Double
         Dim mh2 As Short
         Dim rel As Short
         Dim msg As String
@@ -465,13 +465,13 @@ Friend Class cStiffnessAnalysis
                     Select Case MLD(i, 14)
                         Case 1
                             If Cy > 0 Then
-                                hl2 = CShort(Cy ^ 2)
+                                hl2 = Cy ^ 2
                                 fl2 = -hl2
-                                mh1 = CShort(-Cy * Cx)
+                                mh1 = -Cy * Cx
                             Else
-                                hl2 = CShort(-(Cy ^ 2))
+                                hl2 = -(Cy ^ 2)
                                 fl2 = -hl2
-                                mh1 = CShort(Cy * Cx)
+                                mh1 = Cy * Cx
                             End If
 
                             If Cx = 1 Then
@@ -483,13 +483,13 @@ Friend Class cStiffnessAnalysis
                             End If
                         Case 2
                             If Cx > 0 Then
-                                hl2 = CShort(-(Cx ^ 2))
+                                hl2 = -(Cx ^ 2)
                                 fl2 = -hl2
-                                mh1 = CShort(-Cy * Cx)
+                                mh1 = -Cy * Cx
                             Else
-                                hl2 = CShort(Cx ^ 2)
+                                hl2 = Cx ^ 2
                                 fl2 = -hl2
-                                mh1 = CShort(Cy * Cx)
+                                mh1 = Cy * Cx
                             End If
 
                             If Cy = 1 Then
@@ -537,14 +537,14 @@ Friend Class cStiffnessAnalysis
 
                     Select Case MLD(i, 14)
                         Case 1
-                            hl2 = CShort(Cy)
+                            hl2 = Cy
                             fl2 = -hl2
-                            mh1 = CShort(-Cx)
+                            mh1 = -Cx
                             mh2 = 0
                         Case 2
-                            hl2 = CShort(-Cx)
+                            hl2 = -Cx
                             fl2 = -hl2
-                            mh1 = CShort(-Cy)
+                            mh1 = -Cy
                             mh2 = 0
                         Case 3
                             hl2 = 0
@@ -654,6 +654,7 @@ Friend Class cStiffnessAnalysis
             End If
             ' piv is read before the loop because the loop overwrites GStiff(i, 1) with 1.
             piv = GStiff(i, 1)
+            If piv = 0 Then GoTo 7740
             ' Any run-time error while the row is scaled jumps to the over-release message at 7740
             ' and ends the analysis.
             On Error GoTo 7740
