@@ -383,6 +383,7 @@ LABEL23:
             ' Each row is scaled by its own diagonal, so the stored upper entries become
             ' multipliers. RL(i) is scaled to match.
             div = STIF(i, 1)
+            If div = 0 Then GoTo theend
             ' The error handler is active only while the row is scaled. The message at theend
             ' links this to a free dof with no stiffness, as when every member end at a node is
             ' pinned.
