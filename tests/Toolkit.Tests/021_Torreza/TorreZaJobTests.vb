@@ -144,6 +144,31 @@ Public Class TorreZaJobTests
         Assert.Single(plot.Texts)
     End Sub
 
+    <Fact>
+    Public Sub PinnedBaseUnderAPinnedColumnEndIsReportedOverReleased()
+        ' The portal file with node 1 a pinned support and member 1 pinned at that end: the
+        ' base rotation has no stiffness.
+        Dim path = Frame2DUi.WritePortalFile()
+        mFile = path
+        Dim lines = IO.File.ReadAllLines(path).ToList()
+        Dim m1 = lines.FindIndex(Function(t) t.Contains("* No |start|end")) + 1
+        lines(m1) = lines(m1).Substring(0, 19) & "0" & lines(m1).Substring(20)
+        Dim s1 = lines.FindIndex(Function(t) t.StartsWith("1 ") And t.Contains("x   y  rz"))
+        lines(s1) = lines(s1).Replace("123", "12 ")
+        IO.File.WriteAllLines(path, lines)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Assert.Equal(0S, CShort(mod2D.gcolMembers(1).startRelease))
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
+        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
+        Dim a = Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Assert.Contains(a.Texts, Function(t) t.Contains("over released"))
+    End Sub
+
     <Theory>
     <InlineData(1, "API RP 2A-LRFD")>
     <InlineData(3, "BS EN 1993:2005")>
