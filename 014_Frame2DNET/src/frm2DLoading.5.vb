@@ -323,7 +323,8 @@ Partial Friend Class frm2DLoading
             If Ipoint > DOF - NW + 1 Then NNL = DOF - Ipoint + 1
             ' EL is reused to hold the pivot, because the pivot row is divided in place and the
             ' original value is needed again below.
-            EL = STIFM(Ipoint, 1)  'Assume non-zero pivot
+            EL = STIFM(Ipoint, 1)
+            If EL = 0 Then GoTo ErrorHandler
             On Error GoTo ErrorHandler
             For JLVL = 1 To NNL
                 STIFM(Ipoint, JLVL) = STIFM(Ipoint, JLVL) / EL  'Divide pivot row by pivot element
