@@ -259,9 +259,9 @@ Partial Friend Class cAISC2010
                     flangeC = mS.Bflange * mS.Tflange
                 End If
 
-                ' The stiffener-spacing limits apply only when stiffeners exist and the web flag
-                ' is slender. Otherwise the h/tw limit is a flat 260.
-                If mS.WebStiffenerCentres > 0 And mWebXisSL = True Then
+                ' The stiffener-spacing limits apply only when stiffeners exist and the web is
+                ' slender (h/tw > 5.7·sqrt(E/Fy)). Otherwise the h/tw limit is a flat 260.
+                If mS.WebStiffenerCentres > 0 And h_tw > fncLambda15_rw() Then
                     flangeT = mS.WebStiffenerCentres
                     ' flangeT now holds the stiffener spacing, so this tests a/h. a/h ≤ 1.5 uses
                     ' 12·sqrt(E/Fy), 289 at Fy = 50. Wider spacing uses 11600/Fy, 232 at Fy = 50.
@@ -1259,9 +1259,9 @@ Partial Friend Class cAISC2010
             lMnxFLB = FlangeStress - (FlangeStress - (0.7 * mFy * mS.Zxx)) * (lambda - lambda_p) / (lambda_r - lambda_p)
             strEqn_FLB = "F3-1"
         ElseIf mFlangeXisSL = True Then
-            ' Elastic flange buckling, with kc taken from the half-flange width and the flange
+            ' Elastic flange buckling, with kc taken from the clear web height and the web
             ' thickness.
-            lMnxFLB = ((26100 * fncKc(mS.Bflange / 2, mS.Tflange)) * mS.Zxx / (lambda ^ 2))
+            lMnxFLB = ((26100 * fncKc(fnc_hwebx(), mS.tweb)) * mS.Zxx / (lambda ^ 2))
             strEqn_FLB = "F3-2"
         Else
             ' If no flange flag is set, a modal box appears and lMnxFLB keeps the caller's value,
@@ -2059,8 +2059,8 @@ Partial Friend Class cAISC2010
         mWebXisC = False
         mWebXisNC = False
         mWebXisSL = False
-        mFlangeXisC = False
-        mFlangeXisNC = False
+        mFlangeYisC = False
+        mFlangeYisNC = False
         mFlangeYIsSL = False
         mWebYisC = False
         mWebYisNC = False
@@ -2110,8 +2110,8 @@ Partial Friend Class cAISC2010
                            & vbCrLf)
         End If
 
-        ' The web limits are 2.24 and 5.7 × sqrt(E/Fy), 53.9 and 137.3 at Fy = 50.
-        If h_tw <= 2.24 * msqrE_Fy Then
+        ' The web limits are 2.42 and 5.7 × sqrt(E/Fy), 58.3 and 137.3 at Fy = 50.
+        If h_tw <= 2.42 * msqrE_Fy Then
             mWebXisC = True
             AddCalcDetails("Web is compact in flexure x-x")
         ElseIf h_tw <= 5.7 * msqrE_Fy Then
@@ -2151,7 +2151,7 @@ Partial Friend Class cAISC2010
         End If
 
         '   Y-Y axis
-        If h_tw <= 2.24 * msqrE_Fy Then
+        If h_tw <= 2.42 * msqrE_Fy Then
             mWebYisC = True
             AddCalcDetails("Web of RHS is compact in flexure y-y")
         ElseIf h_tw <= 5.7 * msqrE_Fy Then
@@ -2632,13 +2632,13 @@ Partial Friend Class cAISC2010
                 ' At Tr/Tc ≤ 0.2 the ratios from H1_ stand. Above 0.2 all three are replaced by
                 ' the H3-6 terms. mT_cap = 0 (Fcr = 0) gives an infinite ratio and takes the H3-6
                 ' branch.
-                If (mMuz / mT_cap <= 0.2) Then
+                If (Math.Abs(mMuz) / mT_cap <= 0.2) Then
                     AddCalcDetails("Tr/Tc <= 0.2. Neglect torsion check. Use H1")
                 Else
                     ' The check is mIR1 + mIR2 + mIR3, with mIR3 = (Vr/Vc + Tr/Tc)².
                     mIR1 = Pr / Pc
-                    mIR2 = (mB1_Mux / mMnx_cap + mB1_Muy / mMny_cap)
-                    mIR3 = (mVuy / mVn_cap + mMuz / mT_cap) ^ 2
+                    mIR2 = (Math.Abs(mB1_Mux / mMnx_cap) + Math.Abs(mB1_Muy / mMny_cap))
+                    mIR3 = (mVuy / mVn_cap + Math.Abs(mMuz) / mT_cap) ^ 2
                     mChaptH_eqn = "H3-6"
                     AddCalcDetails("(H3-6)  =  (Pr/Pc + Mr/Mc) + (Vr/Vc + Tr/Tc)^2 <= 1.0")
                     AddCalcDetails("Pr/Pc = " & Format(mIR1, "0.000"))
@@ -2669,9 +2669,9 @@ Partial Friend Class cAISC2010
         Else
             H1_()
             If mS.Shape = "[]" Or mS.Shape = "O" Then
-                ' The torsion interaction runs only for box and round sections and only when Mz >
-                ' 0. A negative torque gets no torsion check.
-                If mMuz > 0 Then
+                ' The torsion interaction runs only for box and round sections and only when Mz is
+                ' nonzero.
+                If mMuz <> 0 Then
                     H3_()
                 End If
             End If
@@ -2703,7 +2703,7 @@ Partial Friend Class cAISC2010
             '   H1-1a
             mIR1 = Pr / Pc
             mIR2 = Math.Abs(((8 / 9) * mB1_Mux) / (mMnx_cap))
-            mIR3 = (((8 / 9) * mB1_Muy) / (mMny_cap))
+            mIR3 = Math.Abs(((8 / 9) * mB1_Muy) / (mMny_cap))
             mChaptH_eqn = "H1-1a"
             AddCalcDetails("Pr/Pc >= 0.2. IRs are;")
             AddCalcDetails("Pr/Pc = " & Format(mIR1, "0.000"))
@@ -2713,8 +2713,8 @@ Partial Friend Class cAISC2010
         Else
             '   H1-1b
             mIR1 = Pr / (2 * Pc)
-            mIR2 = ((mB1_Mux) / (mMnx_cap))
-            mIR3 = ((mB1_Muy) / (mMny_cap))
+            mIR2 = Math.Abs((mB1_Mux) / (mMnx_cap))
+            mIR3 = Math.Abs((mB1_Muy) / (mMny_cap))
             mChaptH_eqn = "H1-1b"
             AddCalcDetails("Pr/Pc < 0.2. IRs are;")
             AddCalcDetails("Pr/2.Pc = " & Format(mIR1, "0.000"))
@@ -2882,7 +2882,7 @@ Partial Friend Class cAISC2010
 
         ' Two full webs, the full-width tension flange A2 and the reduced compression flange B2.
         AreaEff = A1 + A2 + B2
-        M1 = (2 * tw * (d1 ^ 2) / 2) + ((B1 * Tf ^ 2) / 2) + (Be * Tf * (d1 - (Tf / 2)))
+        M1 = (2 * tw * (d1 ^ 2) / 2) + ((A2 * Tf) / 2) + (Be * Tf * (d1 - (Tf / 2)))
         ' M1 becomes the neutral-axis height above the bottom (tension) face.
         M1 = M1 / AreaEff
         ' M2 is the effective second moment about that axis, by parallel axes.
@@ -2956,6 +2956,8 @@ Partial Friend Class cAISC2010
 
                 '   Bending about the y-y axis.  +ve in compression
                 mfby = mMuy / mS.Zyy
+                F_bYx1 = mfby
+                F_bYx2 = mfby
                 fby1 = mfbx1 + F_bYx1
                 fby2 = mfbx2 - F_bYx2
                 AddCalcDetails("top flange in compression")
