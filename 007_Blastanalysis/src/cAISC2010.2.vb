@@ -243,10 +243,14 @@ Partial Friend Class cAISC2010
     Public WriteOnly Property InputUnits() As String
         Set(ByVal value As String)
             Dim c As New cCodeUnitConvert
-            ' Only the non-US branch sets the conversion factors. Choosing US afterwards keeps
-            ' whatever factors were set before.
+            ' Each branch sets the conversion factors, so choosing US after SI puts them back to 1.
             Select Case UCase(value)
                 Case "US"
+                    mcvL = 1
+                    mcvA = 1
+                    mcvP = 1
+                    mcvF = 1
+                    mcvM = 1
                     Me.mLoadUnits = "US"
                 Case Else
                     '   Namely, SI
