@@ -78,6 +78,25 @@ Namespace ApiWsd
             End Try
         End Sub
 
+        ''' <summary>
+        ''' W8X31, A36, My = 20 kip-ft alone: fby = 240 / 9.27 = 25.9 ksi, so the largest stress over
+        ''' Fy is 0.72 (the minor-axis stress was left out of it, giving 0.00).
+        ''' </summary>
+        <Fact>
+        Public Sub MinorAxisMomentReachesTheMaxStress()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.txtInput_3.Text = "0"
+                f.txtInput_8.Text = "0"
+                f.txtInput_9.Text = "20"
+                Ui.Pump()
+                Assert.EndsWith("0.72", f.lblYieldRatioMax.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>A tubular goes to API WSD (cApiWsdUnits): small load passes, a huge one fails.</summary>
         <Fact>
         Public Sub ApiWsdTubularCheckPassesAndFails()
