@@ -394,7 +394,6 @@ Friend Class frmUserSection
 		'As new sections are made, they are saved in a memory collection for re-use.
 
         'Check whether this is already there
-        Dim FoundYet As Boolean
 		Dim FoundIndex As Integer
 		Dim Idx As Integer
 		' The user description is the lookup key. If an entry with the same description already
@@ -407,47 +406,45 @@ Friend Class frmUserSection
 		Next 
 		If FoundIndex > 0 Then mcPreviousSections.Remove(FoundIndex)
 		
-		If Not (FoundYet) Then
-			Dim PreviousSection As New cPreviousSection
+		Dim PreviousSection As New cPreviousSection
+		
+		'Assign members
+		With PreviousSection
+			.UniqueID = mUserDescription
+			.ID = mSectionDescriptor
+			.SectionShape = mSectionShape
+			.Depth = mDepth
+			.tweb = mtw 'web thickness
+			.Bflange1 = mBf1 'Top flange breadth
+			.Tflange1 = mTf1 'Top flange thickness
+			.Bflange2 = mBf2 'Bottom flange breadth
+			.Tflange2 = mTf2 'Bottom flange thickness
+			If mIshapeSymmetry = I_AXES_MINOR Then
+				.IsSinglySymmetric = True
+			Else
+				.IsSinglySymmetric = False
+			End If
+			.Area = mArea
+			.Imajor = mImajor
+			.Iminor = mIminor
+			.PlasticModMajor = mWplMajor
+			.PlasticModMinor = mWplMinor
+			.Jtorsion = mJ_tor
+			.Iwarping = mIw
+			.WebStiffenerCentres = mWebStiffCentres
 			
-			'Assign members
-			With PreviousSection
-				.UniqueID = mUserDescription
-				.ID = mSectionDescriptor
-				.SectionShape = mSectionShape
-				.Depth = mDepth
-				.tweb = mtw 'web thickness
-				.Bflange1 = mBf1 'Top flange breadth
-				.Tflange1 = mTf1 'Top flange thickness
-				.Bflange2 = mBf2 'Bottom flange breadth
-				.Tflange2 = mTf2 'Bottom flange thickness
-				If mIshapeSymmetry = I_AXES_MINOR Then
-					.IsSinglySymmetric = True
-				Else
-					.IsSinglySymmetric = False
-				End If
-				.Area = mArea
-				.Imajor = mImajor
-				.Iminor = mIminor
-				.PlasticModMajor = mWplMajor
-				.PlasticModMinor = mWplMinor
-				.Jtorsion = mJ_tor
-				.Iwarping = mIw
-				.WebStiffenerCentres = mWebStiffCentres
-				
-			End With 
-			
-			'Add the section to the list
-			mcPreviousSections.Add(PreviousSection)
-			
-			'Now show these in the combo drop down
-			cboPreviousSections.Items.Clear()
-			' The combo is refilled from the whole collection, so combo index n stays matched to
-			' collection item n+1 for the lookup in cboPreviousSections_SelectedIndexChanged.
-			For Each PS As cPreviousSection In mcPreviousSections
-				cboPreviousSections.Items.Add(PS.UniqueID)
-			Next 
-		End If
+		End With 
+		
+		'Add the section to the list
+		mcPreviousSections.Add(PreviousSection)
+		
+		'Now show these in the combo drop down
+		cboPreviousSections.Items.Clear()
+		' The combo is refilled from the whole collection, so combo index n stays matched to
+		' collection item n+1 for the lookup in cboPreviousSections_SelectedIndexChanged.
+		For Each PS As cPreviousSection In mcPreviousSections
+			cboPreviousSections.Items.Add(PS.UniqueID)
+		Next 
 	End Sub
 	
 	
