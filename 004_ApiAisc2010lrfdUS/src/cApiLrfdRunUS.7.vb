@@ -121,7 +121,7 @@ Partial Friend Class cApiLrfdRunUS
         End If
 
         y += sectionHeight
-        e.Graphics.DrawString("Actual stresses    (MPa)", font1, Brushes.Black, e.MarginBounds.X, y)
+        e.Graphics.DrawString(If(Me.mUnits = "UK", "Actual stresses    (MPa)", "Actual stresses    (ksi)"), font1, Brushes.Black, e.MarginBounds.X, y)
 
         y += sectionHeight
         e.Graphics.DrawString("fb(x-x) = " & Format(CC.FbxActual, "0.0"), font1, Brushes.Black, e.MarginBounds.X, y)
@@ -134,6 +134,8 @@ Partial Friend Class cApiLrfdRunUS
         
         ' This clears only the local reference. mCC still holds the object.
         CC = Nothing
+        font1.Dispose()
+        font2.Dispose()
         y += sectionHeight
         ' The hydro ring section starts two rows below the last stress line.
         If mApplyAPIhydro then PrintHydroRing(e, y)
