@@ -121,6 +121,8 @@ Partial Friend Class cApiLrfdRunUS
 
 skip:
         y += h
+        printFont.Dispose()
+        italicFont.Dispose()
     End Sub
 
 End Class
