@@ -47,9 +47,8 @@ Friend Class cSteelYield
 		Select Case UCase(CodeToUse)
 			Case "AISC"
 				SetFyAISC()
-				' This compare is case-sensitive, unlike the UCase in OutputUnits. Pass exactly
-				' "US" to get US output.
-				If mUnits = "US" Then
+				' This compare ignores case, matching the UCase in OutputUnits.
+				If UCase(mUnits) = "US" Then
 					FyByMaterialCode = mFy
 				Else
 					FyByMaterialCode = mFy * mcvF
