@@ -68,9 +68,9 @@ Public Class frmAISC360_Tee
 
 #Region "Events, form print print, close, option units change"
     Private Sub frmAISC360_Tee_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' This replaces any LRFD or ASD title set through CodeToUse before loading. The window
-        ' caption set there stays, but the printout heading uses mTitle.
-        mTitle = "AISC 360-10 Check Tee section"
+        ' This sets the default heading only when no LRFD or ASD title was set through CodeToUse
+        ' before loading. The printout heading uses mTitle.
+        If mTitle Is Nothing Then mTitle = "AISC 360-10 Check Tee section"
 
         ' "UK" stands for SI units. Any stored value other than "UK" checks the US button, whose
         ' handler then sets mUnits to "US". Setting Checked raises CheckedChanged, which saves the
@@ -127,7 +127,9 @@ Public Class frmAISC360_Tee
         GenerateSection()
 
         ' Draw the section and calculate the properties.
+        Dim oldImage As Image = Me.picPlot.Image
         Me.picPlot.Image = DrawSectionBMP(True, Me.picPlot.Width, Me.picPlot.Height)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
         ' Run the code check
         RunCodeCheck()
@@ -314,7 +316,7 @@ Public Class frmAISC360_Tee
         lblSect_10.Text = Format(mS.xbar, "0.0")
 
         ' Only Pu, Mux and Vuy are tested. With all three zero the block is skipped, and the
-        ' stress and check labels keep what they last showed.
+        ' stress and check labels are cleared.
         If mPu <> 0.0# Or mMux <> 0.0# Or mVuy <> 0.0# Then
 
             lblStress_0.Text = "Section elastic stresses"
@@ -351,6 +353,8 @@ Public Class frmAISC360_Tee
             lblCodeCheck_9.Text = Format(ir, "#0.00")
             DisplayPassFail(lblPass_Fail_2, ir)
 
+        Else
+            ClearCodeResults()
         End If
     End Sub
 
@@ -404,9 +408,12 @@ Public Class frmAISC360_Tee
         ' HaveError is only ever set True here. The caller passes a fresh local that starts False.
         DisplayError(lblError, "clear")
 
-        ' Limits are compared with the number as typed, in whatever units are selected. Checks
+        ' Fy limits are compared in MPa, converted from ksi when US units are selected. Checks
         ' stop at the first failure, so only one message shows at a time.
-        If mFy < 100.0# Or mFy > 800 Then
+        Dim CU As New cCodeUnitConvert
+        Dim FyMPa As Double = mFy
+        If mUnits = "US" Then FyMPa = mFy / CU.MPa_ksi
+        If FyMPa < 100.0# Or FyMPa > 800 Then
             DisplayError(lblError, "100 > Fy > 800 MPa")
             HaveError = True
             Exit Sub
@@ -653,6 +660,7 @@ Public Class frmAISC360_Tee
                     stringFont2.Dispose()
                     redBrush.Dispose()
                 End If
+                myPen.Dispose()
         End Select
 
         ' Draw axes (in section rotated if reqd.
@@ -682,6 +690,15 @@ Public Class frmAISC360_Tee
                                  X2 + 5.0!, Y1 - iht / 2.0!)
             End Select
         End If
+        g.Dispose()
+        axis.Dispose()
+        outline.Dispose()
+        stringFont2.Dispose()
+        redBrush.Dispose()
+        blackBrush.Dispose()
+        flangeBrush.Dispose()
+        stemBrush.Dispose()
+        whiteBrush.Dispose()
         Return myBMP
     End Function
 #End Region
@@ -696,6 +713,9 @@ Public Class frmAISC360_Tee
             DisplayError(lblError, "No section created yet")
             Exit Sub
         End Try
+        Dim HaveError As Boolean
+        CheckData(HaveError)
+        If HaveError Then Exit Sub
 
         Dim PrintDoc As New PrintDocument
         ' StandardPrintController prints without the page-progress dialog.
@@ -792,6 +812,8 @@ Public Class frmAISC360_Tee
         e.Graphics.DrawString(General1.Footer2, constFont, Brushes.Black, CSng(XMargin), Iy)
         Iy = Iy + constlineheight
         e.Graphics.DrawString(General1.Footer3, constFont, Brushes.Black, CSng(XMargin), Iy)
+        constFont.Dispose()
+        constboldFont.Dispose()
 
     End Sub
     Private Sub PrintDesignLoads(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef Y As Single)
@@ -856,6 +878,8 @@ Public Class frmAISC360_Tee
         e.Graphics.DrawString("Mr(y) = " & Format(mCC.B1_Muy, "##,##0.00"), _
                 constFont, Brushes.Black, X4, Y)
         e.Graphics.DrawString(MLoad, constFont, Brushes.Black, X6, Y)
+        constFont.Dispose()
+        constboldFont.Dispose()
 
     End Sub
 
@@ -986,6 +1010,8 @@ Public Class frmAISC360_Tee
         Y = Y + constlineheight
         e.Graphics.DrawString("fbx stem   = " & Format(-mCC.FbxBottomActual, "0.00"), _
         constFont, Brushes.Black, CSng(XMargin), Y)
+        constFont.Dispose()
+        constboldFont.Dispose()
     End Sub
 
     Private Sub PrintAISCCodeCheckResults(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef Y As Single)
@@ -1059,6 +1085,9 @@ Public Class frmAISC360_Tee
                         CSng(X3), Y)
             End If
         End With
+        constFont.Dispose()
+        constboldFont.Dispose()
+        constboldundFont.Dispose()
     End Sub
 
     ' Errors
