@@ -101,8 +101,8 @@ Partial Public Class frmAISC_360_angle
             mUnits = "US"
             mF10_LTBcase = 2
             ' The flag stays True while the controls are filled. Code that reads it can then tell
-            ' setup changes apart from user edits. It is cleared after the Try block, so it is
-            ' reset even when setup fails.
+            ' setup changes apart from user edits. It is cleared after the Try block, and in the
+            ' Catch when setup fails.
             mLoadingTheForm = True
             Me.Text = mTitle
             SetScreenForUnits()
@@ -126,10 +126,12 @@ Partial Public Class frmAISC_360_angle
             Me.optE5_c.Checked = True
             optE5_c.TabStop = False
         Catch exc As Exception
-            exc.InnerException.ToString()
+            mLoadingTheForm = False
+            MsgBox("AISC360 single angle. " & exc.ToString(), MsgBoxStyle.Critical)
+            Exit Sub
         End Try
         mLoadingTheForm = False
-        ' This runs outside the Try, so it still runs if setup failed. lstSections must hold at
+        ' This runs outside the Try, and only when setup succeeded. lstSections must hold at
         ' least one item by now, or this assignment throws.
         Me.lstSections.SelectedIndex = 0
         ' The recalculation runs only after the loading flag is cleared and the first section is
