@@ -25,7 +25,7 @@ Partial Public Class frmAISC_360_angle
         Do While Not EOF(fil)
 1:          line = LineInput(fil)
             ' Lines starting with "*" are comments and are neither counted nor stored.
-            If Mid$(line, 1, 1) = "*" Then GoTo 1
+            If Mid$(line, 1, 1) = "*" Then Continue Do
             nRecords = nRecords + 1
         Loop
         On Error GoTo 0
@@ -39,10 +39,11 @@ Partial Public Class frmAISC_360_angle
 
         ' The file is reopened to read again from the start, reusing the same file number.
         FileOpen(fil, fname, OpenMode.Input)
+        On Error GoTo ReadFailed
         ctr = 0
         Do
 2:          line = LineInput(fil)
-            If Mid$(line, 1, 1) = "*" Then GoTo 2
+            If Mid$(line, 1, 1) = "*" Then Continue Do
             ' Records are fixed-width with 1-based columns. The ID is in columns 1 to 16 and each
             ' property has a fixed start and width. Val turns an unreadable field into 0.
             mSectID(ctr) = Mid$(line, 1, 16)
@@ -62,6 +63,7 @@ Partial Public Class frmAISC_360_angle
             ctr = ctr + 1
         Loop While Not EOF(fil)
         FileClose(fil)
+        On Error GoTo 0
 
         lstSections.Items.Clear()
         ' The inclusive loop to nRecords matches the ReDim upper bound. With no data lines
@@ -75,6 +77,11 @@ Partial Public Class frmAISC_360_angle
         lstSections_SelectedIndexChanged(lstSections, New System.EventArgs())
         lblSection.Text = mSectID(0)
         RecalculateAll()
+        Exit Sub
+ReadFailed:
+        Dim readError As Exception = Err.GetException()
+        FileClose(fil)
+        Throw readError
     End Sub
 #End Region
 
