@@ -253,6 +253,8 @@ Partial Public Class frmAISC_360_angle
         e.Graphics.DrawString(Footer2, Fo_text, Brushes.Black, i, y0) : y0 = y0 + hFont
 
         e.Graphics.DrawString(Footer3, Fo_text, Brushes.Black, i, y0)
+        Fo_text.Dispose()
+        Fo_title.Dispose()
     End Sub
 
 
@@ -420,6 +422,9 @@ Partial Public Class frmAISC_360_angle
         End If
 
         y = y + hFont
+        Fo_text.Dispose()
+        Fo_bold.Dispose()
+        Fo_b_u.Dispose()
 
 	End Sub
 #End Region
