@@ -325,7 +325,7 @@ Partial Public Class frmAISC_360_angle
 	
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
 
-        PrintOutput(True)
+        PrintOutput(False)
 
 	End Sub
 	
