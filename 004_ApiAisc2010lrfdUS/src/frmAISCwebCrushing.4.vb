@@ -191,6 +191,14 @@ Partial Friend Class frmAISCwebCrushing
         lY = lY + lLineHeight
         e.Graphics.DrawString(General1.Footer3, fPlainText, Brushes.Black, lMarginLeft, lY)
 
+        fPlainText.Dispose()
+        fPlainTextBold.Dispose()
+        p.Dispose()
+        pRed.Dispose()
+        f.Dispose()
+        fRed.Dispose()
+        fBlack.Dispose()
+
 
     End Sub
 
@@ -429,6 +437,14 @@ Partial Friend Class frmAISCwebCrushing
             End If
 
         End If
+
+        fPlainText.Dispose()
+        fPlainTextBold.Dispose()
+        p.Dispose()
+        pRed.Dispose()
+        f.Dispose()
+        fRed.Dispose()
+        fBlack.Dispose()
 
 
 
