@@ -209,10 +209,10 @@ Partial Friend Class frmApiPunchLRFD_1
         mIR1 = mBraceFy * mGamma * mTau * Math.Sin(mTheta) / (mChordFmin * (11.0 + 1.5 / mBeta))
         ' The absolute load is used here; the sign only matters earlier, for phi and Qu.
         mIR2 = Math.Abs(mBraceAx) / (mPhi_j_ax * mPuj_ax)
-        ' Moments are not made absolute, so a negative moment gives a negative ratio; IR5 squares
+        ' Moments are made absolute, so the ratios are never negative; IR5 squares
         ' both.
-        mIR3 = mBraceMip / (mPhi_j_ip * mMuj_ip)
-        mIR4 = mBraceMop / (mPhi_j_op * mMuj_op)
+        mIR3 = Math.Abs(mBraceMip) / (mPhi_j_ip * mMuj_ip)
+        mIR4 = Math.Abs(mBraceMop) / (mPhi_j_op * mMuj_op)
         On Error GoTo L0
         ' For IR2 0 the term is 1 and for IR2 1 it is 0. For example, IR2 0.5 gives 0.707; with
         ' IR3 0.3 and IR4 0.4 the root is 0.5, so IR5 = 1 - 0.707 + 0.5 = 0.793.
