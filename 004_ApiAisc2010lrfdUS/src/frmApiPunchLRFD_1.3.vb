@@ -265,7 +265,7 @@ Partial Friend Class frmApiPunchLRFD_1
                     y += lineHeight
                     e.Graphics.DrawString("axial capacity component perpendicular to chord = " & Format(mOlap_cap_P, "###0.0") & mStrp, fnt, Brushes.Black, x0, y)
                     y += lineHeight
-                    e.Graphics.DrawString("interaction ratio = " & Format(ir_olap, "0.00") & mStrp, fnt, Brushes.Black, x0, y)
+                    e.Graphics.DrawString("interaction ratio = " & Format(ir_olap, "0.00"), fnt, Brushes.Black, x0, y)
                     y += lineHeight
                     ' Here a ratio of exactly 1.00 already counts as a failure.
                     If ir_olap < 1 Then
@@ -290,6 +290,8 @@ Partial Friend Class frmApiPunchLRFD_1
                 y += lineHeight
             End If
 
+            fnt.Dispose()
+            fntB.Dispose()
         End With
 
     End Sub
