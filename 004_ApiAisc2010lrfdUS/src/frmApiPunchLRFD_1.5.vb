@@ -94,7 +94,7 @@ Partial Friend Class frmApiPunchLRFD_1
             .Font.Bold = False
             ' mTheta is held in radians. Example: 0.7854 * 180 / pi prints 45.0.
             .TypeText("theta  (deg) = " & Format(mTheta * 180 / mPi, "##0.0") & vbTab)
-            .TypeText("gap   (mm) = " & Format(mGap, "##0.0") & vbTab)
+            .TypeText("gap   (" & Trim(sUnitL) & ") = " & Format(mGap, "##0.0") & vbTab)
             .TypeText("joint type   = " & CStr(mJointType) & vbCrLf)
 
             .TypeText("tau    (t/T) = " & Format(mTau, "##0.00") & vbTab)
@@ -361,10 +361,19 @@ Partial Friend Class frmApiPunchLRFD_1
             cp(3).Y = (chord_rec.Y)
             g.FillPolygon(brace, cp)
 
+            Dim oldImage As Image = pic.Image
             pic.Image = bm
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
 
         End Try
+
+        g.Dispose()
+        pn.Dispose()
+        ol.Dispose()
+        tf.Dispose()
+        chord.Dispose()
+        brace.Dispose()
 
     End Sub
 
