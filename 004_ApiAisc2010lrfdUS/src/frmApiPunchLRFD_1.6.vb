@@ -148,6 +148,7 @@ Partial Friend Class frmApiPunchLRFD_1
 		
 		fnum = FreeFile
 		FileOpen(fnum, fname, OpenMode.Input)
+		Try
         s = LineInput(fnum) ' file path 
         ' The ID line is read but not compared, so any file with enough lines is accepted.
         s = LineInput(fnum) ' ID 
@@ -214,7 +215,9 @@ Partial Friend Class frmApiPunchLRFD_1
 		s = LineInput(fnum)
 		txtInput_14.Text = s
 		
+		Finally
 		FileClose(fnum)
+		End Try
 		
 	End Sub
 	
