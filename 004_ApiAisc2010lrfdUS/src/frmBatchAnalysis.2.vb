@@ -67,6 +67,7 @@ Partial Friend Class frmBatchAnalysis
 
             Dim c As Int16
             Dim newLoad As cBatchAnalysisLoad
+            Dim seenIDs As New Collection
 
             For i As Int16 = 0 To .RowCount - 1
                 newLoad = New cBatchAnalysisLoad
@@ -104,6 +105,11 @@ Partial Friend Class frmBatchAnalysis
                 If Len(newLoad.LoadID) = 0 Then
                     DisplayListError(lstErrors, "Row " & newLoad.Row_i & ". Load ID not specified")
                     HaveError = True
+                ElseIf seenIDs.Contains(newLoad.LoadID.Trim.ToUpper) Then
+                    DisplayListError(lstErrors, "Row " & newLoad.Row_i & ". Load ID is repeated")
+                    HaveError = True
+                Else
+                    seenIDs.Add(newLoad.LoadID, newLoad.LoadID.Trim.ToUpper)
                 End If
 
 				' A row needs a nonzero axial, minor moment or w1. A row with only w2 filled in is
@@ -114,7 +120,7 @@ Partial Friend Class frmBatchAnalysis
                 End If
 
                 If Len(newLoad.LoadType) > 0 Then
-                    If Len(DGV_GetCellContents(grdLoads, i, 4)) = 0 Then
+                    If Len(DGV_GetCellContents(grdLoads, i, 5)) = 0 Then
                         DisplayListError(lstErrors, "Row " & newLoad.Row_i & ". L type found but no load")
                         HaveError = True
                     End If
@@ -267,7 +273,7 @@ Partial Friend Class frmBatchAnalysis
                 newLoad = New cBatchAnalysisLoad
 
                 ' Read loads from the grid
-                newLoad.Row_i = i
+                newLoad.Row_i = i + 1
 
                 Dim c As Int16
 
@@ -384,8 +390,10 @@ Partial Friend Class frmBatchAnalysis
                 End If
 
                 ' The key is the trimmed, upper-cased ID, so IDs differing only in case or spaces
-                ' collide. A duplicate key makes Collection.Add throw.
-                mcolBasicLoads.Add(newLoad, newLoad.LoadID.Trim.ToUpper, Nothing, Nothing)
+                ' collide. Only the first row with a given key is added.
+                If Not mcolBasicLoads.Contains(newLoad.LoadID.Trim.ToUpper) Then
+                    mcolBasicLoads.Add(newLoad, newLoad.LoadID.Trim.ToUpper, Nothing, Nothing)
+                End If
 
             Next i
         End With
