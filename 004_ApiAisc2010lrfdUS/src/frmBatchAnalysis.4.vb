@@ -177,6 +177,7 @@ skip1: 'if w=0 the skip down to here
         Dim i As Short  'used as counter
         Dim col1, col2, col3 As Double
         Dim span_D_string As String
+        Dim origUnits As String = mS.Units
 
         ' The check classes are given the section in inches.
         If mS.Units <> "inch" Then
@@ -204,7 +205,10 @@ skip1: 'if w=0 the skip down to here
                 RunAISC(lcomb)
         End Select
 
-        mS.ConvertUnits("in_mm") 'convert it back to original units for graphical display
+        If origUnits <> "inch" Then
+            mS.ConvertUnits("in_mm") 'convert it back to original units for graphical display
+            mS.Units = origUnits
+        End If
         lcomb.MaxUFshear = mCC.ir10
 
         If mS.Shape = "O" And Not mDesignToAISConly Then
