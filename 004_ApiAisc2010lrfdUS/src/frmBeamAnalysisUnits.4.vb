@@ -132,11 +132,11 @@ Partial Friend Class frmBeamAnalysisUnits
                         recSpot.Y = -LoadHeight / 2
                         recSpot.Width = CSng(Scale * (llLS.Dist_b - llLS.Dist_a))
                         recSpot.Height = LoadHeight / 2
-                        ' A negative UDL is flipped below the axis by negating Y.
+                        ' A negative UDL is mirrored below the axis, with its top on the axis.
                         If loadcomb(i, 4) >= 0 Then
                             grB.FillRectangle(brSF, recSpot)
                         Else
-                            recSpot.Y = -recSpot.Y
+                            recSpot.Y = 0
                             grB.FillRectangle(brSF, recSpot)
                         End If
 
@@ -235,6 +235,16 @@ Partial Friend Class frmBeamAnalysisUnits
         If blnDrawDeflectedShape Then DrawDeflectedShape(wid, hgt, CSng(IncrementalDelta), grB)
         '   Return completed image
         '   ----------------------
+        grB.Dispose()
+        f.Dispose()
+        brRed.Dispose()
+        pnSupp.Dispose()
+        brSF.Dispose()
+        brBM.Dispose()
+        pnLoads.Dispose()
+        pnBmoment.Dispose()
+        pnBpoint.Dispose()
+        pnZero.Dispose()
         CombinationsBMP = imgB
     End Function
 
@@ -360,8 +370,11 @@ Partial Friend Class frmBeamAnalysisUnits
             xPos = ((newScrollValue - 1) / i_points * .Width) - 1
             If xPos <= 0 Then xPos = 0
             g.DrawLine(Pens.Red, xPos, 0, xPos, .Height)
+            g.Dispose()
 
+            Dim oldImage As Image = .Image
             .Image = bm
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             ' Maps scroll value 1..i_points onto 0..mSpan. With 501 points and a span of 20, value
             ' 251 reads 10.00.
             lbl_dist.Text = Format(((newScrollValue - 1) / (i_points - 1)) * mSpan, "#0.00")
@@ -749,6 +762,14 @@ Partial Friend Class frmBeamAnalysisUnits
             Next i
         End If
 
+        grB.Dispose()
+        f.Dispose()
+        brRed.Dispose()
+        pnSupp.Dispose()
+        brSF.Dispose()
+        pnLoads.Dispose()
+        pnZero.Dispose()
+        pnGrid.Dispose()
         Return imgB
 
     End Function
