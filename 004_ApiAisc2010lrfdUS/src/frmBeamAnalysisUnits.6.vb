@@ -351,8 +351,8 @@ Partial Friend Class frmBeamAnalysisUnits
 				index = 3 * NLD(counter, 1) - 3 + NLD(counter, 2)
 				index = dof(index)
 				' Assignment, not addition, works because duplicates were merged above. A load on
-				' a restrained dof writes index 0, which the solver never reads.
-				F0(index) = NLD(counter, 3)
+				' a restrained dof (index 0) is skipped, so F0(0) stays zero.
+				If index <> 0 Then F0(index) = NLD(counter, 3)
 			Next counter
 			'member loads turned into fixed end forces and added to the load vector
 			For counter = 1 To memb_load_count
@@ -375,7 +375,7 @@ Partial Friend Class frmBeamAnalysisUnits
 				iY = b + a
 				Select Case MLD(counter, 3)
 					Case 1
-						GoTo 10
+						' Uniform and trapezoidal loads share the formulas below.
 					Case 2
 						GoTo 20
 				End Select
