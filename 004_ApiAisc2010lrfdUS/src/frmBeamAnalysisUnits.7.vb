@@ -235,24 +235,31 @@ Partial Friend Class frmBeamAnalysisUnits
         Const first_row As Integer = 1
         ' The count line and every numeric field go through CShort or CDbl, so a blank or
         ' non-numeric line throws. A count of zero skips the loop and leaves mcLoads empty.
-        x = CShort(LineInput(ff)) ' get number of loads on file
-        For y = first_row To x Step 1
+        Try
+            x = CShort(LineInput(ff)) ' get number of loads on file
+            For y = first_row To x Step 1
 
-            bm = New BeamLoad
-            bm.Index = CShort(LineInput(ff))
-            bm.Description = LineInput(ff)
-            bm.Key = CShort(LineInput(ff))
-            bm.PointValue = CDbl(LineInput(ff))
-            bm.UDL1 = CDbl(LineInput(ff))
-            bm.UDL2 = CDbl(LineInput(ff))
-            bm.Dist_a = CDbl(LineInput(ff))
-            bm.Dist_b = CDbl(LineInput(ff))
-            ' The Collection key is the load Index as text, so a file holding two loads with the
-            ' same Index makes Add throw ArgumentException partway through the read, leaving the
-            ' file open and the loads read so far in mcLoads.
-            mcLoads.Add(bm, CStr(bm.Index))
+                bm = New BeamLoad
+                bm.Index = CShort(LineInput(ff))
+                bm.Description = LineInput(ff)
+                bm.Key = CShort(LineInput(ff))
+                bm.PointValue = CDbl(LineInput(ff))
+                bm.UDL1 = CDbl(LineInput(ff))
+                bm.UDL2 = CDbl(LineInput(ff))
+                bm.Dist_a = CDbl(LineInput(ff))
+                bm.Dist_b = CDbl(LineInput(ff))
+                ' The Collection key is the load Index as text, so a file holding two loads with the
+                ' same Index makes Add throw ArgumentException partway through the read; the file
+                ' is then closed, the loads read so far are discarded and False is returned.
+                mcLoads.Add(bm, CStr(bm.Index))
 
-        Next y
+            Next y
+        Catch
+            FileClose(ff)
+            mcLoads = New Collection()
+            RestoreLoadData = False
+            Exit Function
+        End Try
 
         FileClose(ff)
 
@@ -352,6 +359,8 @@ Partial Friend Class frmBeamAnalysisUnits
             ' header printed on this page
             r = 180
         Else
+            ff.Dispose()
+            fb.Dispose()
             Return
         End If
 
@@ -423,7 +432,9 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString(Format(SF_tot(CInt(i_points)), "0.00"), ff, Brushes.Black, rect_image.X + rect_image.Width, r)
 
         rect_image.Y = ur
-        e.Graphics.DrawImage(ShearForceBMP(rect_image.Width, rect_image.Height, True), rect_image)
+        Using bmpSF As Image = ShearForceBMP(rect_image.Width, rect_image.Height, True)
+            e.Graphics.DrawImage(bmpSF, rect_image)
+        End Using
 
         r = ur + rect_image.Height
         '--------------------------------
@@ -462,7 +473,9 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString(Format(mBMplot * BM_tot(CInt(i_points)), "0.00"), ff, Brushes.Black, rect_image.X + rect_image.Width, r)
 
         rect_image.Y = ur
-        e.Graphics.DrawImage(BendingMomentBMP(rect_image.Width, rect_image.Height, True, True), rect_image)
+        Using bmpBM As Image = BendingMomentBMP(rect_image.Width, rect_image.Height, True, True)
+            e.Graphics.DrawImage(bmpBM, rect_image)
+        End Using
 
         'bottom of images
         r = ur + rect_image.Height
@@ -507,6 +520,9 @@ Partial Friend Class frmBeamAnalysisUnits
 
         r = r + CSng(y1)
         mCallingObject.PrintCodeCheckInterActionRatios(e, r)
+
+        ff.Dispose()
+        fb.Dispose()
 
     End Sub
 
