@@ -90,6 +90,7 @@ Public Class frmCodeData
 
 		Else
 
+			pd.Dispose()
 			pd = Nothing
 			Exit Sub
 
@@ -109,6 +110,8 @@ Public Class frmCodeData
 		RemoveHandler pd.PrintPage, AddressOf Print_Output
 
 		StringToPrint.Close()
+		printFont.Dispose()
+		pd.Dispose()
 
 	End Sub
 
