@@ -83,6 +83,7 @@ Partial Public Class frmMain
         lbl_add_data_5.Text = ""
         lbl_add_data_6.Text = ""
         lbl_add_data_7.Text = ""
+        lbl_add_data_8.Text = ""
         ' While the form is loading, results are cleared but no check runs and no controls are
         ' shown or hidden.
         If Not mLoadingForm Then
