@@ -26,8 +26,10 @@ Friend Class frmPlotSection
         If mIsLoaded Then
             ' Sizes below 300 are pushed back to 300. Setting Width or Height raises Resize again,
             ' and that second pass redraws at the corrected size.
-            If Me.Width > 300 And Me.Height > 300 Then
+            If Me.Width >= 300 And Me.Height >= 300 Then
+                Dim oldImage As Image = picSection.Image
                 picSection.Image = DrawSectionBMP(True, picSection.Width, picSection.Height)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
             Else
                 If Me.Width < 300 Then
                     Me.Width = 300
@@ -310,6 +312,7 @@ Friend Class frmPlotSection
                     ' drawBrush is not used after this point. Later text uses Brushes.Black.
                     drawBrush.Dispose()
                 End If
+                pblack.Dispose()
 
         End Select
 
@@ -516,6 +519,11 @@ Friend Class frmPlotSection
 
         End Select
 
+        g.Dispose()
+        p.Dispose() : p2.Dispose() : xP.Dispose() : xPY.Dispose() : xCSG.Dispose()
+        arrowPen.Dispose() : arrowPen2.Dispose() : xPG2.Dispose()
+        drawFont.Dispose() : drawBrush.Dispose()
+        brushFill1.Dispose() : brushFill2.Dispose() : brushFill3.Dispose() : brushFillWhite.Dispose()
         Return bm
     End Function
     ''' <summary>
