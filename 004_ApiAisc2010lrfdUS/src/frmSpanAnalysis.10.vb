@@ -55,7 +55,11 @@ Partial Public Class frmSpanAnalysis
         Delta_UDL = (e.NewValue - 1) / hscCursor.Maximum * pcb.Width - 1 'Smallest change in dist on hscCursor
         If Delta_UDL <= 0 Then Delta_UDL = 0
         gfx.DrawLine(penCursor, Delta_UDL, 0, Delta_UDL, CInt(pcb.Height))
+        gfx.Dispose()
+        penCursor.Dispose()
+        Dim oldImage As Image = pcb.Image
         pcb.Image = bmpCurs
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         ' Cursor distance from the left end of the beam. Example: NewValue 50, Maximum 100, total
         ' length 20 m gives 10 m.
         CurrentCursorPos = e.NewValue / hscCursor.Maximum * mTotalLength
@@ -285,14 +289,19 @@ Partial Public Class frmSpanAnalysis
 
     Private Sub cmdUseShearValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUseShearValue.Click
 
-        ' Val reads only the leading number of the label text.
-        mCallingForm.txtInput_10.text = Val(lblShearValue.Text)
+        ' The label text is read with the current culture, as it was formatted, and passed on with a
+        ' period, as the main form reads it with Val; unreadable text gives 0.
+        Dim dValue As Double
+        Double.TryParse(lblShearValue.Text, dValue)
+        mCallingForm.txtInput_10.text = dValue.ToString(Globalization.CultureInfo.InvariantCulture)
 
     End Sub
 
     Private Sub cmdUseMomentValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUseMomentValue.Click
 
-        mCallingForm.txtInput_8.text = Val(lblMomentValue.Text)
+        Dim dValue As Double
+        Double.TryParse(lblMomentValue.Text, dValue)
+        mCallingForm.txtInput_8.text = dValue.ToString(Globalization.CultureInfo.InvariantCulture)
 
     End Sub
 
