@@ -174,6 +174,17 @@ Partial Public Class frmSpanAnalysis
         '.......................................
 
         ' return the bitmap for viewing
+        g.Dispose()
+        myFont.Dispose()
+        myBrushRed.Dispose()
+        myBrushBlack.Dispose()
+        myBrushGray.Dispose()
+        myBrushWhite.Dispose()
+        aPen.Dispose()
+        dPen2.Dispose()
+        aPen2.Dispose()
+        bPen2.Dispose()
+        bPen3.Dispose()
         Return bmp
 
     End Function
@@ -313,9 +324,9 @@ Partial Public Class frmSpanAnalysis
                                 If bLoad.UDL1 >= 0 Then
                                     g.FillRectangle(drawBrushDarkGray, myRect)
                                 Else
-                                    ' Flipping Y moves the band from -arw/2..0 to 0..arw/2, which
+                                    ' Setting Y to 0 moves the band from -arw/2..0 to 0..arw/2, which
                                     ' places negative loads below the axis.
-                                    myRect.Y = -myRect.Y
+                                    myRect.Y = 0
                                     g.FillRectangle(drawBrushDarkGray, myRect)
 
                                 End If
@@ -466,6 +477,16 @@ Partial Public Class frmSpanAnalysis
             End Select
         End If
 
+        g.Dispose()
+        drawFont.Dispose()
+        drawBrush.Dispose()
+        PenDarkGray.Dispose()
+        drawBrushDarkGray.Dispose()
+        drawBrushBlack.Dispose()
+        PenDimarr9.Dispose()
+        PenDimarr10.Dispose()
+        PenDimarr.Dispose()
+        penBlank.Dispose()
         Return bmp
 
     End Function
