@@ -2,8 +2,8 @@ Partial Public Class frmSpanAnalysis
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' The row is written to the grid before check_load_data runs. bError only decides whether the
-    ''' span label and drawing are refreshed.
+    ''' The row is written to the grid only after check_load_data runs. bError decides whether the
+    ''' row is written and the span label and drawing are refreshed.
     ''' </summary>
     Private Sub cmdAddLoad_Click(ByVal sender As System.Object, _
                                 ByVal e As System.EventArgs) Handles cmdAddLoad.Click
@@ -63,11 +63,6 @@ Partial Public Class frmSpanAnalysis
                 sType = "trapz."
         End Select
 
-        'routine to add to grid
-        WriteLoadToDGV(dgvToAddTo, mLoadKey, _
-                       sType, dPa, dPb, _
-                       dDist_a, dDist_b)
-
         ' check against span
         Select Case tabSpanLoads.SelectedIndex
             ' Tab indexes start at 0 but mcBeams items start at 1, so tab n checks span n + 1. The
@@ -101,6 +96,11 @@ Partial Public Class frmSpanAnalysis
         If bError Then
             Exit Sub
         End If
+
+        'routine to add to grid
+        WriteLoadToDGV(dgvToAddTo, mLoadKey, _
+                       sType, dPa, dPb, _
+                       dDist_a, dDist_b)
 
         DisplayWarning(lblError, "CLEAR")
         'update span drawing
@@ -229,7 +229,7 @@ Partial Public Class frmSpanAnalysis
                                            cboSections, _
                                            mReverseOrder)
         'Set box to the first data item
-        cboSections.SelectedIndex = 0
+        If cboSections.Items.Count > 0 Then cboSections.SelectedIndex = 0
         ' save selected section file in registry
         SaveSetting("SpanAnalysis", "Sectionfile", "datafile", _
                      cboSectionFile.Text)
@@ -333,7 +333,7 @@ Partial Public Class frmSpanAnalysis
         Dim dConvert As Double
 
         Try
-            If tabSection.TabPages.Item(0).Focus = True Then
+            If tabSection.SelectedIndex = 0 Then
                 If mUnits = "SI" Then
                     dConvert = 1
                 ElseIf mUnits = "US" Then
