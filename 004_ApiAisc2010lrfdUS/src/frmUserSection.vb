@@ -245,9 +245,9 @@ Friend Class frmUserSection
         section = mcPreviousSections.Item(cboPreviousSections.SelectedIndex + 1)
         ' and now set all the display data values
         s = section.SectionShape
-        ' The shape button is set before the fields because its handler clears the combo text,
-        ' reruns SetScreen and redraws; mUserDescription was already read above, before that
-        ' clearing.
+        ' The shape button is set before the fields because its handler reruns SetScreen and
+        ' redraws; mLoadingForm keeps that handler from clearing the combo text.
+        mLoadingForm = True
         If s = "O" Then
             optShape_CHS.Checked = True
             txtIn_1.Text = section.Depth
@@ -271,14 +271,19 @@ Friend Class frmUserSection
                     optSymmetry_1.Checked = True
                     txtIn_5.Text = section.Bflange2
                     txtIn_6.Text = section.Tflange2
+                Else
+                    optSymmetry_0.Checked = True
                 End If
             End If
-            ' Zero means no stiffeners, so the field is left as it stands in that case.
+            ' Zero means no stiffeners, so the field is cleared in that case.
             If section.WebStiffenerCentres > 0 Then
                 txtIn_7.Text = section.WebStiffenerCentres
+            Else
+                txtIn_7.Text = ""
             End If
         End If
         section = Nothing
+        mLoadingForm = False
 	End Sub
 	
 	Private Sub cboPreviousSections_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPreviousSections.Enter
@@ -578,7 +583,22 @@ Friend Class frmUserSection
 					myFont.Dispose()
 					textBrush.Dispose()
 				End If
+				pen1.Dispose()
 		End Select
+		g.Dispose()
+		SectPen.Dispose()
+		SectBrush0.Dispose()
+		SectBrush1.Dispose()
+		SectBrush2.Dispose()
+		whitebrush.Dispose()
+		myFont.Dispose()
+		textBrush.Dispose()
+		' Every caller puts the result in Pic_draw, so the sketch it replaces is released here.
+		Dim oldBMP As System.Drawing.Image = Pic_draw.Image
+		Pic_draw.Image = Nothing
+		If oldBMP IsNot Nothing Then
+			oldBMP.Dispose()
+		End If
 		DrawSectionBMP = SectBMP
 		
 	End Function
@@ -613,8 +633,8 @@ Friend Class frmUserSection
 		' be used depending on what button has been selected.
         s = "Section identifier. . .  "
         ' Clearing the description keeps Apply from storing the new shape under the previously
-        ' chosen description.
-        cboPreviousSections.Text = ""
+        ' chosen description; a stored entry being loaded keeps its own.
+        If Not mLoadingForm Then cboPreviousSections.Text = ""
 		Select Case index
 			Case 1 ' I
                 mSectionDescriptor = "UB" ' default - user can specify
