@@ -36,7 +36,7 @@ Partial Friend Class frm_convert_units
                 lbl_out_O_7.Text = ""
             Case "ft/s"
                 lbl_out_O_0.Text = Format(Val(txt_O.Text()) / 3.281, "#,0.000") 'm/s
-                lbl_out_O_1.Text = Format(Val(txt_O.Text()) * 1.094, "#,0.000") 'km/hr
+                lbl_out_O_1.Text = Format(Val(txt_O.Text()) * 1.097, "#,0.000") 'km/hr
                 lbl_out_O_2.Text = Format(Val(txt_O.Text()) * 1.0#, "#,0.000") 'ft/sec
                 lbl_out_O_3.Text = Format(Val(txt_O.Text()) * 0.6818, "#,0.000") 'mph
                 lbl_out_O_4.Text = ""
@@ -157,7 +157,7 @@ Partial Friend Class frm_convert_units
                 lbl_m_S_1.Text = Format(Val(txt_S.Text()) * 6.895, "#,0.000") 'kPa
                 lbl_m_S_2.Text = Format(Val(txt_S.Text()) * 0.006895, "#,0.000") 'MPa
                 lbl_m_S_3.Text = Format(Val(txt_S.Text()) / 14.22, "#,0.000") 'kg/cm2
-                lbl_m_S_4.Text = Format(Val(txt_S.Text()) / 14.7, "#,0.000") 'bar
+                lbl_m_S_4.Text = Format(Val(txt_S.Text()) / 14.5038, "#,0.000") 'bar
                 lbl_i_S_0.Text = Format(Val(txt_S.Text()) * 1.0#, "#,0.000") 'psi
                 ' One square foot holds 144 square inches, so 1 psi gives 144 psf.
                 lbl_i_S_1.Text = Format(Val(txt_S.Text()) * 144.0#, "#,0.000") 'psf
