@@ -37,7 +37,8 @@ Module modAngleSectionPropertiesData
         Do
             Do
                 sLine = LineInput(i)
-            Loop While Left(sLine, 1) = "*" Or Len(sLine) = 0
+            Loop While (Left(sLine, 1) = "*" Or Len(sLine) = 0) And Not EOF(i)
+            If Left(sLine, 1) = "*" Or Len(sLine) = 0 Then Exit Do
 
             lNoRecords = lNoRecords + 1
 
@@ -59,7 +60,8 @@ Module modAngleSectionPropertiesData
         Do
             Do
                 sLine = LineInput(i)
-            Loop While Left(sLine, 1) = "*" Or Len(sLine) = 0
+            Loop While (Left(sLine, 1) = "*" Or Len(sLine) = 0) And Not EOF(i)
+            If Left(sLine, 1) = "*" Or Len(sLine) = 0 Then Exit Do
 
             ' Fixed-width record: ID in characters 1-16, then each field at its own start and
             ' width, e.g. column 2 is characters 17-22.
