@@ -569,8 +569,8 @@ Module modSectionPropertiesData
 
         text1 = text1 & vbCrLf
         text1 = text1 & "Other properties" & vbCrLf
-        text1 = text1 & "Torsion const.   = " & Format(s.Jtorsion, "0.000E+#") & vbCrLf
-        text1 = text1 & "Warping const.   = " & Format(s.Iwarping, "0.000E+#") & vbCrLf
+        text1 = text1 & "Torsion const.   = " & Format(s.Jtorsion, "0.000E+00") & vbCrLf
+        text1 = text1 & "Warping const.   = " & Format(s.Iwarping, "0.000E+00") & vbCrLf
 
 
         Return text1
