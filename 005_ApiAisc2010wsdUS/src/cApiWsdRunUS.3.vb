@@ -163,7 +163,11 @@ Partial Friend Class cApiWsdRunUS
         ' "1,234,568".
         e.Graphics.DrawString(" Mb(x-x) = " & Format(mCC.Mbx / unitConvert, "###,###,###"), prnFont, Brushes.Black, X1, y)
         e.Graphics.DrawString("Mb(y-y) = " & Format(mCC.Mby / unitConvert, "##,###,### "), prnFont, Brushes.Black, X4, y)
-        e.Graphics.DrawString("kN-m", prnFont, Brushes.Black, X6, y)
+        If mUnits = "US" Then
+            e.Graphics.DrawString("kip-ft", prnFont, Brushes.Black, X6, y)
+        Else
+            e.Graphics.DrawString("kN-m", prnFont, Brushes.Black, X6, y)
+        End If
 
         y = y + (2 * vertSize)
 
