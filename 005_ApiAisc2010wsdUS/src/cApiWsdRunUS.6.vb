@@ -170,6 +170,7 @@ Partial Friend Class cApiWsdRunUS
 
         a = FreeFile()
         FileOpen(a, fname, OpenMode.Input)
+        Try
         Dim i As Short = 0
         Do
 LoopNext:
@@ -211,7 +212,9 @@ LoopNext:
 
         Loop Until EOF(a)
 
+        Finally
         FileClose(a)
+        End Try
 
     End Sub
     Public Sub SaveInputData(ByVal fname As String)
