@@ -348,6 +348,7 @@ Partial Friend Class cApiWsdRunUS
                 s = "Lx/rx = " & Format(mLcolx / mS.rxx, "###0.0")
                 .lbl_add_data_7.Text = s
                 s = "Ly/ry = " & Format(mLcoly / mS.ryy, "###0.0")
+                .lbl_add_data_8.Text = s
 
             Else
                 s = "Lb/ry = " & Format(mLb / mS.ryy, "###0.0")
