@@ -952,7 +952,7 @@ Friend Class CAngleCodeCheck
         upsilon = Math.Max(LBR1, LBR2)
         ' Example: upsilon = 2 and Q = 1 give the elastic branch, Fcr = 0.219·Fy.
         If (upsilon * Math.Sqrt(Q)) < 1.5 Then
-            E_ = Q * (0.685 ^ (Q * upsilon ^ 2)) * mFy
+            E_ = Q * (0.658 ^ (Q * upsilon ^ 2)) * mFy
         Else
             E_ = Q * (0.877 / (upsilon ^ 2)) * mFy
         End If
@@ -994,9 +994,9 @@ Friend Class CAngleCodeCheck
         AddCalcDetails("mMnzz2LBK   = " & Format(mMnvv2LBK * mcvM, "0.00"))
 
         mMntuu1 = (3 / 2) * mFy * mS.Zuu1 'tension, if section is not bolted, can take (3/2)*mS.fy*Zt
-        mMntuu2 = (3 / 2) * mFy * mS.Zuu2
+        mMntuu2 = (3 / 2) * mFy * Math.Abs(mS.Zuu2)
         mMntvv1 = (3 / 2) * mFy * mS.Zvv1 'tension, if section is not bolted, can take (3/2)*mS.fy*Zt
-        mMntvv2 = (3 / 2) * mFy * mS.Zvv2
+        mMntvv2 = (3 / 2) * mFy * Math.Abs(mS.Zvv2)
 
         AddCalcDetails("5.1.2 Tension")
 
@@ -1272,7 +1272,7 @@ Friend Class CAngleCodeCheck
         'AISC 9th C4
         Few = 286218.0441149 / (mLu / mS.ruu) ^ 2
         Fez = 286218.0441149 / (mLv / mS.rvv) ^ 2
-        Fej = (11600 * mS.Jtorsion) / (mS.Area * mS.r0 ^ 2)
+        Fej = (11200 * mS.Jtorsion) / (mS.Area * mS.r0 ^ 2)
         AddCalcDetails("C4. Compression, flexural torsional buckling, (FTB)")
         AddCalcDetails("H   = " & Format(H_, "0.00e+00"))
         AddCalcDetails("Few  = " & Format(Few * mcvF, "0.00e+00"))
