@@ -482,7 +482,7 @@ Friend Class cAiscWSDUnits
             ' stays 1 for tubes, so this cap is the only slender-wall reduction in compression.
             If mS.Shape = "O" And mflgSLX Then
                 Dim FaE As Double
-                FaE = (662 / .Depth / .tweb + 0.4 * mFy) * mAllowSF
+                FaE = (662 / (.Depth / .tweb) + 0.4 * mFy) * mAllowSF
                 mFacx = Math.Min(FaE, mFacx)
                 mFacy = Math.Min(FaE, mFacy)
             End If
@@ -564,7 +564,7 @@ Friend Class cAiscWSDUnits
             End If
             B_t_outstand = Bf_outstand / .Tflange
             AddCalcDetails("Flange outstand b/t = " & Format(B_t_outstand, "0.0"))
-            Kc = fncGetKc(tip_flng2web, .Tflange)
+            Kc = fncGetKc(tip_flng2web, .tweb)
             AddCalcDetails("kc (B5.1) = " & Format(Kc, "0.00"))
 
             If .Fabricated Then
@@ -1323,7 +1323,7 @@ Friend Class cAiscWSDUnits
                         mFvAllow = 0.4 * mFy * mAllowSF
                         mPvAllow = mFvAllow * Aw
                         mFveqn = "(F4-1)"
-                        AddCalcDetails("Fv = " & Format(mFvAllow * mcvP, "0.00") & "   (F4-1)")
+                        AddCalcDetails("Fv = " & Format(mFvAllow * mcvF, "0.00") & "   (F4-1)")
                     Else
                         mFveqn = "(F4-2)"
 
@@ -1530,7 +1530,7 @@ Friend Class cAiscWSDUnits
                     mFbxAllow = 0.66 * mFy * mAllowSF * mQsx
                     mFbxeqn = "(F3-1)"
                     mFbx_t = mFbxAllow
-                    AddCalcDetails("Fbx = " & Format(mFbxAllow, "0.00") & "   (F3-1)")
+                    AddCalcDetails("Fbx = " & Format(mFbxAllow * mcvF, "0.00") & "   (F3-1)")
 
                 Else
                     'F3.3 page 55, Fb for non compact flange is 0.6*fy:  Tubular sections are shown 
@@ -1538,7 +1538,7 @@ Friend Class cAiscWSDUnits
                     mFbxAllow = 0.6 * mFy * mAllowSF
                     mFbx_t = mFbxAllow
                     mFbxeqn = "(F3-3)"
-                    AddCalcDetails("Fbx = " & Format(mFbxAllow, "0.00") & "   (F3-3)")
+                    AddCalcDetails("Fbx = " & Format(mFbxAllow * mcvF, "0.00") & "   (F3-3)")
                 End If
 
 
@@ -1597,16 +1597,16 @@ Friend Class cAiscWSDUnits
         ' checks assume this.
         If mfac < 0 Then
             mIR1 = -1 * mfac / mfat
-            mIR2 = mfbx / mFbx_t
-            mIR3 = mfby / mFby_t
+            mIR2 = Math.Abs(mfbx) / mFbx_t
+            mIR3 = Math.Abs(mfby) / mFby_t
             AddCalcDetails("tension, " & Format(mIR1, "0.00") & " + " & Format(mIR2, "0.00") & " + " & Format(mIR3, "0.00") & " = " & Format(mIR1 + mIR2 + mIR3, "0.00"))
-            mIR5 = mfbx / mFbxAllow
+            mIR5 = Math.Abs(mfbx) / mFbxAllow
             If (mMy = 0) And (mFbyAllow = 0) Then
                 mIR6 = 0
             ElseIf (mMy <> 0) And (mFbyAllow = 0) Then
                 mIR6 = 99.99
             Else
-                mIR6 = mfby / mFbyAllow
+                mIR6 = Math.Abs(mfby) / mFbyAllow
             End If
             AddCalcDetails("tension,bending only " & Format(mIR5, "0.00") & " + " & Format(mIR6, "0.00") & " = " & Format(mIR5 + mIR6, "0.00"))
             If mIR1 > 99.99 Then mIR1 = 99.99
@@ -1637,7 +1637,7 @@ Friend Class cAiscWSDUnits
         End If
         mIR1 = mfac / (0.6 * mFy * mAllowSF * mQ)
 
-        mIR2 = mfbx / mFbxAllow
+        mIR2 = Math.Abs(mfbx) / mFbxAllow
 
         ' A zero minor-axis allowable with no minor moment counts as ratio 0. With a moment
         ' present it counts as the 99.99 overflow marker rather than dividing by zero.
@@ -1646,7 +1646,7 @@ Friend Class cAiscWSDUnits
         ElseIf (mMy <> 0) And (mFbyAllow = 0) Then
             mIR3 = 99.99
         Else
-            mIR3 = mfby / mFbyAllow
+            mIR3 = Math.Abs(mfby) / mFbyAllow
         End If
         AddCalcDetails("(H1-2), " & Format(mIR1, "0.00") & " + " & Format(mIR2, "0.00") & " + " & Format(mIR3, "0.00") & " = " & Format(mIR1 + mIR2 + mIR3, "0.00"))
         ' 99.99 is the cap and the "no capacity" marker for every interaction ratio. The report
@@ -1683,7 +1683,7 @@ Friend Class cAiscWSDUnits
                 AddWarning("Chapt H : fa / F'ex > 1.0")
                 If mMx <> 0 Then mIR5 = 99.99 Else mIR5 = 0
             Else
-                mIR5 = mCmx * mfbx / ((1 - R1) * mFbxAllow)
+                mIR5 = mCmx * Math.Abs(mfbx) / ((1 - R1) * mFbxAllow)
             End If
 
             If (mMy = 0) And (mFbyAllow = 0) Then
@@ -1696,7 +1696,7 @@ Friend Class cAiscWSDUnits
                     AddWarning("Chapt H : fa / F'ey > 1.0")
                     If mMy <> 0 Then mIR6 = 99.99 Else mIR6 = 0
                 Else
-                    mIR6 = mCmy * mfby / ((1 - R2) * mFbyAllow)
+                    mIR6 = mCmy * Math.Abs(mfby) / ((1 - R2) * mFbyAllow)
                 End If
             End If
 
@@ -1705,13 +1705,13 @@ Friend Class cAiscWSDUnits
         Else
             mIR4 = mfac / Fex_Fey
 
-            mIR5 = mfbx / mFbxAllow
+            mIR5 = Math.Abs(mfbx) / mFbxAllow
             If (mMy = 0) And (mFbyAllow = 0) Then
                 mIR6 = 0
             ElseIf (mMy <> 0) And (mFbyAllow = 0) Then
                 mIR6 = 99.99
             Else
-                mIR6 = mfby / mFbyAllow
+                mIR6 = Math.Abs(mfby) / mFbyAllow
             End If
             AddCalcDetails("(H1-3), " & Format(mIR4, "0.00") & " + " & Format(mIR5, "0.00") & " + " & Format(mIR6, "0.00") & " = " & Format(mIR4 + mIR5 + mIR6, "0.00"))
 
@@ -1898,7 +1898,7 @@ Friend Class cAiscWSDUnits
                                 'table 1-18 note1. Third branch of eqn F1-3
                                 mFbxAllow = 0.6 * mFy * mAllowSF
                                 mFbxeqn = "(F1-5)"
-                                mFbx_t = 0.6 * mFy
+                                mFbx_t = 0.6 * mFy * mAllowSF
                                 AddCalcDetails("Fbx = " & Format(mFbxAllow * mcvF, "0.00") & "    (F1-5) ")
                             End If
                         Case Welded
@@ -1916,7 +1916,7 @@ Friend Class cAiscWSDUnits
                                 'table 1-18 note1. Third branch of eqn F1-3
                                 mFbxAllow = 0.6 * mFy * mAllowSF
                                 mFbxeqn = "(F1-5)"
-                                mFbx_t = 0.6 * mFy
+                                mFbx_t = 0.6 * mFy * mAllowSF
                                 AddCalcDetails("Fbx = " & Format(mFbxAllow * mcvF, "0.00") & "    (F1-5) ")
                             End If
                     End Select
@@ -2011,7 +2011,7 @@ Friend Class cAiscWSDUnits
                             ' Furlong & Ziemian pg 9.1-28 suggest use Fby=0.6fy
                             mFbyAllow = mQsx * 0.6 * mFy * mAllowSF
                             mFbyeqn = "Qs * Fy"
-                            mFby_t = 0.6 * mFy
+                            mFby_t = 0.6 * mFy * mAllowSF
                             AddCalcDetails("Fby = " & Format(mFbyAllow * mcvF, "0.00") & "  Qs * (F2-2)")
                         End If
                     End If
@@ -2021,13 +2021,13 @@ Friend Class cAiscWSDUnits
                         ' Furlong & Ziemian pg 9.1-28 suggest use Fby=0.6fy * Qs
                         mFbyAllow = mQsx * 0.6 * mFy * mAllowSF
                         mFbyeqn = "Qs * Fy"
-                        mFby_t = 0.6 * mFy
+                        mFby_t = 0.6 * mFy * mAllowSF
                         AddCalcDetails("Fby = " & Format(mFbyAllow * mcvF, "0.00") & "  Qs * (F2-2)")
 
                     Else
                         mFbyAllow = 0.6 * mFy * mAllowSF
                         mFbyeqn = "(F2-2)"
-                        mFby_t = 0.6 * mFy
+                        mFby_t = 0.6 * mFy * mAllowSF
                         AddCalcDetails("Fby = " & Format(mFbyAllow * mcvF, "0.00") & "    (F2-2)")
                     End If
 
@@ -2066,7 +2066,7 @@ Friend Class cAiscWSDUnits
         '3. third step get fbending capacity as Fb =fbcr*(1-fa/fe). P82 BMA
         'or simply use section with prismatic reduction assuming fa is known.
         'here we assume fa is known
-        f = M1 / Zorg 'initial estimate of bending stress
+        f = Math.Abs(M1) / Zorg 'initial estimate of bending stress
         ' The flange is fully effective below 238/sqrt(f) (A-B5-7, equal thicknesses) or below
         ' 253/sqrt(f) (A-B5-8). Either way, no iteration is needed.
         If Tf1 = tw1 Then
@@ -2107,7 +2107,7 @@ Friend Class cAiscWSDUnits
             ' Mod1 is the compression-side modulus. Mod2 below holds the tension-side stress
             ' despite its name.
             Mod1 = I2tension / Y2
-            fb_comp = M1 / Mod1
+            fb_comp = Math.Abs(M1) / Mod1
 
             Y3 = I2tension / Y1
             Mod2 = M1 / Y3
@@ -2124,7 +2124,7 @@ Friend Class cAiscWSDUnits
                 Zeff_RHS = Zeffective
                 AddCalcDetails("Final, effective fb(c) = " & Format(fb_comp * mcvF, "0.00") & "     be = " & Format(be1 * mcvL, "0.0"))
                 AddCalcDetails("Tension flange to N-A = " & Format(Y1 * mcvL, "0.00") & "    fb(t) = M/Mod.tension = " & Format(Mod2 * mcvF, "0.00"))
-                AddCalcDetails("Effective section modulus = " & Format(Zeffective * mcvL, "0.00"))
+                AddCalcDetails("Effective section modulus = " & Format(Zeffective * mcvL ^ 3, "0.00"))
                 Exit Function
             End If
             f = fb_comp
