@@ -166,7 +166,7 @@ Partial Friend Class frmAngleSection
 
 
 			'600933 - adding ASD to form title
-			mCodeCheckToAISC_WSD = True
+			mCodeCheckToAISC_WSD = Not mCodeCheckToAISC_LRFD
 			If mCodeCheckToAISC_LRFD Then
 				lblGeneral_4.Visible = False
 				txtInput_6.Visible = False
@@ -175,7 +175,7 @@ Partial Friend Class frmAngleSection
 				Me.Text = "Single angles - AISC - WSD 9th Ed"
 			End If
 
-			mUnits = "US" 'comes in from frmMain as "US" or "UK"
+			If mUnits = "" Then mUnits = "US" 'comes in from frmMain as "US" or "UK"
 
 
 			'must be before the SetScreenForUnits
@@ -236,6 +236,8 @@ Partial Friend Class frmAngleSection
 			Else
 				Msg = ex.ToString()
 			End If
+			mLoadingTheForm = False
+			MsgBox(Msg)
 
 		End Try
 
@@ -451,7 +453,7 @@ Partial Friend Class frmAngleSection
 		Do While Not EOF(InUnit)
 Rd0:
 			t = LineInput(InUnit)  'status prompt
-			If Mid(t, 1, 1) = "*" Then GoTo Rd0
+			If Mid(t, 1, 1) = "*" Then Continue Do
 			NumSect = NumSect + 1
 		Loop
 		On Error GoTo 0
@@ -477,7 +479,7 @@ Rd0:
 Rd1:
 			t = LineInput(InUnit)  'status prompt
 
-			If Mid(t, 1, 1) = "*" Then GoTo Rd1 'skip commented input line
+			If Mid(t, 1, 1) = "*" Then Continue Do 'skip commented input line
 
 			' The record is fixed-column. The ID is in columns 1 to 16, and each following field
 			' starts where the previous width ends (17+6=23, 23+6=29, and so on).
