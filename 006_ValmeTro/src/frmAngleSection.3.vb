@@ -411,6 +411,8 @@ Partial Friend Class frmAngleSection
 		Else
 			e.Graphics.DrawString("Section FAILS", FontBold, Brushes.Black, xLoc(3), y)
 		End If
+		PrintFont.Dispose()
+		FontBold.Dispose()
 
 
 	End Sub
@@ -474,6 +476,8 @@ Partial Friend Class frmAngleSection
 		e.Graphics.DrawString(Format(mIR(33), "#0.00") & " = ", PrintFont, Brushes.Black, xLoc(6), y)
 		e.Graphics.DrawString(Format(sum31, "#0.00"), PrintFont, Brushes.Black, xLoc(7), y)
 		y = y + normalLineHeight
+		PrintFont.Dispose()
+		FontBold.Dispose()
 
 	End Sub
 
