@@ -128,6 +128,8 @@ Partial Friend Class frmAngleSection
         e.Graphics.DrawString(Format(sum32, "#0.00"), fnt, System.Drawing.Brushes.Black, C6, y)
         y += lineheight
 
+        fnt.Dispose()
+        fntB.Dispose()
     End Sub
     ''' <summary>
     ''' Prints the nominal capacities and the two point interaction checks for LRFD. It reads mA,
@@ -257,6 +259,9 @@ Partial Friend Class frmAngleSection
         End If
         y += lineheight
 
+        fnt.Dispose()
+        fntB.Dispose()
+        fntU.Dispose()
     End Sub
     ''' <summary>
     ''' Prints only the (6-1a) heading and formula text; the ratio values come from the caller. It
@@ -305,6 +310,8 @@ Partial Friend Class frmAngleSection
         e.Graphics.DrawString(str, fnt, System.Drawing.Brushes.Black, StartX, y)
         y += lineheight
 
+        fnt.Dispose()
+        fntB.Dispose()
     End Sub
     ''' <summary>
     ''' Same layout as (6-1a), but the axial term is halved in the printed formula. It also writes
@@ -356,6 +363,8 @@ Partial Friend Class frmAngleSection
         e.Graphics.DrawString(str, fnt, System.Drawing.Brushes.Black, StartX, y)
         y += lineheight
 
+        fnt.Dispose()
+        fntB.Dispose()
     End Sub
     ''' <summary>
     ''' Appends the ratios to txtOut, so text from earlier runs stays above, then fills the
