@@ -219,6 +219,9 @@ Partial Friend Class frmAngleSection
         Top = Top + LineHeight
         e.Graphics.DrawString(Footer3, OutputFont, Brushes.Black, C1, Top)
 
+        OutputFont.Dispose()
+        FontForTitles.Dispose()
+
 
     End Sub
 
