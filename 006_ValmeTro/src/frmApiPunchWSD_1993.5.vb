@@ -363,10 +363,20 @@ Partial Friend Class frmApiPunchWSD_1993
             graphPic.FillPolygon(solidBrush2, ptBrace)
 
             'Return the bitmap
+            Dim oldImage As Image = pic.Image
             pic.Image = myBitMap
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             'don't print anything
+            If pic.Image IsNot myBitMap Then myBitMap.Dispose()
         End Try
+
+        graphPic.Dispose()
+        penChord.Dispose()
+        penBrace.Dispose()
+        myFont.Dispose()
+        solidBrush1.Dispose()
+        solidBrush2.Dispose()
 
     End Sub
 
