@@ -127,8 +127,8 @@ Partial Friend Class frmApiPunchWSD_1993
                 ' Angles above 90 degrees are capped at 90 before the conversion, and the box is
                 ' rewritten to show the capped value.
                 If mTheta > 90.0# Then
-                    mTheta = 90.0#
                     txtInput_13.Text = 90
+                    mTheta = 90.0#
                 End If
                 ' mTheta is held in radians from here on, e.g. 30 degrees becomes 30 × 3.14159265
                 ' / 180 = 0.5236. SaveDataFile divides by the same mPi, so the file gets back the
@@ -202,6 +202,7 @@ Partial Friend Class frmApiPunchWSD_1993
 		Dim pc As String
 		fnum = FreeFile()
 		FileOpen(fnum, fname, OpenMode.Input)
+		Try
 		
 		' The first two lines, path and header, are read and thrown away without any check. The
 		' third holds the joint type.
@@ -261,7 +262,9 @@ Partial Friend Class frmApiPunchWSD_1993
 		pc = LineInput(fnum)
 		txtInput_15.Text = pc
 		
-		FileClose(fnum)
+		Finally
+			FileClose(fnum)
+		End Try
 		
 	End Sub
 	
