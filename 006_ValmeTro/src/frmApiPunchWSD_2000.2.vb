@@ -320,10 +320,19 @@ Partial Friend Class frmApiPunchWSD_2000
             g.FillPolygon(db_1, pnts)
 
             ' If any step above throws, the picture box keeps its previous image.
+            Dim oldImage As Image = pic.Image
             pic.Image = bm
+            If oldImage IsNot Nothing AndAlso oldImage IsNot bm Then oldImage.Dispose()
 
         Catch ex As Exception
 
+        Finally
+            g.Dispose()
+            pr.Dispose()
+            prDrawn.Dispose()
+            fFont.Dispose()
+            db.Dispose()
+            db_1.Dispose()
         End Try
 
 
