@@ -231,6 +231,9 @@ Partial Friend Class frmApiPunchWSD_2014
         e.Graphics.DrawString(Footer1, Fonty, Brushes.Black, w, x) : x += Lineheight
         e.Graphics.DrawString(Footer2, Fonty, Brushes.Black, w, x) : x += Lineheight
         e.Graphics.DrawString(Footer3, Fonty, Brushes.Black, w, x) : x += Lineheight
+        Fonty.Dispose()
+        FontyB.Dispose()
+        FontyBU.Dispose()
     End Sub
 
     Public Sub PrintOutputWord()
