@@ -98,9 +98,18 @@ Partial Friend Class frmApiPunchWSD_2014
             '
             gr.FillPolygon(brace_brush, pts)
             '
+            Dim oldImage As System.Drawing.Image = pic.Image
             pic.Image = newImage
+            If oldImage IsNot Nothing AndAlso oldImage IsNot newImage Then oldImage.Dispose()
         Catch ex As Exception
+            If pic.Image IsNot newImage Then newImage.Dispose()
         End Try
+        gr.Dispose()
+        chord_pen.Dispose()
+        brace_pen.Dispose()
+        chord_font.Dispose()
+        chord_brush.Dispose()
+        brace_brush.Dispose()
     End Sub
 
 
@@ -348,8 +357,8 @@ Partial Friend Class frmApiPunchWSD_2014
             Case 13
                 mTheta = Val(txtInput_13.Text)
                 If mTheta > 90 Then
-                    mTheta = 90
                     txtInput_13.Text = CStr(90)
+                    mTheta = 90
                 End If
                 ' From here on mTheta is held in radians, and Draw_geometry and CheckDataValidity
                 ' work from the radian value; for example, 45 becomes 0.7854. Values above 90 are
@@ -446,7 +455,8 @@ Partial Friend Class frmApiPunchWSD_2014
                 DisplayError("Chord can data incomplete")
                 HaveError = True
             End If
-        ElseIf mBraceD = 0 Or mBraceT = 0 Then
+        End If
+        If Not HaveError And (mBraceD = 0 Or mBraceT = 0) Then
             DisplayError("Brace data incomplete")
             HaveError = True
         End If
@@ -567,21 +577,21 @@ Partial Friend Class frmApiPunchWSD_2014
         AddCalcDetails("A = " & Format(mChord_A, "0.000"))
 
         L1_fax = C1_fax * (mSF_ASF * -1 * mChordAx / mChordPy)
-        L2_fax = C2_fax * (mSF_ASF * mBraceMip / mChordMp)
+        L2_fax = C2_fax * (mSF_ASF * mChordMip / mChordMp)
         ' This multiplies C3 by A squared, because chord_A still holds the sum of squares from
         ' before the square root.
         L3_fax = C3_fax * chord_A
 
         ' Worked example for a K joint with a positive axial ratio of 0.3, a moment ratio of 0.4
-        ' and no brace moment: 1 - 0.06 - 0.075 = 0.865. L1 flips the sign of mChordAx, so the
+        ' and no chord in-plane moment: 1 - 0.06 - 0.075 = 0.865. L1 flips the sign of mChordAx, so the
         ' sign convention of the chord axial load changes Qf.
         mQfax = 1 + L1_fax - L2_fax - L3_fax
 
         L1_fmom = C1_fmom * (mSF_ASF * -1 * mChordAx / mChordPy)
-        L2_fmom = C2_fmom * (mSF_ASF * mBraceMip / mChordMp)
+        L2_fmom = C2_fmom * (mSF_ASF * mChordMip / mChordMp)
         L3_fmom = C3_fmom * chord_A
 
-        ' C2_fmom is zero, so the brace in-plane moment never affects Qf_moment.
+        ' C2_fmom is zero, so the chord in-plane moment never affects Qf_moment.
         mQfmom = 1 + L1_fmom - L2_fmom - L3_fmom
 
         If mHaveChordCan Then
