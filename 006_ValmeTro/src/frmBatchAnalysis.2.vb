@@ -86,7 +86,7 @@ Partial Friend Class frmBatchAnalysis
             End If
 
             If Len(oLoad.LoadType) > 0 Then
-                If Len(DGV_GetCellContents(grdLoads, i, 4)) = 0 Then
+                If Len(DGV_GetCellContents(grdLoads, i, 5)) = 0 Then
                     DisplayListError(lstErrors, "Row " & oLoad.Row_i & ". L type found but no load")
                     HaveError = True
                 End If
@@ -416,7 +416,7 @@ Partial Friend Class frmBatchAnalysis
             For i = 0 To .RowCount - 2 'ignore last row as this is blank
 
                 oBasicLoad = New cBatchAnalysisLoad
-                oBasicLoad = mcolBasicLoads.Item(UCase$(DGV_GetCellContents(grdLoadCombs, i, 2)))
+                oBasicLoad = mcolBasicLoads.Item(UCase$(Trim$(DGV_GetCellContents(grdLoadCombs, i, 2))))
 
                 oNewLoad = New cBatchAnalysisLoad
                 oNewLoad = oBasicLoad.CopyLoad
