@@ -150,6 +150,7 @@ Partial Friend Class frmBatchAnalysis
 
         ' The code check works on inch section properties, so a section in any other unit is
         ' converted in place and converted back once the check is done.
+        Dim origUnits As String = mS.Units
         Select Case mS.Units
             Case "inch" 'do nothing
             Case Else
@@ -189,7 +190,10 @@ Partial Friend Class frmBatchAnalysis
 
         End With
 
-        mS.ConvertUnits("in_mm") 'return to default units
+        If origUnits <> "inch" Then
+            mS.ConvertUnits("in_mm") 'return to default units
+            mS.Units = origUnits
+        End If
 
         lcomb.MaxUFshear = mCC.ir10
 
