@@ -22,8 +22,13 @@ Partial Friend Class frmBatchAnalysis
         Dim ll As Short
 
         ff = FreeFile()
-        FileOpen(ff, fname, OpenMode.Input)
+        Try
+            FileOpen(ff, fname, OpenMode.Input)
+        Catch
+            Exit Function
+        End Try
         If Err.Number > 0 Then Exit Function
+        Try
         vdum = LineInput(ff)
         vdum = LineInput(ff)
 
@@ -107,6 +112,10 @@ Partial Friend Class frmBatchAnalysis
 
             RestoreData = True
         End If
+        Catch
+            FileClose(ff)
+            Throw
+        End Try
     End Function
 
     'MRU file open
@@ -196,7 +205,7 @@ Partial Friend Class frmBatchAnalysis
             ' again.
             If mPageCount = 0 Then
                 'there is no more print content
-                mPageNumber = mPageNumber + 1
+                mPageNumber = 0
                 e.HasMorePages = False
             Else
                 'there is more to print.
