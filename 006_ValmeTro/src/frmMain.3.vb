@@ -239,10 +239,10 @@ Partial Friend Class frmMain
                             .SectionIyy = mS.Iyy / 416231.4256 / 12 ^ 4
                         Case Is = "m"
                             '
-                            .SectionArea = mS.Area / (39.37 ^ 2)
+                            .SectionArea = mS.Area * (39.37 ^ 2)
                             '
-                            .SectionIxx = mS.Ixx / (39.37 ^ 4) / 12 ^ 4
-                            .SectionIyy = mS.Iyy / (39.37 ^ 4) / 12 ^ 4
+                            .SectionIxx = mS.Ixx * (39.37 ^ 4) / 12 ^ 4
+                            .SectionIyy = mS.Iyy * (39.37 ^ 4) / 12 ^ 4
                     End Select
 
                 Case Is = "UK"
