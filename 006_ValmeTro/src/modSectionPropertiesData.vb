@@ -526,8 +526,8 @@ Module modSectionPropertiesData
 
 		result = result & vbCrLf
 		result = result & "Other properties" & vbCrLf
-		result = result & "Torsion const.   = " & Format(s.Jtorsion, "0.000E+#") & vbCrLf
-		result = result & "Warping const.   = " & Format(s.Iwarping, "0.000E+#") & vbCrLf
+		result = result & "Torsion const.   = " & Format(s.Jtorsion, "0.000E+00") & vbCrLf
+		result = result & "Warping const.   = " & Format(s.Iwarping, "0.000E+00") & vbCrLf
 
 		Return result
 
