@@ -241,6 +241,11 @@ Friend Class cAisc2005RunBLAST
 
         ' Errors and warnings from the calculator reach the main window only on this path.
         If mCC.HaveF13error = True Then
+            If mUnits = "UK" Then
+                'convert back to mm if necessary
+                mS.ConvertUnits("in_mm")
+                mS.Units = "mm"
+            End If
             DisplayWarnings()
             sMsg = "The section proportions are outside the code limits." & vbCrLf & "Check the error messages"
             MsgBox(sMsg, MsgBoxStyle.Critical)
@@ -676,6 +681,8 @@ Friend Class cAisc2005RunBLAST
         e.Graphics.DrawString(General1.Footer2, fnt, Brushes.Black, x0, yPos)
         yPos += lineHeight
         e.Graphics.DrawString(General1.Footer3, fnt, Brushes.Black, x0, yPos)
+        fnt.Dispose()
+        fntBold.Dispose()
     End Sub
 
     Public Sub PrintDesignLoads(ByVal e As PrintPageEventArgs, ByRef y As Single)
@@ -734,6 +741,8 @@ Friend Class cAisc2005RunBLAST
         e.Graphics.DrawString("Mu(y) = " & Format(mCC.B1_Muy, "##,##0.00"), fnt, Brushes.Black, x4, y)
         e.Graphics.DrawString(sUnitsMoment, fnt, Brushes.Black, x6, y)
         y += 2 * lineHeight
+        fnt.Dispose()
+        fntBold.Dispose()
     End Sub
 
     Private Sub PrintSectionData(ByVal e As PrintPageEventArgs, ByRef y As Single)
@@ -866,6 +875,8 @@ Friend Class cAisc2005RunBLAST
         Else
             'hss no need for stiffeners
         End If
+        fnt.Dispose()
+        fntBold.Dispose()
     End Sub
 
     Private Sub PrintAISCoutput(ByVal e As PrintPageEventArgs, ByRef y As Single)
@@ -934,6 +945,8 @@ Friend Class cAisc2005RunBLAST
             e.Graphics.DrawString("Vc = " & Format(.Vn_cap, "0.0") & "     Eqn " & mCC.Vc_eqn, fnt, Brushes.Black, x0, y)
             y += lineHeight
         End With 'mCC
+        fnt.Dispose()
+        fntBold.Dispose()
     End Sub
 
     Public Sub PrintCodeCheckInterActionRatios(ByVal e As PrintPageEventArgs, ByRef y As Single)
@@ -966,6 +979,8 @@ Friend Class cAisc2005RunBLAST
         Else
             e.Graphics.DrawString("Section fails", fntBoldUnderline, Brushes.Black, x3, y)
         End If
+        fnt.Dispose()
+        fntBoldUnderline.Dispose()
     End Sub
 
     Private Sub PrintAISCCodeCheckInterActionRatios(ByRef sum1 As Single, ByRef sum2 As Single, ByRef sum3 As Single, ByVal e As PrintPageEventArgs, ByRef y As Single)
@@ -1026,6 +1041,8 @@ Friend Class cAisc2005RunBLAST
             y += lineHeight
             e.Graphics.DrawString("Vr/Vc  = " & Format(.ir10, "#0.00"), fnt, Brushes.Black, x0, y)
         End With
+        fnt.Dispose()
+        fntBold.Dispose()
     End Sub
 #End Region
 
