@@ -373,7 +373,7 @@ Class cDuctilityCheckFABIG
             mWebClass = C_SLENDER
         End If
         'Classifiy s'n
-        If mFlangeClass < mWebClass Then
+        If mFlangeClass > mWebClass Then
             mSectionClassX = mFlangeClass
         Else
             mSectionClassX = mWebClass
@@ -473,6 +473,8 @@ Class cDuctilityCheckFABIG
         y = y + sngLineHeight
         s = " N.B The max. allowed unrestrained length of compression flange is " & Format(mPlasticMaxLe, "0.00 mm")
         e.Graphics.DrawString(s, printFont, Brushes.Black, x1, y)
+        printFont.Dispose()
+        myFontTitle.Dispose()
     End Sub
     ''' <summary>
     ''' Writes at the current Selection of a Word instance the caller supplies; no document is
@@ -596,6 +598,8 @@ Class cDuctilityCheckFABIG
             ' Page units are hundredths of an inch; 180 starts the body below the header.
             y = 180         'New page so start at top
         Else
+            printFont.Dispose()
+            myFontTitle.Dispose()
             Exit Sub
         End If
         e.Graphics.DrawString("Ductility check", myFontTitle, Brushes.Black, x1, y)
@@ -648,6 +652,8 @@ Class cDuctilityCheckFABIG
         y = y + sngLineHeight
         s = " N.B The max. allowed unrestrained length of compression flange is " & Format(mPlasticMaxLe, "0.00 mm")
         e.Graphics.DrawString(s, printFont, Brushes.Black, x1, y)
+        printFont.Dispose()
+        myFontTitle.Dispose()
 
     End Sub
     ''' <summary>
