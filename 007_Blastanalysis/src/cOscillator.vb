@@ -281,20 +281,19 @@ Friend Class cOscillator
                 If YieldForce >= mvarElasticLoadLimitComp Then
                     response(i, RA_FS) = mvarElasticLoadLimitComp
                     response(i, RA_XA) = AccelPlastic(response(i, RA_FT), response(i - 1, RA_XD), response(i - 1, RA_XV), response(i - 1, RA_XA), mvarElasticLoadLimitComp)
-                    response(i, RA_XP) = response(i, RA_XD) - mvarElasticLoadLimitComp / mvarStiffness
                     ' Yield flags are only ever set True, so they stay set across later runs on
                     ' the same object.
                     mHavePositiveYield = True
                 ElseIf YieldForce <= mvarElasticLoadLimitTens Then
                     response(i, RA_FS) = mvarElasticLoadLimitTens
                     response(i, RA_XA) = AccelPlastic(response(i, RA_FT), response(i - 1, RA_XD), response(i - 1, RA_XV), response(i - 1, RA_XA), mvarElasticLoadLimitTens)
-                    response(i, RA_XP) = response(i, RA_XD) - mvarElasticLoadLimitTens / mvarStiffness
                     mHaveNegativeYield = True
                 End If
                 'recalc displacment and velocity at i
                 'Here we assume that the spring has not yet reverted to an elastic state
                 'when testing for additional yield force (reversal past the pull-down force in response record)
                 response(i, RA_XD) = Displacement(response(i - 1, RA_XD), response(i - 1, RA_XV), response(i - 1, RA_XA), response(i, RA_XA), mvarTimestep)
+                response(i, RA_XP) = response(i, RA_XD) - response(i, RA_FS) / mvarStiffness
                 response(i, RA_XV) = response(i - 1, RA_XV) + 0.5 * (response(i - 1, RA_XA) + response(i, RA_XA)) * mvarTimestep
             End If
 
