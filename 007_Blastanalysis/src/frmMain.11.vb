@@ -48,6 +48,7 @@ Partial Friend Class frmMain
         ' up in one column.
         fnt = New System.Drawing.Font("Courier New", 10, FontStyle.Regular)
         fnt_bold = New System.Drawing.Font("Courier New", 10, FontStyle.Bold)
+        Try
 
         ' Bold lines use the same line step, because both fonts are the same family and size.
         dy = fnt.GetHeight(e.Graphics)
@@ -240,6 +241,10 @@ Partial Friend Class frmMain
         oRect.X = tab_7
         oRect.Y = 600
         e.Graphics.DrawImage(picResults_1.Image, oRect)
+        Finally
+            fnt.Dispose()
+            fnt_bold.Dispose()
+        End Try
     End Sub
 
 #End Region
