@@ -66,6 +66,8 @@ Partial Friend Class frmMain
         'Produce print header, and initialize pagecount
         If Not PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then
             ' If the header routine returns False, nothing else is drawn on the page.
+            fnt.Dispose()
+            fnt_bold.Dispose()
             Exit Sub
         Else
             ' Body text starts at Y 180, below the header area.
@@ -139,6 +141,9 @@ Partial Friend Class frmMain
         'Setup and print displacement-time history:
         r1.X = p5
         e.Graphics.DrawImage(picResults_1.Image, r1)
+
+        fnt.Dispose()
+        fnt_bold.Dispose()
 
     End Sub
     Private Sub PrintUserSDOFoutputWord()
@@ -301,6 +306,8 @@ Partial Friend Class frmMain
         'Produce print header, and initialize pagecount
         If PageCount = 0 Then
             If Not PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then
+                fnt.Dispose()
+                fnt_bold.Dispose()
                 Exit Sub
             Else
                 YPos = 180
@@ -358,16 +365,21 @@ Partial Friend Class frmMain
             YPos += fHeight
 
             'Test if insufficient space to print another dimension set
-            If YPos >= (0.9 * e.MarginBounds.Bottom) Then
+            If YPos >= (0.9 * e.MarginBounds.Bottom) And i1 < UBound(mResponse) Then
                 e.HasMorePages = True
                 ' iPageNum stores the index of the next response row, not a page number, so the
                 ' following PrintPage call resumes one row below the last row printed here.
                 iPageNum = i1 + 1                      'Needed to ensure that printing resumes in the right place (printing from the next entry down)
                 PageCount += 1
+                fnt.Dispose()
+                fnt_bold.Dispose()
                 Exit Sub
             End If
 
         Next i1
+
+        fnt.Dispose()
+        fnt_bold.Dispose()
 
     End Sub
 
