@@ -221,13 +221,13 @@ Partial Class frmMain
 
     End Sub
 
-    Private Sub txtCodeCheckIn_4_Enter() Handles txtCodeCheckIn_0.Enter
+    Private Sub txtCodeCheckIn_4_Enter() Handles txtCodeCheckIn_4.Enter
 
         Call General1.Got_focus_txt(txtCodeCheckIn_4)
 
     End Sub
 
-    Private Sub txtCodeCheckIn_4_Leave() Handles txtCodeCheckIn_0.Leave
+    Private Sub txtCodeCheckIn_4_Leave() Handles txtCodeCheckIn_4.Leave
 
         Call General1.Lost_focus_txt(txtCodeCheckIn_4)
 
