@@ -183,7 +183,9 @@ Partial Friend Class frmMain
             lblSectProp_9.Text = "Mp (el) kNm : " & Format(mMpx_el, "0,0.0")
             lblSectProp_10.Text = "Mp (pl) kNm : " & Format(mMpx_pl, "0,0.0")
 
+            Dim oldSectionImage As System.Drawing.Image = picSection.Image
             picSection.Image = DrawSectionBMP(picSection.Width, picSection.Height)
+            If oldSectionImage IsNot Nothing Then oldSectionImage.Dispose()
             mSectionDataApplied = True
         End If
     End Sub
@@ -276,7 +278,7 @@ Partial Friend Class frmMain
         ' earlier code or Fy are not left showing.
         DisplayPassFail(lblPassFailBeamShear_0, -99)
         DisplayPassFail(lblPassFailBeamShear_1, -99)
-        lblPassFailBeamShear_0.Visible = True : lblPassFailBeamShear_0.Visible = True
+        lblPassFailBeamShear_0.Visible = True : lblPassFailBeamShear_1.Visible = True
         lblVer103_8.Text = "" : lblVer103_9.Text = ""
 
         ' The larger absolute value of the maximum and minimum reaction is used, so a
