@@ -74,9 +74,9 @@ Partial Friend Class frmMain
                 mF1_Biggs = mLoadTimeHistory(i, 2)
             End If
         Next i
-        ' A nonzero force at the first point means the load is applied instantly, so there is no
-        ' rise time.
-        If mLoadTimeHistory(1, 2) > 0 Then  'rectangular pulse, rise-time is 0
+        ' A nonzero force at the first point, or fewer than two points, means the load is applied
+        ' instantly, so there is no rise time.
+        If tEndTime < 2 OrElse mLoadTimeHistory(1, 2) > 0 Then  'rectangular pulse, rise-time is 0
             mRiseTime_td = 0
         Else
             ' A pulse whose first force is zero rises linearly. The rise ratio is the second row's
@@ -628,7 +628,10 @@ Partial Friend Class frmMain
             tpcur = Min(tpcur, .Width - 5) 'prevent outside end scale mark
 
             graphcur.DrawLine(Pens.Red, tpcur, 0, tpcur, picBMDCursor.Height)
+            graphcur.Dispose()
+            Dim tOldImage As Image = .Image
             .Image = bmdcur
+            If tOldImage IsNot Nothing Then tOldImage.Dispose()
         End With
         ' This is the position along the span, scaled by 0.001. With mSpan = 6000, the midpoint
         ' shows 3.00.
