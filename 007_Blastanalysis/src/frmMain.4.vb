@@ -776,9 +776,8 @@ Partial Friend Class frmMain
         gr.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         gr.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
 
-        ' The origin is (wid/2, wid/2), which is the centre of the bitmap only when hgt equals
-        ' wid.
-        gr.TranslateTransform(wid / 2, wid / 2)  'define start point for system to draw
+        ' The origin is (wid/2, hgt/2), which is the centre of the bitmap.
+        gr.TranslateTransform(wid / 2, hgt / 2)  'define start point for system to draw
 
         Dim ContourPen As New System.Drawing.Pen(Drawing.Color.Black, 2) ' makes a new pen for the crack profile line width 2
         ContourPen.DashStyle = Drawing2D.DashStyle.Dash   ' Specifies a line pattern of dashes followed by a space.
@@ -789,6 +788,7 @@ Partial Friend Class frmMain
         webbrush = New SolidBrush(Color.Black)
         flangebrush = New SolidBrush(Color.Red)  ' 'required to keep position indicator normal colour
         whitebrush = New SolidBrush(Color.Green)
+        whitebrush.Dispose()
         whitebrush = New SolidBrush(Color.White)
 
         ibhgt = mS.Depth
@@ -848,16 +848,16 @@ Partial Friend Class frmMain
                 pwidth = (itflb) : pdepth = ibhgt
                 gr.FillRectangle(webbrush, px, py, pwidth, pdepth)
 
-                px = (-itflg / 2) : py = -ibhgt / 2
-                pwidth = -itflb : pdepth = ibhgt
+                px = (-itflg / 2 - itflb) : py = -ibhgt / 2
+                pwidth = itflb : pdepth = ibhgt
                 gr.FillRectangle(webbrush, px, py, pwidth, pdepth)
 
                 px = (-itflg / 2) : py = -ibhgt / 2
                 pwidth = itflg : pdepth = itflb
                 gr.FillRectangle(webbrush, px, py, pwidth, pdepth)   'bottom
 
-                px = (-itflg / 2) : py = (ibhgt / 2) 'this draws strip at top of beam
-                pwidth = (itflg) : pdepth = (-itflb)
+                px = (-itflg / 2) : py = (ibhgt / 2 - itflb) 'this draws strip at top of beam
+                pwidth = (itflg) : pdepth = (itflb)
                 gr.FillRectangle(webbrush, px, py, pwidth, pdepth)
 
                 ' With no plate, CPW and CPT are zero, so this rectangle has no area.
@@ -868,6 +868,13 @@ Partial Friend Class frmMain
             Case Else
         End Select
 
+        gr.Dispose()
+        ContourPen.Dispose()
+        bmpF.Dispose()
+        shbrush.Dispose()
+        webbrush.Dispose()
+        flangebrush.Dispose()
+        whitebrush.Dispose()
         Return TMP
 
     End Function
