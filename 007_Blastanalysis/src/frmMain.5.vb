@@ -617,7 +617,9 @@ Partial Friend Class frmMain
 
         With picBMD
 
+            Dim oldImage As Image = .Image
             .Image = Nothing
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             bm = New Bitmap(.Width, .Height, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
             g = Graphics.FromImage(bm)
 
@@ -641,6 +643,9 @@ Partial Friend Class frmMain
             y = y + (2 * TextHeight)
             g.DrawString(txt3, f, b, x, y)
 
+            g.Dispose()
+            f.Dispose()
+            b.Dispose()
             picBMD.Image = bm
 
         End With
