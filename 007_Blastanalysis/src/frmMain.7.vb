@@ -314,8 +314,8 @@ Partial Friend Class frmMain
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.48 * mResponse(i, StartColumnTotal) + 0.02 * mResponse(i, 2) 'max
-                        mResponse(i, 10) = 0.48 * mResponse(i, StartColumnTotal) - 0.02 * mResponse(i, 2) 'min
-                        ComboDesc = "V = 0.48*R - 0.02*F"
+                        mResponse(i, 10) = 0.48 * mResponse(i, StartColumnTotal) + 0.02 * mResponse(i, 2) 'min
+                        ComboDesc = "V = 0.48*R + 0.02*F"
                     Else
                         'Plastic
                         mResponse(i, 9) = 0.52 * mResponse(i, StartColumnTotal) - 0.02 * mResponse(i, 2) 'max
@@ -344,10 +344,9 @@ Partial Friend Class frmMain
                             mResponse(i, 10) = 1.26 * mResponse(i, StartColumnTotal) - 0.26 * mResponse(i, 2)
                             ComboDesc = "V = 1.26*R - 0.26*F"
                         Else ' use 1.5R-0.5F
-                            mResponse(i, 9) = 1.5 * mResponse(i, StartColumnTotal) - 0.5 * mResponse(i, 2)
-                            ' For plastic response with this mass pattern, both supports are given
-                            ' the same reaction.
-                            mResponse(i, 10) = mResponse(i, 9)
+                            ' Support 1 is the free end, so it carries no reaction.
+                            mResponse(i, 9) = 0 'max
+                            mResponse(i, 10) = 1.5 * mResponse(i, StartColumnTotal) - 0.5 * mResponse(i, 2)
                             ComboDesc = "V = 1.5*Rm - 0.5*F"
                         End If
                     Else
@@ -399,7 +398,7 @@ Partial Friend Class frmMain
         ' draw shear force diagram and bending moment diagram in Graphical display
         ' used to cycle through elements
         Dim i As Short
-        Dim j As Double
+        Dim j As Double = 1
         Dim x As Double
 
         '*********************************************************************************
@@ -407,6 +406,7 @@ Partial Friend Class frmMain
         ' find the node with max Bm
         '*********************************************************************************
         With picBMD
+            If .Image IsNot Nothing Then .Image.Dispose()
             .Image = Nothing
             ' The bitmap matches the control's current size, so a resize needs a redraw to fill
             ' it.
@@ -469,7 +469,7 @@ Partial Friend Class frmMain
                 End If
                 ' x and j track the node with the largest absolute moment. x is not reset before
                 ' the negative envelope, so j ends at the largest value across both envelopes. If
-                ' every moment is zero, j stays 0.
+                ' every moment is zero, j stays 1.
                 If Math.Abs(mBMposPlot(i)) > Math.Abs(x) Then
                     x = mBMposPlot(i)
                     j = i
@@ -523,6 +523,9 @@ Partial Friend Class frmMain
             .Image = bm
 
             gr.Dispose()
+            dataFont.Dispose()
+            labelPen.Dispose()
+            labelbrush.Dispose()
         End With
 
         '-Set up controls for scroll bar
