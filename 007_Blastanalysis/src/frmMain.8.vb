@@ -91,7 +91,7 @@ Partial Friend Class frmMain
 
         AddCalcDetails("response  -ve =" & zrC)
         AddCalcDetails("response  -ve =" & mZr2)
-        AddCalcDetails("response type =" & Max(mZr1, mZr2))
+        AddCalcDetails("response type =" & GetResponseType)
         AddCalcDetails(ControlChars.CrLf)
 
     End Function
@@ -196,7 +196,7 @@ Partial Friend Class frmMain
         Dim w As Double
 
         wPerM = mWstatic / mSpan '(N/m^2)
-        wPerMm = 1 / mSpan
+        wPerMm = 1000 / mSpan
 
         ' The static weight is divided by 1000 before being applied as node loads. Third-point
         ' loading splits it equally between the two nodes.
