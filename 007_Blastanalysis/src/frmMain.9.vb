@@ -68,13 +68,10 @@ Partial Friend Class frmMain
 
         HeadingTop = HeadingTop + yinc
         e.Graphics.DrawString("Fy elastic = " & Format(mFy, "0.00"), mFont, System.Drawing.Brushes.Black, X0, HeadingTop)
-        HeadingTop = HeadingTop + yinc
-        ' The plastic values are drawn at the fifth column position on their own lines, so they
-        ' sit staggered under the elastic values.
+        ' The plastic values are drawn at the fifth column position beside the elastic values.
         e.Graphics.DrawString("Fy plastic   = " & Format(mFyStrain, "0.00"), mFont, System.Drawing.Brushes.Black, X5, HeadingTop)
         HeadingTop = HeadingTop + yinc
         e.Graphics.DrawString("Mp elastic = " & Format(mMpx_el, "0.0"), mFont, System.Drawing.Brushes.Black, X0, HeadingTop)
-        HeadingTop = HeadingTop + yinc
         e.Graphics.DrawString("Mp plastic   = " & Format(mMpx_pl, "0.0"), mFont, System.Drawing.Brushes.Black, X5, HeadingTop)
         HeadingTop = HeadingTop + yinc
         ' Any response type other than Elastic reports the plastic moment as the one used.
@@ -193,6 +190,9 @@ Partial Friend Class frmMain
             mcDuctilityCheck.PrintDuctilityCheckResultsBody(e, HeadingTop)
 
         End If
+
+        mFont.Dispose()
+        tblFont.Dispose()
 
 
     End Sub
