@@ -370,8 +370,8 @@ Partial Public Class frmMain_117
 
                     If mResponseType = 1 Then
                         mResponse(i, 9) = (0.48 * mResponse(i, 7)) + (0.02 * mResponse(i, 2))
-                        mResponse(i, 10) = (0.48 * mResponse(i, 7)) - (0.02 * mResponse(i, 2))
-                        str = "V = 0.48*R - 0.02*F"
+                        mResponse(i, 10) = (0.48 * mResponse(i, 7)) + (0.02 * mResponse(i, 2))
+                        str = "V = 0.48*R + 0.02*F"
                     Else
                         mResponse(i, 9) = (0.52 * mResponse(i, 7)) - (0.02 * mResponse(i, 2))
                         mResponse(i, 10) = (0.52 * mResponse(i, 7)) - (0.02 * mResponse(i, 2))
@@ -402,8 +402,8 @@ Partial Public Class frmMain_117
                             mResponse(i, 10) = (1.26 * mResponse(i, 7)) - (0.26 * mResponse(i, 2))
                             str = "V = 1.26*R - 0.26*F"
                         Else
-                            mResponse(i, 9) = (1.5 * mResponse(i, 7)) - (0.5 * mResponse(i, 2))
-                            mResponse(i, 10) = mResponse(i, 9)
+                            mResponse(i, 9) = 0
+                            mResponse(i, 10) = (1.5 * mResponse(i, 7)) - (0.5 * mResponse(i, 2))
                             str = "V = 1.5*Rm - 0.5*F"
                         End If
                     Else
@@ -468,12 +468,14 @@ Partial Public Class frmMain_117
         Dim x2 As Single
         Dim y1 As Single
         Dim y2 As Single
-        Dim xPos As Double
+        Dim xPos As Double = 1
 
         'declare picture box
         PropPicture = Me.picBMD
         'remove any old graph
+        Dim oldImage As System.Drawing.Image = PropPicture.Image
         PropPicture.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         'create a bitmap object
         bm = New System.Drawing.Bitmap(PropPicture.Width, PropPicture.Height, Imaging.PixelFormat.Format32bppPArgb)
 
@@ -528,7 +530,7 @@ Partial Public Class frmMain_117
             Else
                 mBMposPlot(i) = mBMpos(i, 1)
             End If
-            ' This tracks the node with the largest moment magnitude. xPos stays 0 only if every
+            ' This tracks the node with the largest moment magnitude. xPos stays at node 1 if every
             ' moment is zero.
             If Abs(mBMposPlot(i)) > Abs(BMmaxPos1) Then
                 BMmaxPos1 = mBMposPlot(i)
@@ -590,6 +592,9 @@ Partial Public Class frmMain_117
         ' Disposing the Graphics releases only the drawing surface. The bitmap stays in use as the
         ' picture box image.
         g.Dispose()
+        myFont.Dispose()
+        linePointer.Dispose()
+        myBrush.Dispose()
 
         hscBMD.LargeChange = 1
         hscBMD.Minimum = 1
