@@ -91,7 +91,7 @@ Partial Public Class frmMain_117
         End Select
         AddCalcDetails("response  -ve =" & respText)
         AddCalcDetails("response  -ve =" & respmin)
-        AddCalcDetails("response type =" & Max(respmax, respmin))
+        AddCalcDetails("response type =" & GetResponseType)
         AddCalcDetails(vbNewLine)
     End Function
     Private Sub Write2DStructureArrays(ByRef l2D As cStiffnessAnalysis)
@@ -183,7 +183,7 @@ Partial Public Class frmMain_117
         mg = mWstatic / mSpan 'kN/m
         ' The blast load is set up as a unit total, 1 spread over the span or split between nodes,
         ' so the loads below sum to 1.
-        wd = 1 / mSpan 'blast only
+        wd = 1 / (mSpan * 0.001) 'blast only
         wkNm = mWstatic / 1000 'kN/m
 
         With l2Dblast
@@ -205,8 +205,8 @@ Partial Public Class frmMain_117
         '6 = Main Cx, UDL over whole main span, restraint =fixed
         '7 = Main Cx, conc at mid span, restraint =fixed
         '8 = Main Cx, conc at third points, restraint =fixed
-        '9 = UDL x direction, restrained orthogonal
-        '10 = conc x direction, restrained orthogonal
+        '9 = conc at free end of cantilever (node 1)
+        '10 = UDL on cantilever
         Select Case mLoading
             ' An mLoading outside 0 to 10 sets no blast loads and leaves the earlier counts and
             ' arrays as they were.
