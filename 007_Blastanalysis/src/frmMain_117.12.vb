@@ -77,11 +77,9 @@ Partial Public Class frmMain_117
         e.Graphics.DrawString("Supports   : " & mBeamSupports, fntTitle, Brushes.Black, intLeftM, intMoveDown)
         intMoveDown = intMoveDown + fLineHeight
         e.Graphics.DrawString("Fy elastic = " & Format(mFy, "0.00"), fntTitle, Brushes.Black, intLeftM, intMoveDown)
-        intMoveDown = intMoveDown + fLineHeight
         e.Graphics.DrawString("Fy plastic   = " & Format(mFyStrain, "0.00"), fntTitle, Brushes.Black, intCol5, intMoveDown)
         intMoveDown = intMoveDown + fLineHeight
         e.Graphics.DrawString("Mp elastic = " & Format(mMpx_el, "0.0"), fntTitle, Brushes.Black, intLeftM, intMoveDown)
-        intMoveDown = intMoveDown + fLineHeight
         e.Graphics.DrawString("Mp plastic   = " & Format(mMpx_pl, "0.0"), fntTitle, Brushes.Black, intCol5, intMoveDown)
         intMoveDown = intMoveDown + fLineHeight
         ' Response type 1 prints the elastic plastic moment. Every other type prints the plastic
@@ -186,6 +184,9 @@ Partial Public Class frmMain_117
             intMoveDown = intMoveDown + fLineHeight
             Call mcDuctilityCheck.PrintDuctilityCheckResultsBody(e, intMoveDown)
         End If
+
+        fntTitle.Dispose()
+        fntRow.Dispose()
 
     End Sub
 
