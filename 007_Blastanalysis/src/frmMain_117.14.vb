@@ -47,6 +47,8 @@ Partial Public Class frmMain_117
         If PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then
             lngArea = 180
         Else
+            f10Regular.Dispose()
+            f10Bold.Dispose()
             Exit Sub
         End If
         e.Graphics.DrawString("Beam check", f10Bold, Brushes.Black, x1, lngArea)
@@ -226,6 +228,8 @@ Partial Public Class frmMain_117
         pictSize.X = x7
         pictSize.Y = 600
         e.Graphics.DrawImage(picResults_1.Image, pictSize)
+        f10Regular.Dispose()
+        f10Bold.Dispose()
 
     End Sub
 
