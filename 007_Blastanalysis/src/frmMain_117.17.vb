@@ -86,7 +86,7 @@ Partial Public Class frmMain_117
                 ' A negative mPu is treated as tension. Zero or positive is treated as
                 ' compression, which is divided by Pn_min rather than Pnt.
                 If mPu < 0 Then 'tension
-                    If (mPu / (mCodeCheck.PhiAISC_t * mCodeCheck.Pnt)) >= 0.2 Then
+                    If Math.Abs(mPu / (mCodeCheck.PhiAISC_t * mCodeCheck.Pnt)) >= 0.2 Then
                         .lblCodeClause_1.Text = "(H1-1a)tension,"
                     Else
                         .lblCodeClause_1.Text = "(H1-1b)tension"
