@@ -20,7 +20,7 @@ Partial Public Class frmMain_117
 		' -99 resets both pass/fail labels so an earlier result is not left showing.
 		Call DisplayPassFail(lblPassFailBeamShear_0, -99)
 		Call DisplayPassFail(lblPassFailBeamShear_1, -99)
-		lblPassFailBeamShear_0.Visible = True : lblPassFailBeamShear_0.Visible = True
+		lblPassFailBeamShear_0.Visible = True : lblPassFailBeamShear_1.Visible = True
 		lblVer103_8.Text = "" : lblVer103_9.Text = ""
 
 		Dim VR1, VR1c As Double
@@ -165,8 +165,9 @@ Partial Public Class frmMain_117
         Next
         ' A non-zero force at the first point means the load starts instantly with no rise.
         ' Otherwise rise/td = t2/td, for example (0,0) (0.005,100) (0.02,0) gives 0.005/0.02 =
-        ' 0.25.
-        If mLoadTimeHistory(1, 2) > 0.0# Then
+        ' 0.25. With fewer than two rows or no later zero-force point (td = 0) the ratio is left
+        ' at 0, and the check below judges the history.
+        If ACTIVEROWS < 2 OrElse mtdur = 0.0# OrElse mLoadTimeHistory(1, 2) > 0.0# Then
             mRiseTime_td = 0.0#
         Else
             mRiseTime_td = mLoadTimeHistory(2, 1) / mtdur
@@ -271,7 +272,7 @@ Partial Public Class frmMain_117
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         mCalcDetails = ""
         Call AddCalcDetails("User SDOF")
-        Call AddCalcDetails("Run on " & Format(Now, "yyyy-mmm-dd") & vbCrLf)
+        Call AddCalcDetails("Run on " & Format(Now, "yyyy-MMM-dd") & vbCrLf)
         ' Tabs are locked while the run is in progress. A completed run reopens only tabs 2 and 3.
         Me.SSTabMain.TabPages.Item(1).Enabled = False
         Me.SSTabMain.TabPages.Item(2).Enabled = False
