@@ -174,8 +174,11 @@ Partial Public Class frmMain_117
             ' point.
             xpos = Min(xpos, .Width - 5)
             myGraphicsObject.DrawLine(Pens.Red, xpos, 0, xpos, .Height)
+            myGraphicsObject.Dispose()
             'UPGRADE_WARNING: Couldn't resolve default property of object myBitmap. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+            Dim oldImage As Image = .Image
             .Image = myBitmap
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End With
 
         ' The same ratio scales mSpan by 0.001, so a span of 6000 at mid-scroll shows 3.00.
