@@ -189,9 +189,8 @@ Partial Public Class frmMain_117
         gr.InterpolationMode = InterpolationMode.HighQualityBicubic
         gr.SmoothingMode = SmoothingMode.AntiAlias
         gr.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
-        ' Origin moves to (wid/2, wid/2), so the drawing's vertical centre is wid/2 whatever hgt
-        ' is.
-        gr.TranslateTransform(wid / 2, wid / 2)
+        ' Origin moves to (wid/2, hgt/2), the centre of the bitmap.
+        gr.TranslateTransform(wid / 2, hgt / 2)
 
         pn_axis = New Pen(System.Drawing.Color.Black, 2)
         pn_axis.DashStyle = DashStyle.Dash
@@ -281,9 +280,9 @@ Partial Public Class frmMain_117
                 gr.FillRectangle(br_blk, x1, y1, w1, h1)
 
                 'left flange
-                x1 = -s_flange / 2
+                x1 = -s_flange / 2 - s_tf
                 y1 = -s_depth / 2
-                w1 = -s_tf
+                w1 = s_tf
                 h1 = s_depth
                 gr.FillRectangle(br_blk, x1, y1, w1, h1)
 
@@ -296,9 +295,9 @@ Partial Public Class frmMain_117
 
                 'lower flange
                 x1 = -s_flange / 2
-                y1 = s_depth / 2
+                y1 = s_depth / 2 - s_tf
                 w1 = s_flange
-                h1 = -s_tf
+                h1 = s_tf
                 gr.FillRectangle(br_blk, x1, y1, w1, h1)
 
                 'plates
@@ -311,6 +310,15 @@ Partial Public Class frmMain_117
 
 
         End Select
+
+        gr.Dispose()
+        pn_axis.Dispose()
+        fnt.Dispose()
+        br_blue.Dispose()
+        br_blk.Dispose()
+        br_red.Dispose()
+        br_green.Dispose()
+        br_white.Dispose()
 
         DrawSectionBMP = bmp
 
@@ -838,7 +846,9 @@ Partial Public Class frmMain_117
 
         With picBMD
             ' The old image is released from the box before the new bitmap is drawn and assigned.
+            Dim oldImg As Image = .Image
             .Image = Nothing
+            If oldImg IsNot Nothing Then oldImg.Dispose()
             bmp = New Bitmap(.Width, .Height, Imaging.PixelFormat.Format32bppPArgb)
             gr = Graphics.FromImage(bmp)
             gr.Clear(Color.White)
@@ -858,6 +868,9 @@ Partial Public Class frmMain_117
             gr.DrawString(txt3, fnt, br_blue, x, y)
 
             picBMD.Image = bmp
+            gr.Dispose()
+            fnt.Dispose()
+            br_blue.Dispose()
         End With
     End Sub
 
