@@ -370,7 +370,7 @@ Partial Public Class frmMain_117
 			mMinTotDisplacement = mMinDynamicDisplacement + mStaticDisplacement
 			'true effective ductility (from displacement)
 			mEffDuctilityPos = mMaxTotDisplacement / (mYieldDisplacementC + mStaticDisplacement)
-			mEffDuctilityNeg = mMinTotDisplacement / (mYieldDisplacementT - mStaticDisplacement)
+			mEffDuctilityNeg = mMinTotDisplacement / (mYieldDisplacementT + mStaticDisplacement)
 
 		End If
 		'maximum SDOF ductility
