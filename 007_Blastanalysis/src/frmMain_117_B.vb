@@ -36,6 +36,8 @@ Partial Public Class frmMain_117
             ' Text starts at a fixed page Y of 180, below the header, whatever the margins are.
             ContentHeight = 180
         Else
+            BodyFont.Dispose()
+            BoldFont.Dispose()
             Exit Sub
         End If
         '---------------------------
@@ -110,6 +112,8 @@ Partial Public Class frmMain_117
         ' same size beside it.
         e.Graphics.DrawImage(picResults_1.Image, rF)
 
+        BodyFont.Dispose()
+        BoldFont.Dispose()
     End Sub
 
     Private Sub PrintUserSDOFoutputWord()
@@ -252,6 +256,8 @@ Partial Public Class frmMain_117
             If General1.PrintCalcSheetHeaderNET(mRegisteredUser, e, False) = True Then
                 ContentHeight = 180
             Else
+                BodyFont.Dispose()
+                BoldFont.Dispose()
                 Exit Sub
             End If
             Emin = 0
@@ -311,13 +317,17 @@ Partial Public Class frmMain_117
             ' The test uses 0.9 of MarginBounds.Bottom, the absolute Y of the bottom margin, not
             ' the margin height. For example, Bottom = 1000 breaks once ContentHeight reaches 900.
             ' The row just drawn is counted, so the next page resumes at nInc + 1.
-            If ContentHeight >= 0.9 * e.MarginBounds.Bottom Then
+            If ContentHeight >= 0.9 * e.MarginBounds.Bottom And nInc < UBound(mResponse, 1) Then
                 e.HasMorePages = True
                 cc = nInc + 1
                 PageCount = PageCount + 1
+                BodyFont.Dispose()
+                BoldFont.Dispose()
                 Exit Sub
             End If
         Next nInc
+        BodyFont.Dispose()
+        BoldFont.Dispose()
     End Sub
 
 End Class
