@@ -198,7 +198,7 @@ measure:
 
             On Error GoTo SubError1
 
-            TanH = (Math.Exp(X) - Math.Exp(-X)) / (Math.Exp(X) + Math.Exp(-X))
+            TanH = Math.Tanh(X)
 
         End If
         Exit Function
@@ -239,9 +239,10 @@ SubError1:
                 ArcTanPi2Pi = 3 / 2 * radians
             End If
         Else
-            ' For nonzero X this is the plain Atan in (-pi/2, pi/2), so the quadrant is not
-            ' resolved as in the X = 0 branch.
-            ArcTanPi2Pi = Math.Atan(Yval / Xval)
+            ' For nonzero X the quadrant is resolved from both signs, giving 0 to 2*pi as in the
+            ' X = 0 branch.
+            ArcTanPi2Pi = Math.Atan2(Yval, Xval)
+            If ArcTanPi2Pi < 0 Then ArcTanPi2Pi = ArcTanPi2Pi + 2 * radians
         End If
 
     End Function
@@ -344,7 +345,8 @@ SubError1:
     Sub gMaximumArrayValuePair(ByVal Array_ As Double(,), ByVal ColumnVector As Single, ByVal StartAt As Single, ByVal EndAt As Single, ByRef ValMax As Single, ByRef iMaxVal As Single)
         'ValMax & iValMax have to given their initial values here.
 
-        ValMax = Array_(StartAt, ColumnVector)
+        Dim dMax As Double = Array_(StartAt, ColumnVector)
+        ValMax = dMax
         ' Preset to StartAt so an empty or one-row range still returns a valid row.
         iMaxVal = StartAt
 
@@ -352,8 +354,9 @@ SubError1:
         Dim Count As Long
         For Count = StartAt To EndAt
             ' Strict comparison, so on ties the first row found is kept.
-            If Array_(Count, ColumnVector) > ValMax Then
-                ValMax = Array_(Count, ColumnVector)
+            If Array_(Count, ColumnVector) > dMax Then
+                dMax = Array_(Count, ColumnVector)
+                ValMax = dMax
                 iMaxVal = Count
             End If
         Next Count
