@@ -545,9 +545,10 @@ Friend Class cBSEN19902
     ''' </summary>
     Public Sub CodeCheck()
 
-        ' Only the report text is reset here; the unity check and warning collections keep earlier
+        ' The report text and unity checks are reset here; the warning collection keeps earlier
         ' entries.
         mCalcDetails = ""
+        mcUnityChecks.Clear()
         AddCalcDetails("BS EN ISO 19902:2007")
         AddCalcDetails("Section = " & mS.ID)
         AddCalcDetails("diameter = " & mS.Depth)
@@ -732,9 +733,10 @@ Friend Class cBSEN19902
         gmsht = mS.Depth / mS.tweb 'used for hoop buckling
         Gittp = mS.tweb / mS.Depth 'used to calculate bending stress in xyplane
 
-        ' The unsupported length for hoop buckling is the shorter buckling length, reduced further
-        ' to the ring spacing when rings are closer.
+        ' The unsupported length for hoop buckling is the shorter non-zero buckling length, reduced
+        ' further to the ring spacing when rings are closer.
         mLstiffeners = System.Math.Min(mLcolY, mLcolZ)
+        If mLstiffeners <= 0 Then mLstiffeners = System.Math.Max(mLcolY, mLcolZ)
 
         If mApplyHydro And mRingSpacing > 0 Then mLstiffeners = System.Math.Min(mLstiffeners, mRingSpacing)
 
@@ -806,7 +808,7 @@ Friend Class cBSEN19902
         If mHydroCapForceIsInPd Then
             'treat the axial strength in the normal way
             If mfdax < 0 Then
-                s13_4_2_HydroT(mfdax) ' axial tension
+                s13_4_2_HydroT(Math.Abs(mfdax)) ' axial tension
             Else
                 s13_4_3_HydroC(mfdax) ' axial compression
             End If
@@ -1303,10 +1305,11 @@ L0:
                 AddCalcDetails("(13.2-35) h/tw      OK")
             Else
                 AddCalcDetails("(13.2-35) h/tw      FAILS")
+                AddWarning("(13.2-35) h/tw FAILS")
             End If
             'check b/t (ring stiffener)
             limitLambda = 0.6 * Math.Sqrt(mE_Young / mFy)
-            mIR22 = mRingBf / mRingTf / limitLambda
+            mIR22 = 0.5 * mRingBf / mRingTf / limitLambda
             If 0.5 * mRingBf / mRingTf <= limitLambda Then
                 AddCalcDetails("(13.2-36) b/tf      OK")
             Else
@@ -1364,9 +1367,8 @@ L0:
         cUC.Reference = Reference
         cUC.IR = IR
         ' The reference string is also the collection key. Collection.Add raises an error when the
-        ' key already exists, and CodeCheck never clears mcUnityChecks. Each reference can
-        ' therefore be added only once for the life of an instance, and a second CodeCheck on the
-        ' same object raises at the first repeated reference.
+        ' key already exists, so CodeCheck clears mcUnityChecks before each run and each reference
+        ' is added once per run.
         mcUnityChecks.Add(cUC, Reference)
     End Sub
 
