@@ -268,11 +268,11 @@ Friend Class cBSEN19902run
         Dim i As Integer
         DisplaySectionData()
         DisplayWarnings()
-        ' The results block is filled only when some load is present. Axial uses Math.Abs, so
-        ' tension counts, but the moments and shear count only when positive. Hydrostatic load
+        ' The results block is filled only when some load is present. Axial, moments, shear and
+        ' torsion use Math.Abs, so negative values count as well. Hydrostatic load
         ' counts only if hydro data has also been loaded. When this is skipped, the result labels
         ' keep what they showed before.
-        If Math.Abs(mPd) > 0.0 Or mMdy > 0.0 Or mMdz > 0.0 Or mVd > 0.0 Or mMdtor > 0.0 Or (mApplyHydrostaticLoad And mHaveHydroData) Then
+        If Math.Abs(mPd) > 0.0 Or Math.Abs(mMdy) > 0.0 Or Math.Abs(mMdz) > 0.0 Or Math.Abs(mVd) > 0.0 Or Math.Abs(mMdtor) > 0.0 Or (mApplyHydrostaticLoad And mHaveHydroData) Then
             DisplayCodeCheckResultsCHS()
         End If
         With frmMain
@@ -499,9 +499,9 @@ Friend Class cBSEN19902run
                     PassFail(.lblPass_Fail_1, sum1)
 
                     .lbl_res_11.Text = "(13.4-20)"
-                    sum2 = mCC.ir4 + mCC.ir5
-                    .lbl_res_13.Text = Format(mCC.ir4, "0.00") & " + "
-                    .lbl_res_14.Text = Format(mCC.ir5, "0.00") & " = "
+                    sum2 = mCC.ir3 + mCC.ir4
+                    .lbl_res_13.Text = Format(mCC.ir3, "0.00") & " + "
+                    .lbl_res_14.Text = Format(mCC.ir4, "0.00") & " = "
                     .lbl_res_15.Text = Format(sum2, "0.00")
                     PassFail(.lblPass_Fail_2, sum2)
 
@@ -599,6 +599,7 @@ Friend Class cBSEN19902run
             If mFy <= 100.0 Or mFy > 800 Then
                 DisplayListError(frmMain.lstErrors, "Fy is < 100   or > 800")
                 DataError = True
+                Exit Sub
             End If
         Else
 
@@ -756,7 +757,7 @@ Friend Class cBSEN19902run
         mS.Iwarping = Val(line)
 
         ' After the section block, lines starting with "*" are skipped and not counted. Each other
-        ' line raises indx until it reaches 11, and every counted line after that overwrites mFy,
+        ' line raises indx until it reaches 8, and every counted line after that overwrites mFy,
         ' so the last one wins. The loop body runs at least once, and LineInput raises an error if
         ' it reads past the end of the file.
         indx = 0
@@ -765,9 +766,9 @@ Friend Class cBSEN19902run
             Do While Left(LTrim(line), 1) = "*"
                 line = LineInput(i)
             Loop
-            If indx <= 10 Then
+            If indx < 8 Then
                 indx += 1
-            ElseIf indx = 11 Then
+            ElseIf indx = 8 Then
                 ' Mid from column 10 skips the nine-character "Fy     = " prefix that
                 ' SaveInputData writes; for example "Fy     = 355" gives "355".
                 mFy = Val(Mid(line, 10, 20))
@@ -1140,7 +1141,7 @@ Friend Class cBSEN19902run
 
             e.Graphics.DrawString("fx > 0.5 * fhe / gR,h & fxe/gR,c > 0.5 * fhe/gR,h", ItalicFont, Brushes.Black, col1, y)
             y += lineheight
-            e.Graphics.DrawString("(13.4-20)", ph, Brushes.Black, col1, y)
+            e.Graphics.DrawString("(13.4-18)", ph, Brushes.Black, col1, y)
             s = Format(mCC.ir5, "0.00") & " + " & Format(mCC.ir6, "0.00") & " = " & Format(sum5, "0.00")
             e.Graphics.DrawString(s, ph, Brushes.Black, col3, y)
             y += lineheight
@@ -1645,7 +1646,7 @@ Friend Class cBSEN19902run
                 .font.italic = True
                 .typetext("fx > 0.5 * fhe / gR,h & fxe/gR,c > 0.5 * fhe/gR,h" & vbNewLine)
                 .font.italic = False
-                .typetext("(13.4-20)" & vbTab & Format(mCC.ir5, "0.00") & " + ")
+                .typetext("(13.4-18)" & vbTab & Format(mCC.ir5, "0.00") & " + ")
                 .typetext(Format(mCC.ir6, "0.00") & " = ")
                 .typetext(Format(sum5, "0.00") & vbNewLine)
             End If
