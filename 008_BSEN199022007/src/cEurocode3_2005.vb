@@ -1237,7 +1237,7 @@ Public Class cEurocode3_2005
             'Class 3 or 4
             fnkzy1 = 1 - 0.05 * mLambdaBarZ / (mCmLT - 0.25) * mNed / dr
             fnkzy3 = 1 - 0.05 / (mCmLT - 0.25) * mNed / dr
-            fnkzy2 = Math.Min(fnkzy1, fnkzy3)
+            fnkzy2 = Math.Max(fnkzy1, fnkzy3)
         End If
         Return fnkzy2
     End Function
@@ -1260,7 +1260,7 @@ Public Class cEurocode3_2005
             mMbRd = mMplyRd
             AddCalcDetails("Lcr.LTB=0, no LTB check required" & vbNewLine)
             AddWarning("Note: Lcr.LTB = 0")
-            mIR6_54 = mMyed / McyRd
+            mIR6_54 = mMyed / mMcyRd
         Else
             ' The modulus follows the loading class: plastic for classes 0 to 2, elastic for class
             ' 3 and effective for class 4.
@@ -1307,7 +1307,7 @@ Public Class cEurocode3_2005
                     mLTBcheckIsRequired = False
                     AddWarning("6.3.2.2(4) LTB effects may be ignored.")
 
-                    mMbRd = Wy * mFy
+                    mMbRd = Wy * mFy / mGammaM1
                     AddCalcDetails("6.3.2.2 (4)")
 
                     If LambdaLTbar <= LambdaLTbar0 Then
@@ -1952,7 +1952,7 @@ Public Class cEurocode3_2005
         '*************************************************************************
         'Z axis shear
 
-        Vz_Ed = mVzEd
+        Vz_Ed = Math.Abs(mVzEd)
         Av = ShearAreaAvZ()
         Vplrd = Av * mFy / Math.Sqrt(3)
 
@@ -1999,7 +1999,7 @@ Public Class cEurocode3_2005
         '*************************************************************************
         'Y axis shear
 
-        Vy_Ed = mVyEd
+        Vy_Ed = Math.Abs(mVyEd)
         Av = ShearAreaAvY()
         Vplrd = Av * mFy / Math.Sqrt(3)
 
@@ -2358,7 +2358,7 @@ Public Class cEurocode3_2005
             mIR22 = 99
             AddCalcDetails("Mz term. Mnz.Ed <= 0")
         Else
-            M_top = mMzed
+            M_top = Math.Abs(mMzed)
             M_bottom = mMnzRd
             MRatio = M_top / M_bottom
             mIR22 = (MRatio) ^ BetaBeta1
@@ -2545,9 +2545,7 @@ Public Class cEurocode3_2005
                         s = "(6.35) is met. Mpl.z.Rd is not reduced.  M.N.z.Rd = Mpl.z.Rd"
                         AddCalcDetails(s)
                     End If
-                End If
-
-                If mHighAxialFactorZ <> 1 Then
+                Else
                     'get 'a'
                     af = Math.Min(0.5, ((mS.Area - 2 * mS.Bflange * mS.Tflange) / mS.Area))
                     'Test for no reduction of Mpl.z.Rd
@@ -2724,7 +2722,7 @@ Public Class cEurocode3_2005
         AddCalcDetails(" VczRd  (kN) = " & Format(mVcRd * mNTokN, "0.0"))
 
         'Get VzEd / VczRd ratio   (6.17) 
-        mIR6_17_Z = mVzEd / mVcRd
+        mIR6_17_Z = Math.Abs(mVzEd) / mVcRd
 
         If mIR6_17_Z > 99.99 Then mIR6_17_Z = 99.99
         AddCalcDetails(" VzEd / VczRd = " & Format(mIR6_17_Z, "0.00") & "   (6.17)")
@@ -2773,10 +2771,10 @@ Public Class cEurocode3_2005
             k_sigma_E = 72 * mEpsilon / mNeta
 
 
-            mShearBucklingCheckRequired = False
-            If lambdaBarW > k_sigma_E Then mShearBucklingCheckRequired = True
+            Dim FlangeBucklingCheckRequired As Boolean = False
+            If lambdaBarW > k_sigma_E Then FlangeBucklingCheckRequired = True
 
-            If mShearBucklingCheckRequired Then
+            If FlangeBucklingCheckRequired Then
 
                 AddWarning(" flange hw/t = " & Format(lambdaBarW, "0.0") & "> hw/t lim =" & Format(k_sigma_E, "0.00"))
 
@@ -2788,7 +2786,7 @@ Public Class cEurocode3_2005
                 tau_cr_New = mNeta * mFy * hs * mS.tweb / (Math.Sqrt(3) * (mGammaM1))
 
                 kTau = KtShear((mS.WebStiffenerCentres), hs)
-                kTauNoStiff = 190000 * (mS.tweb / hs) ^ 2
+                kTauNoStiff = 190000 * (mS.Tflange / hs) ^ 2
                 slenderness_w = 0.76 * Math.Sqrt(mFy / (kTau * kTauNoStiff))
 
                 'X_w as per EN 1993-1-5 5.3(1) Table 5.1
@@ -2835,7 +2833,7 @@ Public Class cEurocode3_2005
         AddCalcDetails(" VcyRd  (kN) = " & Format(mVcyRd * mNTokN, "0.0"))
 
         'Get VyEd / VcyRd ratio   (6.17) 
-        mIR6_17_Y = mVyEd / mVcyRd
+        mIR6_17_Y = Math.Abs(mVyEd) / mVcyRd
 
         If mIR6_17_Y > 99.99 Then mIR6_17_Y = 99.99
         AddCalcDetails(" VyEd / Vcy.Rd = " & Format(mIR6_17_Y, "0.00") & "   (6.17)")
@@ -3636,7 +3634,7 @@ Public Class cEurocode3_2005
             If mS.Shape = "I" Then
                 Elem.Breadth = (mS.Bflange2 - mS.tweb - 2 * mS.radius) / 2
             Else
-                Elem.Breadth = (mS.Bflange1 - mS.tweb - mS.radius) / 2
+                Elem.Breadth = mS.Bflange1 - mS.tweb - mS.radius
             End If
         End If
         Elem.thickness = mS.Tflange2
@@ -4144,7 +4142,7 @@ Public Class cEurocode3_2005
                 BeffTemp = Math.Min(BeffTemp, Class4IntEffectiveBreadth(class1) + 2 * mS.tweb)
             End If
         Else
-            BeffTemp = Math.Min(BeffTemp, Class4OutEffectiveBreadth(class1) * mS.tweb)
+            BeffTemp = Math.Min(BeffTemp, Class4OutEffectiveBreadth(class1) + mS.tweb)
         End If
         'Beff for the I section flange is twice the outstand
         If mS.Shape = "I" Then
