@@ -277,11 +277,11 @@ Friend Class cEurocode3_2005_Run
     Private Sub DisplayResults()
         DisplaySectionData()
         DisplayWarnings()
-        ' N.Ed is tested by magnitude because compression is entered as a negative value. Moments
-        ' and shears open the code check only when greater than zero. When this is skipped,
+        ' N.Ed, moments and shears are tested by magnitude because each may be entered as a
+        ' negative value. When this is skipped,
         ' mcolIRs and mCodeCheckPassed keep the values from the previous run, and print output
         ' reports those.
-        If Abs(mNed) > 0 Or mMyed > 0 Or mMzed > 0 Or mVed > 0 Or mVyEd > 0 Then DisplayCodeCheckResults()
+        If Abs(mNed) > 0 Or Abs(mMyed) > 0 Or Abs(mMzed) > 0 Or Abs(mVed) > 0 Or Abs(mVyEd) > 0 Then DisplayCodeCheckResults()
 
         With frmMain
 
@@ -979,7 +979,7 @@ Friend Class cEurocode3_2005_Run
         'Errors and Warnings should be cleared but this is already done as part of the checkinput data test
         mCalcDetails = ""
 
-        endYield = ""
+        endYield = "in_mm"
         If mIsUserFy = True Then
             ' A user Fy is accepted only above 100 and up to 800 inclusive, so exactly 100 is
             ' rejected.
@@ -993,13 +993,13 @@ Friend Class cEurocode3_2005_Run
             SteelYield.Grade = mGrade
             ' Circular hollow sections take the wall thickness and all other shapes the flange
             ' thickness, because the table value of Fy depends on thickness.
+            If mS.Units = "inch" Then mS.ConvertUnits(endYield)
+
             If mS.Shape = "O" Then
                 SteelYield.thickness = mS.tweb
             Else
                 SteelYield.thickness = mS.Tflange
             End If
-
-            If mS.Units = "inch" Then mS.ConvertUnits(endYield)
 
             ' The thickness code selects the material standard passed to FyByMaterialCode: "US",
             ' "EN", "BS" or "NK". These codes must match exactly, including case.
@@ -1248,6 +1248,8 @@ Friend Class cEurocode3_2005_Run
         e.Graphics.DrawString(General1.Footer2, myFont, Brushes.Black, e.MarginBounds.Left, y)
         y += h
         e.Graphics.DrawString(General1.Footer3, myFont, Brushes.Black, e.MarginBounds.Left, y)
+        myFont.Dispose()
+        myfont_bold.Dispose()
 
 
     End Sub
@@ -1289,6 +1291,8 @@ Friend Class cEurocode3_2005_Run
         e.Graphics.DrawString("Vz.Rd   = " & Format(mCC.VczRd, "0.00"), myFont, Brushes.Black, lt, y)
         e.Graphics.DrawString("Vy.Rd   = " & Format(mCC.VcyRd, "0.00"), myFont, Brushes.Black, pos3, y)
         y += 2 * h
+        myFont.Dispose()
+        myfont_bold.Dispose()
 
     End Sub
     ''' <summary>
@@ -1387,6 +1391,10 @@ Friend Class cEurocode3_2005_Run
         Else
             e.Graphics.DrawString("Section fails", myfont_BoldUl, Brushes.Black, pos4, y)
         End If
+        myFont.Dispose()
+        myfont_bold.Dispose()
+        myfont_italic.Dispose()
+        myfont_BoldUl.Dispose()
     End Sub
 
     ''' <summary>
@@ -1600,6 +1608,10 @@ Friend Class cEurocode3_2005_Run
                 y += h
 
         End Select
+        myFont.Dispose()
+        myfont_bold.Dispose()
+        myfont_italic.Dispose()
+        myfont_BoldUl.Dispose()
     End Sub
     ''' <summary>
     ''' Prints shape-dependent section data. Circular hollow sections get diameter, wall and
@@ -1728,6 +1740,8 @@ Friend Class cEurocode3_2005_Run
             End If
         End If
         aSec = Nothing
+        myFont.Dispose()
+        myfont_bold.Dispose()
 
         y += 2 * h
 
@@ -1775,6 +1789,8 @@ Friend Class cEurocode3_2005_Run
         e.Graphics.DrawString("Shear (Vy.Ed)     = " & Format(mVyEd, "##,##0.00"), myFont, Brushes.Black, lt, y)
         e.Graphics.DrawString("Moment z-z (Mz.Ed) = " & Format(mMzed, "##,##0.00"), myFont, Brushes.Black, pos4, y)
         y += 2 * h
+        myFont.Dispose()
+        myfont_bold.Dispose()
 
     End Sub
 #End Region
