@@ -17,7 +17,7 @@ Friend Class cSteelYield
     ''' </summary>
     Public WriteOnly Property OutputUnits() As String
         Set(ByVal Value As String)
-            mUnits = Value ' For readback
+            mUnits = UCase(Value) ' For readback
             Dim cCU As New cCodeUnitConvert
             Select Case UCase(mUnits)
                 Case "US"
