@@ -199,6 +199,7 @@ Friend Class cWaterWaveCalculations
         Else
             mHaveInputDataError = True
             mInputDataError = "Incomplete wave input, Height, period, SWdepth"
+            mWaveTheory = "Invalid"
             Exit Sub
         End If
 
@@ -285,7 +286,7 @@ Friend Class cWaterWaveCalculations
     Private Sub Airy()
 
         mWaveLength = AiryWaveLength()
-        mCelerity = mWaveLength * mWavePeriod
+        mCelerity = mWaveLength / mWavePeriod
 
         Dim k As Double : k = 2 * mPi / mWaveLength
         Dim theta As Double : theta = k * mUpos ' this assumes mVpos=0
@@ -369,6 +370,7 @@ Friend Class cWaterWaveCalculations
         Dim Expon, th_accn As Double
         Dim Y0_accn, depth As Double
         CalcLambda_kd(mWaveHeight, mWavePeriod, mStillWaterDepth, lambda, k_d)
+        If mHaveInputDataError Then Exit Sub
         ' L = 2πd / k_d. Example: k_d = 1 in 50 m of water gives 2 × 3.14159 × 50 = 314.16 m.
         mWaveLength = 1 / k_d * 2 * mPi * mStillWaterDepth
         mStokesLambda = lambda
@@ -431,6 +433,7 @@ Friend Class cWaterWaveCalculations
             B22, B24, B33, B35, B44, B55, _
             C1, C2, C3, C4 As Double
         AbsConvergence = 0.0001
+        mHaveInputDataError = False
         ' Dcoeff is the deep-water k·d, 4π²d/(gT²). Example: d = 50 m and T = 12 s give 39.478 ×
         ' 50 / 1412.64 ≈ 1.40.
         Dcoeff = 4 * mPi ^ 2 * D / (mGravity * t ^ 2)
@@ -459,17 +462,19 @@ Friend Class cWaterWaveCalculations
                     B33 * lamda_old ^ 3 + _
                     (B35 + B55) * lamda_old ^ 5 - k_h_deepL
                 dfLamda = 1 + 3 * B33 * lamda_old ^ 2 + _
-                            5 * (B33 + B55) * lamda_old ^ 4
+                            5 * (B35 + B55) * lamda_old ^ 4
                 lamda_new = lamda_old - fLamda / dfLamda
                 If lamda_new < (1 + AbsConvergence) * lamda_old And lamda_new > (1 - AbsConvergence) * lamda_old Then
                     Exit Do
                 End If
                 lamda_old = lamda_new
-                ' After more than 30 inner steps a message box is shown and End terminates the
-                ' program, so nothing is returned to the caller.
+                ' After more than 30 inner steps a message box is shown, the input data error is
+                ' set and the routine returns without a solution.
                 If cnt2 > 30 Then
                     MsgBox("CalcLambda_kd, after 20 j<= 30")
-                    End
+                    mHaveInputDataError = True
+                    mInputDataError = "Stokes 5th lambda iteration did not converge"
+                    Exit Sub
                 End If
             Loop
             lamda_old = lamda_new
@@ -482,10 +487,12 @@ Friend Class cWaterWaveCalculations
                 Exit Do
             End If
             kd_deepm = (kd_deepm + k_d_new) / 2
-            ' Same stop as the inner loop: more than 30 outer steps ends the program.
+            ' Same stop as the inner loop: more than 30 outer steps sets the error and returns.
             If cnt1 > 30 Then
                 MsgBox("CalcLambda_kd, after 30, i<= 30")
-                End
+                mHaveInputDataError = True
+                mInputDataError = "Stokes 5th k_d iteration did not converge"
+                Exit Sub
             End If
         Loop
 
@@ -647,7 +654,7 @@ Friend Class cWaterWaveCalculations
         delta = 8 * c4 - 8 * c2 + 9
         numer = 8 * s4
         C1 = delta / numer
-        delta = 3840 * c12 - 4096 * c10 - 2592 * c8 - 1008 * c6 + 5944 * c4 - _
+        delta = 3840 * c12 - 4096 * c10 + 2592 * c8 - 1008 * c6 + 5944 * c4 - _
                 1830 * c2 + 147
         numer = 512 * s10 * (6 * c2 - 1)
         C2out = delta / numer
