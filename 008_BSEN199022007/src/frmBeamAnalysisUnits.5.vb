@@ -92,6 +92,8 @@ Partial Friend Class frmBeamAnalysisUnits
         ' the span, so this total comes from the analysis results rather than from the rows
         ' printed above.
         e.Graphics.DrawString(Format(SF_tot(1) - SF_tot(i_points), "0.00"), font1, Brushes.Black, X8, y)
+        font1.Dispose()
+        font3.Dispose()
 
     End Sub
 
