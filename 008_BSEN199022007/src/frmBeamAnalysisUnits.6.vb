@@ -168,7 +168,8 @@ Partial Friend Class frmBeamAnalysisUnits
         mcLoads = New Collection
 
         ' The count and each load value are converted implicitly under Option Strict Off, so a
-        ' non-numeric line throws here and the file stays open.
+        ' non-numeric line throws here; the file is closed before the error is passed on.
+        On Error GoTo CloseFile
         ls_count = LineInput(fid)
         For i = 1 To ls_count
 
@@ -189,7 +190,10 @@ Partial Friend Class frmBeamAnalysisUnits
             mcLoads.Add(Ld, CStr(Ld.Index))
 
         Next
+CloseFile:
         FileClose(fid)
+        If Err().Number > 0 Then Err().Raise(Err().Number, , Err().Description)
+        On Error GoTo 0
 
         LoadGridFromCollection()
         ' After a restore the load entry boxes are hidden, because the loads are now edited in the
@@ -270,6 +274,8 @@ Partial Friend Class frmBeamAnalysisUnits
         End Select
 
         If Not General1.PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then
+            fnt_reg.Dispose()
+            fnt_bld.Dispose()
             Exit Sub
         End If
         ' Fixed start position below the calc-sheet header. Nothing more is printed if the header
@@ -321,9 +327,9 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString("Max shear force = " & Format(mMaxSF, "0.00"), fnt_reg, Brushes.Black, c0, y)
 
         y += line_h
-        ' Converts the cursor point index to a distance. For example, Value 50 of 100 points on a
-        ' 6 m span gives 3.0.
-        txt = "Shear at " & Format(CDbl(hsc_cursor.Value) / CDbl(i_points) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
+        ' Converts the cursor point index to a distance as the screen does, index 1 to 0 and index
+        ' i_points to mSpan. For example, Value 51 of 101 points on a 6 m span gives 3.0.
+        txt = "Shear at " & Format(CDbl(hsc_cursor.Value - 1) / CDbl(i_points - 1) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(txt, fnt_reg, Brushes.Black, c0, y)
         ' Steps back up to print the reaction labels beside the diagram at half its height. R1
         ' goes in the column left of the diagram and R2 past its right edge.
@@ -346,7 +352,7 @@ Partial Friend Class frmBeamAnalysisUnits
         last_y = y
         e.Graphics.DrawString("Max moment = " & Format(mMaxBM, "0.00"), fnt_reg, Brushes.Black, c0, y)
         y += line_h
-        txt = "Moment at " & Format(CDbl(hsc_cursor.Value) / CDbl(i_points) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
+        txt = "Moment at " & Format(CDbl(hsc_cursor.Value - 1) / CDbl(i_points - 1) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(txt, fnt_reg, Brushes.Black, c0, y)
         y += 3 * line_h
 
@@ -421,6 +427,9 @@ Partial Friend Class frmBeamAnalysisUnits
 
         'changed 2.7.2009 to allow the use of this function in the general class library
         mCallingObject.PrintCodeCheckInterActionRatios(e, y)
+
+        fnt_reg.Dispose()
+        fnt_bld.Dispose()
 
     End Sub
 
