@@ -210,7 +210,7 @@ Friend Class frmCmFactors
         'Obtain maximum absolute moment
         MaxAbsMoment = Math.Max(AbsMoment1, AbsMoment2)
         'Screen length of a unit moment
-        MaxMomentLength = 0.45 * bmpMoments.Width / MaxAbsMoment
+        MaxMomentLength = 0.45 * bmpMoments.Height / MaxAbsMoment
         MomentEnd1Screen = MaxMomentLength * mMomentEnd1
         MomentEnd2Screen = MaxMomentLength * mMomentEnd2
 
@@ -247,7 +247,16 @@ Friend Class frmCmFactors
         X2 = LengthDrawing
         Y2 = 0
         gr.DrawLine(Reinforcement, X1, Y1, X2, Y2)
+        Dim oldImage As System.Drawing.Image = pic.Image
         pic.Image = bmpMoments
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+        gr.Dispose()
+        Pen.Dispose()
+        Reinforcement.Dispose()
+        Main.Dispose()
+        Secondary.Dispose()
+        Font.Dispose()
+        Brush.Dispose()
 
     End Sub
     Private Sub optLoaded(ByVal Index As Short)
@@ -387,15 +396,24 @@ Friend Class frmCmFactors
         Else
             Me.lblError.BackColor = System.Drawing.Color.Red
             Me.lblError.Text = CStr(txt)
+            Me.lblError.Visible = True
         End If
 
     End Sub
     Private Sub txtMoments_0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoments_0.TextChanged
         cmdApply.Enabled = True
+        If Not mHaveTransverseLoad Then
+            mHaveValidResult = False
+            cmdCalculate.Enabled = True
+        End If
     End Sub
 
     Private Sub txtMoments_1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMoments_1.TextChanged
         cmdApply.Enabled = True
+        If Not mHaveTransverseLoad Then
+            mHaveValidResult = False
+            cmdCalculate.Enabled = True
+        End If
     End Sub
 
     Private Sub cmdCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalculate.Click
@@ -425,6 +443,7 @@ Friend Class frmCmFactors
             mHaveTransverseLoad = False
             fraMomentPlot.Visible = True
             cmdCalculate.Enabled = True
+            mHaveValidResult = False
             lblCmTransverseLoad_0.Text = ""
             lblCmTransverseLoad_1.Text = ""
         End If
