@@ -82,6 +82,7 @@ Partial Public Class frmCodeData
 
         ' This must be set before Print() because Print_Output reads from it during printing.
         StringToPrint = New System.IO.StringReader(txtData.Text)
+        If printFont IsNot Nothing Then printFont.Dispose()
         printFont = New System.Drawing.Font("Arial", 10)
 
         AddHandler lDocumentToPrint.PrintPage, AddressOf Print_Output
