@@ -127,7 +127,7 @@ Friend Class frmHydroData
 	Private Sub frmHydroData_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		'Sets defaults
 		mHydroCapForceIsInPd = False
-		mUnits = "UK"
+		If mUnits = "" Then mUnits = "UK"
 		' Matches the default text "1.3" in txtGammafG1.
 		mGammafG1 = 1.3
         SetScreenForUnits()
@@ -162,9 +162,11 @@ Friend Class frmHydroData
 			ErrorPrompt = "Gamma f.G1 is <= 0"
 		End If
 		
-		' A zero value means the part was left blank. Only a positive value below 10 is rejected.
-		If mRingtw > 0 And mRingtw < 10 Then ErrorPrompt = "Web thickness < 10mm"
-		If mRingTf > 0 And mRingTf < 10 Then ErrorPrompt = "Flange thickness < 10mm"
+		' A zero value means the part was left blank. Only a positive value below 10mm (or its inch
+		' equivalent) is rejected.
+		Dim MinThick As Double = If(mUnits = "UK", 10.0, 10.0 / 25.4)
+		If mRingtw > 0 And mRingtw < MinThick Then ErrorPrompt = "Web thickness < 10mm"
+		If mRingTf > 0 And mRingTf < MinThick Then ErrorPrompt = "Flange thickness < 10mm"
 		
 		IsFlangeSelected = False
 		IsWebSelected = False
