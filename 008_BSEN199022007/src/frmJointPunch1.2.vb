@@ -114,10 +114,10 @@ Partial Public Class frmJointPunch1
             strTemp = "Pb/Pd = " & Format(mIR1, "0.000")
             AddCalcDetails(strTemp)
         End If
-        ' Squaring drops the sign of the in-plane moment. The out-of-plane term below keeps its
-        ' sign.
+        ' Squaring drops the sign of the in-plane moment. The out-of-plane term below uses its
+        ' magnitude.
         mIR2 = (mBraceMbipb / mMd_ipb) ^ 2
-        mIR3 = (mBraceMbopb / mMd_opb)
+        mIR3 = Math.Abs(mBraceMbopb / mMd_opb)
 
         mIR14_3_12 = 1.0   'required value
 
