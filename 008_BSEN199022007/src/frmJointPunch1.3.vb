@@ -254,6 +254,10 @@ Partial Public Class frmJointPunch1
       e.Graphics.DrawString(Footer3, drFont, Brushes.Black, Col1, yPosn)
       yPosn += Font_Height
 
+      drFont.Dispose()
+      drFontBold.Dispose()
+      drFontBU.Dispose()
+
    End Sub 'Print_Output
    '***********************************************************************************
    Public Sub PrintOutputWord()
