@@ -515,8 +515,8 @@ Partial Friend Class frmMain
                     ' 0.00064516 is 0.0254 squared, the factor from square inches to square
                     ' metres; for example 10 in² becomes 0.0064516 m².
                     .SectionArea = mS.Area * 0.00064516
-                    .SectionIxx = mS.Ixx * 0.00064516
-                    .SectionIyy = mS.Iyy * 0.00064516
+                    .SectionIxx = mS.Ixx * 0.00064516 * 0.00064516
+                    .SectionIyy = mS.Iyy * 0.00064516 * 0.00064516
                 Case "mm"
                     ' Dividing by 10^6 turns mm² into m², and dividing by 10^12 turns mm⁴ into m⁴;
                     ' for example 5000 mm² becomes 0.005 m² and 1.0E8 mm⁴ becomes 1.0E-4 m⁴.
@@ -552,8 +552,8 @@ Partial Friend Class frmMain
             .kLz = mLcolMinor
             .ry = mS.rmajor
             .rz = mS.rminor
-            .ShowDialog()
             .fraMomentPlot.Visible = False
+            .ShowDialog()
         End With
         ' ShowDialog is modal, so this rerun only happens after the calculator closes and picks up
         ' any factors it wrote back.
