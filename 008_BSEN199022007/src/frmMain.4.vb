@@ -20,7 +20,6 @@ Partial Friend Class frmMain
         End If
         '-------------------------
         RecordUse(("BS_EN_19902_2007"), mRegisteredUser)
-        GetNADsettings()
 
         mTitle = "BS EN ISO 19902:2007 + BS EN 1993-1-1:2005"
 
@@ -51,6 +50,7 @@ Partial Friend Class frmMain
         mkcLTB = 1.0#
         mkLTB = 1.0#
         mNeta = 1.0#
+        GetNADsettings()
         mRolled = True
         mWelded = False
         ' "0.00" shows the defaults with two decimals, so 1.0 appears as "1.00" and 0.9 as "0.90".
@@ -127,7 +127,7 @@ Partial Friend Class frmMain
         End If
 
         'GammaMj
-        setting = Val(GetSetting("EC3_2005", "NAD", "GammaMj"))
+        setting = Val(GetSetting("EC3_2005", "NAD", "GammaM5"))
         If setting = 0 Then
             mGammaM5 = 1.0#
             SaveSetting("EC3_2005", "NAD", "GammaM5", mGammaM5)
@@ -456,6 +456,7 @@ Partial Friend Class frmMain
         Dim filnum As Short
         filnum = FreeFile()
         FileOpen(filnum, fname, OpenMode.Input)
+        Try
 
         temp_string = LineInput(filnum)
         ' Any line that merely contains the tag is accepted, not only an exact match, so the tag
@@ -512,6 +513,10 @@ Partial Friend Class frmMain
         mSteelThicknessCode = LineInput(filnum).Trim
         mCmyBSEN19902 = LineInput(filnum).Trim
         mCmzBSEN19902 = LineInput(filnum).Trim
+        Catch ex As System.Exception
+            FileClose(filnum)
+            Throw
+        End Try
 
 
         FileClose(filnum)
