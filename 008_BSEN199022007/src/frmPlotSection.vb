@@ -29,10 +29,12 @@ Friend Class frmPlotSection
     Private Sub frmPlotSection_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         If mIsLoaded Then
-            ' The image is redrawn only when both sides exceed 300 px. A smaller side is pushed
+            ' The image is redrawn only when both sides are at least 300 px. A smaller side is pushed
             ' back to 300, which raises Resize again.
-            If Me.Width > 300 And Me.Height > 300 Then
+            If Me.Width >= 300 And Me.Height >= 300 Then
+                Dim oldImage As Image = picSection.Image
                 picSection.Image = DrawSectionBMP(True, picSection.Width, picSection.Height)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
             Else
                 If Me.Width < 300 Then
                     Me.Width = 300
@@ -162,9 +164,9 @@ Friend Class frmPlotSection
                     wid1 = scale_y
                 End If
             Case "O"
-                ' A tube is fitted to the width only. Its circle is 0.65 * wid pixels across
-                ' whatever the height.
-                wid1 = 0.65 * wid / ms.Depth
+                ' A tube is fitted to the smaller of width and height. Its circle is 0.65 of that
+                ' side in pixels across.
+                wid1 = 0.65 * Math.Min(wid, hgt) / ms.Depth
         End Select
 
         ' Every length from here on is in pixels. A shape outside the cases above leaves wid1 at
@@ -250,11 +252,11 @@ Friend Class frmPlotSection
                     ' sections keep square corners.
                     If ms.Shape = "I" Then
 
-                        ' The fillet square is bfs pixels wide, rounded into the integer
+                        ' The fillet square is 2 * bfs pixels wide, rounded into the integer
                         ' Rectangle. It starts where the right face of the web meets the inner
                         ' face of the first flange. The calls that follow mirror it about the web
                         ' and onto the second flange.
-                        szr.Height = bfs
+                        szr.Height = 2 * bfs
                         szr.Width = szr.Height
                         szr.X = world_x + lss / 2
                         szr.Y = world_y - ls / 2 + bs1
@@ -302,7 +304,7 @@ Friend Class frmPlotSection
 
                                 ' These channels get fillets only on the right face of the web,
                                 ' the side the flanges extend to.
-                                szr.Height = bfs
+                                szr.Height = 2 * bfs
                                 szr.Width = szr.Height
                                 szr.X = world_x + lss / 2
                                 szr.Y = world_y - ls / 2 + bs1
@@ -638,6 +640,21 @@ Friend Class frmPlotSection
 
             Case Else
         End Select
+        gr.Dispose()
+        pen_Black.Dispose()
+        pen_red.Dispose()
+        pen_arrow.Dispose()
+        arrowy.Dispose()
+        pen_symm.Dispose()
+        color_fill.Dispose()
+        color_s.Dispose()
+        pen.Dispose()
+        font1.Dispose()
+        brush_plot.Dispose()
+        brush_fill.Dispose()
+        brush_topb.Dispose()
+        brush_ybar.Dispose()
+        brush_white.Dispose()
         Return bm
     End Function
 
