@@ -280,9 +280,9 @@ Friend Class frmShear1993_1_5
 		mSection5_1 = fncKt()
 		Call AddCalcDetails("Epsilon = " & Format(mEpsilon, "0.000"))
 		Call AddCalcDetails("Kt, Appendix A (A.3) = " & Format(mSection5_1, "0.00"))
-		' This branch keys on mAspacing, not on the check box. A spacing still held from the
-		' disabled box therefore takes the stiffened limit, while fncKt returns 5.34.
-		If mAspacing = 0 Then
+		' This branch keys on mAspacing and on the check box, as fncKt does, so a spacing still
+		' held from the disabled box takes the unstiffened limit.
+		If mAspacing = 0 Or mNoStiffeners Then
 			'No stiffeners
 			Call AddCalcDetails("No stiffeners detected")
 			' This evaluates as (72/Neta)*Epsilon. Example: Neta = 1.2 and Epsilon = 0.814 give
@@ -768,6 +768,8 @@ Friend Class frmShear1993_1_5
         End Select
         e.Graphics.DrawString("Section 8 as IR (8.1)   = " & Format(mIR8, "0.00"), prnFont, Brushes.Black, x1, y)
         y = y + TextHeight
+        prnFont.Dispose()
+        prnFontB.Dispose()
 
     End Sub
 	Private Sub PrintOutputWord()
