@@ -260,6 +260,16 @@ Partial Public Class frmSpanAnalysis
 
         End If
 
+        gfx.Dispose()
+        bm.Dispose()
+        rd.Dispose()
+        bw.Dispose()
+        by.Dispose()
+        bd.Dispose()
+        gl.Dispose()
+        gr.Dispose()
+        gv.Dispose()
+        gw.Dispose()
         Return bmp
     End Function
 
