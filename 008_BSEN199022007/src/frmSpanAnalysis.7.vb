@@ -27,6 +27,7 @@ Partial Public Class frmSpanAnalysis
 
         SourceStream = FreeFile()
         FileOpen(SourceStream, fname, OpenMode.Input, , , -1)
+        Try
         first_line = LineInput(SourceStream)
         mUnits = LineInput(SourceStream)
         ' Val stops at the first character it cannot parse and returns 0 for text with no number,
@@ -89,7 +90,9 @@ Partial Public Class frmSpanAnalysis
         ' follow the count line, because otherwise txt is still Nothing and Substring throws.
         txt = txt.Substring(1)
 
-        FileClose(SourceStream)
+        Finally
+            FileClose(SourceStream)
+        End Try
 
         S = txt.Split(",")
 
@@ -281,7 +284,7 @@ Partial Public Class frmSpanAnalysis
                     Case 4
                         gg.Rows.Insert(i, cLoad.Description, " ", cLoad.UDL1, cLoad.UDL2, cLoad.Dist_a, cLoad.Dist_b)
                 End Select
-                i += 1
+                If cLoad.Key >= 1 And cLoad.Key <= 4 Then i += 1
             Next
         Next
     End Sub
