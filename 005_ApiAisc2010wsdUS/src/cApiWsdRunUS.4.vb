@@ -154,7 +154,7 @@ Partial Friend Class cApiWsdRunUS
                 End If
 
                 If mIsUserFy Then
-                    .typetext("Fy =" & Format(mFy, "0.0") & MPa & vbTab)
+                    .typetext("Fy =" & Format(mFy, "0.0") & MPa & vbCrLf)
                 Else
                     .typetext("Grade : " & mGrade & vbTab & "Fy =" & Format(mFy, "0.0") & MPa & vbCrLf)
                 End If
