@@ -46,7 +46,7 @@ Partial Friend Class cApiWsdRunUS
         ' The check uses the unrounded ratios, not the printed two-decimal text. A shear ratio of
         ' 1.004 prints as "1.00" but still fails. Any sum the chosen branch did not set stays 0,
         ' so it cannot cause a failure.
-        If (TestBar <= 1.0 And TestComp <= 1.0) And Me.mCC.ir10 <= 1 Then
+        If (TestBar <= 1.0 And TestComp <= 1.0 And sumBar <= 1.0 And sumComp <= 1.0) And Me.mCC.ir10 <= 1 Then
             e.Graphics.DrawString("Section O.K.    use  " + Me.mS.UserDescription, underlineFont, Brushes.Black, x4, y)
         Else
             e.Graphics.DrawString("Section fails", oneBoldFont, Brushes.Black, x4, y)
