@@ -180,6 +180,60 @@ Namespace ApiWsd
             End Try
         End Sub
 
+        ''' <summary>
+        ''' HSS10.75X.500 with the hydro check and Mx = 70 kip-ft alone: (3.3.3-1) sums to 1.25 while
+        ''' (3.3.4-1) is 0.87 and (3.3.4-2) 0.10, so the screen fails it and the printed sheet must say
+        ''' "Section fails" (it said O.K.), with its moments labelled kip-ft (they were kN-m).
+        ''' </summary>
+        <Fact>
+        Public Sub HydroPrintedVerdictCountsEverySum()
+            Dim f = Start()
+            Try
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = f.lstSections.FindStringExact("_HSS10.75X.500")
+                f.txtInput_4.Text = "10"
+                f.txtInput_5.Text = "10"
+                f.txtInput_7.Text = "0"
+                f.txtInput_8.Text = "70"
+                f.optHydro_0.Checked = True
+                Ui.Pump()
+                Dim done As Boolean
+                Ui.Dismissing(Function()
+                                  f.cmdHydroData.PerformClick()
+                                  Return Nothing
+                              End Function, answerFor:=
+                    Function(d)
+                        Dim h = TryCast(d, frmHydroData)
+                        If h Is Nothing Then Return DialogResult.OK
+                        If Not done Then
+                            done = True
+                            h.BeginInvoke(New Action(Sub()
+                                                         h.txtInput_0.Text = "300"
+                                                         h.txtInput_1.Text = "250"
+                                                         h.txtInput_2.Text = "30"
+                                                         h.txtInput_3.Text = "400"
+                                                         h.cmdApplyData.PerformClick()
+                                                     End Sub))
+                        End If
+                        Return DialogResult.None
+                    End Function)
+                Ui.Pump()
+                Assert.Equal("1.25", f.lblCodeCheck_4.Text)
+                Assert.Equal("0.87", f.lblCodeCheck_9.Text)
+                Assert.True(Fails(f))
+                Dim before = Frame2DUi.Pdfs()
+                Ui.Dismissing(Function()
+                                  f.mnuPrint.PerformClick()
+                                  Return Nothing
+                              End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+                Dim text = Frame2DUi.PdfText(Frame2DUi.NewPdfs(before))
+                Assert.Contains("Section fails", text)
+                Assert.Matches("Mb\(y-y\) = [\d,]+\s+kip-ft", text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>Single span (modal) 20 ft, UDL 2 kip/ft: wL^2/8 = 100 kip-ft comes back.</summary>
         <Fact>
         Public Sub SingleSpanSendsTheMidspanMomentBack()
