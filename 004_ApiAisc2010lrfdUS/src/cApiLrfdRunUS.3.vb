@@ -214,9 +214,8 @@ Partial Friend Class cApiLrfdRunUS
             Doc.typetext("rolled" & vbTab)
         End If
 
-        ' With a user-entered Fy no line break is typed, so the diameter follows on the same line.
         If mIsUserFy = True Then
-            Doc.typetext("Fy =" & Format(mFy, "0.0") & Dimf & vbTab)
+            Doc.typetext("Fy =" & Format(mFy, "0.0") & Dimf & vbCrLf)
         Else
             Doc.typetext("Grade : " & mGrade & vbTab & "Fy =" & Format(mFy, "0.0") & Dimf & vbCrLf)
         End If
