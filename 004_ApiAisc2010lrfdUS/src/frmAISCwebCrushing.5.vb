@@ -640,6 +640,14 @@ Partial Friend Class frmAISCwebCrushing
             End If
         End If
 
+        drawfont1.Dispose()
+        drawfont2.Dispose()
+        Font1.Dispose()
+        drawpen.Dispose()
+        bluePen.Dispose()
+        blueBrush.Dispose()
+        drawBrush.Dispose()
+
     End Sub
 
 #End Region
