@@ -120,6 +120,99 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>A tee in US units with a normal Fy of 50 ksi (345 MPa) is checked: a small moment
+        ''' passes, a huge one fails.</summary>
+        <Fact>
+        Public Sub TeeSectionInUsUnitsIsChecked()
+            Dim saved = GetSetting("Toolkit", "AISC_Tee", "mUnits", "UK")
+            Dim f = Start()
+            Try
+                f.mnuTeeSection.PerformClick()
+                Ui.Pump()
+                Dim t = Opened(Of ApiAisc2010lrfdUS.frmAISC360_Tee)()
+                t.optUnits_US.Checked = True
+                t.txtTeeIn_0.Text = "8"
+                t.txtTeeIn_1.Text = "8"
+                t.txtTeeIn_2.Text = "0.5"
+                t.txtTeeIn_3.Text = "0.4"
+                t.txtIn_0.Text = "50"
+                t.txtIn_1.Text = "40"
+                t.txtIn_2.Text = "40"
+                t.txtIn_3.Text = "40"
+                t.txtIn_4.Text = "1"
+                t.txtIn_5.Text = "1"
+                Ui.Pump()
+                Assert.True(t.lblPass_Fail_2.Visible, t.lblError.Text)
+                Assert.False(AnyFail(t, "lblPass_Fail"))
+                t.txtIn_5.Text = "5000"
+                Ui.Pump()
+                Assert.True(AnyFail(t, "lblPass_Fail"))
+            Finally
+                CloseAll(f)
+                SaveSetting("Toolkit", "AISC_Tee", "mUnits", saved)
+            End Try
+        End Sub
+
+        ''' <summary>An overloaded tee's fail marks go when all its loads are set back to zero.</summary>
+        <Fact>
+        Public Sub TeeResultsClearWhenLoadsReturnToZero()
+            Dim saved = GetSetting("Toolkit", "AISC_Tee", "mUnits", "UK")
+            Dim f = Start()
+            Try
+                f.mnuTeeSection.PerformClick()
+                Ui.Pump()
+                Dim t = Opened(Of ApiAisc2010lrfdUS.frmAISC360_Tee)()
+                t.optUnits_SI.Checked = True
+                t.txtTeeIn_0.Text = "200"
+                t.txtTeeIn_1.Text = "200"
+                t.txtTeeIn_2.Text = "12"
+                t.txtTeeIn_3.Text = "10"
+                t.txtIn_0.Text = "355"
+                t.txtIn_1.Text = "1000"
+                t.txtIn_2.Text = "1000"
+                t.txtIn_3.Text = "1000"
+                t.txtIn_4.Text = "10"
+                t.txtIn_5.Text = "5000"
+                Ui.Pump()
+                Assert.True(AnyFail(t, "lblPass_Fail"))
+                t.txtIn_4.Text = "0"
+                t.txtIn_5.Text = "0"
+                t.txtIn_6.Text = "0"
+                Ui.Pump()
+                Assert.False(AnyFail(t, "lblPass_Fail"))
+                Assert.Equal("", t.lblCodeCheck_9.Text)
+            Finally
+                CloseAll(f)
+                SaveSetting("Toolkit", "AISC_Tee", "mUnits", saved)
+            End Try
+        End Sub
+
+        ''' <summary>An X joint whose in-plane brace moment is a huge negative one fails the moment row.</summary>
+        <Fact>
+        Public Sub XJointFailsOnLargeNegativeBraceMoment()
+            Dim f = Start()
+            Try
+                f.mnuAPIjoints.PerformClick()
+                Ui.Pump()
+                Dim j = ApiAisc2010lrfdUS.My.MyProject.Forms.frmApiPunchLRFD_1
+                j.optJoint_Xwo.Checked = True
+                j.txtInput_0.Text = "24"
+                j.txtInput_1.Text = "0.75"
+                j.txtInput_2.Text = "50"
+                j.txtInput_3.Text = "65"
+                j.txtInput_7.Text = "12"
+                j.txtInput_8.Text = "0.5"
+                j.txtInput_9.Text = "50"
+                j.txtInput_10.Text = "100"
+                j.txtInput_13.Text = "90"
+                j.txtInput_11.Text = "-100000"
+                Ui.Pump()
+                Assert.Equal("X", j.lblPass_Fail_2.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>
         ''' X joint, chord 24 x 0.75 in can, brace 12 in (beta 0.5), then across a 0.5 in chord with a
         ''' 24 in can: r = 24 / (2.5 x 24) = 0.4, factor = 0.4 + 0.6 x (0.5 / 0.75)^2 = 0.667.
