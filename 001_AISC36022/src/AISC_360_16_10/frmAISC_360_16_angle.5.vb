@@ -126,7 +126,7 @@ Partial Public Class frmAISC_360_16_angle
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrintOutput(True)
+        PrintOutput(False)
     End Sub
     Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click
         PrintOutput(True)
