@@ -481,7 +481,7 @@ Partial Friend Class frmBatchAnalysis
 
                 Case 1 'Normal member Point Load
                     If ALoad.LoadValue1 = 0# Then
-                        Exit For
+                        Continue For
                     Else
                         ' Load values are negated before they reach the analysis, and deflections
                         ' are negated back after solving.
@@ -489,7 +489,7 @@ Partial Friend Class frmBatchAnalysis
                     End If
                 Case 2 'Normal member node moment load
                     If ALoad.LoadValue1 = 0# Then
-                        Exit For
+                        Continue For
                     Else
                         ' Moments go to the node load array with their own index, and all other
                         ' load types go to MLD.
@@ -497,14 +497,14 @@ Partial Friend Class frmBatchAnalysis
                     End If
                 Case 3 'Normal UDL 
                     If ALoad.LoadValue1 = 0# Then
-                        Exit For
+                        Continue For
                     Else
                         Call calc_UDL(-ALoad.LoadValue1, ALoad.LoadDistance_a, ALoad.LoadDistance_b, ND, MLD, m_load_index)
                     End If
 
                 Case 4 'Normal trapezoidal load
                     If ALoad.LoadValue1 = 0# And ALoad.LoadValue2 = 0# Then
-                        Exit For
+                        Continue For
                     Else
                         Call calc_trap(-ALoad.LoadValue1, -ALoad.LoadValue2, ALoad.LoadDistance_a, ALoad.LoadDistance_b, ND, MLD, m_load_index)
                     End If
