@@ -116,6 +116,14 @@ Partial Friend Class frmBatchAnalysis
             y = y + lheight
         Next lcomb_item
 
+        displayFont.Dispose()
+        displayFontBold.Dispose()
+        penBlack.Dispose()
+        penRed.Dispose()
+        smallFont.Dispose()
+        textbrush_red.Dispose()
+        textbrush.Dispose()
+
     End Sub
 
     ' prints output for one or more load combination
@@ -231,7 +239,9 @@ Partial Friend Class frmBatchAnalysis
             lrect.Y = ly1
             lrect.Width = 200
             lrect.Height = 0.5 * lrect.Width
-            e.Graphics.DrawImage(PrintLoadingPlotBMP(lrect.Width, lrect.Height, lcombo), lrect.X, lrect.Y)
+            Using lbmp As Bitmap = PrintLoadingPlotBMP(lrect.Width, lrect.Height, lcombo)
+                e.Graphics.DrawImage(lbmp, lrect.X, lrect.Y)
+            End Using
 
             ' If the loads list ran more than 10 below the diagram, the plots start one line under
             ' the list. Otherwise they start 30 below the diagram, so neither overlaps the other.
@@ -244,9 +254,13 @@ Partial Friend Class frmBatchAnalysis
 
             lrect.Y = ly1
             lrect.X = left_margin
-            e.Graphics.DrawImage(PrintShearforcePlotBMP(lrect.Width, lrect.Height, lMinSpacePerCombo, lcombo), lrect.X, lrect.Y)
+            Using lbmp As Bitmap = PrintShearforcePlotBMP(lrect.Width, lrect.Height, lMinSpacePerCombo, lcombo)
+                e.Graphics.DrawImage(lbmp, lrect.X, lrect.Y)
+            End Using
             lrect.X = col7
-            e.Graphics.DrawImage(PrintBendingMomentPlotBMP(lrect.Width, lrect.Height, lMinSpacePerCombo, lcombo), lrect.X, lrect.Y)
+            Using lbmp As Bitmap = PrintBendingMomentPlotBMP(lrect.Width, lrect.Height, lMinSpacePerCombo, lcombo)
+                e.Graphics.DrawImage(lbmp, lrect.X, lrect.Y)
+            End Using
 
             ' Leaves a 60-unit gap under the shear and moment plots before the results text.
             y = lrect.Y + lrect.Height + 60 'set y to next output line
@@ -639,6 +653,23 @@ c_nextone:
 
         End Select
 
+        pen_blk.Dispose()
+        pen_blk_normal.Dispose()
+        pen_blk_axial.Dispose()
+        pen_blk_moment.Dispose()
+        pen_blk_normal_moments.Dispose()
+        drawFont_small.Dispose()
+        penRed.Dispose()
+        textbrush_red.Dispose()
+        textbrush.Dispose()
+        grayBrush.Dispose()
+        grayPen.Dispose()
+        DarkGrayBrush.Dispose()
+        pen_black_hair.Dispose()
+        pen_moment_line.Dispose()
+        pen_force_arrow.Dispose()
+        g.Dispose()
+
         PrintLoadingPlotBMP = myBitmap_loading
 
     End Function
@@ -685,9 +716,9 @@ c_nextone:
         g.TranslateTransform(0, hgt / 2)
         lcomb.GetBendingMomentArray(lMomentArray)
 
-        ' The array is treated as 1-based. The peak is taken over indices 1 to m_i_points - 1.
+        ' The array is treated as 1-based. The peak is taken over indices 1 to the upper bound.
         max_moment = System.Math.Abs(lMomentArray(1, 1))
-        For i_item = 1 To m_i_points - 1
+        For i_item = 1 To UBound(lMomentArray, 1)
             If System.Math.Abs(lMomentArray(i_item, 1)) > max_moment Then
                 max_moment = System.Math.Abs(lMomentArray(i_item, 1))
             End If
@@ -719,6 +750,18 @@ c_nextone:
             ' has its last column at wid - 1.
             g.DrawLine(pen_blue_hair, wid - 1, 0, wid - 1, y2)
         End If
+
+        pen_blk_hair.Dispose()
+        pen_blue_hair.Dispose()
+        pen_white_hair.Dispose()
+        text_pen.Dispose()
+        text_pen_red.Dispose()
+        text_font.Dispose()
+        textbrush_red.Dispose()
+        textbrush.Dispose()
+        brush_dark_gray.Dispose()
+        brush_gray.Dispose()
+        g.Dispose()
 
         PrintBendingMomentPlotBMP = myBitmap_buckling
 
@@ -766,7 +809,7 @@ c_nextone:
         g.TranslateTransform(0, hgt / 2)
         lcomb.GetShearForceArray(lShearArray)
         max_shear = System.Math.Abs(lShearArray(1, 1))
-        For i_item = 1 To m_i_points - 1
+        For i_item = 1 To UBound(lShearArray, 1)
             If System.Math.Abs(lShearArray(i_item, 1)) > max_shear Then
                 max_shear = System.Math.Abs(lShearArray(i_item, 1))
             End If
@@ -795,6 +838,18 @@ c_nextone:
 
             g.DrawLine(pen_blue_hair, wid - 1, 0, wid - 1, y2)
         End If
+
+        pen_blk_hair.Dispose()
+        pen_blue_hair.Dispose()
+        pen_white_hair.Dispose()
+        text_pen.Dispose()
+        text_pen_red.Dispose()
+        text_font.Dispose()
+        textbrush_red.Dispose()
+        textbrush.Dispose()
+        brush_gray.Dispose()
+        brush_dark_gray.Dispose()
+        g.Dispose()
 
         PrintShearforcePlotBMP = myBitmap_buckling
 
