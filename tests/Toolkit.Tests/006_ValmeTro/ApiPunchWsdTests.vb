@@ -150,6 +150,58 @@ Namespace ValmeTroApi
             End Try
         End Sub
 
+        ''' <summary>A brace angle typed above 90 is capped at 90 and checked as 90: the T joint
+        ''' gives 4.3.1-3b = 0.32 again (60 deg in between gives 0.28).</summary>
+        <Fact>
+        Public Sub Punching1993CapsABraceAngleAbove90()
+            Dim f = Start()
+            Try
+                f.mnuJoint1989.PerformClick()
+                Ui.Pump()
+                Dim j = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_1993
+                EnterTJoint(j)
+                j.txtInput_13.Text = "60"
+                Ui.Pump()
+                j.txtInput_13.Text = "120"
+                Ui.Pump()
+                Assert.Equal("90", j.txtInput_13.Text)
+                Assert.Equal("0.32", j.lbl3b.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>The 2014 form caps a brace angle above 90 the same way: the capacities are those
+        ''' of 90 deg.</summary>
+        <Fact>
+        Public Sub Punching2014CapsABraceAngleAbove90()
+            Dim f = Start()
+            Try
+                f.mnuJoint2007.PerformClick()
+                Ui.Pump()
+                Dim j = ValmeTro.My.MyProject.Forms.frmApiPunchWSD_2014
+                j.txtInput_0.Text = "1000"
+                j.txtInput_1.Text = "25"
+                j.txtInput_2.Text = "345"
+                j.txtInput_7.Text = "500"
+                j.txtInput_8.Text = "12.5"
+                j.txtInput_9.Text = "345"
+                j.txtInput_10.Text = "100"
+                j.txtInput_13.Text = "90"
+                j.optJoint_1.Checked = True
+                Ui.Pump()
+                Dim at90 = {j.lbl_cap_0.Text, j.lbl_cap_1.Text}
+                j.txtInput_13.Text = "60"
+                Ui.Pump()
+                j.txtInput_13.Text = "120"
+                Ui.Pump()
+                Assert.Equal("90", j.txtInput_13.Text)
+                Assert.Equal(at90, {j.lbl_cap_0.Text, j.lbl_cap_1.Text})
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>Help, About in the 2014 joint form opens the About box with the program's version.</summary>
         <Fact>
         Public Sub Punching2014HelpAboutShowsTheProgram()
