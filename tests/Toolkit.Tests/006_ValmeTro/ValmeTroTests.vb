@@ -82,6 +82,28 @@ Namespace ValmeTroApi
             End Try
         End Sub
 
+        ''' <summary>The same W8X31 check with the moment typed as -20 kNm: the ratio takes the size of
+        ''' fbx, 0.129 + 0.245 = 0.37, and -200 kNm fails.</summary>
+        <Fact>
+        Public Sub AiscAsdMemberCheckTakesTheSizeOfANegativeMoment()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.txtInput_3.Text = "1000"
+                f.txtInput_4.Text = "3000"
+                f.txtInput_5.Text = "3000"
+                f.txtInput_7.Text = "100"
+                f.txtInput_8.Text = "-20"
+                Ui.Pump()
+                Assert.Equal("0.37", f.lblCodeCheck_4.Text)
+                f.txtInput_8.Text = "-200"
+                Ui.Pump()
+                Assert.True(Fails(f))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>A tubular goes to API WSD (21st Ed): a small load passes, a huge one fails.</summary>
         <Fact>
         Public Sub TubularIsCheckedToApiWsd()
@@ -294,6 +316,33 @@ Namespace ValmeTroApi
                 Assert.Equal(45.0, Math.Abs(Val(b.grdResults.Rows(0).Cells(2).Value)), 1)
                 Dim printed = Ui.Dismissing(Sub() b.mnuPrint.PerformClick())
                 Assert.True(printed.Texts.Count >= 1, String.Join("|", printed.Texts))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>Batch: a combination whose first load is an axial-only row (type U, w1 0)
+        ''' still applies the UDL 10 kN/m on 6 m after it: M = 10 x 36 / 8 = 45 kNm.</summary>
+        <Fact>
+        Public Sub BatchCombinationKeepsTheLoadsAfterAZeroLoad()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmdBatchAnalysis.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBatchAnalysis)()
+                b.txt_span.Text = "6"
+                b.grdLoads.Rows.Add("L0", "axial", "10", "0", "U", "0", "0", "", "6")
+                b.grdLoads.Rows.Add("L1", "dead", "0", "0", "U", "10", "0", "", "6")
+                Ui.Dismissing(Sub() b.cmdSaveBasicLoads.PerformClick())
+                b.tabLoading.SelectedIndex = 1
+                Ui.Pump()
+                b.grdLoadCombs.Rows.Add("C1", "1.0", "L0", "1.0")
+                b.grdLoadCombs.Rows.Add("", "", "L1", "1.0")
+                Ui.Dismissing(Sub() b.cmdRunAnalyses.PerformClick())
+                Ui.Pump()
+                Assert.True(b.grdResults.Rows.Count > 0, String.Join("|", b.lstErrors.Items.Cast(Of Object)()) & String.Join("|", b.lstWarnings.Items.Cast(Of Object)()))
+                Assert.Equal(45.0, Math.Abs(Val(b.grdResults.Rows(0).Cells(2).Value)), 1)
             Finally
                 CloseAll(f)
             End Try
