@@ -98,8 +98,8 @@ Partial Friend Class frmApiPunchWSD_2000
                 ' Angles above 90 degrees are capped at 90 before the conversion, and the box is
                 ' rewritten to show the capped value.
                 If mTheta > 90.0# Then
-                    mTheta = 90.0#
                     txtInput_13.Text = 90
+                    mTheta = 90.0#
                 End If
                 ' mTheta is held in radians from here on, e.g. 30 degrees becomes 30 × 3.14159265
                 ' / 180 = 0.5236. SaveDataFile divides by the same mPi, so the file gets back the
