@@ -83,10 +83,10 @@ Partial Friend Class frmApiPunchLRFD_1
 				mTheta = Val(txtInput_13.Text)
 				' Only the upper end is limited. Writing 90 back into the box raises TextChanged
 				' again; that inner call parses 90, passes this test, converts and recalculates,
-				' and then this outer call finishes with the same value.
+				' and then this outer call sets 90 again and converts it once.
 				If mTheta > 90 Then
-					mTheta = 90
 					txtInput_13.Text = 90
+					mTheta = 90
 				End If
 				' The box holds degrees but mTheta holds radians from here on, using pi as
 				' 3.14159; for example 45 degrees gives about 0.785397.
