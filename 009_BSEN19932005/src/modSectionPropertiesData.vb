@@ -478,8 +478,8 @@ Module modSectionPropertiesData
         t = t & "Plastic modulus   = " & Format(s.Smajor, "#,##0.000") & vbCrLf
         t = t & vbCrLf
         t = t & "Other properties" & vbCrLf
-        t = t & "Torsion const.   = " & Format(s.Jtorsion, "0.000E+#") & vbCrLf
-        t = t & "Warping const.   = " & Format(s.Iwarping, "0.000E+#") & vbCrLf
+        t = t & "Torsion const.   = " & Format(s.Jtorsion, "0.000E+00") & vbCrLf
+        t = t & "Warping const.   = " & Format(s.Iwarping, "0.000E+00") & vbCrLf
         Return t
     End Function
     Public Sub OpenfileDialogue(ByRef c As OpenFileDialog, ByRef fname As String, ByRef UserCancelled As Boolean, Optional ByRef FilterString As String = "")
