@@ -453,8 +453,8 @@ Module modSectionPropertiesData
 
         temp = temp & vbNewLine
         temp = temp & "Other properties" & vbNewLine
-        temp = temp & "Torsion const.   = " & Format(s.Jtorsion, "0.000E+#") & vbNewLine
-        temp = temp & "Warping const.   = " & Format(s.Iwarping, "0.000E+#") & vbNewLine
+        temp = temp & "Torsion const.   = " & Format(s.Jtorsion, "0.000E+00") & vbNewLine
+        temp = temp & "Warping const.   = " & Format(s.Iwarping, "0.000E+00") & vbNewLine
 
         Return temp
     End Function
