@@ -1020,7 +1020,7 @@ Public Class cAISC_360_16_angle
 
         Dim c3 As Double = 1 - (Pow(mS.Z0, 2) + Pow(mS.w0, 2)) / Pow(mS.r0, 2)
         Dim mC4_2_flexarlty_buckng As Double
-        Dim mC4_3_flexarltorx_buckng As Double = 11600 * mS.Jtorsion / (mS.Area * Pow(mS.r0, 2))
+        Dim mC4_3_flexarltorx_buckng As Double = 11200 * mS.Jtorsion / (mS.Area * Pow(mS.r0, 2))
         Dim mC4_1_flexarltx_buckng As Double
         Dim s As String
         s = "C4. Compression, flexural torsional buckling, (FTB)"
