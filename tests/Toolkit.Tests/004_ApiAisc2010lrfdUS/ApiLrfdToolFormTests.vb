@@ -213,6 +213,36 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>A brace angle above 90 is capped at 90: the axial capacity is that of 90 deg.</summary>
+        <Fact>
+        Public Sub BraceAngleAbove90IsCappedAt90()
+            Dim f = Start()
+            Try
+                f.mnuAPIjoints.PerformClick()
+                Ui.Pump()
+                Dim j = ApiAisc2010lrfdUS.My.MyProject.Forms.frmApiPunchLRFD_1
+                j.optJoint_Xwo.Checked = True
+                j.txtInput_0.Text = "24"
+                j.txtInput_1.Text = "0.75"
+                j.txtInput_2.Text = "50"
+                j.txtInput_3.Text = "65"
+                j.txtInput_7.Text = "12"
+                j.txtInput_8.Text = "0.5"
+                j.txtInput_9.Text = "50"
+                j.txtInput_10.Text = "100"
+                j.txtInput_13.Text = "90"
+                Ui.Pump()
+                Dim at90 = j.lbl_cap_1.Text
+                j.txtInput_13.Text = "60"
+                j.txtInput_13.Text = "120"
+                Ui.Pump()
+                Assert.Equal("90", j.txtInput_13.Text)
+                Assert.Equal(at90, j.lbl_cap_1.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>
         ''' X joint, chord 24 x 0.75 in can, brace 12 in (beta 0.5), then across a 0.5 in chord with a
         ''' 24 in can: r = 24 / (2.5 x 24) = 0.4, factor = 0.4 + 0.6 x (0.5 / 0.75)^2 = 0.667.
