@@ -522,7 +522,7 @@ ContinueFor1:
 					' row aNum must describe the same load.
 					If loadcomb(aNum, 4) = 0 Then GoTo contloop2
 					xPos = aload.Dist_a * PointScale
-					rctBounds.X = xPos - 1 * (0.25 * hgt)
+					rctBounds.X = xPos - 0.5 * (0.25 * hgt)
 					rctBounds.Y = -0.25 * hgt / 2
 					rctBounds.Width = 1 * (0.25 * hgt)
 					rctBounds.Height = 1 * (0.25 * hgt)
@@ -542,7 +542,7 @@ ContinueFor1:
 					If loadcomb(aNum, 4) >= 0 Then
 						g.FillRectangle(TrapBrush, rctBounds)
 					Else
-						rctBounds.Y = -rctBounds.Y
+						rctBounds.Y = 0
 						g.FillRectangle(TrapBrush, rctBounds)
 					End If
 				Case 4  'TRAP
@@ -633,6 +633,16 @@ contloop2:
 			End Select
 		End If
 		If blnDrawDeflectedShape Then Call DrawDeflectedShape(wid, hgt, MomentScale, g)
+		g.Dispose()
+		D1font.Dispose()
+		PointBrush.Dispose()
+		CouplePen.Dispose()
+		TrapBrush.Dispose()
+		UDLBrush.Dispose()
+		PointLoadPen.Dispose()
+		ArrowPen.Dispose()
+		arrowpen1.Dispose()
+		BeamPen.Dispose()
 		Return bmp
 	End Function
 
