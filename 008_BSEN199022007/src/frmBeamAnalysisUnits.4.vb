@@ -64,7 +64,10 @@ Partial Friend Class frmBeamAnalysisUnits
             intLineX = ((newScrollValue - 1) / i_points) * .Width - 1
             If intLineX <= 0 Then intLineX = 0
             gr.DrawLine(Pens.Red, intLineX, 0, intLineX, .Height)
+            gr.Dispose()
+            Dim oldImage As Drawing.Image = .Image
             .Image = bm
+            If oldImage IsNot Nothing Then oldImage.Dispose()
 
             ' The distance maps index 1 to 0 and index i_points to mSpan. With i_points = 101 and
             ' value 51, it shows 0.5 * mSpan.
@@ -447,6 +450,15 @@ Partial Friend Class frmBeamAnalysisUnits
 
         End If
 
+        f1.Dispose()
+        b1.Dispose()
+        p1.Dispose()
+        b2.Dispose()
+        p2.Dispose()
+        p3.Dispose()
+        p4.Dispose()
+        g.Dispose()
+
         ShearForceBMP = bm
 
     End Function
@@ -531,6 +543,15 @@ Partial Friend Class frmBeamAnalysisUnits
         End If
 
         If blnDrawDeflectedShape Then DrawDeflectedShape(wid, hgt, sx1, g)
+
+        f1.Dispose()
+        b1.Dispose()
+        p1.Dispose()
+        b2.Dispose()
+        p2.Dispose()
+        p3.Dispose()
+        p4.Dispose()
+        g.Dispose()
 
         BendingMomentBMP = bm
 
@@ -723,9 +744,9 @@ Partial Friend Class frmBeamAnalysisUnits
         y_current = y_current + t_height
 
         Dim mVal As String
-        ' The printed position is hsc_cursor.Value / i_points of the span. The values come from
-        ' the same index as the on-screen cursor.
-        mVal = "Shear at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
+        ' The printed position is mapped as on screen, index 1 to 0 and index i_points to mSpan.
+        ' The values come from the same index as the on-screen cursor.
+        mVal = "Shear at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
 
         e.Graphics.DrawString(mVal, p1, Brushes.Black, pos_left, y_current)
         ' The R1 and R2 labels sit at mid-height of the shear diagram, with the end shears
@@ -751,7 +772,7 @@ Partial Friend Class frmBeamAnalysisUnits
         y_current = y_current + t_height
 
 
-        mVal = "Moment at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
+        mVal = "Moment at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(mVal, p1, Brushes.Black, pos_left, y_current)
 
         y_current = y_save + rect.Height / 2
