@@ -152,6 +152,8 @@ Partial Public Class frmSpanAnalysis
                 End If
             End If
         Next
+        FontCourProp.Dispose()
+        FontCourBold.Dispose()
     End Sub
     Private Sub PrintOutput(ByVal IsPrintPreview As Boolean)
         Dim document As New PrintDocument
@@ -232,6 +234,8 @@ Partial Public Class frmSpanAnalysis
             Else
                 ' Leaves HasMorePages False, so the job ends with this page only. mPageCount stays
                 ' 0.
+                FontCourProp.Dispose()
+                FontCourBold.Dispose()
                 Exit Sub
             End If
 
@@ -317,6 +321,8 @@ Partial Public Class frmSpanAnalysis
         If y >= 0.5 * e.MarginBounds.Bottom Then
             e.HasMorePages = True
             mPageCount = mPageCount + 1
+            FontCourProp.Dispose()
+            FontCourBold.Dispose()
             Exit Sub
         Else
             e.Graphics.DrawString("Analysis output", FontCourBold, Brushes.Black, Xa, y)
@@ -374,6 +380,8 @@ Partial Public Class frmSpanAnalysis
             ' Reset so that the next print or preview of the same form starts again from the first
             ' page. Preview renders the pages once, so printing afterwards depends on this reset.
             mPageCount = 0
+            FontCourProp.Dispose()
+            FontCourBold.Dispose()
             Exit Sub
         End If
     End Sub
@@ -429,6 +437,7 @@ Partial Public Class frmSpanAnalysis
                 e.Graphics.DrawString(ld.Dist_b - bm.StartOffset, FontCourProp, Brushes.Black, Xg, y)
         End Select
         y = y + lineheight
+        FontCourProp.Dispose()
     End Sub
 
     Private Function DrawLoading() As Collection
@@ -501,7 +510,9 @@ Partial Public Class frmSpanAnalysis
                 ' call.
                 mTotalLength += mcBeams(i).span
             Next i
+            Dim oldImage As Image = Me.picLoading.Image
             Me.picLoading.Image = DrawCombinationsBMP(Me.picLoading.Width, Me.picLoading.Height, cLoads_DrawLoads, False, False, False)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
 
         Return cLoads_DrawLoads
