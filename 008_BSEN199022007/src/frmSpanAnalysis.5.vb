@@ -72,8 +72,8 @@ Partial Public Class frmSpanAnalysis
         Dim cLoad As cBeamLoad
         Dim Load_i As Short
         For Each cLoad In col
-            ' Index is already 1-based, so the row number reported here is Index + 1.
-            Load_i = cLoad.Index + 1
+            ' Index is already 1-based, so the row number reported here is Index.
+            Load_i = cLoad.Index
             Select Case cLoad.Key
                 ' Only distance a and the point value are checked for point loads and moments;
                 ' distance b is ignored.
@@ -384,6 +384,9 @@ Partial Public Class frmSpanAnalysis
             ' scale.
             DrawDeflectedShape(wid, hgt, skalex, DrawObject)
         End If
+        DrawObject.Dispose() : font.Dispose()
+        penBlack.Dispose() : penBlue.Dispose() : penRed.Dispose() : penThickBlack.Dispose() : penMarker.Dispose()
+        brushRed.Dispose() : brushBlack.Dispose() : brushDarkGrey.Dispose() : brushLighGrey.Dispose()
         Return Image1
     End Function
 
@@ -422,6 +425,7 @@ Partial Public Class frmSpanAnalysis
             Next
         Catch
         End Try
+        penBlack.Dispose() : penBlue.Dispose()
     End Sub
 
     Private Function DrawShearforceBMP(wid As Single, hgt As Single, ByRef zero_limit As Double) As Bitmap
@@ -529,6 +533,9 @@ Partial Public Class frmSpanAnalysis
             labelhalfWidth = DrawObject.MeasureString(-CDbl(aBeam.EndShear.ToString("0.0")), font).Width
             DrawObject.DrawString(-CDbl(aBeam.EndShear.ToString("0.0")), font, Brushes.Black, y1 - labelhalfWidth, x1)
         Next
+        DrawObject.Dispose() : font.Dispose()
+        penBlack.Dispose() : penBlue.Dispose() : penRed.Dispose() : penThickBlack.Dispose() : penMarker.Dispose()
+        brushRed.Dispose() : brushBlack.Dispose() : brushDarkGrey.Dispose() : brushLighGrey.Dispose()
         Return Image1
     End Function
 
