@@ -603,7 +603,7 @@ Partial Public Class frmSpanAnalysis
 
         ' Setting index 0 raises cboSections.SelectedIndexChanged, so SetSections runs for the
         ' first section in the list.
-        cboSections.SelectedIndex = 0
+        If count > 0 Then cboSections.SelectedIndex = 0
         'save last used section file
         SaveSetting("SpanAnalysis", "Sectionfile", "datafile", cboSectionFile.Text)
     End Sub
