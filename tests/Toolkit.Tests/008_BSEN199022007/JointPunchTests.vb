@@ -83,6 +83,26 @@ Public Class JointPunchTests19902
     End Sub
 
     ''' <summary>
+    ''' 14.3.6 (14.3-12) takes the out-of-plane moment ratio by magnitude: with 2500 kN
+    ''' compression (Pb/Pd about 0.81), a brace moment of 200 kNm out of plane (Md,opb about 412
+    ''' kNm, ratio about 0.49) fails the T/Y joint whichever its sign.
+    ''' </summary>
+    <Fact>
+    Public Sub NegativeOutOfPlaneMomentCountsByMagnitude()
+        Dim f = OpenJoint()
+        f.txtInput_10.Text = "2500"
+        f.txtInput_12.Text = "200"
+        Ui.Pump()
+        Dim positive = f.lbl_IRout_3.Text
+        Assert.Equal(Color.Red, f.lblPass_Fail_0.BackColor)
+        f.txtInput_12.Text = "-200"
+        Ui.Pump()
+        Assert.Equal(positive, f.lbl_IRout_3.Text)
+        Assert.Equal(Color.Red, f.lblPass_Fail_0.BackColor)
+        f.Close()
+    End Sub
+
+    ''' <summary>
     ''' The factors form opened from the joint form's menu sends gamma R,j: Pd = 3328.1 / 1.20 =
     ''' 2773.44 kN for the T/Y joint.
     ''' </summary>
