@@ -228,4 +228,29 @@ Public Class ToolFormsTests19902
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' EN 1993-1-5 5.1(2): once the no-stiffeners box is ticked again, a spacing typed while it was
+    ''' clear no longer counts, so 5.1 gives the unstiffened limit (72 eps / eta) as before it.
+    ''' </summary>
+    <Fact>
+    Public Sub WebCheck51IgnoresSpacingWhenNoStiffenersTicked()
+        Dim f = MemberCheckTests19902.OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        f.mnuWebTransverse.PerformClick()
+        Ui.Pump()
+        Dim web = Opened(Of BS_EN_19902_2007.frmShear1993_1_5)()
+        Ui.Reveal(web.cmd_5b)
+        web.cmd_5b.PerformClick()
+        Dim unstiffened = web.lblSection5_1.Text
+        web.chkNoStiffeners.CheckState = CheckState.Unchecked
+        web.txtAspacing.Text = "1000"
+        web.chkNoStiffeners.CheckState = CheckState.Checked
+        web.cmd_5b.PerformClick()
+        Assert.StartsWith("5.1 (2). hw/t", unstiffened)
+        Assert.Equal(unstiffened, web.lblSection5_1.Text)
+        web.Close()
+        f.Close()
+    End Sub
+
 End Class
