@@ -253,4 +253,29 @@ Public Class ToolFormsTests19902
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' The stored NAD eta reaches the checks: with eta = 1.2 the web check's 5.1 limit for an
+    ''' unstiffened S 275 web is 72 / 1.2 x Sqrt(235 / 275) = 55.46.
+    ''' </summary>
+    <Fact>
+    Public Sub StoredNetaReachesTheWebCheck()
+        Dim kept = GetSetting("EC3_2005", "NAD", "Neta", "")
+        SaveSetting("EC3_2005", "NAD", "Neta", "1.2")
+        Try
+            Dim f = MemberCheckTests19902.OpenMain()
+            f.lstSections.SelectedItem = "UB 203x133x25"
+            Ui.Pump()
+            f.mnuWebTransverse.PerformClick()
+            Ui.Pump()
+            Dim web = Opened(Of BS_EN_19902_2007.frmShear1993_1_5)()
+            Ui.Reveal(web.cmd_5b)
+            web.cmd_5b.PerformClick()
+            Assert.Contains("< 55.46.", web.lblSection5_1.Text)
+            web.Close()
+            f.Close()
+        Finally
+            If kept = "" Then DeleteSetting("EC3_2005", "NAD", "Neta") Else SaveSetting("EC3_2005", "NAD", "Neta", kept)
+        End Try
+    End Sub
+
 End Class
