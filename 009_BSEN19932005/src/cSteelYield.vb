@@ -19,9 +19,9 @@ Friend Class cSteelYield
     ''' </summary>
     Public WriteOnly Property OutputUnits() As String
         Set(ByVal OutputValue As String)
-            mUnits = OutputValue
+            mUnits = UCase(OutputValue)
             Dim cVr As New cCodeUnitConvert
-            ' This match ignores case, while FyByMaterialCode compares mUnits with "US" exactly.
+            ' mUnits is kept upper-cased, so FyByMaterialCode's compares with "US" ignore case too.
             Select Case UCase(mUnits)
                 Case Is = "US"
                     mcvF = cVr.MPa_ksi
