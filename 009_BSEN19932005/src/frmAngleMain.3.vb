@@ -433,7 +433,7 @@ Partial Public Class frmAngleMain
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrintOutput(True)
+        PrintOutput(False)
 
     End Sub
 
