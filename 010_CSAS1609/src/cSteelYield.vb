@@ -15,7 +15,7 @@ Friend Class cSteelYield
     ''' </summary>
     Public WriteOnly Property OutputUnits As String
         Set(value As String)
-            mUnits = value
+            mUnits = UCase(value)
             Dim cu As New cCodeUnitConvert
             ' The factor goes the opposite way for the two settings because the AISC tables hold
             ' ksi and the other tables hold MPa. The US setting therefore stores the MPa-to-ksi
@@ -45,8 +45,8 @@ Friend Class cSteelYield
 
     ''' <summary>
     ''' The code name is matched without regard to case. Only AISC, BS5950_2000, EN10025 and NORSOK
-    ''' are accepted, and anything else returns 0 with no message. mUnits is compared to "US"
-    ''' exactly, while OutputUnits chose mcvF after UCase. The result is converted only when the
+    ''' are accepted, and anything else returns 0 with no message. mUnits is stored upper-cased,
+    ''' so its compare to "US" agrees with OutputUnits' UCase. The result is converted only when the
     ''' table units differ from the requested units. For example, EN10025 S 355 at 20 mm gives 345
     ''' MPa, which is multiplied by mcvF only if US is requested.
     ''' </summary>
