@@ -107,6 +107,30 @@ Namespace CsaS1609
         End Sub
 
         <Fact>
+        Public Sub PipeInOwnDataFileIsCheckedAsRoundTube()
+            Dim f = Start()
+            Try
+                Dim fname = Ui.FileIn("tk010_pipe.dat")
+                IO.File.WriteAllLines(fname, {"_HSS6.625X.280   168.3 6.629", "PIPE6STD         168.3 6.629"})
+                Ui.WithFile(f.dlgOpen, fname, Sub() f.Combo_sect.Text = "Your data file")
+                Pump()
+                Dim shown As New List(Of String)
+                For Each id In {"PIPE6STD", "_HSS6.625X.280"}
+                    f.lstSections.SelectedIndex = f.lstSections.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString().Trim() = id)
+                    Pump()
+                    Loads(f, "3000", "50", "10")
+                    shown.Add(f.lbl_sec_data_1.Text & " " & f.lbl_sec_data_5.Text & " " & f.lbl_Mx_dat.Text)
+                Next
+                Assert.StartsWith("D = 168.30", shown(1))
+                Assert.Equal(shown(1), shown(0))      ' same tube, whichever name it has
+            Finally
+                f.Combo_sect.Text = "American"
+                Pump()
+                f.Close()
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub WordReport()
             Dim f = Start()
             Try
