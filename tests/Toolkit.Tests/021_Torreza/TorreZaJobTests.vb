@@ -190,4 +190,58 @@ Public Class TorreZaJobTests
             Assert.True(mod2D.gMaxCodeIR(i, 1) > 0 And mod2D.gMaxCodeIR(i, 1) < 1, "member " & i & " ratio " & mod2D.gMaxCodeIR(i, 1))
         Next
     End Sub
+
+    ''' <summary>Opens the portal file with every member a 200 x 100 box of 8 mm wall, its flange
+    ''' thickness given as tf (blank: the wall thickness), and runs the analysis and the AISC 360/API
+    ''' (LRFD) code check.</summary>
+    Private Function BoxPortalRatios(tf As String) As Double()
+        If mFile IsNot Nothing Then IO.File.Delete(mFile)
+        Dim path = Frame2DUi.WritePortalFile()
+        mFile = path
+        Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), ("4        0.2       0.1       " & tf).PadRight(39) & "0.008", t)).ToArray()
+        IO.File.WriteAllLines(path, lines)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
+        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = 1
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Return {mod2D.gMaxCodeIR(1, 1), mod2D.gMaxCodeIR(2, 1), mod2D.gMaxCodeIR(3, 1)}
+    End Function
+
+    <Fact>
+    Public Sub BoxGivenOnlyItsWallThicknessChecksAsTheSameBoxWithFlangesGiven()
+        ' The box's flanges take the wall thickness, so the ratios match.
+        Dim given = BoxPortalRatios("0.008")
+        FormReset.DisposeDefaultForms(Forms)
+        Dim wallOnly = BoxPortalRatios("")
+        For i = 0 To 2
+            Assert.Equal(given(i), wallOnly(i), 4)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PipeFromTheUsersSectionFileGivesTheTubeArea()
+        ' The user's own table holds an AISC pipe, 168.3 mm across with a 7.11 mm wall.
+        Dim table = Ui.FileIn("pipes.dat")
+        IO.File.WriteAllText(table, "Pipe6STD".PadRight(16) & "168.3 7.11" & vbCrLf)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.DrawPortal(f)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Dim g = Torreza.My.MyProject.Forms.frm2DGeometry
+        Ui.WithFile(g.dlgOpen, table, Sub() g.Combo_sect.SelectedIndex = g.Combo_sect.Items.IndexOf("Your data file"))
+        Frame2DUi.GiveSection(g.grid_geometry, g.optUnitsmetres, g.lst_sections, "Pipe6STD")
+        ' A tube's area, pi * t * (D - t) = pi * 7.11 * 161.19 = 3600 mm2.
+        Assert.Equal(0.0036, CDbl(mod2D.gcolMembers(1).Area), 5)
+    End Sub
 End Class
