@@ -416,7 +416,6 @@ Partial Friend Class frmMain
         ' These are the default moment and buckling factors for a new member.
         mCmLT = 1 : mCmy = 0.9 : mCmz = 0.9
         mC1LTB = 1.132 : mC2LTB = 0.45 : mkcLTB = 1 : mkLTB = 1
-        mNeta = 1
 
         mRolled = True : mWelded = False
         txtInput_0.Text = Format(mCmLT, "0.00")
