@@ -32,7 +32,7 @@ Partial Friend Class frmMain
             mGammaM1 = Val(strTemp)
         End If
 
-        strTemp = GetSetting("EC3_2005", "NAD", "GammaMj")
+        strTemp = GetSetting("EC3_2005", "NAD", "GammaM5")
         If Val(strTemp) = 0 Then
             mGammaM5 = 1.0
             SaveSetting("EC3_2005", "NAD", "GammaM5", CStr(mGammaM5))
