@@ -553,11 +553,11 @@ Partial Public Class frmSpanAnalysis
     End Sub
 
     Private Sub cmdUseShearValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUseShearValue.Click
-        mCallingForm.txtInput_10.text = Val(lblShearValue.Text)
+        mCallingForm.txtInput_10.text = Val(lblShearValue.Text.Replace(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, ".")).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub cmdUseMomentValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUseMomentValue.Click
-        mCallingForm.txtInput_8.text = Val(lblMomentValue.Text)
+        mCallingForm.txtInput_8.text = Val(lblMomentValue.Text.Replace(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, ".")).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub picLoading_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picLoading.MouseUp
