@@ -318,7 +318,7 @@ Partial Public Class frmSpanAnalysis
                 End With
 
 
-                k += 1
+                If udl.Key >= 1 And udl.Key <= 4 Then k += 1
             Next
         Next
     End Sub
