@@ -591,7 +591,7 @@ Partial Public Class frmSpanAnalysis
         numb_sections = mSectData.LoadSectionsComboBoxByShape(mSelectedShape, cboSections, mReverseOrder)
         ' Selecting index 0 raises cboSections_SelectedIndexChanged, which applies the first
         ' section.
-        cboSections.SelectedIndex = 0
+        If numb_sections > 0 Then cboSections.SelectedIndex = 0
         ' Stored through the VB registry settings under "SpanAnalysis", so the chosen file
         ' persists between runs.
         SaveSetting("SpanAnalysis", "Sectionfile", "datafile", cboSectionFile.Text)
