@@ -517,7 +517,7 @@ next_load:
 						c_mid.X = ldLoad.Dist_a * spanWidth
 						
 						'Arc Support rectangle
-						ctr_support.X = c_mid.X - 1 * hx
+						ctr_support.X = c_mid.X - 0.5 * hx
 						ctr_support.Y = -hx / 2
 						ctr_support.Width = 1 * hx
 						ctr_support.Height = 1 * hx
@@ -545,8 +545,8 @@ next_load:
 						If loadcomb(index, 4) >= 0 Then
 							g.FillRectangle(udlBrush, ctr_support)
 						Else
-							' Flipping Y moves the block below the beam line for a negative load.
-							ctr_support.Y = -ctr_support.Y
+							' A negative load's block lies against the underside of the beam line.
+							ctr_support.Y = 0
 							g.FillRectangle(udlBrush, ctr_support)
 						End If
 						
