@@ -530,9 +530,9 @@ Partial Friend Class frmBeamAnalysisTorsion
 		y = yPos
 		e.Graphics.DrawString("Max shear force = " & VB.Format(mMaxSF, "0.00"), myBodyFont, Brushes.Black, x1, yPos)
 		yPos = yPos + lineHeight
-		' The scroll value is a point index: its position is value/i_points·span. For example, 50
-		' of 100 on a span of 8 gives 4.0.
-		myString = "Shear at " & VB.Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & VB.Format(SF_tot(hsc_cursor.Value), "0.00")
+		' The scroll value is a point index, mapped as on screen: (value - 1)/(i_points - 1)·span.
+		' For example, 51 of 101 on a span of 8 gives 4.0.
+		myString = "Shear at " & VB.Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & VB.Format(SF_tot(hsc_cursor.Value), "0.00")
 		e.Graphics.DrawString(myString, myBodyFont, Brushes.Black, x1, yPos)
 		yPos = y + myRect.Height / 2
 		' The end reactions are read as the shear at the first and last points.
@@ -548,7 +548,7 @@ Partial Friend Class frmBeamAnalysisTorsion
 		y = yPos
 		e.Graphics.DrawString("Max moment = " & VB.Format(mMaxBM, "0.00"), myBodyFont, Brushes.Black, x1, yPos)
 		yPos = yPos + lineHeight
-		myString = "Moment at " & VB.Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & VB.Format(BM_tot(hsc_cursor.Value), "0.00")
+		myString = "Moment at " & VB.Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & VB.Format(BM_tot(hsc_cursor.Value), "0.00")
 		e.Graphics.DrawString(myString, myBodyFont, Brushes.Black, x1, yPos)
 		yPos = y + myRect.Height / 2
 		e.Graphics.DrawString(VB.Format(BM_tot(1), "0.00"), myBodyFont, Brushes.Black, x4, yPos)
