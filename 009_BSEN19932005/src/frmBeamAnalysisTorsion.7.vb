@@ -309,9 +309,9 @@ Partial Friend Class frmBeamAnalysisTorsion
 
         e.Graphics.DrawString("Max shear force = " & Format(mMaxSF, "0.00"), fReg, Brushes.Black, post_x1, llspaceY)
         llspaceY = llspaceY + yinc
-        ' The cursor value is a point index, so its position is value / i_points × span. For
-        ' example, 50 / 100 × 6 = 3.0.
-        lStr = "Shear at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
+        ' The cursor value is a point index, mapped as on screen: (value - 1) / (i_points - 1) ×
+        ' span. For example, value 51 of 101 on a 6 m span gives 50 / 100 × 6 = 3.0.
+        lStr = "Shear at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(lStr, fReg, Brushes.Black, post_x1, llspaceY)
 
         ' R1 and R2 sit halfway down the diagram box, just left of it (column 4) and just right of
@@ -334,7 +334,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         txtUy = llspaceY
         e.Graphics.DrawString("Max moment = " & Format(mMaxBM, "0.00"), fReg, Brushes.Black, post_x1, llspaceY)
         llspaceY = llspaceY + yinc
-        lStr = "Moment at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
+        lStr = "Moment at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(lStr, fReg, Brushes.Black, post_x1, llspaceY)
 
         llspaceY = llspaceY + 3 * yinc
