@@ -40,4 +40,58 @@ Public Class MemberCheckTests1993
         Assert.True(labels.Any(Function(l) l.Visible AndAlso l.BackColor = Color.Red))
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' The stored NAD eta reaches the checks: with eta = 1.2 the web check's 5.1 limit for an
+    ''' unstiffened S 275 web is 72 / 1.2 x Sqrt(235 / 275) = 55.46.
+    ''' </summary>
+    <Fact>
+    Public Sub StoredNetaReachesTheWebCheck()
+        Dim kept = GetSetting("EC3_2005", "NAD", "Neta", "")
+        SaveSetting("EC3_2005", "NAD", "Neta", "1.2")
+        Try
+            Dim f = OpenMain()
+            f.lstSections.SelectedItem = "UB 203x133x25"
+            Ui.Pump()
+            f.mnuWebTransverse.PerformClick()
+            Ui.Pump()
+            Dim web = Application.OpenForms.OfType(Of BS_EN_1993_2005.frmShear1993_1_5)().Last()
+            Ui.Reveal(web.cmd_5b)
+            web.cmd_5b.PerformClick()
+            Assert.Contains("< 55.46.", web.lblSection5_1.Text)
+            web.Close()
+            f.Close()
+        Finally
+            If kept = "" Then DeleteSetting("EC3_2005", "NAD", "Neta") Else SaveSetting("EC3_2005", "NAD", "Neta", kept)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The partial factor gamma M5 set on the NAD settings screen is still there after the program
+    ''' starts again: the settings screen shows the stored 1.25, not a 1.0 default.
+    ''' </summary>
+    <Fact>
+    Public Sub StoredGammaM5SurvivesTheStart()
+        Dim kept = GetSetting("EC3_2005", "NAD", "GammaM5", "")
+        Dim keptJ = GetSetting("EC3_2005", "NAD", "GammaMj", "")
+        SaveSetting("EC3_2005", "NAD", "GammaM5", "1.25")
+        If keptJ <> "" Then DeleteSetting("EC3_2005", "NAD", "GammaMj")
+        Try
+            Dim f = OpenMain()
+            Dim shown = ""
+            Ui.Dismissing(Function()
+                              f.mnuSettings.PerformClick()
+                              Return Nothing
+                          End Function, DialogResult.Cancel,
+                          Function(dlg)
+                              shown = CType(dlg, BS_EN_1993_2005.frmNADSettings).txtIn_2.Text
+                              Return DialogResult.Cancel
+                          End Function)
+            Assert.Equal("1.25", shown)
+            f.Close()
+        Finally
+            If kept = "" Then DeleteSetting("EC3_2005", "NAD", "GammaM5") Else SaveSetting("EC3_2005", "NAD", "GammaM5", kept)
+            If keptJ <> "" Then SaveSetting("EC3_2005", "NAD", "GammaMj", keptJ)
+        End Try
+    End Sub
 End Class
