@@ -284,7 +284,11 @@ Partial Public Class frmSpanAnalysis
             X = (((e.NewValue - 1) / hscCursor.Maximum) * .Width) - 1
             If X <= 0 Then X = 0
             grap.DrawLine(p, X, 0, X, .Height)
+            grap.Dispose()
+            p.Dispose()
+            Dim oldImage As Image = .Image
             .Image = bit
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End With
 
         'draw position on span
@@ -516,13 +520,13 @@ Partial Public Class frmSpanAnalysis
 #End Region
 
     Private Sub cmdUseShearValue_Click(sender As Object, e As EventArgs) Handles cmdUseShearValue.Click
-        ' Val reads up to the first character it cannot parse and takes only a period as the
-        ' decimal point.
-        mCallingForm.txtInput_10.text = Val(lblShearValue.Text)
+        ' Val takes only a period as the decimal point, here and in the main form, so the label's
+        ' separator becomes a period and the value goes on with one.
+        mCallingForm.txtInput_10.text = Val(lblShearValue.Text.Replace(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, ".")).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub cmdUseMomentValue_Click(sender As Object, e As EventArgs) Handles cmdUseMomentValue.Click
-        mCallingForm.txtInput_8.text = Val(lblMomentValue.Text)
+        mCallingForm.txtInput_8.text = Val(lblMomentValue.Text.Replace(Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, ".")).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
 #Region "context menu strip"
