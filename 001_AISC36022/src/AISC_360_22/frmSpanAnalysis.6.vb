@@ -280,7 +280,7 @@ Partial Public Class frmSpanAnalysis
                         dgv.Rows.Insert(j, ld.Description, " ", ld.UDL1, ld.UDL2, ld.Dist_a, ld.Dist_b)
 
                 End Select
-                j += 1
+                If ld.Key >= 1 And ld.Key <= 4 Then j += 1
             Next ld
 
 
