@@ -51,6 +51,35 @@ Public Class AiscBeamTests
     End Sub
 
     ''' <summary>
+    ''' A beam file whose first load in span 1 has an empty type key, followed by the UDLs of the
+    ''' case above (2 kip/ft on two 10 ft spans): opened through the File menu, the keyless load
+    ''' takes no grid row, both UDLs are kept, and the support moment is wL^2/8 = 25 kip-ft.
+    ''' </summary>
+    <Fact>
+    Public Sub ContinuousBeamFileWithKeylessLoadOpens()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            Dim fname = Ui.FileIn("aisc360_keyless.dat")
+            Dim udl = {"UDL", "3", "0", "2", "0", "0", "10"}
+            IO.File.WriteAllText(fname, String.Join(vbLf, {"Beam analysis", "US", "2", "10", "10", "0", "0", "0"}.
+                Concat(Enumerable.Repeat("4.96 , 56.2 ,  , All = ", 5)).
+                Concat({"2", "span1", "point", "", "0", "0", "0", "0", "0"}).Concat(udl).
+                Concat({"span2"}).Concat(udl)) & vbLf)
+            f.cmdContinuousBeam.PerformClick()
+            Dim b = AiscMemberTests.Opened(Of AISC_360_22.frmSpanAnalysis)()
+            Ui.WithFile(b.dlgOpen, fname, Sub() b.mnuFileOpen.PerformClick())
+            Assert.Equal(1, b.dgvSpan1.Rows.Count)
+            Assert.Equal("UDL", CStr(b.dgvSpan1.Rows(0).Cells(0).Value))
+            Assert.Equal(1, b.dgvSpan2.Rows.Count)
+            Ui.Dismissing(Sub() b.cmdRunAnalysis.PerformClick())
+            Assert.Equal("-ve M = -25.00", b.lblMaxM1.Text)
+            Assert.Equal("+ve M = 14.06", b.lblMaxM2.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A 10 ft beam fixed at the start, UDL 1 kip/ft, and a 10 kip-ft moment applied at the fixed
     ''' end: the support takes that moment, so the beam does not deflect at the support.
     ''' </summary>
