@@ -616,7 +616,7 @@ Partial Friend Class frmBeamAnalysisUnits
                     ' the two must hold the loads in the same order.
                     If Me.loadcomb(pntCount, 4) = 0 Then Exit Select
                     arrow_x = CInt(load.Dist_a * scaley)
-                    load_rect.X = arrow_x - 1 * bh
+                    load_rect.X = arrow_x - 0.5 * bh
                     load_rect.Y = -bh / 2
                     load_rect.Width = 1 * bh
                     load_rect.Height = 1 * bh
@@ -637,7 +637,7 @@ Partial Friend Class frmBeamAnalysisUnits
                     If Me.loadcomb(pntCount, 4) >= 0 Then
                         cg.FillRectangle(load_brush, load_rect)
                     Else
-                        load_rect.Y = -load_rect.Y
+                        load_rect.Y = 0
                         cg.FillRectangle(load_brush, load_rect)
                     End If
                 Case 4 'trap
