@@ -565,9 +565,9 @@ Partial Friend Class frmBeamAnalysisTorsion
         'max shear
         e.Graphics.DrawString("Max shear force = " & Format(mMaxSF, "0.00"), pfont, Brushes.Black, lngX1, y1)
         y1 = y1 + i_height
-        ' hsc_cursor.Value indexes SF_tot directly, so it must stay within 1..i_points. Example:
-        ' Value 50 of 100 points on a 20 span prints position 10.0.
-        s = "Shear at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & _
+        ' hsc_cursor.Value indexes SF_tot directly, so it must stay within 1..i_points. The position
+        ' is mapped as on screen: Value 51 of 101 points on a 20 span prints position 10.0.
+        s = "Shear at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & _
          Format((SF_tot(hsc_cursor.Value)), "0.00")
         e.Graphics.DrawString(s, pfont, Brushes.Black, lngX1, y1)
 
@@ -594,7 +594,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         'max moment
         e.Graphics.DrawString("Max moment = " & Format(mMaxBM, "0.00"), pfont, Brushes.Black, lngX1, y1)
         y1 = y1 + i_height
-        s = "Moment at " & Format(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
+        s = "Moment at " & Format((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format(BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(s, pfont, Brushes.Black, lngX1, y1)
 
         'draw the deflected shape of the beam
