@@ -401,9 +401,10 @@ SaveError:
         ypos2 = ypos1
         e.Graphics.DrawString("Max shear force = " & Format$(mMaxSF, "0.00"), fnt, Brushes.Black, gleft, ypos1)
         ypos1 = ypos1 + fnt.GetHeight(e.Graphics)
-        ' The cursor position over i_points, times the span, gives the distance from the left
-        ' support. For example, value 50 with 100 points on an 8 span gives 4.0.
-        TextToDisplay = "Shear at " & Format$(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format$(SF_tot(hsc_cursor.Value), "0.00")
+        ' The cursor position, mapped as on screen (index 1 to 0, index i_points to the span), gives
+        ' the distance from the left support. For example, value 51 with 101 points on an 8 span
+        ' gives 4.0.
+        TextToDisplay = "Shear at " & Format$((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format$(SF_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(TextToDisplay, fnt, Brushes.Black, gleft, ypos1)
 
         'reactions
@@ -427,7 +428,7 @@ SaveError:
         ypos2 = ypos1
         e.Graphics.DrawString("Max moment = " & Format$(mMaxBM, "0.00"), fnt, Brushes.Black, gleft, ypos1)
         ypos1 = ypos1 + fnt.GetHeight(e.Graphics)
-        TextToDisplay = "Moment at " & Format$(hsc_cursor.Value / i_points * mSpan, "0.0") & " = " & Format$(BM_tot(hsc_cursor.Value), "0.00")
+        TextToDisplay = "Moment at " & Format$((hsc_cursor.Value - 1) / (i_points - 1) * mSpan, "0.0") & " = " & Format$(BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(TextToDisplay, fnt, Brushes.Black, gleft, ypos1)
 
         'deflection
