@@ -561,9 +561,9 @@ Partial Friend Class cAISC2010
                 GetAxialCompactness_RHS_iterated()
 
             Case "O"
-                ' Qa reduces only when D/t ≥ 29000 × 1.1 / Fy, which is 638 at Fy = 50. Below that
+                ' Qa reduces only when D/t ≥ 29000 × 0.11 / Fy, which is 63.8 at Fy = 50. Below that
                 ' Q stays 1.
-                If mS.Depth / mS.tweb >= 29000 * 1.1 / mFy Then
+                If mS.Depth / mS.tweb >= 29000 * 0.11 / mFy Then
                     mQ_a = (1102 / (mFy * (mS.Depth / mS.tweb))) + 2 / 3
                 End If
                 mQ_s = 1.0
@@ -2479,6 +2479,7 @@ Partial Friend Class cAISC2010
 
         ElseIf mS.Shape = "T" Then
             AddCalcDetails("Tee. " & mchrPhi & " = " & Me.mPhi_v & " ,  " & mchrOmega & " = " & Me.mOmega_v)
+            h_tw = mS.Depth / mS.tweb
             kv = 1.2
             If h_tw <= 1.1 * Math.Sqrt(kv * mE_Young / mFy) Then
                 Cv = 1.0
@@ -2498,7 +2499,7 @@ Partial Friend Class cAISC2010
             Fcr_b = 0
             Fcr_y = 22620 / w_A ^ 1.5
 
-            Fcrt_y = Math.Max(Math.Max(Fcr_b, Fcr_y), 0.6 * mFy)
+            Fcrt_y = Math.Max(Fcr_b, Fcr_y)
             Fcrt_y = Math.Min(Fcrt_y, 0.6 * mFy)
 
             mVn = (Fcrt_y * Ao)
@@ -2645,7 +2646,7 @@ Partial Friend Class cAISC2010
                     AddCalcDetails("Mrx/Mcx = " & Format(mB1_Mux / mMnx_cap, "0.000"))
                     AddCalcDetails("Mry/Mcy= " & Format(mB1_Muy / mMny_cap, "0.000"))
                     AddCalcDetails("Vr/Vc  = " & Format(mVuy / mVn_cap, "0.000"))
-                    AddCalcDetails("Tr/Tc = " & Format(mMuz / mT_cap, "0.000"))
+                    AddCalcDetails("Tr/Tc = " & Format(Math.Abs(mMuz) / mT_cap, "0.000"))
                     AddCalcDetails("(Pr/Pc + Mrx/Mcx + Mry/Mcy) = " & Format(mIR1 + mIR2, "0.000"))
                     AddCalcDetails("(Vr/Vc +Tr/Tc)^2  = " & Format(mIR3, "0.000"))
                     AddCalcDetails("sum = " & Format(mIR1 + mIR2 + mIR3, "0.000"))
@@ -2827,7 +2828,12 @@ Partial Friend Class cAISC2010
         AddCalcDetails("Fey = " & Format(Fe_y * mcvF, "0.00") & _
                        "     Fez=" & Format(Fe_z * mcvF, "0.00"))
 
-        fncFe_E4_5 = ((Fe_y + Fe_z) / (2 * H)) * (1 - Math.Sqrt(1 - 4 * Fe_y * Fe_z * H / (Fe_y + Fe_z) ^ 2))
+        If mLb = 0 Then
+            ' Lb = 0 leaves Fez unbounded, and the expression below then tends to Fey.
+            fncFe_E4_5 = Fe_y
+        Else
+            fncFe_E4_5 = ((Fe_y + Fe_z) / (2 * H)) * (1 - Math.Sqrt(1 - 4 * Fe_y * Fe_z * H / (Fe_y + Fe_z) ^ 2))
+        End If
 
     End Function
 
