@@ -44,9 +44,14 @@ Public Class BlastTests
 
     ''' <summary>A light blast (20 kN triangular pulse) on a pinned 6 m beam of the last listed section.</summary>
     Private Shared Function RunPinnedBeam() As Blast_analysis.frmMain
+        Return RunBeam(Function(f) f.optLoad_0, {"0", "0"}, {"0.005", "20"}, {"0.01", "0"})
+    End Function
+
+    ''' <summary>The same beam, with the loading pattern that pick chooses and the load history given.</summary>
+    Private Shared Function RunBeam(pick As Func(Of Blast_analysis.frmMain, RadioButton), ParamArray tf()() As String) As Blast_analysis.frmMain
         Dim f = StartForm()
-        ApplyLoadHistory(f, {"0", "0"}, {"0.005", "20"}, {"0.01", "0"})
-        f.optLoad_0.Checked = True
+        ApplyLoadHistory(f, tf)
+        pick(f).Checked = True
         f.cmdProceed.PerformClick()
         f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
         Ui.Dismissing(Sub() f.cmdApplySectionData_0.PerformClick())
@@ -57,6 +62,19 @@ Public Class BlastTests
         Ui.Dismissing(Sub() f.cmdApplyStructureData.PerformClick())
         Return f
     End Function
+
+    ''' <summary>
+    ''' Fixed ends with loads at the third points are symmetric, so in an elastic response both
+    ''' supports carry the same reactions, here under a 20 kN load held for 1 s.
+    ''' </summary>
+    <Fact>
+    Public Sub SymmetricThirdPointBlastGivesEqualReactionsAtBothSupports()
+        Dim f = RunBeam(Function(g) g.optLoad_8, {"0", "20"}, {"1", "20"}, {"1.001", "0"})
+        Assert.Equal("elastic", f.lblVer103_0.Text)
+        Assert.Equal(f.lblCodeCheckReaction1Max.Text.Substring(1), f.lblCodeCheckReaction2Max.Text.Substring(1))
+        Assert.Equal(f.lblCodeCheckReaction1Min.Text.Substring(1), f.lblCodeCheckReaction2Min.Text.Substring(1))
+        f.Close()
+    End Sub
 
     <Fact>
     Public Sub PinnedBeamUnderSmallBlastRespondsElastically()
