@@ -76,6 +76,17 @@ Public Class BlastTests
         f.Close()
     End Sub
 
+    ''' <summary>Applying the load history with the time boxes empty, or one zero-force point, is refused with a message.</summary>
+    <Fact>
+    Public Sub LoadHistoryWithoutTwoPointsIsRefusedNotCrashed()
+        Dim f = StartForm()
+        ApplyLoadHistory(f)
+        Assert.Equal("t values are all zero", f.lblErrorLoading.Text.Trim())
+        ApplyLoadHistory(f, {"1", "0"})
+        Assert.Equal("F values are all zero", f.lblErrorLoading.Text.Trim())
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub PinnedBeamUnderSmallBlastRespondsElastically()
         Dim f = RunPinnedBeam()
