@@ -87,6 +87,35 @@ Public Class BlastTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' UC 152x152x23 at Fy 355 (e = 0.88): flange b/T = 76.1/6.8 = 11.2 lies between 10e and 15e,
+    ''' so it is semi-compact (class 3), while the web (d/t 23.9) is plastic. The section takes the
+    ''' worse class, so the strain limit is 1 % and, under a 1000 kN blast on the pinned 6 m beam,
+    ''' the ductility capacity (about 3.2) is below the demand and the beam ductility check fails.
+    ''' </summary>
+    <Fact>
+    Public Sub SemiCompactFlangeGovernsTheBeamDuctilityCheck()
+        Dim f = StartForm()
+        ApplyLoadHistory(f, {"0", "0"}, {"0.005", "1000"}, {"0.01", "0"})
+        f.optLoad_0.Checked = True
+        f.cmdProceed.PerformClick()
+        f.lstSections.SelectedIndex = f.lstSections.FindString("UC 152x152x23")
+        f.txtFy_0.Text = "355"
+        Ui.Dismissing(Sub() f.cmdApplySectionData_0.PerformClick())
+        f.txtStructure_0.Text = "6000"
+        f.txtStructure_1.Text = "500"
+        f.txtStructure_4.Text = "2"
+        f.optGravityEffect_2.Checked = True
+        Ui.Dismissing(Sub() f.cmdApplyStructureData.PerformClick())
+        Ui.Reveal(f.cmdViewDuctility)
+        f.cmdViewDuctility.PerformClick()
+        Dim details = Blast_analysis.My.MyProject.Forms.frmCodeData.txtData.Text
+        Blast_analysis.My.MyProject.Forms.frmCodeData.Close()
+        Assert.Contains("class used = 3", details)
+        Assert.Equal("X", f.lblPassFail_4.Text)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub PinnedBeamUnderSmallBlastRespondsElastically()
         Dim f = RunPinnedBeam()
