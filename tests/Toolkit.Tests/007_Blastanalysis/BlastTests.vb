@@ -76,6 +76,16 @@ Public Class BlastTests
         f.Close()
     End Sub
 
+    ''' <summary>A cantilever is held only at support 2, so after a plastic response the free end 1 still shows no reaction.</summary>
+    <Fact>
+    Public Sub CantileverFreeEndCarriesNoReactionAfterPlasticResponse()
+        Dim f = RunBeam(Function(g) g.optLoad_10, {"0", "0"}, {"0.005", "300"}, {"0.01", "0"})
+        Assert.Equal("plastic", f.lblVer103_0.Text)
+        Assert.Equal("1 max = 0.00", f.lblCodeCheckReaction1Max.Text)
+        Assert.Equal("1 min = 0.00", f.lblCodeCheckReaction1Min.Text)
+        f.Close()
+    End Sub
+
     ''' <summary>Applying the load history with the time boxes empty, or one zero-force point, is refused with a message.</summary>
     <Fact>
     Public Sub LoadHistoryWithoutTwoPointsIsRefusedNotCrashed()
