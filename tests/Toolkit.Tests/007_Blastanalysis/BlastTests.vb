@@ -175,6 +175,28 @@ Public Class BlastTests
         Assert.Contains("elastic", IO.File.ReadAllText(added(0)))
         f.Close()
     End Sub
+    ''' <summary>
+    ''' The beam's channel (PFC 200x90x30), 1 m long, with its compression flange braced (Lb = 0)
+    ''' and 10 kN axial only, is clearly adequate: the AISC check shows a small number and passes.
+    ''' </summary>
+    <Fact>
+    Public Sub BracedChannelUnderLightAxialLoadPassesTheCodeCheck()
+        Dim f = RunPinnedBeam()
+        Ui.Reveal(f.cmdRunCodeCheck)
+        f.cboCodeToUse.SelectedIndex = 0
+        Dim inputs = {f.txtCodeCheckIn_0, f.txtCodeCheckIn_1, f.txtCodeCheckIn_2, f.txtCodeCheckIn_3, f.txtCodeCheckIn_4,
+                      f.txtCodeCheckIn_5, f.txtCodeCheckIn_6, f.txtCodeCheckIn_7, f.txtCodeCheckIn_8, f.txtCodeCheckIn_9}
+        Dim values = {"1", "1", "1", "0", "1000", "1000", "10", "0", "0", "0"}
+        For i = 0 To 9
+            inputs(i).Text = values(i)
+        Next
+        f.txtCodeCheckIn_12.Text = "275"
+        Ui.Dismissing(Sub() f.cmdRunCodeCheck.PerformClick())
+        Assert.InRange(CDbl(f.lblCodeOut_1.Text), 0, 0.1)
+        Assert.Equal("", f.lblPassFail_1.Text)
+        f.Close()
+    End Sub
+
     ''' <summary>The SDOF report printed goes to the PDF printer.</summary>
     <Fact>
     Public Sub SdofReportPrintsToPdf()
