@@ -351,7 +351,7 @@ Partial Class frmMain
             ' Effective ductility is (dynamic + static) / (yield + static). For example, 0.05
             ' dynamic, 0.01 static and 0.02 yield give 0.06 / 0.03 = 2.0.
             mEffDuctilityPos = mMaxTotDisplacement / (mYieldDisplacementC + mStaticDisplacement)
-            mEffDuctilityNeg = mMinTotDisplacement / (mYieldDisplacementT - mStaticDisplacement)
+            mEffDuctilityNeg = mMinTotDisplacement / (mYieldDisplacementT + mStaticDisplacement)
         End If
 
         ' Absolute values make these independent of the sign convention for an up or down blast.
