@@ -76,11 +76,10 @@ Partial Friend Class frmMain
             Else
                 IR1_2 = mCodeCheck.IR1 + mCodeCheck.IR2 + mCodeCheck.IR3
                 If mPu < 0 Then 'tension
-                    ' mPu is negative in this branch, so the ratio's sign follows PhiAISC_t*Pnt.
-                    ' At or above 0.2 the label reads (H1-1a), otherwise (H1-1b). Only the label
-                    ' changes; the value shown is always the IR1_2 sum. A zero denominator gives
-                    ' an infinity, not an exception, and minus infinity picks (H1-1b).
-                    If (mPu / (mCodeCheck.PhiAISC_t * mCodeCheck.Pnt)) >= 0.2 Then
+                    ' mPu is negative in this branch, so the ratio is taken by its size. At or
+                    ' above 0.2 the label reads (H1-1a), otherwise (H1-1b). Only the label
+                    ' changes; the value shown is always the IR1_2 sum.
+                    If Math.Abs(mPu / (mCodeCheck.PhiAISC_t * mCodeCheck.Pnt)) >= 0.2 Then
                         .lblCodeClause_1.Text = "(H1-1a)tension,"
                     Else
                         .lblCodeClause_1.Text = "(H1-1b)tension"
