@@ -1758,14 +1758,17 @@ ByRef y As Single)
         ' An F13 error means the proportions are outside the code limits. No results are
         ' displayed; only the warnings and errors lists are refreshed.
         If mCC.HaveF13error Then
+            If mUnits = "UK" Then
+                mS.ConvertUnits("in_mm")
+                mS.Units = "mm"
+            End If
             Call DisplayWarnings()
             str1 = "The section proportions are outside the code limits." & _
             vbCrLf & "Check the error messages"
             MsgBox(str1, MsgBoxStyle.Critical)
         Else
-            ' The section goes back to millimetres only on this branch, after the check, so
-            ' DisplayResults reads dimensions in the input units. On the F13 branch above, mS is
-            ' left in inches.
+            ' The section goes back to millimetres after the check, so DisplayResults reads
+            ' dimensions in the input units.
             If mUnits = "UK" Then
                 mS.ConvertUnits("in_mm")
                 mS.Units = "mm"
