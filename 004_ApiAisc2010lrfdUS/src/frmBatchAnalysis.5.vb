@@ -117,6 +117,7 @@ Partial Class frmBatchAnalysis
 
         If s <> "Batch analysis loads" Then
             MsgBox("File is incompatible with this application.", Microsoft.VisualBasic.MsgBoxStyle.Critical, "DATA ERROR")
+            FileClose(f)
             Return False
         End If
 
@@ -415,6 +416,14 @@ Partial Class frmBatchAnalysis
             ' A zero page count makes Print_Output move on to the combinations page.
             mPageCount = 0
 
+            FontArial12.Dispose()
+            FontArial12Bold.Dispose()
+            Pen1.Dispose()
+            PenRed1.Dispose()
+            FontArial10.Dispose()
+            brushRed.Dispose()
+            brushBlack.Dispose()
+
         End With
 
     End Sub
@@ -475,6 +484,14 @@ Partial Class frmBatchAnalysis
             Next
             y = y + 2 * LineHeight
             e.Graphics.DrawLine(Pens.Black, e.MarginBounds.X, y, e.MarginBounds.Width, y)
+
+            FontArial12.Dispose()
+            FontArial12Bold.Dispose()
+            Pen1.Dispose()
+            PenRed1.Dispose()
+            FontArial10.Dispose()
+            brushRed.Dispose()
+            brushBlack.Dispose()
         End With
     End Sub
 
