@@ -98,6 +98,14 @@ Partial Friend Class frmBeamAnalysisUnits
 
             DrawDeflectedShape(wid, hgt, skalex, gr)
         End If
+        gr.Dispose()
+        MyFont.Dispose()
+        sfBrush.Dispose()
+        pnCentre.Dispose()
+        sgBrush.Dispose()
+        pnArrow.Dispose()
+        pn.Dispose()
+        pnr.Dispose()
         Return bm
     End Function
 
@@ -211,7 +219,11 @@ Partial Friend Class frmBeamAnalysisUnits
         If mUnits = "US" Then dbl = 12 Else dbl = 1
         ' If the header cannot be printed, the page stops here. The y = 180 below leaves room for
         ' the header.
-        If Not PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then Exit Sub
+        If Not PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then
+            PrintFont.Dispose()
+            PrintFontBold.Dispose()
+            Exit Sub
+        End If
         y = 180
 
         e.Graphics.DrawString("Analysis", PrintFontBold, Brushes.Black, leftMargin0, y)
@@ -267,7 +279,9 @@ Partial Friend Class frmBeamAnalysisUnits
         myRect.X = leftMargin4
         myRect.Y = y
 
-        e.Graphics.DrawImage(CombinationsBMP(myRect.Width, myRect.Height, True, True, True), myRect)
+        Using bmpComb As Image = CombinationsBMP(myRect.Width, myRect.Height, True, True, True)
+            e.Graphics.DrawImage(bmpComb, myRect)
+        End Using
         y = y + myRect.Height
         y = y + 3 * LineHeight
 
@@ -281,7 +295,7 @@ Partial Friend Class frmBeamAnalysisUnits
 
         ' hsc_cursor.Value indexes SF_tot directly, so the cursor range must stay within
         ' 1..i_points.
-        mystring = "Shear at " & Format(((hsc_cursor.Value / (i_points))) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
+        mystring = "Shear at " & Format((((hsc_cursor.Value - 1) / (i_points - 1))) * mSpan, "0.0") & " = " & Format(SF_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(mystring, PrintFont, Brushes.Black, leftMargin0, y)
         ' The reaction labels sit half a diagram height below the top of the shear block, on
         ' either side of the diagram. R1 and R2 are the first and last shear values.
@@ -295,7 +309,9 @@ Partial Friend Class frmBeamAnalysisUnits
         myRect.Y = yMyDataTop2
 
 
-        e.Graphics.DrawImage(ShearForceBMP(myRect.Width, myRect.Height, True), myRect)
+        Using bmpSF As Image = ShearForceBMP(myRect.Width, myRect.Height, True)
+            e.Graphics.DrawImage(bmpSF, myRect)
+        End Using
         y = y + myRect.Height
 
 
@@ -309,7 +325,7 @@ Partial Friend Class frmBeamAnalysisUnits
 
         y = y + LineHeight
 
-        mystring = "Moment at " & Format(((hsc_cursor.Value / (i_points))) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
+        mystring = "Moment at " & Format((((hsc_cursor.Value - 1) / (i_points - 1))) * mSpan, "0.0") & " = " & Format(mBMplot * BM_tot(hsc_cursor.Value), "0.00")
         e.Graphics.DrawString(mystring, PrintFont, Brushes.Black, leftMargin0, y)
         y = yMyDataTop3 + 0.5 * myRect.Height
         e.Graphics.DrawString(Format(mBMplot * BM_tot(1), "0.00"), PrintFont, Brushes.Black, leftMargin3, y)
@@ -317,7 +333,9 @@ Partial Friend Class frmBeamAnalysisUnits
 
         myRect.Y = yMyDataTop3
         ' This call recomputes mMaxBM and max_mom_loc.
-        e.Graphics.DrawImage(BendingMomentBMP(myRect.Width, myRect.Height, True, True), myRect)
+        Using bmpBM As Image = BendingMomentBMP(myRect.Width, myRect.Height, True, True)
+            e.Graphics.DrawImage(bmpBM, myRect)
+        End Using
 
 
         y = e.MarginBounds.Bottom - 4 * LineHeight
@@ -326,7 +344,8 @@ Partial Friend Class frmBeamAnalysisUnits
         e.Graphics.DrawString(Footer2, PrintFont, Brushes.Black, leftMargin0, y)
         y = y + LineHeight
         e.Graphics.DrawString(Footer3, PrintFont, Brushes.Black, leftMargin0, y)
-
+        PrintFont.Dispose()
+        PrintFontBold.Dispose()
 
     End Sub
     Private Sub PrintLoadData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -421,7 +440,8 @@ Partial Friend Class frmBeamAnalysisUnits
         ' The total comes from the end shears of the analysis rather than from summing the table
         ' rows, so it reflects whatever loads the analysis actually used.
         e.Graphics.DrawString(Format(SF_tot(1) - SF_tot(i_points), "0.00"), PrintFont, Brushes.Black, leftMargin8, y)
-
+        PrintFont.Dispose()
+        PrintFontBold.Dispose()
 
     End Sub
 
@@ -552,9 +572,15 @@ Partial Friend Class frmBeamAnalysisUnits
 
         End If
 
+        Dim imgOld As Image = pic_comb.Image
         pic_comb.Image = CombinationsBMP(pic_comb.Width, pic_comb.Height, False, False, False)
+        If imgOld IsNot Nothing Then imgOld.Dispose()
+        imgOld = pic_SFD.Image
         pic_SFD.Image = ShearForceBMP(pic_SFD.Width, pic_SFD.Height, False)
+        If imgOld IsNot Nothing Then imgOld.Dispose()
+        imgOld = pic_BMD.Image
         pic_BMD.Image = BendingMomentBMP(pic_BMD.Width, pic_BMD.Height, False, True)
+        If imgOld IsNot Nothing Then imgOld.Dispose()
 
         ' This must follow the BendingMomentBMP call above, which sets max_mom_loc, so the cursor
         ' opens at the peak moment.
