@@ -76,6 +76,7 @@ Partial Public Class frmMain
         Dim dum As ApiAisc2010lrfdUS.cSectionProperties = New cSectionProperties
         iFileNo = FreeFile()
         FileOpen(iFileNo, fname, OpenMode.Input)
+        Try
         Dim gg As String
         gg = LineInput(iFileNo)
         ' The first line must contain the current design method. If it doesn't, the user confirms
@@ -139,6 +140,10 @@ Partial Public Class frmMain
         mSteelThicknessCode = LineInput(iFileNo).Trim
 
         FileClose(iFileNo)        'Close file.
+        Catch ex As Exception
+            FileClose(iFileNo)
+            Throw
+        End Try
         m_MruList.Add(fname)
         Me.Text = mTitle & "   File: " & Path.GetFileName(fname)
         ' Radii of gyration are recomputed rather than read, r = √(I/A). For example, I = 100 and
