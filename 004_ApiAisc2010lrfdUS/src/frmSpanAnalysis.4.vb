@@ -107,7 +107,7 @@ Partial Public Class frmSpanAnalysis
 
         '(in SI, meters, kN/m);(in US, inches, lb/in, lb/ft converted to lb/in)
         For Each oBeamLoad In col
-            j = oBeamLoad.Index + 1
+            j = oBeamLoad.Index
             Select Case oBeamLoad.Key
                 Case 1, 2
                     'point, moment
@@ -471,6 +471,18 @@ Partial Public Class frmSpanAnalysis
         If blnDrawDeflectedShape = True Then
             Call DrawDeflectedShape(wid, hgt, skalex, gBMP)
         End If
+
+        pb_Structure.Dispose()
+        pen2.Dispose()
+        PenBlack_bm.Dispose()
+        PenBlack_Supports.Dispose()
+        PenRed.Dispose()
+        myFont.Dispose()
+        BrushRed.Dispose()
+        brushBlack.Dispose()
+        fillBrush.Dispose()
+        brushSupports.Dispose()
+        gBMP.Dispose()
 
         DrawBendingMomentBMP = bmp
     End Function
