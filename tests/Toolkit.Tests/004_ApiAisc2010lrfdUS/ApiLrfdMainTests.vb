@@ -533,6 +533,58 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>Batch: two basic loads typed with the same ID are reported as an input error
+        ''' when the basic loads are saved, not taken into the loads collection.</summary>
+        <Fact>
+        Public Sub BatchRepeatedLoadIdIsReported()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmdBatchAnalysis.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBatchAnalysis)()
+                b.txt_span.Text = "6"
+                b.grdLoads.Rows.Add("L1", "dead", "0", "0", "U", "10", "0", "", "6")
+                b.grdLoads.Rows.Add("l1 ", "live", "0", "0", "U", "5", "0", "", "6")
+                Ui.Dismissing(Sub() b.cmdSaveBasicLoads.PerformClick())
+                Ui.Pump()
+                Assert.Contains(b.lstErrors.Items.Cast(Of Object)(), Function(o) o.ToString().Contains("Row 2. Load ID is repeated"))
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
+        ''' <summary>Single span 20 ft, fixed at the left and pinned at the right, 2 kip/ft over the
+        ''' span and a 10 kip-ft moment on the fixed end: the fixed support does not deflect.</summary>
+        <Fact>
+        Public Sub SingleSpanMomentOnTheFixedEndDoesNotDeflectIt()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmd_calc_loads.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBeamAnalysisUnits)()
+                b.txt_span.Text = "20"
+                b.opt_ec_start_1.Checked = True
+                ClickPicture(b.img_UDL)
+                b.txt_load_w_1.Text = "2"
+                b.txt_dist_l_0.Text = "0"
+                b.txt_dist_l_1.Text = "20"
+                Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+                ClickPicture(b.img_moment)
+                b.txt_load_w_1.Text = "10"
+                b.txt_dist_l_0.Text = "0"
+                Ui.Dismissing(Sub() b.cmd_add_load.PerformClick())
+                Ui.Pump()
+                b.hsc_cursor.Value = 1
+                Ui.Pump()
+                Assert.Equal("0.00", b.lbl_dist.Text)
+                Assert.Equal(0.0, Val(b.lbl_deflection.Text), 2)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         <Fact>
         Public Sub SavedInputOpensAgainFromTheRecentFiles()
             Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "api_lrfd_test.cod")
