@@ -406,6 +406,29 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>A UDL reaching past its 10 ft span is refused: the error shows and the span's
+        ''' load grid keeps only the loads it had, so the run gives the same moments.</summary>
+        <Fact>
+        Public Sub ContinuousBeamRefusesALoadBeyondItsSpan()
+            Dim f = Start()
+            Try
+                Dim b = TwoSpanBeam(f)
+                Dim rows = b.dgvSpan1.RowCount
+                b.tabSpanLoads.SelectedIndex = 0
+                ClickPicture(b.picUDL)
+                b.txt_load_w_0.Text = "2"
+                b.txt_dist_l_0.Text = "0"
+                b.txt_dist_l_1.Text = "15"
+                b.cmdAddLoad.PerformClick()
+                Assert.Equal("distance b > span", b.lblError.Text.Trim())
+                Assert.Equal(rows, b.dgvSpan1.RowCount)
+                Ui.Dismissing(Sub() b.cmdRunAnalysis.PerformClick())
+                Assert.Equal("-ve M = -25.00", b.lblMaxM1.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>The two-span beam saved (File > Save) and opened in a new continuous beam window
         ''' (File > Open) gives the same moments: the last span keeps its loads.</summary>
         <Fact>
