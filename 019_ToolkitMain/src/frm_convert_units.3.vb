@@ -37,7 +37,7 @@ Partial Friend Class frm_convert_units
 
             Case "ft/s"
                 lbl_out_O_0.Text = Format(Val(txt_O.Text) / 3.281, "#,0.000")
-                lbl_out_O_1.Text = Format(Val(txt_O.Text) * 1.094, "#,0.000")
+                lbl_out_O_1.Text = Format(Val(txt_O.Text) * 1.097, "#,0.000")
                 lbl_out_O_2.Text = Format(Val(txt_O.Text) * 1, "#,0.000")
                 lbl_out_O_3.Text = Format(Val(txt_O.Text) * 0.6818, "#,0.000")
 
@@ -174,7 +174,7 @@ Partial Friend Class frm_convert_units
                 lbl_m_S_1.Text = Format(S * 6.895, "#,0.000") 'kPascal
                 lbl_m_S_2.Text = Format(S * 0.006895, "#,0.000") 'MPascal
                 lbl_m_S_3.Text = Format(S / 14.22, "#,0.000") 'kgcm2
-                lbl_m_S_4.Text = Format(S / 14.7, "#,0.000") 'bar
+                lbl_m_S_4.Text = Format(S / 14.5038, "#,0.000") 'bar
 
                 lbl_i_S_0.Text = Format(S * 1, "#,0.000") 'psi
                 ' 144 square inches per square foot, e.g. 100 psi shows "14,400.000" psf.
