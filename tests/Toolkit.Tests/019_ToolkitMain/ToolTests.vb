@@ -147,6 +147,10 @@ Public Class ToolTests
         Assert.Equal("2,000.000", f.lbl_m_L_0.Text)
         Assert.Equal("78.740", f.lbl_i_L_0.Text)
         Assert.Equal("6.562", f.lbl_i_L_1.Text)
+        ' 145.038 psi = 10 bar (14.7 psi is an atmosphere, not a bar)
+        f.opt_S_5.Checked = True
+        f.txt_S.Text = "145.038"
+        Assert.Equal("10.000", f.lbl_m_S_4.Text)
         f.Close()
         main.Close()
     End Sub
