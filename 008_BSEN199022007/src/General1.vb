@@ -45,8 +45,8 @@ Module General1
     Private Const wdFindStop As Short = 0
     Private Const wdFindContinue As Short = 1
     Private Const wdFindAsk As Short = 2
-    Private Const wdCollapseStart As Short = 0
-    Private Const wdCollapseEnd As Short = 1
+    Private Const wdCollapseStart As Short = 1
+    Private Const wdCollapseEnd As Short = 0
 
     Public ReadOnly Property UserHeader() As Boolean
         Get
@@ -301,7 +301,7 @@ Module General1
             Case 75
                 s = "Path/file access error - Cannot open file"
             Case Else
-                s = "Error " & Err.Number
+                s = "Error " & ERR_FILE
         End Select
 
         MsgBox(s, MsgBoxStyle.Critical, "File Error (Trapped)")
@@ -619,6 +619,11 @@ errtrap:
         e.Graphics.DrawLine(Pens.Black, leftPrintAreaborder, YPos, leftPrintAreaborder + PrintAreaWidth, YPos)
         YPos = YPos + FontHeight1
         e.Graphics.DrawString(mOutputTitle, fontstyle4, Brushes.Black, leftPrintAreaborder + 10, YPos)
+        fof.Dispose()
+        fontstyle1.Dispose()
+        fontstyle2.Dispose()
+        fontstyle3.Dispose()
+        fontstyle4.Dispose()
 
     End Sub
 
@@ -705,6 +710,11 @@ errtrap:
         e.Graphics.DrawLine(Pens.Black, leftPrintAreaborder, YPos, leftPrintAreaborder + PrintAreaWidth, YPos)
         YPos = YPos + FontHeight1
         e.Graphics.DrawString(mOutputTitle, fontstyle4, Brushes.Black, leftPrintAreaborder + 10, YPos)
+        fof.Dispose()
+        fontstyle1.Dispose()
+        fontstyle2.Dispose()
+        fontstyle3.Dispose()
+        fontstyle4.Dispose()
 
     End Sub
 
@@ -731,7 +741,9 @@ errtrap:
                 ' The logo goes through the clipboard, so whatever the user had on the clipboard
                 ' is lost.
                 My.Computer.Clipboard.Clear()
-                My.Computer.Clipboard.SetImage(System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\userlogo.bmp"))
+                Using logo As System.Drawing.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\userlogo.bmp")
+                    My.Computer.Clipboard.SetImage(logo)
+                End Using
                 .Paste()
                 .typetext(vbTab)
                 My.Computer.Clipboard.Clear()
@@ -1128,8 +1140,8 @@ errtrap:
         Dim stringSize As New SizeF(e.Graphics.MeasureString(printstring, drawFont))
 
         ' Set the location. 
-        Dim x_pos As Integer = (e.MarginBounds.Width - stringSize.Width) / 2
-        Dim y_pos As Integer = (e.MarginBounds.Height - stringSize.Height) / 2
+        Dim x_pos As Integer = e.MarginBounds.X + (e.MarginBounds.Width - stringSize.Width) / 2
+        Dim y_pos As Integer = e.MarginBounds.Y + (e.MarginBounds.Height - stringSize.Height) / 2
 
         e.Graphics.DrawString("DEMO", drawFont, Brushes.LightGray, x_pos, y_pos)
     End Sub
