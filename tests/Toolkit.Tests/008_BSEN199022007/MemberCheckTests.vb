@@ -78,4 +78,49 @@ Public Class MemberCheckTests19902
         view.Close()
         f.Close()
     End Sub
+
+    ''' <summary>A hogging (negative) moment alone is checked, not left showing the last run's verdict.</summary>
+    <Fact>
+    Public Sub TubularWithOnlyAHoggingMomentIsChecked()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "CHS 219.1x8.0"
+        Ui.Pump()
+        f.txtInput_4.Text = "3000"
+        f.txtInput_5.Text = "3000"
+        f.txtInput_8.Text = "0"
+        f.txtInput_7.Text = "100"
+        Ui.Pump()
+        Assert.True(Passed(f.lblPass_Fail_2), "100 kN on a CHS 219.1x8 passes")
+        f.txtInput_7.Text = "0"
+        f.txtInput_8.Text = "-400"
+        Ui.Pump()
+        Assert.True(Failed(f.lblPass_Fail_2), "-400 kNm on a CHS 219.1x8 fails (13.3-8)")
+        f.Close()
+    End Sub
+
+    ''' <summary>EC3: a hogging moment alone, and a large negative shear, fail as their magnitudes do.</summary>
+    <Fact>
+    Public Sub ISectionWithAHoggingMomentOrANegativeShearFails()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        f.txtInput_3.Text = "2000"
+        f.txtInput_4.Text = "2000"
+        f.txtInput_5.Text = "2000"
+        f.txtInput_7.Text = "0"
+        f.txtInput_10.Text = "0"
+        f.txtInput_8.Text = "30"
+        Ui.Pump()
+        Assert.False(Failed(f.lblPass_Fail_0) Or Failed(f.lblPass_Fail_1) Or Failed(f.lblPass_Fail_2))
+        ' Mc,y,Rd is about 71 kNm: -100 kNm fails.
+        f.txtInput_8.Text = "-100"
+        Ui.Pump()
+        Assert.True(Failed(f.lblPass_Fail_1) Or Failed(f.lblPass_Fail_2), "-100 kNm on a UB 203x133x25 fails")
+        ' Vpl,z,Rd is about 200 kN: -500 kN fails (6.17).
+        f.txtInput_8.Text = "30"
+        f.txtInput_10.Text = "-500"
+        Ui.Pump()
+        Assert.True(Failed(f.lblPass_Fail_0), "-500 kN shear on a UB 203x133x25 fails (6.17)")
+        f.Close()
+    End Sub
 End Class
