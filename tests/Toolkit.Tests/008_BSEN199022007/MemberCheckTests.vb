@@ -123,4 +123,30 @@ Public Class MemberCheckTests19902
         Assert.True(Failed(f.lblPass_Fail_0), "-500 kN shear on a UB 203x133x25 fails (6.17)")
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' Cm calculator: an end moment edited after Calculate needs a new Calculate before Apply; the
+    ''' applied Cmy is then 0.6 + 0.4 x 50/100 = 0.8, not the 0.4 of the first moments.
+    ''' </summary>
+    <Fact>
+    Public Sub CmAppliedIsFromTheEditedMoments()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "CHS 219.1x8.0"
+        Ui.Pump()
+        Norsok004.NorsokMemberTests.Driving(Of BS_EN_19902_2007.frmCmFactors)(
+            Sub() f.cmdCalcCm.PerformClick(),
+            Sub(d)
+                d.optLoaded_1.Checked = True
+                d.txtMoments_0.Text = "100"
+                d.txtMoments_1.Text = "-100"
+                d.cmdCalculate.PerformClick()
+                d.txtMoments_1.Text = "50"
+                d.optCm_0.Checked = True
+                d.cmdApply.PerformClick()
+                d.cmdCalculate.PerformClick()
+                d.cmdApply.PerformClick()
+            End Sub)
+        Assert.Equal("0.8", f.txtCHSinput_0.Text)
+        f.Close()
+    End Sub
 End Class
