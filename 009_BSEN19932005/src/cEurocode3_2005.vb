@@ -1197,7 +1197,7 @@ Public Class cEurocode3_2005
         Else
             ky2 = 1 - 0.05 * mLambdaBarZ / (mCmLT - 0.25) * mNed / NRd
             ky3 = 1 - 0.05 / (mCmLT - 0.25) * mNed / NRd
-            ky1 = Math.Min(ky2, ky3)
+            ky1 = Math.Max(ky2, ky3)
         End If
 
         Return ky1
@@ -1272,7 +1272,7 @@ Public Class cEurocode3_2005
             If MELTBBar <= LambdaB0Max Or mMyed / MELTB <= LambdaB0Max ^ 2 Then
                 mLTBcheckIsRequired = False
                 AddWarning("6.3.2.2(4) LTB effects may be ignored.")
-                mMbRd = W * mFy
+                mMbRd = W * mFy / mGammaM1
                 AddCalcDetails("6.3.2.2 (4)")
                 If MELTBBar <= LambdaB0Max Then
                     AddCalcDetails(" " & mchrLambda & " bar.LT =" & Format(MELTBBar, "0.00") & " <= " & LambdaB0Max & _
@@ -1787,7 +1787,7 @@ Public Class cEurocode3_2005
 
         If PrintIt Then AddCalcDetails("6.2.8 Bending and shear")
 
-        Vs = mVzEd
+        Vs = Math.Abs(mVzEd)
         Av = ShearAreaAvZ()
         v_plRd = Av * mFy / System.Math.Sqrt(3)
         p_rho = (2 * Vs / v_plRd - 1) ^ 2
@@ -1810,7 +1810,7 @@ Public Class cEurocode3_2005
         End If
 
         '----- shear in Y direction
-        Vs = mVyEd
+        Vs = Math.Abs(mVyEd)
         Av = ShearAreaAvY()
         v_plRd = Av * mFy / System.Math.Sqrt(3)
         p_rho = (2 * Vs / v_plRd - 1) ^ 2
@@ -2103,7 +2103,7 @@ Public Class cEurocode3_2005
             mIR22 = 99
             AddCalcDetails("Mz term. Mnz.Ed <= 0")
         Else
-            MzTerm = mMzed / mMnzRd
+            MzTerm = Math.Abs(mMzed) / mMnzRd
             mIR22 = MzTerm ^ BetaPar
             AddCalcDetails("Mz term = " & Format(MzTerm, "0.000") & ".   (Mz term )^ " & mchrBeta & " = " & Format(mIR22, "0.000"))
         End If
@@ -2385,7 +2385,7 @@ Public Class cEurocode3_2005
             mVcRd = mVplRd
         End If
         AddCalcDetails(" VczRd  (kN) = " & Format(mVcRd * mNTokN, "0.0"))
-        mIR6_17_Z = mVzEd / mVcRd
+        mIR6_17_Z = Math.Abs(mVzEd) / mVcRd
         If mIR6_17_Z > 99.99 Then mIR6_17_Z = 99.99
         AddCalcDetails(" VzEd / VczRd = " & Format(mIR6_17_Z, "0.00") & "   (6.17)")
         AddCalcDetails("")
@@ -2431,17 +2431,17 @@ Public Class cEurocode3_2005
             HFrej = 72 * mEpsilon / mNeta
 
             'rejection lim on web h/w
-            mShearBucklingCheckRequired = False
+            Dim FlangeBucklingCheckRequired As Boolean = False
 
-            If hw_tf > HFrej Then mShearBucklingCheckRequired = True
-            If mShearBucklingCheckRequired Then
+            If hw_tf > HFrej Then FlangeBucklingCheckRequired = True
+            If FlangeBucklingCheckRequired Then
                 AddWarning(" flange hw/t = " & Format(hw_tf, "0.0") & "> hw/t lim =" & Format(HFrej, "0.00"))
                 AddCalcDetails(" flange hw/t = " & Format(hw_tf, "0.0") & "> hw/t lim =" & Format(HFrej, "0.00") & "  Check flange buckling.")
 
                 'rolled section to ec3-1-5,taxt after (5.2)
                 V_bf_Rd = mNeta * mFy * c_f * mS.tweb / (System.Math.Sqrt(3) * mGammaM1)
                 K_tau_y = Me.KtShear(mS.WebStiffenerCentres, c_f)
-                k_sig = 190000 * (mS.tweb / c_f) ^ 2 'ec3-1-5,ext A  (remember sigma_E = E*pi^2...'
+                k_sig = 190000 * (mS.Tflange / c_f) ^ 2 'ec3-1-5,ext A  (remember sigma_E = E*pi^2...'
                 lambda_bar_f = 0.76 * Math.Sqrt(mFy / (K_tau_y * k_sig))   'Ec3-1-5,Ext A  (lambdabar_w w/o the 190,000*pi^2) 
                 If mS.WebStiffenerCentres > 0 Then
                     If lambda_bar_f < 0.83 / mNeta Then
@@ -2476,7 +2476,7 @@ Public Class cEurocode3_2005
             mVcyRd = mVplyRd
         End If
         AddCalcDetails(" VcyRd  (kN) = " & Format(mVcyRd * mNTokN, "0.0"))
-        mIR6_17_Y = mVyEd / mVcyRd
+        mIR6_17_Y = Math.Abs(mVyEd) / mVcyRd
         If mIR6_17_Y > 99.99 Then mIR6_17_Y = 99.99
         AddCalcDetails(" VyEd / Vcy.Rd = " & Format(mIR6_17_Y, "0.00") & "   (6.17)")
         AddCalcDetails("")
@@ -3133,7 +3133,7 @@ Public Class cEurocode3_2005
         ElseIf mS.Shape = "I" Then
             oEL1.Breadth = (mS.Bflange2 - mS.tweb - 2 * mS.radius) / 2
         Else
-            oEL1.Breadth = (mS.Bflange1 - mS.tweb - mS.radius) / 2
+            oEL1.Breadth = mS.Bflange1 - mS.tweb - mS.radius
         End If
         oEL1.thickness = mS.Tflange2
 
@@ -3566,7 +3566,7 @@ Public Class cEurocode3_2005
                 Else
                     bCompOutput = System.Math.Min(bCompOutput, (Class4IntEffectiveBreadth(e) + 2 * mS.tweb))
                 End If
-            Case Else : bCompOutput = System.Math.Min(bCompOutput, Class4OutEffectiveBreadth(e) * mS.tweb)
+            Case Else : bCompOutput = System.Math.Min(bCompOutput, Class4OutEffectiveBreadth(e) + mS.tweb)
         End Select
 
         If mS.Shape = "I" Then bCompOutput = 2 * bCompOutput
