@@ -36,8 +36,8 @@ Module General1
     Private Const wdFindStop As Short = 0
     Private Const wdFindContinue As Short = 1
     Private Const wdFindAsk As Short = 2
-    Private Const wdCollapseStart As Short = 0
-    Private Const wdCollapseEnd As Short = 1
+    Private Const wdCollapseStart As Short = 1
+    Private Const wdCollapseEnd As Short = 0
 
     Public ReadOnly Property UserHeader() As Boolean
         Get
@@ -246,7 +246,7 @@ Module General1
             Case 70 : msg = "Permission denied"
             Case 71 : msg = "Disk not ready"
             Case 75 : msg = "Path/file access error - Cannot open file"
-            Case Else : msg = "Error " & Err.Number
+            Case Else : msg = "Error " & ERR_FILE
         End Select
         MsgBox(msg, MsgBoxStyle.Critical, "File Error (Trapped)")
 
