@@ -29,8 +29,8 @@ Module General1
     Private Const wdFindStop As Short = 0
     Private Const wdFindContinue As Short = 1
     Private Const wdFindAsk As Short = 2
-    Private Const wdCollapseStart As Short = 0
-    Private Const wdCollapseEnd As Short = 1
+    Private Const wdCollapseStart As Short = 1
+    Private Const wdCollapseEnd As Short = 0
 
     Private mWorld2DeviceXfm As New Drawing2D.Matrix()
     Private mDevice2WorldXfm As New Drawing2D.Matrix()
@@ -246,7 +246,7 @@ Module General1
             Case 75
                 ErrString = "Path/file access error - Cannot open file"
             Case Else
-                ErrString = "Error " & Err.Number
+                ErrString = "Error " & ERR_FILE
         End Select
         MsgBox(ErrString, MsgBoxStyle.Critical, "File Error (Trapped)")
     End Sub
