@@ -1558,9 +1558,13 @@ Public Class cAISC2022Run
         End If
         CreateCodeCheckObject()
         mCC.Codecheck()
-        ' On an F13 error only the messages are shown and the section stays in inches. The
-        ' conversion back to mm below runs only when there is no F13 error.
+        ' On an F13 error only the messages are shown. The section goes back to mm on both
+        ' paths, so it is never left in inches for UK input.
         If mCC.HaveF13error Then
+            If mUnits = "UK" Then
+                mS.ConvertUnits("in_mm")
+                mS.Units = "mm"
+            End If
             DisplayWarnings()
             Msg = "The section proportions are outside the code limits." +
                                 vbCrLf + "Check the error messages"
