@@ -1753,6 +1753,10 @@ Class cAisc2016Run
         ' On an F13 proportion error the warnings are listed and the run stops, so the result
         ' labels keep whatever they showed before.
         If mCC.HaveF13error Then
+            If mUnits = "UK" Then
+                mS.ConvertUnits("in_mm")
+                mS.Units = "mm"
+            End If
             DisplayWarnings()
             Dim msg = "The section proportions are outside the code limits." & vbNewLine & _
                         "Check the error messages"
