@@ -207,6 +207,41 @@ Public Class AiscMemberTests
     End Sub
 
     ''' <summary>
+    ''' UK units, PFC 200x90x30 at a typed Fy of 800 MPa: its flanges are not compact (an F13
+    ''' error). Saved then and reopened, at Fy = 275 MPa with Lb = 0 and Mrx = 20 kNm it must give
+    ''' Mrx/Mcx = 20 / (0.9 x 275 x 291e3 N.mm) = 20 / 72.0 = 0.28 and pass, in the 360-22 check
+    ''' and in the 360-16 one. (At 800 MPa the other PFC has an F13 error too.)
+    ''' </summary>
+    <Fact>
+    Public Sub SectionSavedAfterAProportionErrorReopensToTheSameCheck()
+        Dim f = StartForm()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "aisc360_test_" & Guid.NewGuid().ToString("N") & ".dat")
+        Try
+            f.optUnits_1.Checked = True
+            f.Combo_sect.Text = "British"
+            For Each spec In {f.optSpec_1, f.optSpec_2}
+                spec.Checked = True
+                PickSection(f, "PFC 200x90x30")
+                f.txtInput_3.Text = "0"
+                f.txtInput_8.Text = "20"
+                Ui.Dismissing(Sub() f.txt_Fy.Text = "800")
+                GetType(AISC_360_22.frmMain).GetMethod("SaveData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {file})
+                Ui.Dismissing(Sub() PickSection(f, "PFC 150x75x18"))
+                Dim recent = f.mnuFileM.DropDownItems.OfType(Of ToolStripItem)().First(Function(m) m.Text.Contains(IO.Path.GetFileName(file)))
+                Ui.Dismissing(Sub() recent.PerformClick())
+                Ui.Dismissing(Sub() f.txt_Fy.Text = "275")
+                Assert.Equal("0.28", f.lblCodeCheck_4.Text)
+                Assert.Equal("", f.lblPass_Fail_1.Text)
+            Next
+        Finally
+            f.optUnits_0.Checked = True
+            f.Combo_sect.Text = "American"
+            CloseAll()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The chosen section's properties show on the form (W8X31: A = 9.13 in2), its drawing opens
     ''' under its name, and Reset clears the loads.
     ''' </summary>
