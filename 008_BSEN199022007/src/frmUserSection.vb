@@ -198,6 +198,8 @@ Public Class frmUserSection
             ' collection order.
             ps = mcPreviousSections.Item(cboPreviousSections.SelectedIndex + 1)
             ShapeID = ps.SectionShape
+            ' mLoadingForm keeps the shape button's handler from clearing the picked description.
+            mLoadingForm = True
             If ShapeID = "O" Then
                 optShape_CHS.Checked = True
                 ' CHS wall thickness goes back into txtIn_2, the box ReadAllInputData reads it
@@ -218,9 +220,12 @@ Public Class frmUserSection
                 txtIn_4.Text = ps.tweb
                 If ps.WebStiffenerCentres > 0 Then
                     txtIn_12.Text = ps.WebStiffenerCentres
+                Else
+                    txtIn_12.Text = ""
                 End If
             End If
             ps = Nothing
+            mLoadingForm = False
         End If
     End Sub
     Private Sub cboPreviousSections_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPreviousSections.Enter
@@ -526,8 +531,8 @@ Pic_draw_Err:
         labelString = ""
         labelString = "Section identifier. . .  "
         ' The description is cleared on a shape change so a previous name is not saved with new
-        ' dimensions.
-        cboPreviousSections.Text = ""
+        ' dimensions; a stored entry being loaded keeps its own.
+        If Not mLoadingForm Then cboPreviousSections.Text = ""
         ' Indexes 1 to 4 must stay in step with the four optShape_*_CheckedChanged handlers below.
         Select Case index
             Case 1
