@@ -149,4 +149,44 @@ Public Class MemberCheckTests19902
         Assert.Equal("0.8", f.txtCHSinput_0.Text)
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' User section: a stored entry without web stiffeners, picked after one with them, is checked
+    ''' without stiffeners, not with the earlier entry's spacing.
+    ''' </summary>
+    <Fact>
+    Public Sub StoredUserSectionWithoutStiffenersIsCheckedWithout()
+        Dim f = OpenMain()
+        f.txtInput_3.Text = "2000"
+        f.txtInput_4.Text = "2000"
+        f.txtInput_5.Text = "2000"
+        f.txtInput_7.Text = "100"
+        f.txtInput_8.Text = "30"
+        Dim u = BS_EN_19902_2007.My.MyProject.Forms.frmUserSection
+        For Each entry In {"I38 stiffened", "I38 plain"}
+            f.cmdUserSection.PerformClick()
+            Ui.Pump()
+            u.cboPreviousSections.Text = entry
+            u.txtIn_1.Text = "500"
+            u.txtIn_2.Text = "200"
+            u.txtIn_3.Text = "15"
+            u.txtIn_4.Text = "8"
+            If entry = "I38 stiffened" Then u.txtIn_12.Text = "500"
+            u.cmdFinished_1.PerformClick()
+            Ui.Pump()
+        Next
+        f.cmdUserSection.PerformClick()
+        Ui.Pump()
+        u.cboPreviousSections.SelectedIndex = u.cboPreviousSections.Items.IndexOf("I38 stiffened")
+        u.cboPreviousSections.SelectedIndex = u.cboPreviousSections.Items.IndexOf("I38 plain")
+        u.cmdFinished_1.PerformClick()
+        Ui.Pump()
+        f.cmdViewCalcData.PerformClick()
+        Ui.Pump()
+        Dim view = Application.OpenForms.OfType(Of BS_EN_19902_2007.frmMainTextEditor)().Last()
+        Assert.Contains("check web buckling", view.rtbDoc.Text)
+        Assert.DoesNotContain("web stiffs at", view.rtbDoc.Text)
+        view.Close()
+        f.Close()
+    End Sub
 End Class
