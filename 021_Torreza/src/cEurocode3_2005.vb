@@ -1057,7 +1057,7 @@ Public Class cEurocode3_2005
     Else
       k1 = 1 - (0.05 * mLambdaBarZ) / (mCmLT - 0.25) * mNed / Nbzrk
       k2 = 1 - (0.05) / (mCmLT - 0.25) * mNed / Nbzrk
-      fnckzy = Math.Min(k1, k2)
+      fnckzy = Math.Max(k1, k2)
     End If
 
   End Function
@@ -1083,7 +1083,7 @@ Public Class cEurocode3_2005
       mMbRd = mMplyRd
       AddCalcDetails("Lcr.LTB=0, no LTB check required" & vbCrLf)
       AddWarning("Note: Lcr.LTB = 0")
-      mIR6_54 = mMyed / McyRd
+      mIR6_54 = mMyed / mMcyRd
       Exit Sub
     End If
 
@@ -2081,8 +2081,7 @@ Public Class cEurocode3_2005
   End Sub
   ''' <summary>
   ''' Same method for Y shear, with the flange as the plate: b - 2t for RHS and the full flange
-  ''' width otherwise, each over the flange thickness. It overwrites mShearBucklingCheckRequired, so
-  ''' after CodeCheck that flag reflects the Y check only.
+  ''' width otherwise, each over the flange thickness.
   ''' </summary>
   Private Sub C_6_2_6_Shear_Y()
     '6.2.6
@@ -2119,15 +2118,15 @@ Public Class cEurocode3_2005
       AddCalcDetails(" Vb.Rd = Vbw.Rd (assume flanges are fully utilized)")
       hwLim = 72 * mEpsilon / mNeta
 
-      mShearBucklingCheckRequired = False
-      If e > hwLim Then mShearBucklingCheckRequired = True
-      If mShearBucklingCheckRequired Then
+      Dim FlangeBucklingCheckRequired As Boolean = False
+      If e > hwLim Then FlangeBucklingCheckRequired = True
+      If FlangeBucklingCheckRequired Then
         AddWarning(" flange hw/t = " & Format(e, "0.0") & "> hw/t lim =" & Format(hwLim, "0.00"))
         AddCalcDetails(" flange hw/t = " & Format(e, "0.0") & "> hw/t lim =" & Format(hwLim, "0.00") & "  Check flange buckling.")
         Dim SSigmaE As Double
         SSigmaE = mNeta * mFy * hw * mS.tweb / (Math.Sqrt(3) * mGammaM1)
         kty1 = KtShear((mS.WebStiffenerCentres), hw)
-        sigma_E = 190000 * (mS.tweb / hw) ^ 2
+        sigma_E = 190000 * (mS.Tflange / hw) ^ 2
         lambda_bar_Vw = 0.76 * Math.Sqrt(mFy / (kty1 * sigma_E))
         If mS.WebStiffenerCentres > 0 Then
           If lambda_bar_Vw < 0.83 / mNeta Then
@@ -2746,7 +2745,7 @@ Public Class cEurocode3_2005
     ElseIf mS.Shape = "I" Then
       c.Breadth = (mS.Bflange2 - mS.tweb - 2 * mS.radius) / 2
     Else
-      c.Breadth = (mS.Bflange1 - mS.tweb - mS.radius) / 2
+      c.Breadth = mS.Bflange1 - mS.tweb - mS.radius
     End If
 
     c.thickness = mS.Tflange2
@@ -3164,7 +3163,7 @@ Public Class cEurocode3_2005
         Fbreadth = Math.Min(Fbreadth, Class4IntEffectiveBreadth(c) + 2 * mS.tweb)
       End If
     Else
-      Fbreadth = Math.Min(Fbreadth, Class4OutEffectiveBreadth(c) * mS.tweb)
+      Fbreadth = Math.Min(Fbreadth, Class4OutEffectiveBreadth(c) + mS.tweb)
     End If
     If mS.Shape = "I" Then Fbreadth = 2 * Fbreadth
     W1 = New cSectionProperties
