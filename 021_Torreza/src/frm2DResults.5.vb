@@ -240,6 +240,7 @@ Cleanup:
             e.Graphics.DrawString(Footer3, oFont, Brushes.Black, e.MarginBounds.Left, YPosition)
 
             ' The only place that ends the job.
+            mPageNumber = 0
             e.HasMorePages = 0
 
         End If
