@@ -524,7 +524,7 @@ Partial Friend Class frmWgInput
             'In file frmWgInput print
 			PrintNodeResults(e, yPos)
 			If mPageCount = 0 Then
-				mPageNumber = mPageNumber + 1
+				mPageNumber = 0
 			End If
 		Else
 			
