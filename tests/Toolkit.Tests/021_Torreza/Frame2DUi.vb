@@ -174,6 +174,38 @@ Friend Module Frame2DUi
         Return path
     End Function
 
+    ''' <summary>
+    ''' A 4 m UB 203x133x25 cantilever at y = 5, above the wave (the portal file's wave), fixed at
+    ''' node 1, with a 5 kN downward load at its tip (node 2) and Lcr.LTB lb.
+    ''' </summary>
+    Public Function WriteCantileverFile(lb As String) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "cantilever_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".dat")
+        Dim t = Cols(5, "Filename= ") & vbCrLf &
+            Cols(5, "Nodes") &
+            Cols(1, 1, 20, "0.000", 40, "5.000") &
+            Cols(1, 2, 20, "4.000", 40, "5.000") & vbCrLf &
+            Cols(5, "Members") & Cols(5, "* No |start|end") &
+            Cols(1, 1, 10, 1, 16, 2, 20, 1, 23, 1, 30, "2.34E-05", 45, "0.0032", 60, "UB 203x133x25") &
+            Cols(1, 0, 10, "0.2032", 20, "0.1332", 30, "0.0078", 40, "0.0057") &
+            Cols(1, lb, 15, 4, 30, 4, 45, 0, 60, 0) &
+            Cols(1, 1, 20, "0.85", 30, "0.85", 40, 275, 50, "X", 60, "m") &
+            Cols(1, 1, 20, 1, 30, 1, 40, 1, 50, 1, 60, 1) &
+            Cols(1, 0, 15, 0, 30, 0, 45, 0, 60, 0) &
+            Cols(1, "0.7", 15, 2, 30, 0) & vbCrLf &
+            Cols(5, "Youngs Modulus") & Cols(5, "205000000") & vbCrLf &
+            Cols(5, "Supports") & Cols(5, "* n") &
+            Cols(1, 1, 10, 123, 20, "x   y  rz") & vbCrLf &
+            Cols(5, "WAVE DATA") & Cols(5, "* H") &
+            Cols(1, 3, 10, 8, 20, 8, 30, 0, 40, -5, 50, 1) &
+            Cols(5, "CURRENT DATA") & Cols(5, "* D") &
+            Cols(5, "MARINE GROWTH") & Cols(5, "* D") &
+            Cols(5, "LRFD Factors") & Cols(5, "* D") & Cols(1, 1, 10, 1) &
+            Cols(5, "Node loads") & Cols(5, "* node") &
+            Cols(1, 2, 15, "FY", 20, -5) & vbCrLf
+        IO.File.WriteAllText(path, t)
+        Return path
+    End Function
+
     ''' <summary>The last analysis output file's text.</summary>
     Public Function AnalysisOutput(saveDir As String) As String
         Return IO.File.ReadAllText(saveDir & "frame2d$_out.txt")

@@ -191,6 +191,32 @@ Public Class TorreZaJobTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub FullyRestrainedBeamWithNoAxialForceGetsItsMomentRatio()
+        ' A cantilever with Lcr.LTB = 0 and only a tip load: no axial force, so the summary takes
+        ' the (6.54) ratio at the root, My.Ed / Mc.y.Rd = (5 kN * 4 m + self weight 0.246 kN/m *
+        ' 4 m^2 / 2 = 21.97 kNm) / (Wpl.y 253.2 cm3 * 275 MPa = 69.62 kNm) = 0.316.
+        Dim path = Frame2DUi.WriteCantileverFile("0")
+        mFile = path
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
+        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = 3
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Assert.Contains("(6.54)", IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt"))
+        Assert.Equal(0.316, CDbl(mod2D.gMaxCodeIR(1, 1)), 3)
+    End Sub
+
     ''' <summary>Opens the portal file with every member a 200 x 100 box of 8 mm wall, its flange
     ''' thickness given as tf (blank: the wall thickness), and runs the analysis and the AISC 360/API
     ''' (LRFD) code check.</summary>
