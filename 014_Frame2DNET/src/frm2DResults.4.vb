@@ -217,6 +217,7 @@ Partial Class frm2DResults
       YPos = YPos + LineHeight
       e.Graphics.DrawString(Footer3, StringFont, Brushes.Black, _
       e.MarginBounds.Left, YPos)
+      mPageNumber = 0
       e.HasMorePages = False
 
     End If
