@@ -196,9 +196,10 @@ Partial Public Class frmUserSection
         If cboPreviousSections.SelectedIndex < 0 Then Exit Sub
         Dim ThisSection As Object
 
-        ' Captured before any shape button is checked below, because optShape_CheckedChanged
-        ' clears the combo text.
+        ' mLoadingForm keeps optShape_CheckedChanged from clearing the combo text while the
+        ' stored entry's shape button is checked below.
         mUserDescription = cboPreviousSections.Text
+        mLoadingForm = True
         ' SelectedIndex is zero-based and the Collection is one-based, hence the +1. This relies
         ' on SaveSectionData filling the combo in the same order as mcPreviousSections.
         ThisSection = mcPreviousSections(cboPreviousSections.SelectedIndex + 1)
@@ -222,15 +223,17 @@ Partial Public Class frmUserSection
                     txtIn_2.Text = CStr(ThisSection.Bflange1)
                     txtIn_3.Text = CStr(ThisSection.Tflange1)
                     txtIn_4.Text = CStr(ThisSection.tweb)
-                    ' Only a positive spacing is written. Otherwise txtIn_12 keeps whatever it
-                    ' already held.
+                    ' A section without stiffeners clears the spacing left by an earlier entry.
                     If ThisSection.WebStiffenerCentres > 0 Then
                         txtIn_12.Text = CStr(ThisSection.WebStiffenerCentres)
+                    Else
+                        txtIn_12.Text = ""
                     End If
                 Case Else
             End Select
         End With
         ThisSection = Nothing
+        mLoadingForm = False
 
     End Sub
 
@@ -552,8 +555,8 @@ Errhand:
         ItemText = "Section identifier. . .  "
 
         ' A new shape starts with no name, so a stored section name is not carried across to
-        ' another shape.
-        cboPreviousSections.Text = ""
+        ' another shape; a stored entry being loaded keeps its own.
+        If Not mLoadingForm Then cboPreviousSections.Text = ""
 
         ' The shape codes set here ("I", "[", "[]", "O") are the keys that checking, reading,
         ' drawing and SetDimensionsByShape all switch on.
