@@ -106,7 +106,7 @@ Partial Class frmCalcSheetData
         Me.txtFootNote_2.BackColor = System.Drawing.SystemColors.Window
         Me.txtFootNote_2.ForeColor = System.Drawing.SystemColors.WindowText
         Me.txtFootNote_2.Location = New System.Drawing.Point(19, 219)
-        Me.txtFootNote_2.MaxLength = 0
+        Me.txtFootNote_2.MaxLength = 70
         Me.txtFootNote_2.Name = "txtFootNote_2"
         Me.txtFootNote_2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.txtFootNote_2.Size = New System.Drawing.Size(430, 20)
@@ -119,7 +119,7 @@ Partial Class frmCalcSheetData
         Me.txtFootNote_1.BackColor = System.Drawing.SystemColors.Window
         Me.txtFootNote_1.ForeColor = System.Drawing.SystemColors.WindowText
         Me.txtFootNote_1.Location = New System.Drawing.Point(19, 196)
-        Me.txtFootNote_1.MaxLength = 0
+        Me.txtFootNote_1.MaxLength = 70
         Me.txtFootNote_1.Name = "txtFootNote_1"
         Me.txtFootNote_1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.txtFootNote_1.Size = New System.Drawing.Size(430, 20)
