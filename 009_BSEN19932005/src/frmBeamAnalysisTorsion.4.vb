@@ -487,7 +487,11 @@ Partial Friend Class frmBeamAnalysisTorsion
 				alt_unit = " mm4"
 		End Select
 		' If the header cannot be printed, the page is left without a body.
-		If Not PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then Exit Sub
+		If Not PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then
+			myBodyFont.Dispose()
+			myBoldFont.Dispose()
+			Exit Sub
+		End If
 		yPos = 180
 
 		e.Graphics.DrawString("Analysis", myBoldFont, Brushes.Black, x1, yPos)
@@ -524,7 +528,9 @@ Partial Friend Class frmBeamAnalysisTorsion
 		myRect.Height = myRect.Width / 4
 		myRect.X = x5
 		myRect.Y = yPos
-		e.Graphics.DrawImage(CombinationsBMP(myRect.Width, myRect.Height, True, True, True), myRect)
+		Using bmpComb As Image = CombinationsBMP(myRect.Width, myRect.Height, True, True, True)
+			e.Graphics.DrawImage(bmpComb, myRect)
+		End Using
 		yPos = yPos + myRect.Height
 		yPos = yPos + 3 * lineHeight
 		y = yPos
@@ -542,7 +548,9 @@ Partial Friend Class frmBeamAnalysisTorsion
 		e.Graphics.DrawString(VB.Format(SF_tot(1), "0.00"), myBodyFont, Brushes.Black, x4, yPos)
 		e.Graphics.DrawString(VB.Format(SF_tot(i_points), "0.00"), myBodyFont, Brushes.Black, myRect.X + myRect.Width, yPos)
 		myRect.Y = y
-		e.Graphics.DrawImage(ShearForceBMP(myRect.Width, myRect.Height, DrawBorder:=True), myRect)
+		Using bmpSF As Image = ShearForceBMP(myRect.Width, myRect.Height, DrawBorder:=True)
+			e.Graphics.DrawImage(bmpSF, myRect)
+		End Using
 		yPos = yPos + myRect.Height
 		yPos = yPos + 3 * lineHeight
 		y = yPos
@@ -554,7 +562,9 @@ Partial Friend Class frmBeamAnalysisTorsion
 		e.Graphics.DrawString(VB.Format(BM_tot(1), "0.00"), myBodyFont, Brushes.Black, x4, yPos)
 		e.Graphics.DrawString(VB.Format(BM_tot(i_points), "0.00"), myBodyFont, Brushes.Black, myRect.X + myRect.Width, yPos)
 		myRect.Y = y
-		e.Graphics.DrawImage(BendingMomentBMP(myRect.Width, myRect.Height, DrawBorder:=True), myRect)
+		Using bmpBM As Image = BendingMomentBMP(myRect.Width, myRect.Height, DrawBorder:=True)
+			e.Graphics.DrawImage(bmpBM, myRect)
+		End Using
 
 		' The footer is anchored to the bottom margin, whatever height the body reached.
 		yPos = e.MarginBounds.Bottom - (4 * lineHeight)
@@ -563,6 +573,8 @@ Partial Friend Class frmBeamAnalysisTorsion
 		e.Graphics.DrawString(Footer2, myBodyFont, Brushes.Black, x1, yPos)
 		yPos = yPos + lineHeight
 		e.Graphics.DrawString(Footer3, myBodyFont, Brushes.Black, x1, yPos)
+		myBodyFont.Dispose()
+		myBoldFont.Dispose()
 	End Sub
 	''' <summary>
 	''' y is ByRef, so the caller continues below the last line this prints.
@@ -655,6 +667,8 @@ Partial Friend Class frmBeamAnalysisTorsion
 		' The printed total is the change in shear from the first point to the last. It is not the
 		' sum of the rows above.
 		e.Graphics.DrawString(VB.Format(SF_tot(1) - SF_tot(i_points), "0.00"), myBodyFont, Brushes.Black, x9, y)
+		myBodyFont.Dispose()
+		myBoldFont.Dispose()
 	End Sub
 
 
