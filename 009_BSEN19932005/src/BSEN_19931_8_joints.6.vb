@@ -178,6 +178,9 @@ Partial Public Class BSEN_19931_8_joints
         y = y + LineH
         e.Graphics.DrawString(Footer3, fBody, Brushes.Black, ColL, y)
         y = y + LineH
+        fBody.Dispose()
+        fHead1.Dispose()
+        fHead2.Dispose()
     End Sub
     ''' <summary>
     ''' y comes in as the first free line and goes out just below the joint geometry block.
@@ -369,6 +372,8 @@ Partial Public Class BSEN_19931_8_joints
         ' This one value is labelled n or np, as it is either n or np.
         e.Graphics.DrawString("n or np  = " & Format(m_nRHS, "##0.00"), fBody, Brushes.Black, Col6, y)
         y = y + (2 * LineH)
+        fBody.Dispose()
+        fHead1.Dispose()
     End Sub
     Private Sub PrintJointProperties( _
                                ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -516,6 +521,8 @@ Partial Public Class BSEN_19931_8_joints
                 Next
         End Select
         y = y + (2 * LineH)
+        fBody.Dispose()
+        fHead1.Dispose()
     End Sub
 
 
