@@ -94,4 +94,55 @@ Public Class MemberCheckTests1993
             If keptJ <> "" Then SaveSetting("EC3_2005", "NAD", "GammaMj", keptJ)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A negative Vz.Ed reduces Mc,y,Rd as its magnitude does (6.2.8): a UB 203x133x25 in S 275 has
+    ''' Vpl,z about 204 kN, so 150 kN takes rho = 0.22, and My.Ed = 40 kNm gives the same (6.12)
+    ''' ratio, about 0.72, for either sign.
+    ''' </summary>
+    <Fact>
+    Public Sub NegativeShearReducesTheMomentResistanceAsItsMagnitudeDoes()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        f.txtInput_3.Text = "0"
+        f.txtInput_4.Text = "2000"
+        f.txtInput_5.Text = "2000"
+        f.txtInput_7.Text = "0"
+        f.txtInput_9.Text = "0"
+        f.txtInput_8.Text = "40"
+        f.txtInput_10.Text = "150"
+        Ui.Pump()
+        Assert.Equal("(6.12)", f.lbl_res_11.Text)
+        Dim positive = f.lbl_res_15.Text
+        f.txtInput_10.Text = "-150"
+        Ui.Pump()
+        Assert.Equal(positive, f.lbl_res_15.Text)
+        f.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A negative Mz.Ed with 300 kN tension counts by its magnitude in (6.41): n = 0.34 gives the
+    ''' exponent beta = 1.7, which a negative base would turn into NaN.
+    ''' </summary>
+    <Fact>
+    Public Sub NegativeMinorMomentWithTensionIsCheckedBy641()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        f.txtInput_3.Text = "2000"
+        f.txtInput_4.Text = "2000"
+        f.txtInput_5.Text = "2000"
+        f.txtInput_8.Text = "0"
+        f.txtInput_10.Text = "0"
+        f.txtInput_7.Text = "-300"
+        f.txtInput_9.Text = "5"
+        Ui.Pump()
+        Assert.Equal("(6.41)", f.lbl_res_11.Text)
+        Dim positive = f.lbl_res_15.Text
+        Assert.True(f.lblPass_Fail_2.BackColor = Color.Lime, positive)
+        f.txtInput_9.Text = "-5"
+        Ui.Pump()
+        Assert.Equal(positive, f.lbl_res_15.Text)
+        Assert.True(f.lblPass_Fail_2.BackColor = Color.Lime, f.lbl_res_15.Text)
+        f.Close()
+    End Sub
 End Class
