@@ -1588,6 +1588,7 @@ zzz:
             e.Graphics.DrawString(General1.Footer2, myFont, Brushes.Black, e.MarginBounds.Left, yPos)
             yPos += lineheight
             e.Graphics.DrawString(General1.Footer3, myFont, Brushes.Black, e.MarginBounds.Left, yPos)
+            mPageNumber = 0
             e.HasMorePages = False
         End If
 
