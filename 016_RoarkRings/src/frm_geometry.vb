@@ -725,6 +725,7 @@ Public Class frm_geometry
     ElseIf mPageNumber = 2 Then
 
       Call ROARK1.Print_ResultPlots(e, mPageCount)
+      mPageNumber = 0
       e.HasMorePages = False
     End If
 
