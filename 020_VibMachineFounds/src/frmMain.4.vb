@@ -290,6 +290,7 @@ Partial Friend Class frmMain
 						'print the data points
 						Call PrintDataPoints(Ytop, e)
 						If mPageCount = 0 Then
+							mPageNumber = 0
 							e.HasMorePages = False
 						End If
 					End If
@@ -318,6 +319,7 @@ Partial Friend Class frmMain
 						'print the data points
 						Call PrintDataPoints(Ytop, e)
 						If mPageCount = 0 Then
+							mPageNumber = 0
 							e.HasMorePages = False
 						End If
 					End If
