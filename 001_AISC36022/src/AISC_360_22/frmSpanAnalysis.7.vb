@@ -734,10 +734,10 @@ Partial Public Class frmSpanAnalysis
 
         Dim mySectionCount As Integer = mSectData.LoadSectionsComboBoxByShape(mSelectedShape, cboSections, mReverseOrder, True)
 
-        ' Needs at least one section in the list. Setting SelectedIndex to 0 on an empty ComboBox
-        ' throws ArgumentOutOfRangeException. When the index changes,
-        ' cboSections_SelectedIndexChanged runs and applies the section through SetSections.
-        cboSections.SelectedIndex = 0
+        ' A file that gave no sections leaves nothing to select, so no index is set then. When the
+        ' index changes, cboSections_SelectedIndexChanged runs and applies the section through
+        ' SetSections.
+        If mySectionCount > 0 Then cboSections.SelectedIndex = 0
 
         ' Stores the combo text, not the resolved path in mSectionDataFile. SaveSetting writes it
         ' under application "SpanAnalysis", section "Sectionfile", key "datafile".
