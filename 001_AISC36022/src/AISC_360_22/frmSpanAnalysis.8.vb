@@ -106,8 +106,8 @@ Partial Public Class frmSpanAnalysis
             strSetting = "American"
         End If
         cboSectionFile.Text = strSetting
-        ' cboSections must already hold at least one item here, or setting index 0 throws.
-        cboSections.SelectedIndex = 0
+        ' A section file that gave no sections leaves cboSections empty, so no index is set then.
+        If cboSections.Items.Count > 0 Then cboSections.SelectedIndex = 0
 
         ' Restores the units saved in FormClosing and defaults to "SI". Any stored value other
         ' than "SI" selects US. This overwrites any value assigned through Units before the form
