@@ -190,8 +190,8 @@ Partial Public Class frmTorsionDev
 
         intSections = mSectPropsData.LoadSectionsComboBoxByShape(mSelectedShape, cboSections, mReverseOrder)
 
-        ' This throws if the file gave no sections.
-        cboSections.SelectedIndex = 0
+        ' A file that gave no sections leaves nothing to select.
+        If intSections > 0 Then cboSections.SelectedIndex = 0
 
         SaveSetting("AISC_360Torsion", "Sectionfile", "datafile", Me.cboSectionFile.Text)
 
