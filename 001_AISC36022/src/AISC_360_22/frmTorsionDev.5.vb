@@ -372,7 +372,7 @@ Partial Public Class frmTorsionDev
         ' directly here because the grade handler may have been skipped while mLoadingForm was True.
         mGrade = lstSteelGrade.Text
         cboSectionFile.Text = strDataFile
-        cboSections.SelectedIndex = 0
+        If cboSections.Items.Count > 0 Then cboSections.SelectedIndex = 0
 
         GetFy()
         lblGrade.Text = mGrade
