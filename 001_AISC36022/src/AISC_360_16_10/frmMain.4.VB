@@ -465,9 +465,9 @@ Partial Public Class frmMain
                             .SectionIxx = mS.Ixx / (mm_inch ^ 4) / 12.0 ^ 4
                             .SectionIyy = mS.Iyy / (mm_inch ^ 4) / 12.0 ^ 4
                         Case "m"
-                            .SectionArea = mS.Area / 1568.16 / 12.0 ^ 2
-                            .SectionIxx = mS.Ixx / 2459125.7856000005 / 12.0 ^ 4
-                            .SectionIyy = mS.Iyy / 2459125.7856000005 / 12.0 ^ 4
+                            .SectionArea = mS.Area * (1000 / 25.4) ^ 2 / 12.0 ^ 2
+                            .SectionIxx = mS.Ixx * (1000 / 25.4) ^ 4 / 12.0 ^ 4
+                            .SectionIyy = mS.Iyy * (1000 / 25.4) ^ 4 / 12.0 ^ 4
                     End Select
                 Case "UK"
                     .YoungsModulus = basic.YoungsModulus * 6895.0
