@@ -228,7 +228,7 @@ errHand:
         End If
         On Error GoTo errHand
         ' Example: X = 1 gives (2.718 - 0.368) / (2.718 + 0.368) = 0.7616.
-        TanH = (Math.Exp(X) - Math.Exp(-X)) / (Math.Exp(X) + Math.Exp(-X))
+        TanH = Math.Tanh(X)
         Exit Function
 
 errHand:
@@ -253,9 +253,8 @@ errHand:
     End Function
 
     ''' <summary>
-    ''' When Xval is nonzero the result is plain Math.Atan(Y/X), between -pi/2 and pi/2, so opposite
-    ''' quadrants match: (1,1) and (-1,-1) both give pi/4. When Xval is zero, a negative Yval gives
-    ''' 1.5*pi rather than -pi/2.
+    ''' The quadrant is resolved from both signs, giving 0 up to 2*pi: (1,1) gives pi/4 and (-1,-1)
+    ''' 5*pi/4. When Xval is zero, a negative Yval gives 1.5*pi rather than -pi/2.
     ''' </summary>
     Public Function ArcTanPi2Pi(ByVal Xval As Single, ByVal Yval As Single) As Single
         Dim Pi As Single = 4 * Math.Atan(1)
@@ -270,7 +269,8 @@ errHand:
                 ArcTanPi2Pi = 1.5 * Pi
             End If
         Else
-            ArcTanPi2Pi = Math.Atan(Yval / Xval)
+            ArcTanPi2Pi = Math.Atan2(Yval, Xval)
+            If ArcTanPi2Pi < 0 Then ArcTanPi2Pi = ArcTanPi2Pi + 2 * Pi
         End If
     End Function
 
@@ -396,11 +396,13 @@ errHand:
     Public Sub gMaximumArrayValuePair(ByVal Array_(,) As Double, ByVal ColumnVector As Single, ByVal StartAt As Single, ByVal EndAt As Single, ByRef ValMax As Single, ByRef iMaxVal As Single)
         Dim I As Long
 
-        ValMax = Array_(StartAt, ColumnVector)
+        Dim dMax As Double = Array_(StartAt, ColumnVector)
+        ValMax = dMax
         iMaxVal = StartAt
         For I = StartAt To EndAt
-            If Array_(I, ColumnVector) > ValMax Then
-                ValMax = Array_(I, ColumnVector)
+            If Array_(I, ColumnVector) > dMax Then
+                dMax = Array_(I, ColumnVector)
+                ValMax = dMax
                 iMaxVal = I
             End If
         Next I
