@@ -80,6 +80,32 @@ Public Class AiscBeamTests
     End Sub
 
     ''' <summary>
+    ''' A section table that holds no sections (only a comment line) as the stored section file:
+    ''' the continuous beam form still opens, with an empty section list.
+    ''' </summary>
+    <Fact>
+    Public Sub ContinuousBeamOpensOnASectionFileWithNoSections()
+        Dim f = AiscMemberTests.StartForm()
+        Dim stored = GetSetting("SpanAnalysis", "Sectionfile", "datafile", "American")
+        Try
+            Dim folder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "files", "nosections")
+            IO.Directory.CreateDirectory(folder)
+            IO.File.WriteAllText(IO.Path.Combine(folder, "Sect_US.dat"), "* no sections" & vbLf)
+            Environment.CurrentDirectory = folder
+            SaveSetting("SpanAnalysis", "Sectionfile", "datafile", "American")
+            Dim opening = Ui.Dismissing(Sub() f.cmdContinuousBeam.PerformClick())
+            Assert.Empty(opening.Texts)
+            Dim b = AiscMemberTests.Opened(Of AISC_360_22.frmSpanAnalysis)()
+            Assert.True(b IsNot Nothing AndAlso b.Visible)
+            Assert.Equal(0, b.cboSections.Items.Count)
+        Finally
+            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            SaveSetting("SpanAnalysis", "Sectionfile", "datafile", stored)
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A 10 ft beam fixed at the start, UDL 1 kip/ft, and a 10 kip-ft moment applied at the fixed
     ''' end: the support takes that moment, so the beam does not deflect at the support.
     ''' </summary>
