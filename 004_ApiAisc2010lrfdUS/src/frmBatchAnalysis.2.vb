@@ -390,10 +390,8 @@ Partial Friend Class frmBatchAnalysis
                 End If
 
                 ' The key is the trimmed, upper-cased ID, so IDs differing only in case or spaces
-                ' collide. Only the first row with a given key is added.
-                If Not mcolBasicLoads.Contains(newLoad.LoadID.Trim.ToUpper) Then
-                    mcolBasicLoads.Add(newLoad, newLoad.LoadID.Trim.ToUpper, Nothing, Nothing)
-                End If
+                ' collide. CheckBasicLoads refuses repeated keys before this runs.
+                mcolBasicLoads.Add(newLoad, newLoad.LoadID.Trim.ToUpper, Nothing, Nothing)
 
             Next i
         End With
