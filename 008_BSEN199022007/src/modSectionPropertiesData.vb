@@ -33,6 +33,7 @@ Module modSectionPropertiesData
         End If
 
         FileOpen(hFile, fname, OpenMode.Input)
+        Try
         n = 0
         ' The loop reads a line before testing EOF, so an empty file raises an error on the first
         ' read.
@@ -50,7 +51,9 @@ Module modSectionPropertiesData
         ReDim mSectionIDArray(n)
         ReDim mData(n, 14)
 
-        FileClose(hFile)
+        Finally
+            FileClose(hFile)
+        End Try
         ' The file is closed and opened again to read it from the start for the second pass.
         FileOpen(hFile, fname, OpenMode.Input)
         i = 0
@@ -409,7 +412,7 @@ Module modSectionPropertiesData
         temp = temp & "I calc.  = " & Format(t.Imajor, "#,##0.000") & "    I used  = " & Format(s.Imajor, "#,##0.000") & vbNewLine
         temp &= "Radius of gyration used = " & Format(s.rmajor, "#,##0.000") & vbNewLine
         temp &= "Elastic modulus" & vbNewLine
-        temp = temp & "Calc.  Top  = " & Format(s.ZmajorTop, "#,##0.000") & "    Bottom = " & Format(s.ZmajorBot, "#,##0.000") & vbNewLine
+        temp = temp & "Calc.  Top  = " & Format(t.ZmajorTop, "#,##0.000") & "    Bottom = " & Format(t.ZmajorBot, "#,##0.000") & vbNewLine
         temp = temp & "Used   = " & Format(s.Zmajor, "#,##0.000") & vbNewLine
         temp = temp & "Plastic modulus" & vbNewLine
         temp = temp & "Calc.  = " & Format(t.Smajor, "#,##0.000") & "     Used  = " & Format(s.Smajor, "#,##0.000") & vbNewLine
