@@ -94,8 +94,12 @@ Partial Public Class BSEN_19931_8_joints
     ''' to open is not listed.
     ''' </summary>
     Private Sub OpenFile(ByVal file_name As String)
-        OpenDataFile(file_name)
-        m_MruList.Add(file_name)
+        Try
+            OpenDataFile(file_name)
+            m_MruList.Add(file_name)
+        Catch ex As Exception
+            MsgBox("Unable to open " & file_name & vbNewLine & ex.Message)
+        End Try
     End Sub
 
     ''' <summary>
@@ -165,6 +169,7 @@ Partial Public Class BSEN_19931_8_joints
 
         fnum = FreeFile()
         FileOpen(fnum, fname, OpenMode.Input)
+        Try
 
         ' The first two lines hold the saved path and a header text, and both are discarded. No
         ' check is made that the header matches.
@@ -311,7 +316,9 @@ Partial Public Class BSEN_19931_8_joints
         strInput = LineInput(fnum)
         txtReinforcement_2.Text = strInput
 
-        FileClose(fnum)
+        Finally
+            FileClose(fnum)
+        End Try
 
     End Sub
     ''' <summary>
