@@ -45,7 +45,7 @@ Partial Public Class BSEN_19931_8_joints
                     mcMessages.Add(cMessage)
 
                     'Give warning
-                    If var / absmax > 0.2 Then
+                    If Math.Abs(var) / absmax > 0.2 Then
                         cMessage = New cMessageJoint
                         cMessage.Message = "The out-of-balance vertical load is > 20% of greatest brace vertical component"
                         mcMessages.Add(cMessage)
@@ -283,19 +283,19 @@ Partial Public Class BSEN_19931_8_joints
 
         e = fncEccentricity(1, 2)
 
-        ' The limits are fractions of mB(0), so mB(0) must be nonzero. An eccentricity of exactly
-        ' 0.25 or -0.55 times b0 raises no message.
-        If e / mB(0) > 0.25 Then
+        ' The limits are fractions of mH(0), so mH(0) must be nonzero. An eccentricity of exactly
+        ' 0.25 or -0.55 times h0 raises no message.
+        If e / mH(0) > 0.25 Then
             cMessage = New cMessageJoint
-            cMessage.Message = "Section 5.1.5 (5) Eccentricity = " & Format(e, "0.00") & " > 0.25 * b0"
+            cMessage.Message = "Section 5.1.5 (5) Eccentricity = " & Format(e, "0.00") & " > 0.25 * h0"
             mcMessages.Add(cMessage)
-            AddCalcDetails("Section 5.1.5 (5) Eccentricity = " & Format(e, "0.00") & " > 0.25 * b0")
+            AddCalcDetails("Section 5.1.5 (5) Eccentricity = " & Format(e, "0.00") & " > 0.25 * h0")
 
-        ElseIf e / mB(0) < -0.55 Then
+        ElseIf e / mH(0) < -0.55 Then
             cMessage = New cMessageJoint
-            cMessage.Message = "Section 5.1.5 (5)   Eccentricity = " & Format(e, "0.00") & " < -0.55 * b0"
+            cMessage.Message = "Section 5.1.5 (5)   Eccentricity = " & Format(e, "0.00") & " < -0.55 * h0"
             mcMessages.Add(cMessage)
-            AddCalcDetails("Section 5.1.5 (5)   Eccentricity = " & Format(e, "0.00") & " < -0.55 * b0")
+            AddCalcDetails("Section 5.1.5 (5)   Eccentricity = " & Format(e, "0.00") & " < -0.55 * h0")
 
         End If
     End Sub
