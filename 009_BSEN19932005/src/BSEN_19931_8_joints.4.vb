@@ -27,7 +27,7 @@ Partial Public Class BSEN_19931_8_joints
             AddCalcDetails("N1.Rd = " & Format(mN_Rd(1) * mcvP, "0.00"))
 
         Else
-            firstCalc = mSectionFactor * fnc_T_FaceYield(1)
+            firstCalc = mSectionFactor * fnc_T_FaceYield_nu(1)
             ' Side-wall resistance for β = 1. It uses the buckling stress mfb and the chord wall
             ' thickness plus any web plate, over a length of 2·h1/sinθ + 10·t. mTheta is in
             ' radians throughout, because Math.Sin and Math.Cos take radians.
@@ -214,7 +214,7 @@ Partial Public Class BSEN_19931_8_joints
     Private Function fnc_ChordShear(ByVal i As Short) As Double
         'Purpose: Get chord shear resistance (rectangular hollow sec. chord, parallel flanges)
         Dim Aplus As Double, M1 As Double
-        Aplus = mFy(0) * mAreaV + 2 * mTpWeb
+        Aplus = mFy(0) * mAreaV
         M1 = Aplus / (Math.Sqrt(3) * Math.Sin(mTheta(i)))
         M1 = M1 / mGammaM5
 
@@ -305,14 +305,14 @@ Partial Public Class BSEN_19931_8_joints
         If BrEff < mN_Rd(1) Then
             mN_Rd(1) = BrEff
             mN_Rd_case(1) = "Brace failure"
+        End If
 
-            ' Punching shear is compared only inside this block. It can set the result only once
-            ' brace failure has already undercut face and shear.
-            If PunchingShear >= 0 Then
-                If PunchingShear < mN_Rd(1) Then
-                    mN_Rd(1) = PunchingShear
-                    mN_Rd_case(1) = "Punching shear"
-                End If
+        ' Punching shear is compared after face, shear and brace failure. It sets the result
+        ' whenever it applies and gives a lower value.
+        If PunchingShear >= 0 Then
+            If PunchingShear < mN_Rd(1) Then
+                mN_Rd(1) = PunchingShear
+                mN_Rd_case(1) = "Punching shear"
             End If
         End If
 
@@ -352,12 +352,12 @@ Partial Public Class BSEN_19931_8_joints
         If BrEff < mN_Rd(2) Then
             mN_Rd(2) = BrEff
             mN_Rd_case(2) = "Brace failure"
+        End If
 
-            If PunchingShear >= 0 Then
-                If PunchingShear < mN_Rd(2) Then
-                    mN_Rd(2) = PunchingShear
-                    mN_Rd_case(2) = "Punching shear"
-                End If
+        If PunchingShear >= 0 Then
+            If PunchingShear < mN_Rd(2) Then
+                mN_Rd(2) = PunchingShear
+                mN_Rd_case(2) = "Punching shear"
             End If
         End If
 
@@ -413,12 +413,12 @@ Partial Public Class BSEN_19931_8_joints
         If BrEff < mN_Rd(1) Then
             mN_Rd(1) = BrEff
             mN_Rd_case(1) = "Effective width"
+        End If
 
-            If PunchingShear >= 0 Then
-                If PunchingShear < mN_Rd(1) Then
-                    mN_Rd(1) = PunchingShear
-                    mN_Rd_case(1) = "Punching shear"
-                End If
+        If PunchingShear >= 0 Then
+            If PunchingShear < mN_Rd(1) Then
+                mN_Rd(1) = PunchingShear
+                mN_Rd_case(1) = "Punching shear"
             End If
         End If
 
@@ -457,12 +457,12 @@ Partial Public Class BSEN_19931_8_joints
         If BrEff < mN_Rd(2) Then
             mN_Rd(2) = BrEff
             mN_Rd_case(2) = "Effective width"
+        End If
 
-            If PunchingShear >= 0 Then
-                If PunchingShear < mN_Rd(2) Then
-                    mN_Rd(2) = PunchingShear
-                    mN_Rd_case(2) = "Punching shear"
-                End If
+        If PunchingShear >= 0 Then
+            If PunchingShear < mN_Rd(2) Then
+                mN_Rd(2) = PunchingShear
+                mN_Rd_case(2) = "Punching shear"
             End If
         End If
 
@@ -502,12 +502,12 @@ Partial Public Class BSEN_19931_8_joints
         If BrEff < mN_Rd(3) Then
             mN_Rd(3) = BrEff
             mN_Rd_case(3) = "Effective width"
+        End If
 
-            If PunchingShear >= 0 Then
-                If PunchingShear < mN_Rd(3) Then
-                    mN_Rd(3) = PunchingShear
-                    mN_Rd_case(3) = "Punching shear"
-                End If
+        If PunchingShear >= 0 Then
+            If PunchingShear < mN_Rd(3) Then
+                mN_Rd(3) = PunchingShear
+                mN_Rd_case(3) = "Punching shear"
             End If
         End If
 
@@ -819,7 +819,7 @@ Partial Public Class BSEN_19931_8_joints
 
         mcMessages = New Collection
 
-        If mIs_TY Then
+        If mIs_TY Or mIs_X Then
             CheckTable7_8_TXY(IsValid)
         ElseIf mIs_Kgap Then
             CheckTable7_8_Kgap(IsValid)
