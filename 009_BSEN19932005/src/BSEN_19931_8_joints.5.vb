@@ -427,6 +427,12 @@ Partial Public Class BSEN_19931_8_joints
                                     End If
                                 End If
 
+                                If mIs_Kgap AndAlso mGap < 0 Then
+                                    Call DisplayError("Gap < zero")
+                                    HaveError = True
+                                    Exit Sub
+                                End If
+
                                 If mIs_2KT Then
                                     If mB(3) = 0 Or mt(3) = 0 Or mH(3) = 0 Then
                                         Call DisplayError("Brace 3 data incomplete")
