@@ -332,7 +332,22 @@ Partial Public Class BSEN_19931_8_joints
             End If
 
 
+            myPen.Dispose()
+            blkpen.Dispose()
+            whtpen.Dispose()
+            myDash_pen.Dispose()
+            myFontBlack.Dispose()
+            myFontBlackBold.Dispose()
+            myFontBlackBoldBig.Dispose()
+
         End With
+
+        rect_member_SolidBrush.Dispose()
+        rect_brace1_SolidBrush.Dispose()
+        rect_brace2_SolidBrush.Dispose()
+        rect_brace3_SolidBrush.Dispose()
+        White_brush.Dispose()
+        bmGraphics.Dispose()
 
         Return mybitmap
     End Function
