@@ -183,7 +183,7 @@ Public Class cArraySorting
             InArr(LoMinHi) = InArr(i)
             InArr(i) = Temp
             i += 1
-            mIterations -= 1
+            mIterations += 1
         Loop
     End Sub
 
@@ -499,7 +499,7 @@ Public Class cArraySorting
                 tmp = arr(i)
                 ' Comparisons bind tighter than Xor, so descending inverts the test and one loop
                 ' serves both orders.
-                If tmp > arr(i + gap) Xor descending Then
+                If (tmp > arr(i + gap) Xor descending) AndAlso tmp <> arr(i + gap) Then
                     arr(i) = arr(i + gap)
                     arr(i + gap) = tmp
                     swaps = True
