@@ -30,9 +30,9 @@ Public Class cBSEN_1993_AngleCheck
     Private mLc_VV As Double
     Private mIsAnnexBB As Boolean = False
     Private mJoint_Bolt_number As Integer
-    Private mJoint_e2 As Integer
-    Private mJoint_d0 As Integer
-    Private mJoint_pitch As Integer
+    Private mJoint_e2 As Double
+    Private mJoint_d0 As Double
+    Private mJoint_pitch As Double
     Private mJointIsBolted As Boolean
     Private mSectionClassification As Integer
     Private mGammaM0 As Double = 1.0
@@ -382,6 +382,7 @@ Public Class cBSEN_1993_AngleCheck
         'Do no checks if lvv = 0 or Muu and Mvv = 0
         If mLc_VV = 0 Or (mMuu_Ed = 0 And mMvv_Ed = 0) Then
             AddCalcDetails("LTB check. Lvv = 0  or no moments applied. No check required")
+            mIR_6_54 = 0
         Else
             ' get the BS5950 b.2 LTB values
             BS5950_B_2_LTB()
@@ -431,8 +432,7 @@ Public Class cBSEN_1993_AngleCheck
             S1 = "     " & mIRtermN.ToString("0.00")
             a = mIRtermN
         End If
-        ' mIR_6_54 stays at its previous value, 0 on a fresh instance, when the LTB check is
-        ' skipped, and the section ratio then governs.
+        ' mIR_6_54 is 0 when the LTB check is skipped, and the section ratio then governs.
         mIRtermMu = Math.Max(mIR_6_12_uu, mIR_6_54)
         S2 = S1 & "          " & mIRtermMu.ToString("0.00")
         a = a + mIRtermMu
@@ -484,7 +484,7 @@ Public Class cBSEN_1993_AngleCheck
         bending_1 = -mMuu_Ed * factor_to_m / mS.EC_Wel_uu1 'sign
         bending_2 = -mMuu_Ed * factor_to_m / mS.EC_Wel_uu2 'sign
         fby = -mMvv_Ed * factor_to_m / mS.EC_Wel_vv1 'sign
-        Dim fby2 As Double = mMvv_Ed * factor_to_m / mS.EC_Wel_vv2 'sign
+        Dim fby2 As Double = -mMvv_Ed * factor_to_m / mS.EC_Wel_vv2 'sign
 
         'sum of stresses at 1 and 2.  sign convention used is tension -ve
         mf_1 = fax + bending_1 + fby
