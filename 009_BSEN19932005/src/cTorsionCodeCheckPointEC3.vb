@@ -383,14 +383,13 @@ Public Class cTorsionCodeCheckPointEC3
             mClassF = 4
         End If
 
-        ' Plastic or elastic moduli are chosen from the flange class alone. The web class only
-        ' affects the Class 4 flag.
-        If mClassF <= 2 Then
+        ' Plastic or elastic moduli are chosen from the worse of the flange and web classes.
+        If mClassF <= 2 And mClassW <= 2 Then
             mWy = mS.Wply
         Else
             mWy = mS.Wely
         End If
-        If mClassF <= 2 Then
+        If mClassF <= 2 And mClassW <= 2 Then
             mWz = mS.Wplz
         Else
             mWz = mS.Welz
@@ -424,8 +423,8 @@ Public Class cTorsionCodeCheckPointEC3
 
         '. SCI-P385-4.4.3
         IR_PI_y = (Myed / mMyRd) ^ 2.0#
-        IR_PI_w = mMwed / mMwRd
-        IR_PI_z = mMzed / mMzRd
+        IR_PI_w = System.Math.Abs(mMwed) / mMwRd
+        IR_PI_z = System.Math.Abs(mMzed) / mMzRd
         IR_PI = IR_PI_y + IR_PI_w + IR_PI_z
 
         AddCalcDetails("P385 plastic interaction (3.1.2)")
@@ -588,9 +587,9 @@ Public Class cTorsionCodeCheckPointEC3
         X_LT = System.Math.Min(X_LT, 1.0#)
 
         lambda_bar_LT = System.Math.Sqrt(mS.Wply * mFy / mMcr)
-        ' This second pass uses the rolled-section form with λ̄.LT,0 = 0.4 and β = chi_LT, and
+        ' This second pass uses the general form with λ̄.LT,0 = lambda_LT_0 and β = chi_LT, and
         ' only its result feeds Mb.Rd.
-        phi_LT = 0.5 * (1.0# + alpha_LT * (lambda_bar_LT - 0.4) + chi_LT * lambda_bar_LT ^ 2.0#)
+        phi_LT = 0.5 * (1.0# + alpha_LT * (lambda_bar_LT - lambda_LT_0) + chi_LT * lambda_bar_LT ^ 2.0#)
         X_LT_mod = 1.0# / (phi_LT + System.Math.Sqrt(phi_LT ^ 2.0# - chi_LT * lambda_bar_LT ^ 2.0#))
         X_LT_mod = System.Math.Min(X_LT_mod, 1.0#)
         X_LT_mod = System.Math.Min(X_LT_mod, 1.0# / lambda_bar_LT ^ 2.0#)
@@ -617,13 +616,13 @@ Public Class cTorsionCodeCheckPointEC3
 
         'Calculate IR for LTB
         IR_LTB_y = Myed / mMbRd
-        IR_LTB_z = mCmz * mMzed / mMzRd
+        IR_LTB_z = mCmz * System.Math.Abs(mMzed) / mMzRd
         ' kw = 0.7 − 0.2·Mw/MwRd and kzw = 1 − Mz/MzRd.
-        mkwLTB = 0.7 - 0.2 * mMwed / mMwRd
-        mkzwLTB = 1.0# - mMzed / mMzRd
+        mkwLTB = 0.7 - 0.2 * System.Math.Abs(mMwed) / mMwRd
+        mkzwLTB = 1.0# - System.Math.Abs(mMzed) / mMzRd
         ' ka grows without limit as My.Ed approaches Mcr, e.g. My.Ed = 0.5·Mcr gives ka = 2.
         mkaLTB = 1.0# / (1.0# - (Myed / mMcr))
-        IR_LTB_w = mkwLTB * mkzwLTB * mkaLTB * mMwed / mMwRd
+        IR_LTB_w = mkwLTB * mkzwLTB * mkaLTB * System.Math.Abs(mMwed) / mMwRd
         IR_LTB = IR_LTB_y + IR_LTB_z + IR_LTB_w
 
         AddCalcDetails("1993-6 Appx A")
@@ -718,13 +717,13 @@ Public Class cTorsionCodeCheckPointEC3
                 ' Reduces the plastic shear resistance for torsional shear stress, e.g. τ = 50 MPa
                 ' at fy = 355 gives √(1 − 50/256.2) = 0.897. A stress above 1.25·fy/√3 makes the
                 ' root NaN.
-                a = System.Math.Sqrt(1.0# - mTt_StV / (1.25 * mFy / System.Math.Sqrt(3.0#)))
+                a = System.Math.Sqrt(1.0# - System.Math.Abs(mTt_StV) / (1.25 * mFy / System.Math.Sqrt(3.0#)))
             Case "["
                 mTt_Warp = -mEyoung * (mS.AISCtorsion_Sw2) * mP3 / mS.tweb
-                a = System.Math.Sqrt(1.0# - mTt_StV / (1.25 * mFy / System.Math.Sqrt(3.0#))) - mTt_Warp / (mFy / System.Math.Sqrt(3.0#))
+                a = System.Math.Sqrt(1.0# - System.Math.Abs(mTt_StV) / (1.25 * mFy / System.Math.Sqrt(3.0#))) - System.Math.Abs(mTt_Warp) / (mFy / System.Math.Sqrt(3.0#))
         End Select
 
-        ' A negative φ' makes τ negative and pushes a above 1, so this cap keeps VRd no greater
+        ' The stresses enter as magnitudes, so a is at most 1 and this cap keeps VRd no greater
         ' than Vpl.Rd.
         If a < 1 Then
             mVRd = a * mVPlRd
@@ -784,7 +783,7 @@ Public Class cTorsionCodeCheckPointEC3
                         X_w = 0.83 / lambda_w_bar
                     End If
                 Else
-                    If lambda_w_bar < 0.83 Then
+                    If lambda_w_bar < 0.83 / mNeta Then
                         X_w = mNeta
                     Else
                         X_w = 0.83 / lambda_w_bar
@@ -796,11 +795,10 @@ Public Class cTorsionCodeCheckPointEC3
                 AddCalcDetails("EN 1993-1-5 5.3(3) (5.3).   " & mchrLambda & "bar_w = " & Format(lambda_w_bar, "0.00") & "     Xw = " & Format(X_w, "0.00"))
 
 
-                ' This replaces the torsion-reduced mVRd from above, so the torsion reduction only
-                ' governs webs within the slenderness limit.
-                a = System.Math.Min(X_w, mNeta) * mFy * Av / System.Math.Sqrt(3.0#) / 1.0#
+                ' The lesser of this and the torsion-reduced mVRd from above governs.
+                a = System.Math.Min(X_w, mNeta) * mFy * c * mS.tweb / System.Math.Sqrt(3.0#) / 1.0#
                 'EC3-1-5 5.1(2)
-                mVRd = a
+                mVRd = System.Math.Min(mVRd, a)
 
             Else
                 AddCalcDetails("web hw/t = " & Format(h_w, "0.0") & "< hw/t lim = " & Format(h_tw, "0.00") & "  Check not required.")
