@@ -51,7 +51,9 @@ Partial Public Class frmAngleMain
 			cboSection.Text = "British"
 			TabControl1.SelectedIndex = 0
 		Catch ex
-			ex.InnerException.ToString()
+			MsgBox(ex.ToString)
+			IsInitializing = False
+			Exit Sub
 		End Try
 		IsInitializing = False
 		lstSections.SelectedIndex = 1
@@ -108,6 +110,7 @@ Partial Public Class frmAngleMain
 		' The section must exist first, because the grade lookup below needs its thickness to pick
 		' Fy and Fu.
 		Call CreateSection()
+		If Not mSectionFound Then Exit Sub
 		If Not mIsUserFy Then
 			Dim s As New cSteelYield
 			s.Grade = mGrade
@@ -125,8 +128,10 @@ Partial Public Class frmAngleMain
 		' was.
 		mIsCodeChecked = True
 	End Sub
+	Private mSectionFound As Boolean
 	Private Sub CreateSection()
 		Dim s As String
+		mSectionFound = True
 		mS = New cSectionAngle
 		If mIsUserSection Then
 			mS.Depth = CSng(Val(txtUserData_D.Text))
@@ -142,7 +147,9 @@ Partial Public Class frmAngleMain
 			Try
 				mS = modAngleSectionPropertiesData.SectionByID(CStr(lstSections.SelectedItem.ToString))
 			Catch ex2 As Exception
-				MsgBox(lstSections.SelectedItem.ToString.Trim & vbCrLf & ex2.ToString)
+				MsgBox(Trim(CStr(lstSections.SelectedItem)) & vbCrLf & ex2.ToString)
+				mSectionFound = False
+				Exit Sub
 			End Try
 			lblSection.Text = mS.ID
 		End If
