@@ -383,6 +383,7 @@ NEXTK:      Next
                 Next
             Next
             'print displacement array
+            sysdis(0) = 0
             For k = 1 To mnodes
                 For bar2 = 1 To 3
                     temp = membrel(3 * k + bar2 - 3)
