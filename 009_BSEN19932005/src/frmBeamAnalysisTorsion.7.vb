@@ -177,6 +177,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         End If
 
         mcLoads = New Collection
+        On Error GoTo LoadRead_Err
         acc = LineInput(fn)
 
         For i = 1 To acc
@@ -194,6 +195,7 @@ Partial Friend Class frmBeamAnalysisTorsion
             ' Add fail part way through the read.
             mcLoads.Add(w, w.Index)
         Next i
+        On Error GoTo 0
 
         FileClose(fn)
 
@@ -221,6 +223,13 @@ Partial Friend Class frmBeamAnalysisTorsion
             Recalculate_All()
             m_MruList.Add(fname)
         End If
+        Exit Function
+
+LoadRead_Err:
+        FileClose(fn)
+        mcLoads = New Collection
+        RestoreLoadData = False
+        MsgBox("File is incompatible with this application.", MsgBoxStyle.Critical, "DATA ERROR")
 
     End Function
 
@@ -270,7 +279,7 @@ Partial Friend Class frmBeamAnalysisTorsion
         ' down.
         If PrintCalcSheetHeaderNET(mRegisteredUser, e, False) = True Then
             llspaceY = 180
-        Else : Exit Sub
+        Else : fReg.Dispose() : fBold.Dispose() : Exit Sub
         End If
 
         ' Result arrays run from 1 to i_points.
@@ -324,7 +333,9 @@ Partial Friend Class frmBeamAnalysisTorsion
         e.Graphics.DrawString(Format(SF_tot(1), "0.00"), fReg, Brushes.Black, post_x4, llspaceY)
         e.Graphics.DrawString(Format(SF_tot(i_points), "0.00"), fReg, Brushes.Black, pBox1.X + pBox1.Width, llspaceY)
         pBox1.Y = txtUy
-        e.Graphics.DrawImage(ShearForceBMP(pBox1.Width, pBox1.Height, True), pBox1)
+        Using sfImg As Image = ShearForceBMP(pBox1.Width, pBox1.Height, True)
+            e.Graphics.DrawImage(sfImg, pBox1)
+        End Using
 
 
         'spacing between net graphical results and max disp results----
@@ -357,7 +368,9 @@ Partial Friend Class frmBeamAnalysisTorsion
         e.Graphics.DrawString(Format(BM_tot(1), "0.00"), fReg, Brushes.Black, post_x4, llspaceY)
         e.Graphics.DrawString(Format(BM_tot(i_points), "0.00"), fReg, Brushes.Black, pBox1.X + pBox1.Width, llspaceY)
         pBox1.Y = txtUy
-        e.Graphics.DrawImage(BendingMomentBMP(pBox1.Width, pBox1.Height, True, True), pBox1)
+        Using bmImg As Image = BendingMomentBMP(pBox1.Width, pBox1.Height, True, True)
+            e.Graphics.DrawImage(bmImg, pBox1)
+        End Using
 
         'spacing between net graphical results and max disp results----
         llspaceY = txtUy + pBox1.Height
@@ -399,6 +412,8 @@ Partial Friend Class frmBeamAnalysisTorsion
 
         llspaceY = llspaceY + yinc
 
+        fReg.Dispose()
+        fBold.Dispose()
 
     End Sub
 
@@ -515,6 +530,8 @@ Partial Friend Class frmBeamAnalysisTorsion
             ' Removing the only load goes through the full clear rather than leaving an empty
             ' collection.
             cmd_clear_loads_Click()
+        ElseIf mgrdLoading_row >= mcLoads.Count Then
+            Beep()
         Else
             ' Collection positions start at 1 and grid rows at 0. The row is the one last recorded
             ' by a cell or row header click.
