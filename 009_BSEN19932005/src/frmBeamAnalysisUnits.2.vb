@@ -372,8 +372,10 @@ line1277:
                 n1 = 3 * NLD(K, 1) - 3 + NLD(K, 2)
                 n1 = disp(n1)
                 ' Loads at the same node and direction were merged earlier, so plain assignment is
-                ' used here.
-                bp(n1) = NLD(K, 3)
+                ' used here. A load on a restrained dof goes straight to the support.
+                If n1 <> 0 Then
+                    bp(n1) = NLD(K, 3)
+                End If
             Next K
 
             For K = 1 To NMLD
