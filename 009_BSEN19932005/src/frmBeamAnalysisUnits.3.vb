@@ -168,6 +168,7 @@ Partial Friend Class frmBeamAnalysisUnits
 
         ' Get the members
         ' 1st is the number of loads
+        On Error GoTo CloseFile
         numLoads = CShort(LineInput(Fnum))
         ' Each load takes eight lines in the same order as SaveLoadData. Index is used as the
         ' collection key, so two loads with the same Index make Add fail.
@@ -185,7 +186,10 @@ Partial Friend Class frmBeamAnalysisUnits
             ' Add the item to the collection.
             mcLoads.Add(newLoad, newLoad.Index)
         Next i
+CloseFile:
         FileClose(Fnum)
+        If Err.Number > 0 Then Err.Raise(Err.Number, , Err.Description)
+        On Error GoTo 0
 
         ' Show the loads on the grid
         LoadGridFromCollection()
@@ -269,6 +273,8 @@ Partial Friend Class frmBeamAnalysisUnits
             ' If the header does not print, nothing else on the page is drawn.
             y = 180
         Else
+            newFont.Dispose()
+            boldFont.Dispose()
             Exit Sub
         End If
         ' Get the max abs deflection
@@ -404,6 +410,8 @@ Partial Friend Class frmBeamAnalysisUnits
         ' ==== SECTION CAPACITY INTERACTION RATIOS ==============================================
         mCallingObject.PrintCodeCheckInterActionRatios(e, y)
 
+        newFont.Dispose()
+        boldFont.Dispose()
         Exit Sub
 
 
