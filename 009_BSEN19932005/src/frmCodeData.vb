@@ -26,7 +26,9 @@ Public Class frmCodeData
     Sub mnuCopy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCopy.Click
         My.Computer.Clipboard.Clear()
         ' Clipboard.SetText throws if the text box is empty.
-        My.Computer.Clipboard.SetText(txtData.Text)
+        If Not String.IsNullOrEmpty(txtData.Text) Then
+            My.Computer.Clipboard.SetText(txtData.Text)
+        End If
     End Sub
 
     Public Sub mnuDone_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuDone.Click
@@ -86,6 +88,7 @@ Public Class frmCodeData
 
         RemoveHandler PrintDoc.PrintPage, AddressOf Print_Output
         StringToPrint.Close()
+        printFont.Dispose()
     End Sub
 
     Sub Print_Output(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
