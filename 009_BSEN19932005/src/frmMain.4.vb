@@ -40,7 +40,7 @@ Partial Friend Class frmMain
 			
 			' Every following ReadLine must match the saved line order exactly. A missing or extra
 			' line shifts all later values.
-			If SectionRecord = True And mIsUserSection = False Then
+			If SectionRecord = True Then
 				' The library index is set first because changing it reloads lstSections. The
 				' section name can only be found after that reload.
 				cboSectionsFile.SelectedIndex = myReader.ReadLine.Trim() 'Section list
@@ -78,9 +78,8 @@ Partial Friend Class frmMain
 				
 			End If
 			
-			' This branch runs for files without "v2", and also whenever a user section is
-			' current.
-			If SectionRecord = False Or mIsUserSection = True Then
+			' This branch runs for files without "v2".
+			If SectionRecord = False Then
 				
 				With S1
 					.UserDescription = myReader.ReadLine.Trim() 'UserDescription
@@ -184,6 +183,7 @@ Partial Friend Class frmMain
         ff = FreeFile()
         FileOpen(ff, fname, OpenMode.Input)
 
+        Try
         AA = LineInput(ff)
         If InStr(AA, "BSEN_1993") <= 0 Then
             Dim Cmsg As String
@@ -238,6 +238,10 @@ Partial Friend Class frmMain
         mVsd = LineInput(ff).Trim
         mLoadUnits = LineInput(ff).Trim
         mSteelThicknesscode = LineInput(ff).Trim
+        Catch
+            FileClose(ff)
+            Throw
+        End Try
 
         ' closing open files
 
