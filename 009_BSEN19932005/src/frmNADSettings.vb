@@ -194,14 +194,14 @@ Friend Class frmNADSettings
 		Call Checkdata(DataError)
 		' Validation comes first, so nothing is saved or passed on while any value is invalid.
 		If DataError Then Exit Sub
-		SaveSetting("EC3_2005", "NAD", "GammaM0", CStr(mGammaM0))
-		SaveSetting("EC3_2005", "NAD", "GammaM1", CStr(mGammaM1))
-		SaveSetting("EC3_2005", "NAD", "GammaM5", CStr(mGammaM5))
-		SaveSetting("EC3_2005", "NAD", "Neta", CStr(mNeta))
-		SaveSetting("EC3_2005", "NAD", "aLT_a", CStr(mAlphaLT_a))
-		SaveSetting("EC3_2005", "NAD", "aLT_b", CStr(mAlphaLT_b))
-		SaveSetting("EC3_2005", "NAD", "aLT_c", CStr(mAlphaLT_c))
-		SaveSetting("EC3_2005", "NAD", "aLT_d", CStr(mAlphaLT_d))
+		SaveSetting("EC3_2005", "NAD", "GammaM0", mGammaM0.ToString(System.Globalization.CultureInfo.InvariantCulture))
+		SaveSetting("EC3_2005", "NAD", "GammaM1", mGammaM1.ToString(System.Globalization.CultureInfo.InvariantCulture))
+		SaveSetting("EC3_2005", "NAD", "GammaM5", mGammaM5.ToString(System.Globalization.CultureInfo.InvariantCulture))
+		SaveSetting("EC3_2005", "NAD", "Neta", mNeta.ToString(System.Globalization.CultureInfo.InvariantCulture))
+		SaveSetting("EC3_2005", "NAD", "aLT_a", mAlphaLT_a.ToString(System.Globalization.CultureInfo.InvariantCulture))
+		SaveSetting("EC3_2005", "NAD", "aLT_b", mAlphaLT_b.ToString(System.Globalization.CultureInfo.InvariantCulture))
+		SaveSetting("EC3_2005", "NAD", "aLT_c", mAlphaLT_c.ToString(System.Globalization.CultureInfo.InvariantCulture))
+		SaveSetting("EC3_2005", "NAD", "aLT_d", mAlphaLT_d.ToString(System.Globalization.CultureInfo.InvariantCulture))
 		' The values are set on frmMain before RunCodeCheck, so the rerun uses them.
 		With frmMain
             .GammaM0 = mGammaM0
