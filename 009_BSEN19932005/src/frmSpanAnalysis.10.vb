@@ -7,7 +7,7 @@ Partial Public Class frmSpanAnalysis
         Try
             Dim mod_Ax As Double, mod_Ibend As Double, cBm As cBeam
             Dim Scale As Double
-            If tabSection.TabPages(0).Focus = True Then
+            If tabSection.SelectedIndex = 0 Then
                 ' Scale stays 0 for any unit code other than SI or US. That leaves Ax and Ibend at
                 ' 0, and the run then reports those spans as having no section.
                 If mUnits = "SI" Then Scale = 1
@@ -381,8 +381,12 @@ Partial Public Class frmSpanAnalysis
             X1 = CDbl(e.NewValue - 1) / hscCursor.Maximum * .Width - 1
             If X1 <= 0 Then X1 = 0
             Lg.DrawLine(penRed, CSng(X1), CSng(0), CSng(X1), CSng(.Height))
+            Lg.Dispose()
+            penRed.Dispose()
 
+            Dim oldImage As Image = .Image
             .Image = bmp
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End With
         ' This is the cursor position in the beam's length units. A scroll value of 50 out of a
         ' maximum of 100 on a beam 19 long gives 9.5.
