@@ -525,6 +525,8 @@ Partial Public Class frmSpanAnalysis
                 End If
             End If
         Next
+        Font.Dispose()
+        FontTitle.Dispose()
     End Sub
 
     Private Sub PrintOutput(ByVal IsPrintPreview As Boolean)
