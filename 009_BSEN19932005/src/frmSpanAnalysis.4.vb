@@ -55,6 +55,8 @@ Partial Public Class frmSpanAnalysis
                 yPos = 180
             Else
                 ' Returning without setting HasMorePages ends the print job at this page.
+                printFont.Dispose()
+                boldFont.Dispose()
                 Exit Sub
             End If
 
@@ -153,6 +155,8 @@ Partial Public Class frmSpanAnalysis
         If yPos >= 0.5 * e.MarginBounds.Bottom Then
             e.HasMorePages = True
             mPageCount = mPageCount + 1
+            printFont.Dispose()
+            boldFont.Dispose()
             Exit Sub
             'otherwise print the reactions in the current print page
         Else
@@ -214,6 +218,8 @@ Partial Public Class frmSpanAnalysis
             mPageCount = 0
 
         End If
+        printFont.Dispose()
+        boldFont.Dispose()
 
     End Sub
     '
@@ -261,6 +267,7 @@ Partial Public Class frmSpanAnalysis
         End Select
         ' The line advances even for a Key outside 1 to 4, leaving a blank row.
         y = y + LineHeight
+        PrintFont.Dispose()
     End Sub
     '
     '
@@ -454,8 +461,8 @@ Partial Public Class frmSpanAnalysis
         ' True here, so the caller must start it False.
         For Each ld1 In col
             ' Loads from LoadCollectionFromGrid have Index = grid row + 1, so grid row 0 is
-            ' reported as Row 2.
-            row = ld1.Index + 1                          'row of grid
+            ' reported as Row 1.
+            row = ld1.Index                              'row of grid
             Select Case ld1.Key
                 Case 1, 2                                   'point or moment
                     ' Bounds are inclusive, so a = 0 and a = spanL both pass.
