@@ -118,7 +118,7 @@ Partial Public Class frmSpanAnalysis
               g.FillRectangle(Hatchbrush, r)
             Else
               ' Negative loads are mirrored below the beam line.
-              r.Y = (-r.Y)
+              r.Y = 0
               g.FillRectangle(Hatchbrush, r)
             End If
 
@@ -155,7 +155,7 @@ Partial Public Class frmSpanAnalysis
     j = 4 'start the numbering 4 pixels from the left of the beam
     iLoad = 0
     g.DrawString("1", fnt, Brushes.Black, j, iLoad)
-    For iSpan = 2 To colBeams.Count
+    For iSpan = 2 To mNumbSpans
       j += colBeams(iSpan - 1).span * sx
       g.DrawString(CStr(iSpan), fnt, Brushes.Black, j + 4, iLoad)
     Next
@@ -237,6 +237,9 @@ Partial Public Class frmSpanAnalysis
       End Select
     End If
 
+    fnt.Dispose() : dimBrush.Dispose() : Hatchbrush.Dispose() : ArrowBrush.Dispose()
+    penOutLine.Dispose() : penArrow.Dispose() : penThinArrow.Dispose() : penDim.Dispose() : penLine.Dispose()
+    g.Dispose()
     Return tmpBMP
 
   End Function
