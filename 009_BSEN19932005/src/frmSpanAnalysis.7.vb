@@ -12,6 +12,8 @@ Partial Public Class frmSpanAnalysis
         Dim objBeam As cBeam, i As Short
         ff = FreeFile()
         FileOpen(ff, fname, OpenMode.Input)
+        Dim str() As String
+        Try
         ' File layout: header line, units, span count, five span lengths, five beam property
         ' lines, ckey, then the load fields.
         tmp = LineInput(ff) ' 1 = BS589
@@ -30,7 +32,7 @@ Partial Public Class frmSpanAnalysis
         ' Each property line needs at least four comma-separated fields (ax, Ibend, description,
         ' notes). Fewer raises an index error, and a comma inside the description shifts the
         ' notes.
-        Dim str() As String = tmp.Split(",")
+        str = tmp.Split(",")
         ' The beam ends are numbered as 1,2,3 etc left to right over the supports
         mcBeams(1).ax = Val(str(0))
         mcBeams(1).Ibend = Val(str(1))
@@ -77,7 +79,9 @@ Partial Public Class frmSpanAnalysis
 
         ' Drops the leading comma left by the first join.
         strLoads = strLoads.Substring(1)
-        FileClose(ff)
+        Finally
+            FileClose(ff)
+        End Try
 
         str = strLoads.Split(",")
         ' These defaults (992 to 995) mean "marker not found". Every later test treats an index of
