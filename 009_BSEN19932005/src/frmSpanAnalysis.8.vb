@@ -644,7 +644,7 @@ Partial Public Class frmSpanAnalysis
                         End If
                     Next
                 Case 3, 4
-                    If load.UDL1 = 0 And load.UDL2 = 0 Then Continue For
+                    If load.UDL1 = 0 And (load.Key = 3 Or load.UDL2 = 0) Then Continue For
                     For i = 1 To mNumbNodesTotal - 1                                  ' --- UDL OR TRAPEZOIDAL UDL
                         ' A distributed load from a to c gets one row for every element its range
                         ' overlaps: the element it starts in, each element it fully covers, and
