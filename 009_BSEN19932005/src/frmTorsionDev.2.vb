@@ -27,6 +27,7 @@ Partial Public Class frmTorsionDev
     Public WithEvents Label6 As System.Windows.Forms.Label
     Public WithEvents cmdHelpB3 As System.Windows.Forms.Button
     Public WithEvents cmdHelpChannels As System.Windows.Forms.Button
+    Private mIsClass4Section As Boolean
 
 
 #Region "Properties"
@@ -191,6 +192,10 @@ Partial Public Class frmTorsionDev
 
             'output to text file - displayed on logging tab
             CalculateResults()
+            If mIsClass4Section Then
+                Cursor = Cursors.Default
+                Exit Sub
+            End If
 
             'create integer array for IR results
             ReDim ArrayIRmax(UBoundFiniteElement, 2)
@@ -215,20 +220,26 @@ Partial Public Class frmTorsionDev
             'create top ten IR values collection for display
             mcolIRTopTen = New Collection
             i = 1
-            Do
+            Do While i <= 10 AndAlso i <= UBoundFiniteElement
                 pt = New cTorsionCodeCheckPointEC3
                 ' CStr turns the stored Double key, e.g. 7.0, into "7", which matches the string
                 ' key used when the point was added.
                 pt = mcolCheckPoints(CStr(ArrayIRmax(i, 2)))
                 mcolIRTopTen.Add(pt)
                 i = i + 1
-            Loop Until i > 10
+            Loop
 
-            ' These are the UK factors from CalculateResults and do not follow mLoadUnits, e.g. a
-            ' moment of 2500000 × 0.000001 = 2.50 kNm.
-            dMultiplierL = 1
-            dMultiplierP = 0.001
-            dMultiplierM = 0.000001
+            ' These follow mLoadUnits as in CalculateResults, e.g. a UK moment of
+            ' 2500000 × 0.000001 = 2.50 kNm.
+            If mLoadUnits = "UK" Then
+                dMultiplierL = 1
+                dMultiplierP = 0.001
+                dMultiplierM = 0.000001
+            Else
+                dMultiplierP = 1
+                dMultiplierL = 1 / 12
+                dMultiplierM = 1 / 12
+            End If
             LoaddgvTopTen(dMultiplierL, dMultiplierM, dMultiplierP)
 
             Cursor = Cursors.Default
@@ -315,7 +326,7 @@ Partial Public Class frmTorsionDev
             'output to text file - displayed on logging tab
             CalculateResults()
             ' The details button is only enabled after a run on valid data.
-            Me.btnViewCalcDetails.Enabled = True
+            Me.btnViewCalcDetails.Enabled = Not mIsClass4Section
 
         End If
 
@@ -356,6 +367,7 @@ Partial Public Class frmTorsionDev
 
         ' The text is reset on each run; AddCalcDetails only appends.
         mCalcDetails = ""
+        mIsClass4Section = False
 
         AddCalcDetails("Section = " & mS.UserDescription)
         AddCalcDetails("Units: Length mm, Moment kNm, Force kN, Stress MPa (N/mm2), " & mchrPhi & " rad, mm")
@@ -411,10 +423,12 @@ Partial Public Class frmTorsionDev
             mMbRd = pt.MbRd
             mMcr = pt.Mcr
 
-            ' Stopping here leaves the later points uncalculated and skips filling txtCalcDetails
-            ' and the results grid.
+            ' Stopping here leaves the later points uncalculated, clears txtCalcDetails and skips
+            ' the results grid.
             If pt.IsClass4 Then
                 MsgBox("The section classification is class 4. Sections need to be class 1, 2 or 3 for use with this program", MsgBoxStyle.Critical, "Classification Error")
+                mIsClass4Section = True
+                txtCalcDetails.Text = ""
                 Exit Sub
             End If
 
