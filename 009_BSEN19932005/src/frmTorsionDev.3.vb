@@ -117,10 +117,13 @@ Partial Public Class frmTorsionDev
                 chkpt.Myed = Val(DGV_GetCellContents(dgvFlexPoints, lngR, 1)) * cfM
                 chkpt.Vyed = Val(DGV_GetCellContents(dgvFlexPoints, lngR, 2)) * cfP
                 chkpt.key = lngR + 1
-                ' Check points are keyed by their X distance, so two grid rows with the same X
-                ' make Collection.Add throw an ArgumentException and stop the rebuild part way
-                ' through.
-                mcolCheckPoints.Add(chkpt, chkpt.Xdistance)
+                ' Check points are keyed by their X distance. A row whose X distance is already
+                ' used as a key is added without a key.
+                If mcolCheckPoints.Contains(CStr(chkpt.Xdistance)) Then
+                    mcolCheckPoints.Add(chkpt)
+                Else
+                    mcolCheckPoints.Add(chkpt, chkpt.Xdistance)
+                End If
             End If
             lngR += 1
         Next
@@ -401,6 +404,7 @@ Partial Public Class frmTorsionDev
 
         iFile = FreeFile()
         FileOpen(iFile, fname, OpenMode.Input)
+        Try
 
         strEC3ver = LineInput(iFile)
         ' Files without "v1" hold Fy as text where the grade index would be, and have no Cmz line.
@@ -467,7 +471,9 @@ Partial Public Class frmTorsionDev
 
 
         End While
-        FileClose(iFile)
+        Finally
+            FileClose(iFile)
+        End Try
 
         ' The image and list indices are taken directly from mLoadCase. Only cases 3 and 5 let the
         ' user enter alpha L.
@@ -482,7 +488,7 @@ Partial Public Class frmTorsionDev
                     lblAlphaL.Enabled = True
                     txtAlphaL.Enabled = True
                 Else
-                    lblAlphaL.Enabled = True
+                    lblAlphaL.Enabled = False
                     txtAlphaL.Enabled = False
                 End If
             End If
@@ -712,6 +718,8 @@ Partial Public Class frmTorsionDev
         e.Graphics.DrawString(General1.Footer2, fnt, Brushes.Black, Xpos0, yp)
         yp = yp + grLineHeight
         e.Graphics.DrawString(General1.Footer3, fnt, Brushes.Black, Xpos0, yp)
+        fnt.Dispose()
+        fntB.Dispose()
 
 
     End Sub
