@@ -66,7 +66,7 @@ Partial Public Class frmTorsionDev
         y = y + yPitch
 
         e.Graphics.DrawString("The torsion design load is Case " & mLoadCase, fnt, Brushes.Black, x1, y)
-        e.Graphics.DrawString("The beam span, L = " & mSpanTorsion.ToString("0") & " " & strSpanUnits, fnt, Brushes.Black, x4, y)
+        e.Graphics.DrawString("The beam span, L = " & (mSpanTorsion * c_yDepth).ToString("0") & " " & strSpanUnits, fnt, Brushes.Black, x4, y)
         y = y + yPitch
         e.Graphics.DrawString("Torque  = " & (mTorque * i).ToString("##,##0.00") & " " & strMomentUnits, fnt, Brushes.Black, x1, y)
         ' Cases 3 and 5 print mZtorque as alpha.L, and cases 1 and 7 print the full span. Every
@@ -96,6 +96,8 @@ Partial Public Class frmTorsionDev
         Catch
 
         End Try
+        fnt.Dispose()
+        fntb.Dispose()
 
     End Sub
     ''' <summary>
@@ -317,7 +319,7 @@ Partial Public Class frmTorsionDev
 
         y = y + yPitch * 2
 
-        line1 = "Values of Mz.Ed and Mw.Ed at point x along the beam " & vbCrLf & "are derived from the torsion derivatives."
+        line1 = "Values of Mz.Ed and Mw.Ed at point x along the beam "
         line2 = "are derived from the torsion derivatives."
         line3 = "Mz.Ed(x) = " & mchrPhi & "(x)(rad) * My.Ed(x)"
         line4 = "Mw.Ed(x) = E.Iflange." & mchrPhi & "''(x).(h-tf)/2    where Iflange approx = Iz/2 "
@@ -397,6 +399,8 @@ Partial Public Class frmTorsionDev
 
             End Try
         End If
+        fnt.Dispose()
+        fntb.Dispose()
 
 
     End Sub
