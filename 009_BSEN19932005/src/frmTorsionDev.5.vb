@@ -56,9 +56,11 @@ Partial Public Class frmTorsionDev
         mREverseOrder = False
         nCount = LoadSectionsComboBoxByShape(mSelectedShape, Me.cboSections, mREverseOrder)
 
-        ' At least one section must have loaded, since selecting index 0 of an empty list raises
-        ' an exception.
-        Me.cboSections.SelectedIndex = 0
+        ' Index 0 is selected only when a section loaded, since selecting index 0 of an empty list
+        ' raises an exception.
+        If nCount > 0 Then
+            Me.cboSections.SelectedIndex = 0
+        End If
         ' The chosen file name is stored in the user's settings so it persists between runs.
         SaveSetting("SpanAnalysis", "Sectionfile", "datafile", Me.cboSectionFile.Text)
 
