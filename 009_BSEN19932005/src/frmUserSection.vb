@@ -364,6 +364,11 @@ Partial Public Class frmUserSection
         'Create graphics object and clear it to white
         objdrawing = System.Drawing.Graphics.FromImage(myBitmap)
         objdrawing.Clear(Color.White)
+        If sectdepth <= 0 Then
+            objdrawing.Dispose()
+            DrawSectionBMP = myBitmap
+            Exit Function
+        End If
 
         ' Set after the bitmap is created, so only drawing failures are caught. After the message
         ' the function returns Nothing and Pic_draw shows no image.
@@ -523,8 +528,17 @@ Partial Public Class frmUserSection
                     drawFont.Dispose()
                     drawBrush.Dispose()
                 End If
+                mypen2.Dispose()
         End Select
 
+        objdrawing.Dispose()
+        mypen.Dispose()
+        drawFont.Dispose()
+        drawBrush.Dispose()
+        myBrushA.Dispose()
+        myBrushR.Dispose()
+        myBrushG.Dispose()
+        myBrushW.Dispose()
         DrawSectionBMP = myBitmap
         Exit Function
 
@@ -588,12 +602,15 @@ Errhand:
         lblSectID.Text = ItemText
         SetScreen()
 
+        Dim OldImage As System.Drawing.Image = Pic_draw.Image
         Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+        If OldImage IsNot Nothing AndAlso OldImage IsNot Pic_draw.Image Then OldImage.Dispose()
 
     End Sub
 
     Private Sub txtIn_TextChanged(ByVal index As Short)
         If IsInitializing Then Exit Sub
+        Dim OldImage As System.Drawing.Image = Pic_draw.Image
         ' Only the four dimension fields redraw the preview.
         Select Case index
             Case 1, 2
@@ -603,6 +620,7 @@ Errhand:
                     Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
                 End If
         End Select
+        If OldImage IsNot Nothing AndAlso OldImage IsNot Pic_draw.Image Then OldImage.Dispose()
 
     End Sub
 
