@@ -33,10 +33,12 @@ Module modAngleSectionPropertiesData
             FileOpen(lReadFile, fname, OpenMode.Input)
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "File loading error")
+            lFileError = True
+            Exit Sub
         End Try
         Cursor.Current = Cursors.WaitCursor
         I = 0
-        Do
+        Do Until EOF(lReadFile)
             lInputString = LineInput(lReadFile)
             If Left(lInputString, 1) = "*" Or Len(lInputString) = 0 Then Continue Do
             I = I + 1
@@ -53,10 +55,11 @@ Module modAngleSectionPropertiesData
         FileClose(lReadFile)
         ' The file is reopened to read it again from the start for the second pass.
         FileOpen(lReadFile, fname, OpenMode.Input)
+        Try
         I = 0
-        Do
+        Do Until EOF(lReadFile)
             lInputString = LineInput(lReadFile)
-            If Left(lInputString, 1) = "*" Then Continue Do
+            If Left(lInputString, 1) = "*" Or Len(lInputString) = 0 Then Continue Do
             ' Each field is a fixed-width column, and Mid counts from 1. The ID is characters 1 to
             ' 16 and keeps its padding here.
             mSectID(I) = Mid(lInputString, 1, 16)
@@ -79,6 +82,11 @@ Module modAngleSectionPropertiesData
                 Exit Do
             End If
         Loop
+        Catch
+            FileClose(lReadFile)
+            Cursor.Current = Cursors.Default
+            Throw
+        End Try
         FileClose(lReadFile)
         GenerateCollection()
         Cursor.Current = Cursors.Default
