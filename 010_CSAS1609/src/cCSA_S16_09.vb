@@ -640,13 +640,13 @@ Friend Class cCSA_S16_09
                     AddCalcDetails("CHS   D/t = " & Format(mS.Depth / mS.tweb, "0.00"))
                     AddCalcDetails("D/t lim = 23 000/Fy = " & Format(23000 / mFy, "0.00"))
                     DD_t = mS.tweb * 23000 / mFy
-                    If (DD_t > mS.tweb) Then
+                    If (DD_t >= mS.Depth) Then
                         mClassFlangeAx = 1
                     Else
                         mClassFlangeAx = 4
                         AddWarning("Table 1, CHS  tw > limit. Use Ae (13.3.5)")
-                        mS.EffArea = (Math.PI / 4) * ((mS.Depth ^ 2) - (mS.Depth - 2 * DD_t) ^ 2)
-                        AddCalcDetails("Table 1, tw exceeds limit. tw reduced to " & Format(DD_t * mcvL, "0.0"))
+                        mS.EffArea = (Math.PI / 4) * ((DD_t ^ 2) - (DD_t - 2 * mS.tweb) ^ 2)
+                        AddCalcDetails("Table 1, D/t exceeds limit. D reduced to " & Format(DD_t * mcvL, "0.0"))
                         AddCalcDetails("Area reduced to " & Format(mS.EffArea * mcvA, "0.0"))
                     End If
                     mClassWebAx = mClassFlangeAx
@@ -956,7 +956,7 @@ Friend Class cCSA_S16_09
                 ' 1900/15.81 = 120.2.
                 If (k > 1900 * kTension / Math.Sqrt(mMfx / (mPhi * mS.Zxx))) Then
                     '14.3.4 flange slenderness check for applying 14.3.4 reduction
-                    If (mClassflangeFLEX_x >= 3) Then
+                    If (mClassflangeFLEX_x <= 3) Then
                         ' For example, Aweb/Af = 1, k = 150 and a limit of 120 give 1-0.0005*30 =
                         ' 0.985.
                         mrxFactor = 1 - 0.0005 * Aweb / Af * (k - kTension * 1900 / Math.Sqrt(mMfx / (mPhi * mS.Zxx)))
@@ -1112,7 +1112,7 @@ Friend Class cCSA_S16_09
             Case "[]"
                 If mS.Fabricated Then
                     d = mS.Depth - 2 * mS.Tflange
-                    Av = d * mS.tweb
+                    Av = (2 * d) * mS.tweb
                 Else
                     ' Rolled RHS use two webs, with 4t taken off the depth.
                     d = mS.Depth - 4 * mS.tweb
@@ -1343,7 +1343,7 @@ Friend Class cCSA_S16_09
         Else     'Section class 3 or 4
             ' Class 3 and 4 use My in the formula. The cap is phi*My for class 3 and phi*Se*Fy for
             ' class 4. The elastic branch below is not capped.
-            If Mu > (0.67 * Mp_xx) Then
+            If Mu > (0.67 * My_xx) Then
                 mMrx = 1.15 * mPhi * My_xx * (1 - (0.28 * My_xx / Mu))
                 If mClassFLEX_x = 3 Then
                     If mMrx > mPhi * My_xx Then
@@ -1487,7 +1487,7 @@ Friend Class cCSA_S16_09
 
                     ' For y, the RHS is turned on its side: Bflange is the depth and the
                     ' thicknesses swap.
-                    mcsa_1.SetDimensionsByShape("I", mS.Bflange, lrgDum, mS.Tflange, mS.Depth, mS.tweb, (2 * mS.Tflange))  'sizes reversed
+                    mcsa_1.SetDimensionsByShape("I", mS.Bflange, lrgDum, mS.tweb, mS.Depth, mS.tweb, (2 * mS.Tflange))  'sizes reversed
                     Se = mcsa_1.ZmajorTop
                     AddCalcDetails("RHS (y). Table 2. Use compression flange bel=670*tw/sqr(Fy) " & Format(lrgDum, "0.00") & " Se/el mod(y) = " & Format(Se / mS.Zminor, "0.00"))
                 End If
