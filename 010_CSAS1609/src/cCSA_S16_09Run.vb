@@ -394,6 +394,7 @@ Class cCSA_S16_09Run
             .lbl_sec_data_13.Text = ""
             .lbl_sec_data_14.Text = ""
             .lbl_sec_data_15.Text = ""
+            .lbl_sec_data_16.Text = ""
 
             '----------------------------------------
             .lblsection.Text = mS.UserDescription
@@ -570,6 +571,7 @@ Class cCSA_S16_09Run
         e.Graphics.DrawString(General1.Footer2, normFont, Brushes.Black, e.MarginBounds.Left, y)
         y = y + fHeight
         e.Graphics.DrawString(General1.Footer3, normFont, Brushes.Black, e.MarginBounds.Left, y)
+        normFont.Dispose() : boldFont.Dispose()
         '---------------------------------------------
 
         '------------------------------------------------------------------------------------------------------------
@@ -738,6 +740,7 @@ Class cCSA_S16_09Run
                 e.Graphics.DrawString(" Web stiffeners at " & mS.WebStiffenerCentres & " centres", normFont, Brushes.Black, minWidth, y)
             End If
         End If
+        normFont.Dispose() : boldFont.Dispose()
 
     End Sub
 
@@ -919,6 +922,7 @@ Class cCSA_S16_09Run
 
         End If
         e.Graphics.DrawString("Moment y-y (Mfy) = " & Format(mMfyy, "##,##0.00"), normFont, Brushes.Black, xCenter_4, y)
+        normFont.Dispose() : boldFont.Dispose()
 
     End Sub
     Public Sub PrintDesignLoadsWord()
@@ -999,6 +1003,7 @@ Class cCSA_S16_09Run
         Else
             e.Graphics.DrawString("Section fails", UnderlineBoldFont, Brushes.Black, xCenter_4, y)
         End If
+        normFont.Dispose() : boldFont.Dispose() : UnderlineBoldFont.Dispose()
 
     End Sub
     Public Sub PrintCodeCheckInterActionRatiosWord()
@@ -1204,6 +1209,7 @@ Class cCSA_S16_09Run
             ' Vr and the shear ratio share a row: Vr at the left margin, the ratio at column 5.
             e.Graphics.DrawString("(Vr = " & Format(.VrShear, "0.00") & " " & DoF_ & ")", normFont, Brushes.Black, minWidth, y)
         End With
+        normFont.Dispose() : boldFont.Dispose()
     End Sub
     ''' <summary>
     ''' Word version of PrintCodeCheckIR, with the same sums filled by reference. A check that does
@@ -1472,7 +1478,7 @@ Class cCSA_S16_09Run
 
             ' The lookup takes thickness in mm, so inch sections are scaled by 25.4. A 0.75 in
             ' flange is looked up as 19.05 mm.
-            If mS.Units = "inch" Then oYield.thickness = oYield.thickness * 25.4  '--in mm
+            If Not mS.Units = "mm" Then oYield.thickness = oYield.thickness * 25.4  '--in mm
 
             '--------------------------------------
             ' as per values in code/standard.
