@@ -559,7 +559,7 @@ Partial Friend Class frmMain
         Do
 eoflabel:
             TestString = LineInput(FileNum)
-            If Strings.Left(LTrim(TestString), 1) = "*" Then GoTo eoflabel
+            If Strings.Left(LTrim(TestString), 1) = "*" Then Continue Do
 
             If i <= 10 Then
                 'skip these because data is unimportant here
