@@ -312,7 +312,7 @@ Partial Public Class frmSpanAnalysis
                             If ld.UDL1 >= 0 Then
                                 g.FillRectangle(brLoadFill, RectSym)
                             Else
-                                RectSym.Y = -RectSym.Y
+                                RectSym.Y = 0
                                 g.FillRectangle(brLoadFill, RectSym)
                             End If
                         End If
@@ -354,15 +354,15 @@ Partial Public Class frmSpanAnalysis
         Next i
 
         ' Each span number is drawn 4 px right of its span's start, just below the axis.
-        ix = 4
+        x2 = 4
         ' Draw the span numbers
         y = 0
-        g.DrawString("1", FontArial8, Brushes.Black, ix, y)
+        g.DrawString("1", FontArial8, Brushes.Black, CSng(x2), y)
 
         For i = 2 To colBeams.Count
-            ix = ix + (colBeams(i - 1).span * xscale)
+            x2 = x2 + (colBeams(i - 1).span * xscale)
 
-            g.DrawString(CStr(i), FontArial8, Brushes.Black, ix + 4, y)
+            g.DrawString(CStr(i), FontArial8, Brushes.Black, CSng(x2), y)
         Next i
 
         ' draw the supports
