@@ -408,9 +408,8 @@ Partial Public Class frmSpanAnalysis
                 Case 4
                     str_LoadType = "trapz."
             End Select
-            ' The row goes into the grid before check_load_data runs, so it stays there whichever
-            ' way bLoadOK is set.
-            WriteLoadToDGV(dgvSpanLoad, mLoadKey, str_LoadType, R1, r2, dist_l, dist_m)
+            ' The row goes into the grid only after check_load_data has run and the early exit
+            ' below has been passed.
 
             Select Case tabSpanLoads.SelectedIndex
                 Case 0
@@ -431,6 +430,7 @@ Partial Public Class frmSpanAnalysis
             If bLoadOK = True Then
                 Exit Sub
             End If
+            WriteLoadToDGV(dgvSpanLoad, mLoadKey, str_LoadType, R1, r2, dist_l, dist_m)
 
             DisplayWarning(lblError, "CLEAR")
 
@@ -546,7 +546,7 @@ Partial Public Class frmSpanAnalysis
         mSelectedShape = "ALL"
         mReverseOrder = False
         cnt = mSectData.LoadSectionsComboBoxByShape(mSelectedShape, cboSections, mReverseOrder)
-        cboSections.SelectedIndex = 0
+        If cnt > 0 Then cboSections.SelectedIndex = 0
 
 
         ' Stores the file name so it can be read back with GetSetting under the same three names.
