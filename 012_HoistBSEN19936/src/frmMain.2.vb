@@ -61,14 +61,10 @@ Partial Friend Class frmMain
             ' The dialog gets this form so it can hand back the chosen section; the channel, CHS
             ' and RHS options, units and one input are hidden for this check.
             .CallingObject = Me
+            ' Modeless: Apply hands the section back through SectionObject, which recalculates.
             .Show()
         End With
         t = Nothing
-
-        If mUserSectionCancelled = False Then
-            RecalculateAll()
-            lblSection.Text = _section.UserDescription & "   tf = " & CStr(_section.Tflange) & "   tw = " & CStr(_section.tweb)
-        End If
 
     End Sub
     Private Sub frmMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
