@@ -125,7 +125,7 @@ Partial Friend Class frmMain
         AddCalcDetails(strTemp)
         strTemp = " Shear in web (shear in flange taken as zero)"
         AddCalcDetails(strTemp)
-        strTemp = " " & mchrTau & "_Ed.ser = max web shear stress = " & Format(mTor_Ed1_ser, "0.0")
+        strTemp = " " & mchrTau & "_Ed.ser = max web shear stress = " & Format(mTor_Ed2_ser, "0.0")
         AddCalcDetails(strTemp)
         strTemp = "  IR = (7.2b) / ( fy / " & mchrGamma & "M.ser) = " & mIR_7_5_shear.ToString("0.00")
         AddCalcDetails(strTemp)
@@ -249,7 +249,7 @@ Partial Friend Class frmMain
                 leffEndD = 2.8284271247461903 * (m + n) + xe
 
                 If xw >= leffEndD Then
-                    leffEndC = 2 ^ 0.5 * (m + n) + xe
+                    leffEndC = 2.8284271247461903 * (m + n) + xe
                     If leffEnd > leffEndC Then leffEnd = leffEndC
                 Else
                     leffEndC = (2 ^ 0.5) * (m + n) + (xw + xe) / 2
@@ -540,7 +540,7 @@ Partial Friend Class frmMain
             Reaction2TrolleySpan1_N = mFzTotal - Reaction1TrolleySpan1_N
 
             'span 2.
-            Reaction1TrolleySpan2_N = mFzTotal * (mSpan2 - (mWheelCentres / 2)) / mSpan1
+            Reaction1TrolleySpan2_N = -mFzTotal * (mSpan2 - (mWheelCentres / 2)) / mSpan1
             Reaction2TrolleySpan2_N = mFzTotal * (mSpan1 + mSpan2 - (mWheelCentres / 2)) / mSpan1
 
             'Max combined reaction at R1
@@ -572,7 +572,7 @@ Partial Friend Class frmMain
         Defl2 = p * mSpan1 / (615000 * _section.Imajor)
 
         QL2 = Defl2 * mSpan2
-        mDeflection2 = (QL2 + ((SumLoads) * (mSpan2 - mWheelCentres / 2) ^ 3) / (205000 * _section.Imajor))
+        mDeflection2 = (QL2 + ((SumLoads) * (mSpan2 - mWheelCentres / 2) ^ 3) / (615000 * _section.Imajor))
 
         strTemp = "Beam reactions  ULS (kN)"
         AddCalcDetails(strTemp)
