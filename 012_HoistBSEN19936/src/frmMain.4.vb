@@ -282,7 +282,9 @@ Partial Friend Class frmMain
         R.Width = 200
         ' A 5:1 box for the sketch, 200 by 40, to the right of the span lines.
         R.Height = R.Width / 5
-        e.Graphics.DrawImage(DrawBeamBMP(R.Width, R.Height), R)
+        Using bmpBeam As Bitmap = DrawBeamBMP(R.Width, R.Height)
+            e.Graphics.DrawImage(bmpBeam, R)
+        End Using
 
         ' Only the first flag that is true is used. If neither is set, no span lengths are
         ' printed.
@@ -440,6 +442,11 @@ Partial Friend Class frmMain
         Y = Y + LineSpacing
         e.Graphics.DrawString(Footer3, VerySmallFont, Brushes.Black, X1, Y)
 
+        VerySmallFont.Dispose()
+        SmallFont.Dispose()
+        SmallFontUnderline.Dispose()
+        Symbol_Font.Dispose()
+
 
     End Sub
 
@@ -556,6 +563,9 @@ Partial Friend Class frmMain
         X2 = X1 - Scale * mWheelCentres
         grfx.DrawLine(PenDimensions, X1, Y1, X2, Y2)
 
+
+        PenDimensions.Dispose()
+        grfx.Dispose()
 
         Return bmpTemp
 
