@@ -209,6 +209,7 @@ Partial Friend Class frmMain
 		nFile = FreeFile()
 		FileOpen(nFile, fname, OpenMode.Input)
 
+		Try
 		s = LineInput(nFile)
 		' The marker may appear anywhere in the first line. A mismatch closes the file before any
 		' field or control changes.
@@ -265,6 +266,10 @@ Partial Friend Class frmMain
 		mWheelDistance = LineInput(nFile).Trim
 		mIsFlangeParallel = LineInput(nFile).Trim
 		mIsRolled = LineInput(nFile).Trim
+		Catch
+			FileClose(nFile)
+			Throw
+		End Try
 
 		FileClose(nFile)
 		' The file joins the recent-files list only after a complete read.
@@ -279,22 +284,22 @@ Partial Friend Class frmMain
 		lblSection.Text = _section.UserDescription & "   b = " & _section.Bflange & "   tf = " & _section.Tflange & "   tw = " & _section.tweb
 
 		' This divides by the same 1000 that the TextChanged handlers multiply by.
-		txtTrolleyWeight.Text = mTrolleyWeight / 1000
-		txtSWL.Text = mSWL / 1000
-		txtHoistVelocity.Text = CStr(mHoistVelocity)
+		txtTrolleyWeight.Text = Convert.ToString(mTrolleyWeight / 1000, System.Globalization.CultureInfo.InvariantCulture)
+		txtSWL.Text = Convert.ToString(mSWL / 1000, System.Globalization.CultureInfo.InvariantCulture)
+		txtHoistVelocity.Text = Convert.ToString(mHoistVelocity, System.Globalization.CultureInfo.InvariantCulture)
 		' The combo index is class minus one, so class 3 selects index 2.
 		cboHoistClass.SelectedIndex = mHoistClass - 1
 		' Checking a span option fires its handler, which calls SetSpan and recalculates.
 		If mIsSimple = True Then optSpanSimple.Checked = True Else optSpanCantilever.Checked = True
-		txtSpan1.Text = CStr(mSpan1)
-		txtSpan2.Text = CStr(mSpan2)
-		txtSpan1_K_LTB.Text = CStr(mSpan1_K_LTB)
-		txtSpan2_K_LTB.Text = CStr(mSpan2_K_LTB)
-		txtFy.Text = CStr(mFy)
-		txtWheelCentres.Text = CStr(mWheelCentres)
-		txtEndStopDistance.Text = CStr(mEndDistanceXe)
-		If mHaveEndSupport = True Then chkEndStop.Checked = True
-		txtWheelDistance.Text = CStr(mWheelDistance)
+		txtSpan1.Text = Convert.ToString(mSpan1, System.Globalization.CultureInfo.InvariantCulture)
+		txtSpan2.Text = Convert.ToString(mSpan2, System.Globalization.CultureInfo.InvariantCulture)
+		txtSpan1_K_LTB.Text = Convert.ToString(mSpan1_K_LTB, System.Globalization.CultureInfo.InvariantCulture)
+		txtSpan2_K_LTB.Text = Convert.ToString(mSpan2_K_LTB, System.Globalization.CultureInfo.InvariantCulture)
+		txtFy.Text = Convert.ToString(mFy, System.Globalization.CultureInfo.InvariantCulture)
+		txtWheelCentres.Text = Convert.ToString(mWheelCentres, System.Globalization.CultureInfo.InvariantCulture)
+		txtEndStopDistance.Text = Convert.ToString(mEndDistanceXe, System.Globalization.CultureInfo.InvariantCulture)
+		chkEndStop.Checked = (mHaveEndSupport = True)
+		txtWheelDistance.Text = Convert.ToString(mWheelDistance, System.Globalization.CultureInfo.InvariantCulture)
 		If mIsFlangeParallel = True Then optFlangeParallel.Checked = True Else optFlangeTaper.Checked = True
 		If mIsRolled = True Then optRolled.Checked = True Else optWelded.Checked = True
 
