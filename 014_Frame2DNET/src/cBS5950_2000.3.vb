@@ -46,15 +46,15 @@ Partial Friend Class cBS5950_2000
     End Function
 
     ''' <summary>
-    ''' An unfabricated section returns 40 times mEpsilon before mColdFormed is tested.
+    ''' A cold formed section returns 35 times mEpsilon before mS.Fabricated is tested.
     ''' </summary>
     Private Function FlangeInternalClass3() As Object
         'Not implemented full section 4.2 only case covered is for internal elements
-        If mS.Fabricated = False Then
+        If mColdFormed = True Then
+            Return 35 * mEpsilon
+        ElseIf mS.Fabricated = False Then
             'assumes rolled sections
             Return 40 * mEpsilon
-        ElseIf mColdFormed = True Then
-            Return 35 * mEpsilon
         Else
             Return 40 * mEpsilon
         End If
