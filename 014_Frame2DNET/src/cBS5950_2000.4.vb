@@ -215,7 +215,7 @@ Partial Friend Class cBS5950_2000
                 beff = mMinimum(beff, 15 * mS.Tflange, Nothing, Nothing) * 2
             End If
         Else
-            beff = mMinimum(beff, FlangeOutClass3(), Nothing, Nothing)
+            beff = mMinimum(beff, FlangeOutClass3() * mS.Tflange, Nothing, Nothing)
         End If
         AddCalcDetails(" comp. flange Beff = " & Format(beff, "0.0"))
 
@@ -294,9 +294,10 @@ Partial Friend Class cBS5950_2000
             Case "I", "["
 
                 elem = mcElements(1)
-                b = FlangeOutClass3() * elem.Breadth
-                If mS.Shape = "I" Then b = 2 * b
+                b = FlangeOutClass3() * elem.thickness
                 RedBreadth = mMinimum(elem.Breadth, b, Nothing, Nothing)
+                ' elem.Breadth of an I is one outstand, so the flange is two (plus the web if welded).
+                If mS.Shape = "I" Then RedBreadth = 2 * RedBreadth + If(mWelded, mS.tweb, 0)
                 s1 = New cSectionProperties
                 ' Both flanges get the same reduced breadth, so the section stays symmetric and
                 ' the eccentricity is zero.
@@ -333,6 +334,7 @@ Partial Friend Class cBS5950_2000
                 'flexure about yy is about x in standard x-x formulae etc
                 z1Tflange1 = mMyy * 1000000 / s1.Zxxt * (s1.Depth - s1.xbar - s1.Tflange1) / (s1.Depth - s1.xbar)             'stress in web at top flange
                 z1Tflange2 = -mMyy * 1000000 / s1.Zxxb * (s1.xbar - s1.Tflange2) / s1.xbar             'stress in web at bottom flange
+                z1Tflange2 = -z1Tflange2
 
                 If mWebIsClass4BendingYY Then
                     webBeff = 120 * mEpsilon * mS.Tflange / ((1 + (z1Tflange1 - z1Tflange2) / mFy) * (1 + (z1Tflange2 / z1Tflange1)))
