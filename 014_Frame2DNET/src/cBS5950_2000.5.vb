@@ -141,8 +141,8 @@ Partial Friend Class cBS5950_2000
         ' H.1.2.4.2  kv fron Euro fig 5.11
         ' The curves for kv are obtained from Eurocode 3. They should only be used for symmetrical single web plate girders. For other girders see section 4.4.5.2.
         ' "the interaction between web and flange buckling may be neglected in single web plate girders"
-        d2w = mS.WebStiffenerCentres / (mS.Depth - 2 * (mS.Tflange - mS.radius))  'not used for single web plate sections
-        lambda_w = (mS.Depth - 2 * (mS.Tflange - mS.radius)) / mS.tweb
+        d2w = mS.WebStiffenerCentres / (mS.Depth - 2 * (mS.Tflange + mS.radius))  'not used for single web plate sections
+        lambda_w = (mS.Depth - 2 * (mS.Tflange + mS.radius)) / mS.tweb
         'd/d0 not used (a/r0 is used for single web girders
 
         If mS.WebStiffenerCentres = 0 Then
