@@ -206,7 +206,7 @@ Partial Friend Class cBS5950_2000
                 ' B.2.6 Rectangular Hollow Sections
                 gamma = (1 - (mS.Iyy / mS.Ixx)) * (1 - (mS.Jtorsion / (2.6 * mS.Ixx)))
                 Dim phi = (mS.Sxx ^ 2 * gamma / (mS.Area * mS.Jtorsion)) ^ 0.5
-                Lambda_LT = 2.25 * (phi * gamma * betaW) ^ 0.5
+                Lambda_LT = 2.25 * (phi * lambda * betaW) ^ 0.5
                 AddCalcDetails("B.2.6 (RHS)")
                 AddCalcDetails("gamma = " & Format(gamma, "0.000") & "  phi = " & Format(phi, "0.000"))
         End Select
@@ -293,8 +293,8 @@ Partial Friend Class cBS5950_2000
                     a = 2
                     chi = 2
                 ElseIf mColdFormed Then
-                    a = 3.5
-                    chi = 3.5
+                    a = 5.5
+                    chi = 5.5
                 Else ' welded  probably not res stress > 0.3fy
                     ' A thickness of exactly 40 still takes the lighter curve.
                     If mS.Tflange > 40 Or mS.tweb > 40 Then
