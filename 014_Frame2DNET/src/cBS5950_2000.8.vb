@@ -70,7 +70,7 @@ Partial Friend Class cBS5950_2000
                 If n <= (mS.tweb * mS.Depth) / mS.Area Then
                     Sry = mS.Syy - Math.Pow(mS.Area, 2) / (4 * mS.Depth) * n ^ 2
                 Else
-                    Sry = Math.Pow(mS.Area, 2) / (8 * mS.tweb)
+                    Sry = Math.Pow(mS.Area, 2) / (8 * mS.Tflange)
                     Sry = Sry * (4 * mS.Bflange * mS.Tflange / mS.Area - 1 + n) * (1 - n)
                 End If
             Case "[]"
@@ -106,6 +106,7 @@ Partial Friend Class cBS5950_2000
                 On Error Resume Next 'Oct2016 - safer to have this
                 'Calculate Srx
                 Srx = mS.Sxx * Math.Cos((n * mPi) / 2)
+                If Srx < 0 Then Srx = 0
                 Sry = Srx
                 On Error GoTo 0
         End Select 'Shape
@@ -153,8 +154,8 @@ Partial Friend Class cBS5950_2000
             Z1 = fnc4_8_2_3_Z(1)
             Z2 = fnc4_8_2_3_Z(2)
             'get mIR2, mIR3
-            mIR2 = (mMxx / Mrx) ^ Z1
-            mIR3 = (mMyy / Mry) ^ Z2
+            If Mrx = 0 Then mIR2 = 99 Else mIR2 = (mMxx / Mrx) ^ Z1
+            If Mry = 0 Then mIR3 = 99 Else mIR3 = (mMyy / Mry) ^ Z2
             mS_4_8_2_3_used = True
             'save calcultations for later printing
             AddCalcDetails("4.8.2.3 More exact method")
