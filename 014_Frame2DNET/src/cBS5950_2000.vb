@@ -466,7 +466,7 @@ Partial Friend Class cBS5950_2000
             ' Applied only when D/t > 80 eps², so 80 eps² / (D/t) is below 1 and the area is
             ' reduced. For example, D/t = 100 and Fy = 275 give sqrt(0.8) = 0.894 * Area.
             .EffArea = .Area * (80 / t * 275 / mFy) ^ 0.5
-            .EffZxx = .Zxx * (140 / t * 275 / mFy) ^ 0.25
+            .EffZxx = .Zxx * Min(1.0, CDbl((140 / t * 275 / mFy) ^ 0.25))
         End With
     End Sub
     '***********************************************************************' 
@@ -558,7 +558,7 @@ Partial Friend Class cBS5950_2000
             If Abs(mFc) = 0 And mMxx = 0 And mMyy = 0 Then
                 ' With no axial force and no moment the section is treated as class 1.
                 mS.SectionClass = 1
-            ElseIf (Abs(mFc) > 0 Or mMxx > 0) And mMyy = 0 Then
+            ElseIf (Abs(mFc) > 0 Or Abs(mMxx) > 0) And mMyy = 0 Then
                 mS.SectionClass = Scx
             ElseIf Abs(mFc) = 0 And mMxx = 0 And mMyy > 0 Then
                 mS.SectionClass = Scy
