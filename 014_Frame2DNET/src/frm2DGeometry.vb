@@ -231,6 +231,7 @@ Friend Class frm2DGeometry
         comboSecData.Items.Add("Tube")
         mSectionType = 0                        'Set the default Section as I section
         imgShape_0.Visible = True               'Put the I picture on the form
+        comboSecData.SelectedIndex = 0
         comboSecData_SelectedIndexChanged(comboSecData, New System.EventArgs()) 'Show appropriate entry fields
 
         'Select a Section automatically.  Until a better approach becomes available...
@@ -337,6 +338,7 @@ Friend Class frm2DGeometry
             headerCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             .ColumnHeadersDefaultCellStyle = headerCellStyle
             'Don't let user change row arrangement
+            .Columns(0).SortMode = DataGridViewColumnSortMode.NotSortable
             .Columns(1).SortMode = DataGridViewColumnSortMode.NotSortable
             .Columns(2).SortMode = DataGridViewColumnSortMode.NotSortable
             .Columns(3).SortMode = DataGridViewColumnSortMode.NotSortable
