@@ -157,9 +157,8 @@ Partial Friend Class frm2DLoading
         For NE = 1 To NL
             NNR = 3 * NLD(NE, 1) - 3 + NLD(NE, 2)
             NNR = FR(NNR)
-            ' This assigns rather than adds, so of two loads on one direction only the later one
-            ' is kept.
-            FLOAD(NNR) = NLD(NE, 3)
+            ' Loads are added, so two loads on one direction are both kept.
+            FLOAD(NNR) = FLOAD(NNR) + NLD(NE, 3)
         Next NE
 
         Dim DELx As Double
