@@ -102,7 +102,8 @@ Partial Friend Class frm2DLoading
             aMemberLoad.G_L = "G"    'Global Direction
             aMemberLoad.X_Y = "Y"    'Local  Direction
             ' The load intensity is divided by Math.Cos of the member angle, so for an angle of 0
-            ' the divisor is 1.
+            ' the divisor is 1. The analysis takes a global Y load per unit horizontal length, and
+            ' ThetaZrad is 0 for a vertical member, so the divisor is never near zero.
             aaSin = Math.Cos(aMem.ThetaZrad)
             ' For example, a factor of 1.2, an area of 0.01 and a density of 78.5 give val1 =
             ' -0.942 on a horizontal member.
@@ -110,9 +111,9 @@ Partial Friend Class frm2DLoading
             aMemberLoad.val2 = aMemberLoad.val1
             aMemberLoad.Ls = 0.0#
             aMemberLoad.l = aMem.Length
-            ' This adds the factored load times the loaded length. With the example above and l =
-            ' 5, it adds 4.71.
-            gStructureWeight = gStructureWeight + Math.Abs(aMemberLoad.val1 * aMemberLoad.l) ' remove the factor here and apply it on output
+            ' This adds the factored weight per unit member length times the length. With the
+            ' example above and l = 5, it adds 4.71.
+            gStructureWeight = gStructureWeight + Math.Abs(aMemberLoad.val1 * aaSin * aMemberLoad.l) ' remove the factor here and apply it on output
             aMem = Nothing
             mColSelfWeightLoads.Add(aMemberLoad)
         Next i
@@ -150,6 +151,7 @@ Partial Friend Class frm2DLoading
         For arow = 1 To grid_memb_loads.RowCount
             aMemberLoad = New CMemberLoad
             no_problems_with_this_load_case = False
+            alpha_load = False
             'the member number
             For Each aMember In gcolMembers
                 If aMember.Number = Val(fncCellContents(arow - 1, 1)) Then
