@@ -123,11 +123,25 @@ Partial Friend Class frm2DResults
                 ' rest of this table and all later tables wait for the next page.
                 pi2 = i + 1
                 mPageCount = mPageCount + 1
+                MathFont7.Dispose()
+                MathFont6.Dispose()
+                r2Font8.Dispose()
+                RedPen.Dispose()
+                BlackPen.Dispose()
+                RedBrush.Dispose()
+                BlackBrush.Dispose()
                 Exit Sub
             End If
         Next i
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose()
+        MathFont6.Dispose()
+        r2Font8.Dispose()
+        RedPen.Dispose()
+        BlackPen.Dispose()
+        RedBrush.Dispose()
+        BlackBrush.Dispose()
         ' The sections chain on the same page. y is passed ByRef, so each table starts where the
         ' previous one ended.
         PrintSupports(e, y) 'write next table
@@ -198,11 +212,13 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose() : r2Font8.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                     Exit Sub
                 End If
             Next i
         End If 'skip support header if zero supports
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : r2Font8.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         PrintSprings(e, y) 'write next table
     End Sub
     Private Sub PrintSprings(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -271,6 +287,7 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose() : r2Font8.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                     Exit Sub
                 End If
             Next i
@@ -278,6 +295,7 @@ Partial Friend Class frm2DResults
         ' Adds a blank row before the next table, whether or not any springs were printed.
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : r2Font8.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         PrintNodeLoads(e, y) 'write next table
     End Sub
     Private Sub PrintNodeLoads(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -361,12 +379,14 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose() : r2Font8.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                     Exit Sub
                 End If
             Next i
         End If 'skip if no, node loads
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : r2Font8.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         PrintMemberLoads(e, y) 'write next table
     End Sub
 
@@ -440,7 +460,6 @@ Partial Friend Class frm2DResults
             End If
         Else
             r = pi2
-            PrintCalcSheetContinuationHeaderNET(e, False)
             y = 180
         End If
         If gcolMemberLoads.Count > 0 Then
@@ -478,12 +497,14 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose() : r2Font8.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                     Exit Sub
                 End If
             Next i
         End If 'skip if not member loads
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : r2Font8.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         ' Displacements follow as the next table, only after every member load row fits.
         PrintDisplacements(e, y) 'write next table
     End Sub
