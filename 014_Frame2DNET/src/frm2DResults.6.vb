@@ -53,6 +53,11 @@ Partial Friend Class frm2DResults
         redpen = New Pen(Color.Red, 1)
 
         txtHeight = normalText.GetHeight(e.Graphics)
+        smalltext.Dispose()
+        negbrush.Dispose()
+        cbrush.Dispose()
+        bluepen.Dispose()
+        redpen.Dispose()
 
         mysize2 = New SizeF(e.MarginBounds.X, e.MarginBounds.Y)
 
@@ -115,7 +120,7 @@ Partial Friend Class frm2DResults
                 e.Graphics.DrawString(CStr(CSng(gDelta_Y(nodecount))), normalText, Brushes.Black, x_icol4, y)
             End If
             If Math.Abs(gDelta_RZ(nodecount)) < 1000000.0# Then
-                e.Graphics.DrawString(CStr(CSng(gDelta_RZ(nodecount))), normalText, Brushes.Black, x_icol6, y)
+                e.Graphics.DrawString(Format(gDelta_RZ(nodecount), "0.000000"), normalText, Brushes.Black, x_icol6, y)
             Else
                 e.Graphics.DrawString(CStr(CSng(gDelta_RZ(nodecount))), normalText, Brushes.Black, x_icol6, y)
             End If
@@ -133,6 +138,8 @@ Partial Friend Class frm2DResults
                 ' marks the next entry as a resume.
                 ccpgcount = nodecount + 1
                 mPageCount = mPageCount + 1
+                normalText.Dispose()
+                boldText.Dispose()
                 Exit Sub
 
             End If
@@ -145,6 +152,8 @@ Partial Friend Class frm2DResults
         ' Reset before chaining, so member forces start at their first row on this same page,
         ' below the displacements.
         mPageCount = 0
+        normalText.Dispose()
+        boldText.Dispose()
 
         Call PrintMemberForces(e, y)
 
@@ -233,20 +242,20 @@ Partial Friend Class frm2DResults
         y = y + txtHeight
 
         'scan values to find max member forces
-        maxfx = gElemForces(1, 1)
-        maxfy = gElemForces(1, 2)
-        maxmz = gElemForces(1, 3)
-        maxfx1 = gElemForces(1, 4)
-        maxfy1 = gElemForces(1, 5)
-        maxmz1 = gElemForces(1, 6)
+        maxfx = Math.Abs(gElemForces(1, 1))
+        maxfy = Math.Abs(gElemForces(1, 2))
+        maxmz = Math.Abs(gElemForces(1, 3))
+        maxfx1 = Math.Abs(gElemForces(1, 4))
+        maxfy1 = Math.Abs(gElemForces(1, 5))
+        maxmz1 = Math.Abs(gElemForces(1, 6))
         For i = 2 To gcolMembers.Count
 
-            If gElemForces(i, 1) > maxfx Then maxfx = gElemForces(i, 1)
-            If gElemForces(i, 2) > maxfy Then maxfy = gElemForces(i, 2)
-            If gElemForces(i, 3) > maxmz Then maxmz = gElemForces(i, 3)
-            If gElemForces(i, 4) > maxfx1 Then maxfx1 = gElemForces(i, 4)
-            If gElemForces(i, 5) > maxfy1 Then maxfy1 = gElemForces(i, 5)
-            If gElemForces(i, 6) > maxmz1 Then maxmz1 = gElemForces(i, 6)
+            If Math.Abs(gElemForces(i, 1)) > maxfx Then maxfx = Math.Abs(gElemForces(i, 1))
+            If Math.Abs(gElemForces(i, 2)) > maxfy Then maxfy = Math.Abs(gElemForces(i, 2))
+            If Math.Abs(gElemForces(i, 3)) > maxmz Then maxmz = Math.Abs(gElemForces(i, 3))
+            If Math.Abs(gElemForces(i, 4)) > maxfx1 Then maxfx1 = Math.Abs(gElemForces(i, 4))
+            If Math.Abs(gElemForces(i, 5)) > maxfy1 Then maxfy1 = Math.Abs(gElemForces(i, 5))
+            If Math.Abs(gElemForces(i, 6)) > maxmz1 Then maxmz1 = Math.Abs(gElemForces(i, 6))
 
         Next i
 
@@ -319,6 +328,7 @@ Partial Friend Class frm2DResults
                 e.HasMorePages = True
                 cnpgcount = i + 1
                 mPageCount = mPageCount + 1
+                normalText.Dispose() : boldText.Dispose() : smalltext.Dispose() : negbrush.Dispose() : cbrush.Dispose() : bluepen.Dispose() : redpen.Dispose()
                 Exit Sub
 
             End If
@@ -330,6 +340,7 @@ Partial Friend Class frm2DResults
         y = y + txtHeight
         ' Reset so reactions begin at their first support.
         mPageCount = 0
+        normalText.Dispose() : boldText.Dispose() : smalltext.Dispose() : negbrush.Dispose() : cbrush.Dispose() : bluepen.Dispose() : redpen.Dispose()
         Call PrintReactions(e, y)
 
 
@@ -443,12 +454,14 @@ Partial Friend Class frm2DResults
                 e.HasMorePages = True
                 cbpgcount = nodecount + 1
                 mPageCount = mPageCount + 1
+                normalText.Dispose() : boldText.Dispose() : smalltext.Dispose() : negbrush.Dispose() : cbrush.Dispose() : bluepen.Dispose() : redpen.Dispose()
                 Exit Sub
 
             End If
         Next
         ' Reset so the next entry into this section is treated as a fresh start.
         mPageCount = 0
+        normalText.Dispose() : boldText.Dispose() : smalltext.Dispose() : negbrush.Dispose() : cbrush.Dispose() : bluepen.Dispose() : redpen.Dispose()
 
 
     End Sub
