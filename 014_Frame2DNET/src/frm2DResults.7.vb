@@ -31,19 +31,24 @@ Partial Friend Class frm2DResults
 
         ' Drawn straight onto the picture box, so the band is not kept: the next repaint of
         ' pic_plots wipes it.
-        DrawBand(Me.pic_plots.CreateGraphics(), r)
+        Using g As Graphics = Me.pic_plots.CreateGraphics()
+            DrawBand(g, r)
+        End Using
 
     End Sub
     Private Sub DrawBand(ByVal eg As Graphics, ByVal Rect As Rectangle)
         'Draw a rectangular zoom band.
         Dim PenColor As Color = Color.FromArgb(255, 51, 153, 255)
         'The SelectBrush is filled with a 25% opacity color. The lightest rectangle is drawn with a 100% opacity
-        Dim SelectBrush As Brush = New System.Drawing.SolidBrush(Color.FromArgb(64, PenColor))
+        Using SelectBrush As Brush = New System.Drawing.SolidBrush(Color.FromArgb(64, PenColor))
 
 
         ' The outline is drawn first and the translucent fill laid over it.
-        eg.DrawRectangle(New Pen(PenColor), Rect)
+        Using BandPen As New Pen(PenColor)
+            eg.DrawRectangle(BandPen, Rect)
+        End Using
         eg.FillRectangle(SelectBrush, Rect)
+        End Using
 
     End Sub
 	Private Sub mnuHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelp.Click
@@ -158,6 +163,7 @@ Partial Friend Class frm2DResults
 			DisplayError(lblRotateTextError, "Member description angle <-360 or >360")
 		End If
 		
+		If lblRotateTextError.Text <> "" Then Exit Sub
 		fraMemberDescr.Visible = False
 		Call DrawFrame()
     End Sub
