@@ -197,10 +197,10 @@ Friend Class cEurocode3_2005_Run
         DisplaySectionData()
 
         DisplayWarnings()
-        ' Axial load counts in either sign, but moments and shears count only when greater than
-        ' zero. If none of them qualifies, the result rows, mcolIRs and mCodeCheckPassed are not
-        ' rebuilt and keep whatever the previous run left.
-        If Math.Abs(mNed) > 0 Or mMyed > 0 Or mMzed > 0 Or mVed > 0 Or mVyEd > 0 Then
+        ' Axial load, moments and shears count in either sign. If all of them are zero, the
+        ' result rows, mcolIRs and mCodeCheckPassed are not rebuilt and keep whatever the
+        ' previous run left.
+        If Math.Abs(mNed) > 0 Or Math.Abs(mMyed) > 0 Or Math.Abs(mMzed) > 0 Or Math.Abs(mVed) > 0 Or Math.Abs(mVyEd) > 0 Then
             DisplayCodeCheckResults()
         End If
 
@@ -637,11 +637,13 @@ Friend Class cEurocode3_2005_Run
         End With
 
         ' IR1 and IR2 start at zero on every call. Load cases that set only IR1 leave IR2 at zero,
-        ' so IR1 alone decides them. Class 3 and 4 sections must also keep mCC.ir21 within 1, the
-        ' cross-section check shown by Display_621, before the run counts as passed.
-        If IR1 <= 1 And IR2 <= 1 Then
+        ' so IR1 alone decides them. Both shear ratios must also be within 1. Class 1 and 2
+        ' sections must keep the (6.2) local yield sum within 1, and class 3 and 4 sections must
+        ' keep mCC.ir21 within 1, the cross-section check shown by Display_621, before the run
+        ' counts as passed.
+        If IR1 <= 1 And IR2 <= 1 And mCC.ir6_17_Z <= 1 And mCC.ir6_17_Y <= 1 Then
             If mS.SectionClass <= 2 Then
-                mCodeCheckPassed = True
+                mCodeCheckPassed = (mCC.ir1 + mCC.ir2 + mCC.ir3 <= 1)
 
             Else
                 If mCC.ir21 <= 1 Then
@@ -972,6 +974,9 @@ Friend Class cEurocode3_2005_Run
             With oSteel
                 .OutputUnits = mUnits
                 .Grade = mGrade
+                ' mS refers to the caller's section object, so an inch section is converted in
+                ' place and the caller sees the converted values too.
+                If mS.Units = "inch" Then mS.ConvertUnits(emsg)
                 ' The thickness used for the Fy-by-thickness lookup is the flange thickness for
                 ' open and box shapes. For circular hollow sections it is the wall thickness,
                 ' which is held in tweb.
@@ -980,9 +985,6 @@ Friend Class cEurocode3_2005_Run
                 Else
                     .thickness = mS.tweb
                 End If
-                ' mS refers to the caller's section object, so an inch section is converted in
-                ' place and the caller sees the converted values too.
-                If mS.Units = "inch" Then mS.ConvertUnits(emsg)
                 Select Case mSteelThicknesscode
                     Case "US"
                         mFy = .FyByMaterialCode("AISC")
@@ -1252,6 +1254,8 @@ Friend Class cEurocode3_2005_Run
         e.Graphics.DrawString(Footer2, fmtHead, Brushes.Black, e.MarginBounds.Left, Y)
         Y += FooterHt
         e.Graphics.DrawString(Footer3, fmtHead, Brushes.Black, e.MarginBounds.Left, Y)
+        fmtHead.Dispose()
+        fmtBold.Dispose()
     End Sub
     Private Sub PrintDesignResistances(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
         '===================================================================
@@ -1298,6 +1302,8 @@ Friend Class cEurocode3_2005_Run
             y += 2 * rowHt
 
         End With
+        fmtHead.Dispose()
+        fmtBold.Dispose()
 
     End Sub
     Private Sub PrintcodeCheckResults(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -1410,6 +1416,10 @@ Friend Class cEurocode3_2005_Run
             End If
 
         End With
+        fmtHead.Dispose()
+        fmtBold.Dispose()
+        fmtItalic.Dispose()
+        fmtBU.Dispose()
 
     End Sub
 
@@ -1594,6 +1604,10 @@ Friend Class cEurocode3_2005_Run
                     y += rowHt
             End Select
         End With
+        fmtHead.Dispose()
+        fmtBold.Dispose()
+        fmtItalic.Dispose()
+        fmtBU.Dispose()
     End Sub
 
     Private Sub PrintSectionData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -1719,6 +1733,8 @@ Friend Class cEurocode3_2005_Run
             End If
         End With
         y += 2 * rowHt
+        fmtHead.Dispose()
+        fmtBold.Dispose()
     End Sub
     Private Sub PrintLoadData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
         '==========================================================
@@ -1762,6 +1778,8 @@ Friend Class cEurocode3_2005_Run
         e.Graphics.DrawString("Shear (Vy.Ed)     = " & Format(mVyEd, "##,##0.00"), fmtHead, Brushes.Black, LeftM, y)
         e.Graphics.DrawString("Moment z-z (Mz.Ed) = " & Format(mMzed, "##,##0.00"), fmtHead, Brushes.Black, C5, y)
         y += 2 * rowHt
+        fmtHead.Dispose()
+        fmtBold.Dispose()
 
     End Sub
     Dim mobjWord
