@@ -196,10 +196,9 @@ Friend Class cNorsok2004run
         Set(ByVal Value As Double)
 
             mRingtw = Value
-            ' mRingExists is only ever set True, here and nowhere else in this class, so a later
-            ' zero web thickness does not clear it for the life of this object. It decides whether
-            ' ring dimensions are printed.
-            If Value > 0 Then mRingExists = True
+            ' mRingExists follows the latest web thickness, so a later zero web thickness clears
+            ' it. It decides whether ring dimensions are printed.
+            mRingExists = (Value > 0)
 
         End Set
 
@@ -327,9 +326,9 @@ Friend Class cNorsok2004run
             Call Me.DisplayListWarning(frmMain.lstWarnings, "Lz/iz > 250")
         End If
 
-        ' Only Nsd is taken as an absolute value. A negative moment, shear or torque on its own
-        ' does not show the code check results.
-        If Abs(mNsd) > 0 Or mMysd > 0 Or mMzsd > 0 Or mVsd > 0 Or mMtsd > 0 Then
+        ' Nsd, moments, shear and torque are all taken as absolute values, so a negative load on
+        ' its own also shows the code check results.
+        If Abs(mNsd) > 0 Or Abs(mMysd) > 0 Or Abs(mMzsd) > 0 Or Abs(mVsd) > 0 Or Abs(mMtsd) > 0 Then
 
 
             Select Case mS.Shape
@@ -885,6 +884,7 @@ End Sub
 
         FileOpen(fnum, fname, OpenMode.Input)
         Cursor.Current = Cursors.WaitCursor
+        Try
 
         ' ID 	Rolled?	Shape	  D	    tf	   T2	    B     A	        Ix   	Iy    	Sx	        Sy	        J 	    Iw	
         buff = LineInput(fnum)       '* data - AISC/API - imperial - WSD
@@ -963,14 +963,14 @@ End Sub
                 buff = LineInput(fnum)
             Loop While Left(LTrim(buff), 1) = "*"
 
-            If cnt <= 10 Then
+            If cnt <= 10 And Left(buff, 9) <> "Fy     = " Then
                 cnt += 1
 
-            ElseIf cnt = 11 Then
+            Else
 
-                ' Only the twelfth non-comment line after the Iwarping line, and every non-comment
-                ' line after it, sets mFy, because cnt stops counting at 11. Mid from column 10
-                ' skips the nine-character "Fy     = " prefix, so "Fy     = 355" gives 355.
+                ' The "Fy     = " line, the twelfth non-comment line after the Iwarping line, and
+                ' every non-comment line after it set mFy, because cnt stops counting at 11. Mid from
+                ' column 10 skips the nine-character "Fy     = " prefix, so "Fy     = 355" gives 355.
                 mFy = Val(Mid(buff, 10, 20))
 
 
@@ -978,7 +978,10 @@ End Sub
 
         Loop While Not EOF(fnum)
 
+        Finally
         FileClose(fnum)
+        Cursor.Current = Cursors.Default
+        End Try
 
         With frmMain
 
@@ -1173,6 +1176,8 @@ End Sub
         e.Graphics.DrawString(General1.Footer2, printFont, Brushes.Black, e.MarginBounds.Left, CSng(y))
         y += lineH
         e.Graphics.DrawString(General1.Footer3, printFont, Brushes.Black, e.MarginBounds.Left, CSng(y))
+        printFont.Dispose()
+        printFontbold.Dispose()
 
     End Sub
     '-------------------------------------------------------------------
@@ -1325,6 +1330,10 @@ End Sub
         Else
             e.Graphics.DrawString("Section fails", printFontbold, Brushes.Black, CSng(h5X), CSng(y))
         End If
+        printFont.Dispose()
+        printFontbold.Dispose()
+        ftItalic.Dispose()
+        ftBoldI.Dispose()
 
 
     End Sub
@@ -1455,17 +1464,21 @@ End Sub
         y += lineH
 
         If mCC.RingExists = True Then
-            ' When rings exist, sum4 is overwritten here with the ring ratio. The caller's verdict
-            ' then tests the ring ratio in place of the torsion ratio it stored in sum4 earlier.
-            sum4 = mCC.InteractionRatio20
+            ' When rings exist, sum4 takes the larger of the torsion ratio stored earlier and the
+            ' ring ratio, so the caller's verdict tests both.
+            sum4 = Max(sum4, mCC.InteractionRatio20)
             e.Graphics.DrawString("(6.21)", printFont, Brushes.Black, CSng(L1), CSng(y))
-            mystr = "Ic/Iring  = " & Format(sum4, "0.00")
+            mystr = "Ic/Iring  = " & Format(mCC.InteractionRatio20, "0.00")
         Else
             mystr = "No rings used"
         End If
 
         e.Graphics.DrawString(mystr, printFont, Brushes.Black, CSng(h3X), CSng(y))
         y += lineH
+        printFont.Dispose()
+        printFontbold.Dispose()
+        ftItalic.Dispose()
+        ftBoldI.Dispose()
 
     End Sub
 #End Region
@@ -1574,6 +1587,8 @@ End Sub
         End With
 
         y += lineH
+        printFont.Dispose()
+        printFontbold.Dispose()
     End Sub
     Private Sub PrintLoadData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
         Dim Tab As Integer = CInt(e.MarginBounds.Width / 10)
@@ -1653,6 +1668,8 @@ End Sub
 
         y += lineH
         Dim strTemp As String ' buffer string
+        printFont.Dispose()
+        printFontBold.Dispose()
 
 
     End Sub
@@ -1952,7 +1969,7 @@ ExitPrint:
             .typetext(vbTab)
 
             ' Same verdict as the printed sheet: sums not set on this path stay 0 and pass. In the
-            ' hydro path, sum4 may hold the ring ratio instead of the torsion ratio.
+            ' hydro path, sum4 holds the larger of the torsion and ring ratios.
             If sum1 <= 1 And sum2 <= 1.0 And sum3 <= 1.0 And sum4 <= 1.0 And sum5 <= 1 _
             And mCC.InteractionRatio10 <= 1 And mCC.InteractionRatio11 <= 1 And mCC.InteractionRatio21 <= 1 Then
                 'O.K.
@@ -2061,8 +2078,8 @@ ExitPrint:
             .font.italic = False
 
             If mCC.RingExists = True Then
-                sum4 = mCC.InteractionRatio20
-                .typetext("(6.21)" & vbTab & "Ic/Iring  = " & Format(sum4, "0.00") & vbNewLine)
+                sum4 = Max(sum4, mCC.InteractionRatio20)
+                .typetext("(6.21)" & vbTab & "Ic/Iring  = " & Format(mCC.InteractionRatio20, "0.00") & vbNewLine)
             Else
                 .typetext("No rings used" & vbNewLine)
             End If
