@@ -445,6 +445,12 @@ Class cNorsokCHS
         ' The log is rebuilt on each call. Every helper below appends to it, so their call order
         ' is the order of the printed report.
         mCalcDetails = ""
+        mIR1 = 0
+        mIR2 = 0
+        mIR7 = 0
+        mIR8 = 0
+        mIR11 = 0
+        mChecking_6_41 = False
         Call AddCalcDetails("NORSOK N-004 Rev 3 Oct 2013")
         Call AddCalcDetails("Section = " & mS.ID)
         Call AddCalcDetails("Steel yield = " & mFy)
@@ -1806,7 +1812,11 @@ Class cNorsokCHS
         mfvxx = mMtsd * 1000000 / (mPi * 2 * (mS.Depth / 2) ^ 2 * mS.tweb)
 
         ' elastic hoop stress
-        mfpSd = (mHydroPressure / 1000) * mS.Depth / (2 * mS.tweb)  ' N/mm2 = MPa
+        If mApplyHydro = True Then
+            mfpSd = (mHydroPressure / 1000) * mS.Depth / (2 * mS.tweb)  ' N/mm2 = MPa
+        Else
+            mfpSd = 0
+        End If
 
         ' cap load stress
         mfcapSd = mHydroCapForce * 1000 / mS.Area
