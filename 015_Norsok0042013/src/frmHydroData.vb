@@ -74,6 +74,7 @@ Friend Class frmHydroData
         If cAPI.HaveInputDataError Then
             ' Error in input data
             lblTheory.Text = cAPI.InputDataErrorMessage
+            Exit Sub
         Else
             lblTheory.Text = "Theory used is " & cAPI.WaveTheory
             lambda = cAPI.WaveLength
