@@ -535,6 +535,7 @@ Partial Friend Class frmMain
         lblSecRd_6.Text = ""
         lblSecRd_7.Text = ""
         lblSecRd_8.Text = ""
+        lblSecRd_9.Text = ""
     End Sub
 
 End Class
