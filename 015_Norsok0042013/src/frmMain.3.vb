@@ -339,7 +339,7 @@ Partial Friend Class frmMain
             mGammaM1 = TempSetting
         End If
         'Gamma Mj (eta)
-        TempSetting = Val(GetSetting("EC3_2005", "NAD", "GammaMj", ""))
+        TempSetting = Val(GetSetting("EC3_2005", "NAD", "GammaM5", ""))
         If (TempSetting = 0) Then
             mGammaM5 = 1.0#
             SaveSetting("EC3_2005", "NAD", "GammaM5", mGammaM5)
@@ -465,6 +465,7 @@ Partial Friend Class frmMain
         Dim S As New cSectionProperties
         unitID = FreeFile()
         FileOpen(unitID, fname, OpenMode.Input)
+        Try
         input_line = LineInput(unitID)
         ' The header check only tests that the first line contains the marker, so any file whose
         ' first line includes it passes.
@@ -553,25 +554,29 @@ Partial Friend Class frmMain
                 ManufactureOptionFirst.Checked = True
             End If
             '-------------------------------------------------------------------------------------------------------------------
-            CmLtInput.Text = mCmLT
-            CmyInput.Text = mCmy
-            CmzInput.Text = mCmz
-            C1LtbInput.Text = mC1LTB
-            C2LtbInput.Text = mC2LTB
-            LbInput.Text = mLb
-            LcolMajorInput.Text = mLcolMajor
-            LcolMinorInput.Text = mLcolMinor
-            NsdInput.Text = mNsd
-            MysdInput.Text = mMysd
-            MzsdInput.Text = mMzsd
-            VsdInput.Text = mVsd
+            CmLtInput.Text = Convert.ToString(mCmLT, System.Globalization.CultureInfo.InvariantCulture)
+            CmyInput.Text = Convert.ToString(mCmy, System.Globalization.CultureInfo.InvariantCulture)
+            CmzInput.Text = Convert.ToString(mCmz, System.Globalization.CultureInfo.InvariantCulture)
+            C1LtbInput.Text = Convert.ToString(mC1LTB, System.Globalization.CultureInfo.InvariantCulture)
+            C2LtbInput.Text = Convert.ToString(mC2LTB, System.Globalization.CultureInfo.InvariantCulture)
+            LbInput.Text = Convert.ToString(mLb, System.Globalization.CultureInfo.InvariantCulture)
+            LcolMajorInput.Text = Convert.ToString(mLcolMajor, System.Globalization.CultureInfo.InvariantCulture)
+            LcolMinorInput.Text = Convert.ToString(mLcolMinor, System.Globalization.CultureInfo.InvariantCulture)
+            NsdInput.Text = Convert.ToString(mNsd, System.Globalization.CultureInfo.InvariantCulture)
+            MysdInput.Text = Convert.ToString(mMysd, System.Globalization.CultureInfo.InvariantCulture)
+            MzsdInput.Text = Convert.ToString(mMzsd, System.Globalization.CultureInfo.InvariantCulture)
+            VsdInput.Text = Convert.ToString(mVsd, System.Globalization.CultureInfo.InvariantCulture)
 
-            ChsCmyInput.Text = mCmy_N
-            ChsCmzInput.Text = mCmz_N
+            ChsCmyInput.Text = Convert.ToString(mCmy_N, System.Globalization.CultureInfo.InvariantCulture)
+            ChsCmzInput.Text = Convert.ToString(mCmz_N, System.Globalization.CultureInfo.InvariantCulture)
             ' Runs after all the textboxes are filled, so the restored values are the ones passed
             ' on.
             PassInputData()
         End If
+        Catch ex As Exception
+            FileClose(unitID)
+            Throw
+        End Try
     End Sub
 #Region "MRU Menu events"
     Private Sub m_MruList_OpenFile(
@@ -592,13 +597,14 @@ Partial Friend Class frmMain
             Exit Sub
         End If
 
-        ' If SectionByID throws, _section stays this empty object and PassInputData still runs
+        ' If SectionByID throws, _section stays this empty object and PassInputData is not run
         ' with it.
         _section = New cSectionProperties
         Try
             _section = SectionByID(Trim(lstSections.SelectedItem.ToString))
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
+            Exit Sub
         End Try
         PassInputData()
 
