@@ -48,7 +48,7 @@ Partial Friend Class frmNorsokPunch
 
         ' Clears the interaction terms so a previous run's values are not reused.
         _interactionRatioOne = 0
-        _interactionRatioTwo = 2
+        _interactionRatioTwo = 0
         _interactionRatioThree = 0
         _interactionRatioFour = 0
         _interactionRatioChordA = 0
@@ -124,9 +124,9 @@ Partial Friend Class frmNorsokPunch
         End If
 
         ' The in-plane term is squared, so the sign of Mip has no effect. The out-of-plane term is
-        ' linear and keeps the sign of Mop.
+        ' linear and uses the magnitude of Mop.
         _interactionRatioTwo = (mMysd / mMrd_ip) ^ 2
-        _interactionRatioThree = mMzsd / mMrd_op
+        _interactionRatioThree = Abs(mMzsd / mMrd_op)
 
         str1 = "(My.Sd/My.Rd)^2 = " & Format(_interactionRatioTwo, "0.000")
         AddCalcDetails(str1)
@@ -553,6 +553,9 @@ Partial Friend Class frmNorsokPunch
         e.Graphics.DrawString(Footer2, fnt10RegularCourier, Brushes.Black, left_column, ytop)
         ytop = ytop + yPos
         e.Graphics.DrawString(Footer3, fnt10RegularCourier, Brushes.Black, left_column, ytop)
+        fnt10RegularCourier.Dispose()
+        fnt10BoldCourier.Dispose()
+        fnt10BoldunderlineCourier.Dispose()
 
 
         ytop = ytop + yPos
