@@ -86,9 +86,9 @@ Partial Friend Class frmNorsokPunch
             ' to the printed sum.
             .typetext(Format(_interactionRatioOne, "#0.00") & " + " & Format(_interactionRatioTwo, "#0.00") & " + " & Format(_interactionRatioThree, "#0.00") & " = " & Format(mUR, "#0.00") & vbNewLine)
             .font.Bold = True
-            ' The verdict tests each ratio against 1 on its own. The sum is only printed, so 0.45
-            ' + 0.30 + 0.40 = 1.15 still prints O.K.
-            If (_interactionRatioOne <= 1 And _interactionRatioTwo <= 1 And _interactionRatioThree <= 1) Then
+            ' The verdict tests the sum of the three ratios against 1, so 0.45
+            ' + 0.30 + 0.40 = 1.15 prints FAILS.
+            If (mUR <= 1) Then
                 .typetext(vbTab & vbTab & vbTab & vbTab)
                 .font.underline = True
                 .typetext("Joint  O.K ")
