@@ -77,8 +77,8 @@ Partial Friend Class frmNorsokPunch
         txt = "Qg  =  " & Format(_qGap, "0.000")
         AddCalcDetails (txt)
 
-        ' Only "K", "T/Y" and "X" produce factors. Any other string shows a message, and End then
-        ' stops the whole application at once.
+        ' Only "K", "T/Y" and "X" produce factors. Any other string shows a message and leaves
+        ' the factors as they were.
         Select Case mJointType
             Case "K"
                 ' K joints use one factor for both tension and compression. The cap of 40 binds
@@ -95,7 +95,7 @@ Partial Friend Class frmNorsokPunch
                 _utilisationCompression = (2.8 + (12 + 0.1 * mGamma) * mBeta) * _qBeta
             Case Else
                 MsgBox("Fall through in Qu, sub Calc_member_cap")
-                End
+                Exit Sub
         End Select
 
         ' The in-plane and out-of-plane factors do not depend on joint type. For beta 1 and gamma
@@ -163,7 +163,7 @@ Partial Friend Class frmNorsokPunch
                 ' mChordTcan must be non-zero when a can is present. For r 0.4 and Tn/Tc 0.5: 0.4
                 ' + 0.6*0.25 = 0.55.
                 mCanFactor = rfactor + (1 - rfactor) * (mChordTnom / mChordTcan) ^ 2
-                txt = "r = " & Format(rfactor, "0.000") & "  Tn/Tc = " & Format(mChordTnom / mChordT, "0.00")
+                txt = "r = " & Format(rfactor, "0.000") & "  Tn/Tc = " & Format(mChordTnom / mChordTcan, "0.00")
                 AddCalcDetails (txt)
                 txt = "Chord length Lc = " & mChordCanL
                 AddCalcDetails (txt)
@@ -248,6 +248,7 @@ Partial Friend Class frmNorsokPunch
 
         local_file = FreeFile()
         FileOpen(local_file, fname, OpenMode.Input)
+        Try
         ' The stored file name and the header are read and discarded without any check.
         str = LineInput(local_file)
         str = LineInput(local_file)
@@ -303,7 +304,9 @@ Partial Friend Class frmNorsokPunch
         str = LineInput(local_file)
         txtInput_15.Text = str
 
-        FileClose(local_file)
+        Finally
+            FileClose(local_file)
+        End Try
         Me.Text = mTitle & "  :: " & fname
         m_MruList.Add(fname)
     End Sub
