@@ -570,7 +570,7 @@ Partial Module ROARK1
             C = Cos(Theta_i)
             If Int(Theta_i * 1000000.0R) > Int(Theta * 1000000.0R) Then
                 Mo = t2 * (R2 ^ 2) / (6 * S2) * (S - S2) ^ 3
-                Mi = t2 * R2 * S / (S2 ^ 2) * (S - S2) ^ 2
+                Mi = t2 * R2 * S / (2 * S2) * (S - S2) ^ 2
                 X = t2 * R2 * C / (2 * S2) * (S - S2) ^ 2
             Else
                 Mo = 0
