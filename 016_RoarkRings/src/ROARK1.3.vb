@@ -102,6 +102,15 @@ Partial Module ROARK1
             End If
         Next i
 
+        gr.Dispose()
+        font.Dispose()
+        brushRed.Dispose()
+        brushGray.Dispose()
+        penGray.Dispose()
+        bluePen.Dispose()
+        blackPen.Dispose()
+        arrowCap.Dispose()
+
         Return bm
 
     End Function
@@ -174,6 +183,13 @@ Partial Module ROARK1
             Next i
 
         End If
+
+        gr.Dispose()
+        font.Dispose()
+        brushRed.Dispose()
+        centerPen.Dispose()
+        penGray.Dispose()
+        centerBrush.Dispose()
 
     End Sub
 
@@ -453,8 +469,8 @@ Partial Module ROARK1
 
                     End If
 
-                    .Rows.Insert(i - 1, angle, fa_e, fbi_e, fbo_e, fcomb_e, _
-                                   fv_e, fa, fbi, fbo, fcomb, fv)
+                    .Rows.Insert(i - 1, angle, fa, fbi, fbo, fcomb, _
+                                   fv, fa_e, fbi_e, fbo_e, fcomb_e, fv_e)
 
                 Next i
             Else
