@@ -152,8 +152,8 @@ Partial Module ROARK1
 			' value to end just before column n. For example, "-12.34" has 6 characters, so TAB(18
 			' - 6) starts it at column 12.
 			widthmoment = Len(Format(moment_tot(w) / 1000.0#, "0.00"))
-			widthaxial = Len(Format(axial_tot(w) / 1000.0#, "0.00"))
-			widthTOTshear = Len(Format(shear_tot(w) / 1000.0#, "0.00"))
+			widthaxial = Len(Format(axial_tot(w), "0.00"))
+			widthTOTshear = Len(Format(shear_tot(w), "0.00"))
 			widthtot_stress_o = Len(Format(f_bo_(w), "0.0"))
 			widthtot_stress_i = Len(Format(f_bi_(w), "0.0"))
 			widthtot_stress_ax = Len(Format(f_ax_(w), "0.0"))
@@ -176,7 +176,7 @@ Partial Module ROARK1
 			Print(file, Format(f_bo_(w), "0.0"), TAB(55 - widthtot_stress_i))
 			Print(file, Format(f_bi_(w), "0.0"), TAB(65 - widthtot_stress_ax))
 			Print(file, Format(f_ax_(w), "0.0"), TAB(73 - widthtot_stress_v))
-			Print(file, Format(f_v_(w), "0.0"), TAB(78 - widthphase))
+			Print(file, Format(f_v_(w), "0.0"), TAB(83 - widthtot_stress_comb))
 			PrintLine(file, Format(f_comb_(w), "0.0"))
 
 			'if exterior values have been calculated then display them also on the output
@@ -191,7 +191,7 @@ Partial Module ROARK1
 				Print(file, Format(f_bo_e(w), "0.0"), TAB(55 - widthtot_stress_i))
 				Print(file, Format(f_bi_e(w), "0.0"), TAB(65 - widthtot_stress_ax))
 				Print(file, Format(f_ax_e(w), "0.0"), TAB(73 - widthtot_stress_v))
-				Print(file, Format(f_v_e(w), "0.0"), TAB(78 - widthphase))
+				Print(file, Format(f_v_e(w), "0.0"), TAB(83 - widthtot_stress_comb))
 				PrintLine(file, Format(f_comb_e(w), "0.0"))
 			End If
 
