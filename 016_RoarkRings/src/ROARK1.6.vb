@@ -242,6 +242,8 @@ Partial Module ROARK1
         e.Graphics.DrawString(General1.Footer2, Font, Brushes.Black, pos_x, D_X.Height)
         D_X.Height = D_X.Height + h
         e.Graphics.DrawString(General1.Footer3, Font, Brushes.Black, pos_x, D_X.Height)
+        Font.Dispose()
+        FontRnBold.Dispose()
     End Sub
 
 End Module
