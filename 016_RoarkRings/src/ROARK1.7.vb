@@ -137,11 +137,15 @@ Partial Module ROARK1
                 ' The next page starts at the row after the last one drawn.
                 resumeIndex = i + 1
                 PageCount = PageCount + 1
+                MF1.Dispose()
+                MF2.Dispose()
                 Return
             End If
         Next i
         ' Reset so the next print job starts from the first row instead of resuming.
         PageCount = 0
+        MF1.Dispose()
+        MF2.Dispose()
     End Sub
 
     ' -----------------------------------------------------------------
@@ -246,6 +250,8 @@ Partial Module ROARK1
         t = "Max shear = " & MaxShear.ToString("0.00  kN")
         LS = e.Graphics.MeasureString(t, MF1)
         e.Graphics.DrawString(t, MF1, System.Drawing.Brushes.Black, cx - LS.Width / 2, cy + 2 * texthigh)
+        MF1.Dispose()
+        MF2.Dispose()
 
     End Sub
 
@@ -451,6 +457,8 @@ Partial Module ROARK1
                 If currentY >= 0.9 * e.MarginBounds.Bottom Then
                     e.HasMorePages = True
                     count = j + 1
+                    MF1.Dispose()
+                    MF2.Dispose()
                     Exit Sub
                 End If
             Next j
@@ -458,6 +466,8 @@ Partial Module ROARK1
             ' Reached only after the last angle has been printed.
             e.HasMorePages = False
         End With
+        MF1.Dispose()
+        MF2.Dispose()
 
     End Sub
 
