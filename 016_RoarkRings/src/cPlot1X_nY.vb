@@ -281,11 +281,13 @@ Friend Class cPlot1X_nY
     Public WriteOnly Property YUpperBound() As Double
         Set(ByVal value As Double)
             mYUpperBound = value
+            mHaveYUpperBound = True
         End Set
     End Property
     Public WriteOnly Property YLowerBound() As Double
         Set(ByVal value As Double)
             mYLowerBound = value
+            mHaveYLowerBound = True
         End Set
     End Property
 
@@ -340,12 +342,14 @@ Friend Class cPlot1X_nY
         Else
             az = az + 1    'count of how many yarrays have been sent
             mYcount = az   'mYcount tells the plotting routine how many yarrays were included
-            If az = 1 Then  're-dim on first call
+            If az = 1 Or az > YLIMIT Then  're-dim on first call
                 If az < YLIMIT Then
                     ' Dimensioned once, on the first series, with columns up to YLIMIT. Column 0
                     ' stays unused, so at most YLIMIT series fit.
                     ReDim mYPlotArray(UBound(mXarray), YLIMIT)  'my_yarrays
                 Else
+                    az = YLIMIT
+                    mYcount = az
                     MsgBox("cGraphplotter.Yarray: Upper limit of Yarrays exceeded", MsgBoxStyle.Critical, "ERROR")
                     Exit Sub
                 End If
@@ -392,6 +396,8 @@ Friend Class cPlot1X_nY
     Private mXLowerBound As Double
     Private mYUpperBound As Double
     Private mYLowerBound As Double
+    Private mHaveYUpperBound As Boolean
+    Private mHaveYLowerBound As Boolean
     Private mPointsToPlot(,) As Double    'array of points to add to plot
     Private mHavePointsToPlot As Boolean  'true if have data arrays of points to add to graph
     Private mPlotOrigin As Boolean        'true if origin (0,0) should be plotted
@@ -501,19 +507,18 @@ Friend Class cPlot1X_nY
             Next j
         Next i
 
-        ' A Double is never Nothing, so both bounds always join the range. If they are left unset
-        ' they are 0, which pulls 0 into the Y range even with PlotTheOrigin off.
-        If (Not IsNothing(mYUpperBound)) Then   'include upper limits in range of graph
+        ' Each bound joins the range only once it has been set.
+        If mHaveYUpperBound Then   'include upper limits in range of graph
             If mYUpperBound > mMaximumY Then mMaximumY = mYUpperBound
         End If
 
-        If (Not IsNothing(mYLowerBound)) Then   'include lower limits in range of graph
+        If mHaveYLowerBound Then   'include lower limits in range of graph
             If mYLowerBound < mMinimumY Then mMinimumY = mYLowerBound
         End If
 
         ' The interval comes from the larger-magnitude end, taken before the origin is forced into
         ' the range.
-        If mPlotTicksPrimaryY Then 'set values for tick intervals
+        If mPlotTicksPrimaryY Or mPlotTicksPrimaryX Then 'set values for tick intervals
             Dim yref As Double
             If Math.Abs(mMinimumY) < Math.Abs(mMaximumY) Then
                 yref = mMaximumY
@@ -522,6 +527,9 @@ Friend Class cPlot1X_nY
             End If
             mTickIntervalPrimaryY = GetTickInterval(yref, mTickNumberPrimaryY)
             mTickIntervalSecondaryY = GetTickInterval(mTickIntervalPrimaryY, mTickNumberSecondaryY)
+        End If
+        If mPlotTicksPrimaryY And Not mPlotTicksPrimaryX Then
+            mTickIntervalPrimaryX = GetTickInterval(Math.Max(Math.Abs(mMinimumX), Math.Abs(mMaximumX)), mTickNumberPrimaryX)
         End If
 
         If mPlotOrigin = True Then   '20120724
@@ -568,6 +576,7 @@ Friend Class cPlot1X_nY
         Call GetYrange(mYcount, Ploterror)   'find the X and Y range - no plotting, pure calculating here 
         'Ploterror reports about Y series only
         If Ploterror Then  'Ploterror reports about Y series only
+            DisposeAll(DrawFont, DrawBrush, redPen, grayBrush, grayPen, blackPen)
             Exit Sub
         Else
             'prepare for drawing data graph
@@ -633,17 +642,17 @@ Friend Class cPlot1X_nY
                 'draw any points which should be added to graph (ex: to show bounds on a performance cell)
                 j = 1   'this values only plots the first yarray
                 If mHavePointsToPlot Then
-                    ' With Y vertical, column 1 of PointsToPlot is X and column 2 is Y; otherwise
-                    ' the two swap.
-                    If mPlotVertY Then
-                        x = CType(mScaleX * mPointsToPlot(j, 1), Int32)    '20120803  was (i,0)
-                        y = CType(-mScaleY * mPointsToPlot(j, 2), Int32)   '20120803 was (i,1)
-
-                    Else
-                        y = CType(-mScaleY * mPointsToPlot(j, 1), Int32)
-                        x = CType(mScaleX * mPointsToPlot(j, 2), Int32)
-                    End If
                     For i = LBound(mPointsToPlot) + 1 To UBound(mPointsToPlot)
+                        ' With Y vertical, column 1 of PointsToPlot is X and column 2 is Y; otherwise
+                        ' the two swap.
+                        If mPlotVertY Then
+                            x = CType(mScaleX * mPointsToPlot(i, 1), Int32)    '20120803  was (i,0)
+                            y = CType(-mScaleY * mPointsToPlot(i, 2), Int32)   '20120803 was (i,1)
+
+                        Else
+                            y = CType(-mScaleY * mPointsToPlot(i, 1), Int32)
+                            x = CType(mScaleX * mPointsToPlot(i, 2), Int32)
+                        End If
                         If Not IsNothing(mPointsToPlot(i, 1)) Then
                             Call .DrawLine(redPen, CType(x + dtp, Single), CType(y, Single), CType(x - dtp, Single), CType(y, Single))
                             ' mScaleY / mScaleY cancels, so the vertical arm has half-length dtp,
@@ -665,6 +674,13 @@ Friend Class cPlot1X_nY
             Catch ex As Exception
             End Try
         End If  ' ERROR IN ROUTING
+        DisposeAll(DrawFont, DrawBrush, redPen, grayBrush, grayPen, blackPen)
+    End Sub
+
+    Private Sub DisposeAll(ByVal ParamArray items() As IDisposable)
+        For Each item As IDisposable In items
+            item.Dispose()
+        Next
     End Sub
 
     Private Sub PlotAxes(ByVal wid As Single, ByVal hgt As Single, _
@@ -692,10 +708,8 @@ Friend Class cPlot1X_nY
                 ' step past the data. Example: X from -2.6 to 6 with step 1 gives grid lines from
                 ' -3 to 7.
                 endX = CType(mMaximumX / mTickIntervalPrimaryX, Int32) + 1  '20120724
-                ' The X tick range also divides by the primary Y interval, which is only computed
-                ' when Y primary ticks are on. With it at zero the division gives infinity and the
-                ' conversion to Int32 throws, so X primary ticks need Y primary ticks enabled as
-                ' well.
+                ' The X tick range also divides by the primary Y interval, which GetYrange
+                ' computes whenever X or Y primary ticks are on.
                 startY = CType(mMinimumY / mTickIntervalPrimaryY, Int32) '20110110  '20141011
                 ' ExtendNegativeYaxis adds one more step below a negative Y minimum.
                 If mExtendNegativeYaxis Then
@@ -751,8 +765,8 @@ Friend Class cPlot1X_nY
             If mPlotTicksPrimaryY Then
                 Dim startX, endX, startY, endY As Integer
                 Dim xdataX0, xdataXN, ydata1 As Single  'points transformed to the ticks to be plotted
-                ' Like the X branch, this divides by the primary X interval, so Y primary ticks
-                ' need X primary ticks enabled too.
+                ' Like the X branch, this divides by the primary X interval, which GetYrange
+                ' supplies when only Y primary ticks are on.
                 startX = CType(mMinimumX / mTickIntervalPrimaryX, Int32)  '20120724
                 endX = CType(mMaximumX / mTickIntervalPrimaryX, Int32) + 1  '20120724
                 startY = CType(mMinimumY / mTickIntervalPrimaryY, Int32)  '20141011
@@ -803,6 +817,7 @@ Friend Class cPlot1X_nY
                 mMaxYaxisYcoord = mMaximumY  '20120725
             End If  ' Primary Y axis ticks
         End If 'draw Y axis
+        DisposeAll(DrawFont, DrawBrush, BoundsBrush, tickBrush, tickPen, AxisPen)
     End Sub
 
 
