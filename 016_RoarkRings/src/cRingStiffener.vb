@@ -298,6 +298,7 @@ Public Class cRingStiffener
                 Shape_15()
             Case Else
                 MsgBox("No section shape selected for cRingStiffener")
+                Exit Sub
         End Select
 
         If mRadiusR / mCin <= 1 Then
@@ -1105,7 +1106,7 @@ Public Class cRingStiffener
     End Function
 
     Private Function fncBetaThin() As Double
-        fncBetaThin = fncShapeFactorF() * mIcent / (0.4 * mAreaXSA * mRadiusR ^ 2)
+        fncBetaThin = 2.0 * fncShapeFactorF() * 1.3 * mIcent / (mAreaXSA * mRadiusR ^ 2)
     End Function
 
     Private Function fncBetaThick() As Double
@@ -1128,9 +1129,9 @@ Public Class cRingStiffener
             Case "1"
                 c0 = mDepth / 2
             Case "13a"
-                c0 = mCout - mT_out
-            Case "13b"
                 c0 = mCin - mT_in
+            Case "13b"
+                c0 = mCout - mT_out
             Case "15"
                 If mCin - mT_in < mCout - mT_out Then
                     c0 = mCin - mT_in
