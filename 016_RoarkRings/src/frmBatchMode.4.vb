@@ -238,6 +238,7 @@ Partial Public Class frmBatchMode
             If Not FileContentsCheckOK(chrCheckMode) Then
                 MsgBox("File error. " & chrCheckMode & " data missing in the input file", MsgBoxStyle.Critical)
                 Me.Cursor = Cursors.Arrow
+                FileClose(infileindex)
                 Exit Sub
             End If
 
@@ -574,9 +575,10 @@ Partial Public Class frmBatchMode
                 'so at this point we have found the first restraint input line
 
             Catch ex As Exception
-                ' End terminates the whole application, not just this batch run.
+                ' The rest of the file has been read, so returning an empty line ends this batch run.
                 MsgBox("No restraint input data found. Please check the input file.", vbCritical)
-                End
+                Returncurrentinputline = ""
+                Exit Sub
             End Try
 
 
@@ -634,9 +636,9 @@ Partial Public Class frmBatchMode
         currentcombinedloadcaseindex = CShort(InStr(chr.ToUpper.Trim, "LOADCOMB"))
 
 
-        ' This skips the 8 keyword characters plus one separator. In the example, Substring(9)
-        ' gives "load comb 1 title".
-        chrtitle = chr.Substring(currentcombinedloadcaseindex + 8)
+        ' This skips the 8 keyword characters plus one separator. In the example, Mid from
+        ' position 10 gives "load comb 1 title".
+        chrtitle = Mid(chr, currentcombinedloadcaseindex + 9)
         'must read the following line even if not required 
         'to ensure that the file pointer is moved to the correct place for the less than 5 figure lines
         chr = LineInput(f)
@@ -654,7 +656,11 @@ Partial Public Class frmBatchMode
                     'Just remain in this loop
                 Else
                     'Keep adding load cases to this load combination
-                    AddLoadCase(chr, myloadcomb)
+                    Try
+                        AddLoadCase(chr, myloadcomb)
+                    Catch exLine As Exception
+                        MsgBox(chrtitle & "   Load case line not read: " & chr, vbCritical, "INPUT ERROR")
+                    End Try
                     'then read a new line from the file
                     chr = LineInput(f)
                 End If
@@ -684,7 +690,7 @@ Partial Public Class frmBatchMode
         vals = Nothing
 
         ' Five fields are read by position: case, load, theta, phi, phase. Fewer fields raise an
-        ' exception, which the caller's Try turns into the end of the combination.
+        ' exception, which the caller reports before skipping that line.
         vals = Regex.Split(inp, "\s+")
 
         Dim loadcase As New cLoadCase
@@ -725,10 +731,15 @@ Partial Public Class frmBatchMode
             End If
             'Allowable theta depend on the case number
             Select Case .LoadCase
-                Case 2, 5, 12, 420, 1220
-                    ' Theta = 0 is rejected here even though the message shows 0 <= Theta.
-                    If (.Theta <= 0 Or .Theta > 180) Then
+                Case 2, 5, 420
+                    ' Theta = 0 is accepted here, as the message shows 0 <= Theta.
+                    If (.Theta < 0 Or .Theta > 180) Then
                         b = "For case " & .LoadCase & ".    0 <= Theta <= 180"
+                    End If
+                Case 12, 1220
+                    ' calc_case_12 divides by Sin(Theta), so Theta = 0 stays out.
+                    If (.Theta <= 0 Or .Theta > 180) Then
+                        b = "For case " & .LoadCase & ".    0 < Theta <= 180"
                     End If
 
                 Case 8, 9, 920, 820
