@@ -292,6 +292,13 @@ Partial Public Class frmBatchMode
                     End If
                 End If
             Next i
+            If restrnt.Theta >= mNodes(mNumPoints, 4) Then
+                If restrnt.Theta - mNodes(mNumPoints, 4) < 360 - restrnt.Theta Then
+                    rarr(irelease, 1) = mNumPoints 'use last node
+                Else
+                    rarr(irelease, 1) = 1 'use node 1
+                End If
+            End If
             ' PIN is tested first, so a condition text that holds both PIN and FIX is treated as
             ' pinned. Any other text ends the program.
             If InStr(restrnt.Condition.ToUpper, "PIN") > 0 Then
