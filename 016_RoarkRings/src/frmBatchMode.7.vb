@@ -58,7 +58,7 @@ Partial Public Class frmBatchMode
                     If (i = mNumPoints Or i = 2 * mNumPoints) Then
                         a_m = my_length - (A - b_m + B) / theta_o * my_length
                         alpha = B / theta_o * my_length
-                        Call AddMemberLoadUDL(1, node_start, w_m, w_m, my_length - alpha - a_m, alpha, "LY", colMemberloads)
+                        Call AddMemberLoadUDL(1, node_start, w_m, w_m, a_m, alpha, "LY", colMemberloads)
                     Else
                         ' Angle maps linearly to chord distance: A 25, b_m 20 and theta_o 10 give
                         ' a_m = 0.5 * my_length.
