@@ -25,7 +25,7 @@ Partial Public Class frmSectionStresses
 
         tab = Chr(9)
 
-        Deci = SendMessage(txtStresses.Handle.ToInt32, 402, 3, Tabstops(0))
+        Deci = SendMessage(txtStresses.Handle.ToInt32, 203, 3, Tabstops(0))
 
 
         With gcRing
