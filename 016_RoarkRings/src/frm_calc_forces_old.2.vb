@@ -100,9 +100,8 @@ Partial Public Class frm_calc_forces
     Private Sub calc_point_x(ByVal P As Double, ByVal Theta As Double)
         Theta = Theta * 180 / mPi
         Dim i As Short, near_node As Short
-        ' Only intervals up to no_points - 1 are scanned. An angle beyond gNode_Numbers(no_points,
-        ' 2) gets no X load.
-        For i = 1 To no_points - 1
+        ' Intervals up to no_points are scanned, as in calc_point_y, so X and Y loads match.
+        For i = 1 To no_points
             If Theta >= gNode_Numbers(i, 2) And Theta <= gNode_Numbers(i + 1, 2) Then
 
                 mNodeLoadCount = mNodeLoadCount + 1
@@ -257,6 +256,7 @@ Partial Public Class frm_calc_forces
 
         member_length = Math.Sqrt((ND(1, 1) - ND(2, 1)) ^ 2 + (ND(1, 2) - ND(2, 2)) ^ 2)
         member_angle = 360 / no_points
+        alpha = Phase
 
         ' Looping to 2 * no_points lets the arc wrap past 360. j maps i back to node 1..no_points.
         For i = 1 To 2 * no_points
