@@ -532,6 +532,7 @@ Partial Public Class frm_calc_forces
                 a_i = Q - i1 + 1
             End If
             b = stiff(i1, 1)
+            If b = 0 Then GoTo L4
 
             On Error GoTo L4
             For j1 = 1 To a_i
