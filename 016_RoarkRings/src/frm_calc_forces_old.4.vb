@@ -37,6 +37,7 @@ Partial Public Class frm_calc_forces
         ' Print and the preview ShowDialog both return only after all pages are produced, so the
         ' handler can be removed straight after.
         AddHandler pd.PrintPage, AddressOf PrintGenReport
+        AddHandler pd.BeginPrint, AddressOf ResetGenReportCounters
 
         If mIsPrintPreview Then
             Me.PrintPreviewDialog1.Document = pd
@@ -48,6 +49,7 @@ Partial Public Class frm_calc_forces
         End If
 
         RemoveHandler pd.PrintPage, AddressOf PrintGenReport
+        RemoveHandler pd.BeginPrint, AddressOf ResetGenReportCounters
     End Sub
 
     ''' <summary>
@@ -96,6 +98,14 @@ Partial Public Class frm_calc_forces
 
         End If
 
+        mFont_reg.Dispose()
+        mFont_bold.Dispose()
+
+    End Sub
+
+    Private Sub ResetGenReportCounters(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+        mPageNumber = 0
+        mPageCount = 0
     End Sub
 
     ''' <summary>
@@ -103,8 +113,8 @@ Partial Public Class frm_calc_forces
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub PrintShearFlow()
-        ' Only mPageNumber is reset here. Print_ShearFlow is given it as its page position, and
-        ' mPageCount is not touched.
+        ' mPageNumber is reset here and again as each print or preview run begins. Print_ShearFlow
+        ' is given it as its page position.
         mPageNumber = 0
 
         Dim pd As New System.Drawing.Printing.PrintDocument
@@ -121,6 +131,7 @@ Partial Public Class frm_calc_forces
         End If
 
         AddHandler pd.PrintPage, AddressOf PrintShear
+        AddHandler pd.BeginPrint, AddressOf ResetGenReportCounters
 
         If mIsPrintPreview Then
             Me.PrintPreviewDialog1.Document = pd
@@ -132,6 +143,7 @@ Partial Public Class frm_calc_forces
         End If
 
         RemoveHandler pd.PrintPage, AddressOf PrintShear
+        RemoveHandler pd.BeginPrint, AddressOf ResetGenReportCounters
     End Sub
 
     ''' <summary>
