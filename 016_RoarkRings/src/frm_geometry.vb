@@ -141,6 +141,7 @@ Public Class frm_geometry
 
     ' Draw on the bitmap.
     Dim gr As Graphics = Graphics.FromImage(bm)
+    Try
     gr.Clear(Color.White)
     gr.InterpolationMode = _
         Drawing2D.InterpolationMode.HighQualityBicubic
@@ -189,7 +190,16 @@ Public Class frm_geometry
     gr.FillRectangle(brush1, CInt(-len / 2), CInt(scale * (mH_web + mT_out + mT_in) / 2 - scale * mT_in), CInt(len), CInt(depth))
 
     ' Display the result.
+    Dim old_image As Image = pic.Image
     pic.Image = bm
+    If old_image IsNot Nothing Then old_image.Dispose()
+    Finally
+      gr.Dispose()
+      pen_black.Dispose()
+      pen_red.Dispose()
+      brush1.Dispose()
+      If pic.Image IsNot bm Then bm.Dispose()
+    End Try
 
   End Sub
 
@@ -558,6 +568,7 @@ Public Class frm_geometry
     Dim s1, s2, s3, s4, s5, s6, s7, s8 As String
     Dim myfile() As Integer
 
+    Try
     gSectionShape = LineInput(rf)
 
     ' Runs before the values are read, because the shape handler clears boxes 0-5.
@@ -613,11 +624,13 @@ Public Class frm_geometry
       txt_sect6.Text = s7
     End If
 
+    Finally
     ' FileClose takes an array of file numbers, so the single number is wrapped in a one-element
     ' array.
     ReDim myfile(0)
     myfile(0) = rf
     FileClose(myfile)
+    End Try
 
   End Sub
 
@@ -676,6 +689,7 @@ Public Class frm_geometry
 
     'attach sub which does the actual printing
     AddHandler PrintIt.PrintPage, AddressOf PrintGenReport
+    AddHandler PrintIt.BeginPrint, AddressOf ResetGenReportPages
 
     If mIsPrintPreview Then
       PrintPreviewDialog1.Document = PrintIt
@@ -689,7 +703,13 @@ Public Class frm_geometry
 
     'detach sub which does the actual printing
     RemoveHandler PrintIt.PrintPage, AddressOf PrintGenReport
+    RemoveHandler PrintIt.BeginPrint, AddressOf ResetGenReportPages
 
+  End Sub
+
+  Private Sub ResetGenReportPages(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    mPageNumber = 0
+    mPageCount = 0
   End Sub
 
   Private Sub PrintGenReport(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -759,6 +779,7 @@ Public Class frm_geometry
 
     'attach sub which does the actual printing
     AddHandler PrintIt.PrintPage, AddressOf PrintShear
+    AddHandler PrintIt.BeginPrint, AddressOf ResetGenReportPages
 
     If mIsPrintPreview Then
       PrintPreviewDialog1.Document = PrintIt
@@ -772,6 +793,7 @@ Public Class frm_geometry
 
     'detach sub which does the actual printing
     RemoveHandler PrintIt.PrintPage, AddressOf PrintShear
+    RemoveHandler PrintIt.BeginPrint, AddressOf ResetGenReportPages
   End Sub
 
   Private Sub PrintShear(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
