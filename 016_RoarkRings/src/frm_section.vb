@@ -182,8 +182,14 @@ Public Class frm_section
         gr.DrawRectangle(pen1, CSng(-xx / 2), CSng(-0.4 * pic_height + ey + d), CSng(xx), CSng(yy))
         gr.FillRectangle(brush1, CSng(-xx / 2), CSng(-0.4 * pic_height + ey + d), CSng(xx), CSng(yy))
 
+        gr.Dispose()
+        pen1.Dispose()
+        brush1.Dispose()
+
         ' Display the result.
+        Dim oldImage As Image = pic.Image
         pic.Image = bm
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
@@ -266,27 +272,35 @@ Public Class frm_section
         Dim w5 As String, b6 As String
 
         fnum = FreeFile()
-        FileOpen(fnum, fname, OpenMode.Input)
+        Try
+            FileOpen(fnum, fname, OpenMode.Input)
+        Catch ex As System.Exception
+            Exit Sub
+        End Try
         If Err().Number > 0 Then Exit Sub
-        gSectionShape = LineInput(fnum)
-        ' Only 1, 13a, 13b and 15 change the screen. Any other code is still kept in
-        ' gSectionShape.
-        Select Case gSectionShape
-            Case "1" : Pic_sec_1_Click(Pic_sec_1, New System.EventArgs())
-            Case "13a" : Pic_sec_13a_Click(Pic_sec_13a, New System.EventArgs())
-            Case "13b" : Pic_sec_13b_Click(Pic_sec_13b, New System.EventArgs())
-            Case "15" : Pic_sec_15_Click(Pic_sec_15, New System.EventArgs())
-        End Select
+        Try
+            gSectionShape = LineInput(fnum)
+            ' Only 1, 13a, 13b and 15 change the screen. Any other code is still kept in
+            ' gSectionShape.
+            Select Case gSectionShape
+                Case "1" : Pic_sec_1_Click(Pic_sec_1, New System.EventArgs())
+                Case "13a" : Pic_sec_13a_Click(Pic_sec_13a, New System.EventArgs())
+                Case "13b" : Pic_sec_13b_Click(Pic_sec_13b, New System.EventArgs())
+                Case "15" : Pic_sec_15_Click(Pic_sec_15, New System.EventArgs())
+            End Select
 
-        ' CDbl raises an error if a line is not numeric.
-        temp = LineInput(fnum) : If CDbl(temp) > 0 Then txt_sect0.Text = temp
-        ex1 = LineInput(fnum) : If CDbl(ex1) > 0 Then txt_sect1.Text = ex1
-        ey2 = LineInput(fnum) : If CDbl(ey2) > 0 Then txt_sect2.Text = ey2
-        c3 = LineInput(fnum) : If CDbl(c3) > 0 Then txt_sect3.Text = c3
-        d4 = LineInput(fnum) : If CDbl(d4) > 0 Then txt_sect4.Text = d4
-        w5 = LineInput(fnum) : If CDbl(w5) > 0 Then txt_sect5.Text = w5
-        b6 = LineInput(fnum) : If CDbl(b6) > 0 Then txt_sect6.Text = b6
-        FileClose(fnum)
+            ' CDbl raises an error if a line is not numeric.
+            temp = LineInput(fnum) : If CDbl(temp) > 0 Then txt_sect0.Text = temp
+            ex1 = LineInput(fnum) : If CDbl(ex1) > 0 Then txt_sect1.Text = ex1
+            ey2 = LineInput(fnum) : If CDbl(ey2) > 0 Then txt_sect2.Text = ey2
+            c3 = LineInput(fnum) : If CDbl(c3) > 0 Then txt_sect3.Text = c3
+            d4 = LineInput(fnum) : If CDbl(d4) > 0 Then txt_sect4.Text = d4
+            w5 = LineInput(fnum) : If CDbl(w5) > 0 Then txt_sect5.Text = w5
+            b6 = LineInput(fnum) : If CDbl(b6) > 0 Then txt_sect6.Text = b6
+        Catch ex As System.Exception
+        Finally
+            FileClose(fnum)
+        End Try
 
     End Sub
 
@@ -413,6 +427,7 @@ Public Class frm_section
         lbl_Rc.Text = ""
         lbl_k_out.Text = ""
         lbl_k_in.Text = ""
+        mW_out = 0 : mT_out = 0 : mH_web = 0 : mT_web = 0 : mT_in = 0 : mW_in = 0
         flag_txt_box = False
 
         lbl_W_out.Enabled = True
