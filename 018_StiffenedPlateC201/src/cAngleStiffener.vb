@@ -754,8 +754,8 @@ Public Class cAngleStiffener
         'falls into the sector of the section and viceversa.
         'Z0 distance from the shear center when referred to the centroid along
         'the z principal axis
-        m_w0 = w(5, 1)
-        m_Z0 = w(5, 2)
+        m_w0 = w(6, 1)
+        m_Z0 = w(6, 2)
 
         'Polar radius of gyration (r0)
         m_r0 = Math.Sqrt(m_Z0 ^ 2 + m_w0 ^ 2 + (m_Iuu + m_Ivv) / m_Area)
