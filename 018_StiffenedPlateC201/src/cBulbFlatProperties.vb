@@ -688,6 +688,7 @@ Public Class cBulbFlatProperties
         mDNV_tf = Tf
         ' Continuing the example: b = 34, Af = 523.1, Aw = 1476.9, hw = 184.6.
         mDNV_b = (mBulbHeight - 0.4 * mBulbRadius) + mThickness
+        mDNV_ef = mDNV_b / 2 - mThickness / 2
         mDNV_Af = mDNV_tf * mDNV_b
 
         mDNV_Aw = mAreaBF - mDNV_Af
