@@ -236,8 +236,8 @@ Partial Public Class frmC201
                 mq_Sd1 = (mP_Sd + Sign * m_po) * mBFcc
                 mq_Sd2 = (mP_Sd - Sign * m_po) * mBFcc
             Else
-                mq_Sd1 = (mP_Sd - Sign * m_po) * mBFcc
-                mq_Sd2 = (mP_Sd + Sign * m_po) * mBFcc
+                mq_Sd1 = (mP_Sd + Sign * m_po) * mBFcc
+                mq_Sd2 = (mP_Sd - Sign * m_po) * mBFcc
             End If
 
             mFlag_po_IsLarge = True
@@ -363,7 +363,7 @@ Partial Public Class frmC201
         Dim lamdaT As Double
         lamdaT = Math.Sqrt(mFy_BF / fE_T_nofr)
 
-        lamdaT = Math.Sqrt(fr_p / fE_T_nofr)
+        lamdaT = Math.Sqrt(mFy_BF / fE_T_nofr)
 
 
         Dim fT_fY, u_T As Double
