@@ -319,7 +319,7 @@ Partial Public Class frmC201
 
                 AddCalcDetails("Simply supported beam, stiffener side loading")
                 '7.61
-                If M_2y > (mN_Sd * mZ_star) Then
+                If M_2y >= (mN_Sd * mZ_star) Then
 
                     With Results
                         .LoadedSide = "Stiffener"
@@ -334,7 +334,7 @@ Partial Public Class frmC201
 
                     mIRmax = Math.Max(mIR_761, mIR_762)
 
-                Else 'M_2y <= (mN_Sd * mZ_star)
+                Else 'M_2y < (mN_Sd * mZ_star)
 
                     With Results
                         .LoadedSide = "Stiffener"
