@@ -263,7 +263,7 @@ Partial Public Class frmC201
                 '------------------------------------------------------------------------------------------
             Else
                 AddCalcDetails("Simply supported beam, stiffener side loading")
-                If m2Sd > mN_Sd * mZ_star Then
+                If m2Sd >= mN_Sd * mZ_star Then
                     ' New 201206:  after Notats in 7.7.3 it says that z* af the sectionpoint sign convention: "-" tens at plate, "+" tension at bukling flange
                     AddCalcDetails(" (7.61) = " & a761.ToString("0.000") & "+" & m761.ToString("0.000") & "+" & uTau.ToString("0.000") & "= " & mIR_761.ToString("0.000"))
                     ' (7.62)
