@@ -129,6 +129,9 @@ Partial Public Class frmC201
         e.Graphics.DrawString(Footer2, Fonts, Brushes.Black, e.MarginBounds.Left, y)
 		y = y + lin
         e.Graphics.DrawString(Footer3, Fonts, Brushes.Black, e.MarginBounds.Left, y)
+		Fonts.Dispose()
+		Bold.Dispose()
+		ul.Dispose()
 		
 	End Sub
 	
@@ -233,6 +236,9 @@ Partial Public Class frmC201
 
         End If
         y = y + height
+        Fonts.Dispose()
+        Bold.Dispose()
+        ul.Dispose()
     End Sub
 	
 	''' <summary>
@@ -434,6 +440,9 @@ Partial Public Class frmC201
 		' 7.76 is the last ratio printed, and it also decides the pass or fail verdict.
 		e.Graphics.DrawString("(7.76) = " & mResults.IR_776.ToString("0.00"), Fonts, Brushes.Black, LeftMargin, y)
 		y = y + 3 * height
+		Fonts.Dispose()
+		Bold.Dispose()
+		Ul.Dispose()
 
 		
 	End Sub
