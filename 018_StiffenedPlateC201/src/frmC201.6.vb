@@ -77,7 +77,7 @@ Partial Public Class frmC201
                 y += Yincr
             End If
         Else
-            If mMomentM2 >= 0 Then '7.59 TO 7.60
+            If mMomentM2 > 0 Then '7.59 TO 7.60
                 e.Graphics.DrawString("(7.59) = " & mIR_759.ToString("0.00"), fontNorm, Brushes.Black, ColX0, y)
                 e.Graphics.DrawString("(7.60) = " & mIR_760.ToString("0.00"), fontNorm, Brushes.Black, ColX4, y)
                 y += Yincr
@@ -111,6 +111,9 @@ Partial Public Class frmC201
         e.Graphics.DrawString("(7.76) = " & mIR_776.ToString("0.00"), fontNorm, Brushes.Black, ColX0, y)
         ' Leaves two blank lines after the block for whatever the caller prints next.
         y += (3 * Yincr)
+        fontNorm.Dispose()
+        fontBold.Dispose()
+        fontBoldUnder.Dispose()
 
     End Sub
 #End Region
@@ -377,6 +380,25 @@ Partial Public Class frmC201
             ' Any drawing error is reported here, and the partly drawn bitmap is still returned.
             MsgBox(ex.ToString, MsgBoxStyle.Critical)
         End Try
+
+        g.Dispose()
+        LineCenterPen.Dispose()
+        DimPen.Dispose()
+        DimPenLite.Dispose()
+        DimPenPlate.Dispose()
+        StiffenerPolyPen.Dispose()
+        TextFont.Dispose()
+        TextFont2.Dispose()
+        CriticalTextBrush.Dispose()
+        TextFontBrush.Dispose()
+        TextFontBrush2.Dispose()
+        TextFontBrush3.Dispose()
+        TextFontBrush5.Dispose()
+        TextFontBrush6.Dispose()
+        StiffenerBrush.Dispose()
+        FlangeBrush.Dispose()
+        PlateBrush.Dispose()
+        BulbBrush.Dispose()
 
         Return bmp
     End Function
