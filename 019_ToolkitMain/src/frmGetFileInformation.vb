@@ -242,7 +242,6 @@ ERROR_SUCCESS)
                 fs.WriteLine(fv.LegalCopyright)
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Critical)
-                fs.Close()
             End Try
         Next
         fs.Close()
@@ -251,6 +250,7 @@ ERROR_SUCCESS)
         t1 = New StreamReader(mOutputVersionsFile, True)
 
         txtOutput.Text = t1.ReadToEnd
+        t1.Close()
     End Sub
 
     Private Sub CompareVersionRecords()
@@ -301,12 +301,12 @@ ERROR_SUCCESS)
                 v4 = CShort(FV1.FilePrivatePart)
 
                 UpdateExists = False
-                If fversion1.v1 > v1 Then
-                    UpdateExists = True
-                ElseIf fversion1.v2 > v2 Then
-                    UpdateExists = True
-                ElseIf fversion1.v3 > v3 Then
-                    UpdateExists = True
+                If fversion1.v1 <> v1 Then
+                    UpdateExists = fversion1.v1 > v1
+                ElseIf fversion1.v2 <> v2 Then
+                    UpdateExists = fversion1.v2 > v2
+                ElseIf fversion1.v3 <> v3 Then
+                    UpdateExists = fversion1.v3 > v3
                 ElseIf fversion1.v4 > v4 Then
                     UpdateExists = True
                 End If
@@ -349,6 +349,8 @@ ERROR_SUCCESS)
             mFileReadBlocked = True
             mUpdatesExist = False
 
+        ElseIf s1.Length = 0 Then
+            txtOutput.Text = txtOutput.Text & "None of the listed Toolkit applications were found on this computer." & vbCrLf & vbCrLf
         ElseIf s2.Length = 0 Then
             txtOutput.Text = txtOutput.Text & "All Toolkit applications are at their latest revision." & vbCrLf & vbCrLf
         ElseIf s3.Length > 0 Then
@@ -447,6 +449,7 @@ ERROR_SUCCESS)
         If File.Exists(fname) Then
 
             strm1 = New StreamReader(fname)
+            Try
             Do While (strm1.Peek() <> -1)
                 afile.AppName = strm1.ReadLine
                 afile.FileName = strm1.ReadLine
@@ -458,6 +461,9 @@ ERROR_SUCCESS)
                 afile.LegalCopyright = strm1.ReadLine
                 fversions.Add(afile)
             Loop
+            Finally
+                strm1.Close()
+            End Try
         Else
             MsgBox("Download failed. File " & fname & " does Not Exist")
         End If
@@ -552,6 +558,10 @@ ERROR_SUCCESS)
                 frmMessageBox.lblMessage1.Text = ans
                 frmMessageBox.Show()
             End If
+            If strm1 IsNot Nothing Then
+                strm1.Close()
+                If File.Exists(fname) Then Kill(fname)
+            End If
         End Try
 
 
@@ -577,6 +587,7 @@ ERROR_SUCCESS)
             Stream2 = myWebClient2.OpenRead("http://www.belsafen.example/apps/TKVersionsFileNET.txt")
 
             fStream = New StreamReader(Stream2)
+            Try
             Do While (fStream.Peek() <> -1)
                 'read and process each file information entry
                 afile.AppName = fStream.ReadLine
@@ -589,8 +600,10 @@ ERROR_SUCCESS)
                 afile.LegalCopyright = fStream.ReadLine
                 fversions.Add(afile)
             Loop
-            ' Closing the StreamReader also closes the underlying response stream.
-            fStream.Close()
+            Finally
+                ' Closing the StreamReader also closes the underlying response stream.
+                fStream.Close()
+            End Try
 
             AddCalcDetails("In ReadDataToCollection from the website file")
 
@@ -664,6 +677,7 @@ ERROR_SUCCESS)
     End Sub
     Private Sub mnuEditCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditCut.Click
 
+        If txtOutput.SelectionLength = 0 Then Exit Sub
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetText(txtOutput.SelectedText)
         ' Clears the selection after copying it, which completes the cut.
@@ -672,6 +686,7 @@ ERROR_SUCCESS)
     End Sub
     Private Sub mnuEditCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditCopy.Click
 
+        If txtOutput.SelectionLength = 0 Then Exit Sub
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetText(txtOutput.SelectedText)
 
