@@ -147,7 +147,7 @@ Friend Class frmViewComplexSection
             End If 'mnuviewTrueScale.checked
 
             picSection.Width = Me.ClientRectangle.Width
-            picSection.Height = Me.ClientRectangle.Height
+            picSection.Height = Me.ClientRectangle.Height - picSection.Top
 
             'Redraw the view
             mnuView_Click()
@@ -184,7 +184,9 @@ Friend Class frmViewComplexSection
         csec.mYp_plastic = mYp_plastic
         csec.mThetaSection = mThetaSection
 
+        Dim oldImage As System.Drawing.Image = picSection.Image
         picSection.Image = csec.cDrawSectionBMP((mnuViewOrigin.Checked), (mnuViewGeometricAxes.Checked), (mnuviewPrincipalAxes.Checked), (mnuViewPlasticAxes.Checked), (mnuviewElements.Checked), (mnuFillElements.Checked), picSection.Width, picSection.Height)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 	
     Private Sub _mnuviewElements_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuviewElements.Click
