@@ -214,7 +214,7 @@ Partial Friend Class frm_convert_units
             Case "feet"
                 lbl_m_L_0.Text = Format(Val(txt_L.Text) * 304.8, "#,0.000")
                 lbl_m_L_1.Text = Format(Val(txt_L.Text) * 0.3048, "#,0.000")
-                lbl_m_L_2.Text = Format(Val(txt_L.Text) * 0.0003048, "#,0.000")
+                lbl_m_L_2.Text = Format(Val(txt_L.Text) * 0.0003048, "scientific")
 
                 lbl_i_L_0.Text = Format(Val(txt_L.Text) * 12.0, "#,0.000")
                 lbl_i_L_1.Text = Format(Val(txt_L.Text) * 1.0, "#,0.000")
