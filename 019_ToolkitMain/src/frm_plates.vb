@@ -97,8 +97,12 @@ Public Class frm_plates
     ''' the Add.
     ''' </summary>
     Private Sub OpenFile(ByVal file_name As String)
-        OpenDataFile(file_name)
-        m_MruList.Add(file_name)
+        Try
+            OpenDataFile(file_name)
+            m_MruList.Add(file_name)
+        Catch ex As Exception
+            MsgBox("Unable to read file " + file_name, MsgBoxStyle.Critical, "ERROR")
+        End Try
     End Sub
 
     ''' <summary>
@@ -408,6 +412,10 @@ Public Class frm_plates
         e.Graphics.DrawString(General1.Footer2, fn, Brushes.Black, lo, line_y)
         line_y = line_y + fHeight
         e.Graphics.DrawString(General1.Footer3, fn, Brushes.Black, lo, line_y)
+        fn.Dispose()
+        fn_b.Dispose()
+        pn_dash.Dispose()
+        brGray.Dispose()
 
     End Sub
 
@@ -581,13 +589,13 @@ Public Class frm_plates
         ' unchanged. Example: L1/B = B1/B = 0.4 gives 0.84 at 1.0 and 1.0 at 1.4, so beta is 0.92
         ' at a_b = 1.2.
         If a_b <= 1.4 Then
-            Call DoubleInterpolation(a_plateGBAta_b, i_array_2, j_array_2, L1_b, B1_b, temp1)
+            Call DoubleInterpolation(a_plateGBAta_b, i_array_2, j_array_2, Math.Min(L1_b, 1.0F), B1_b, temp1)
             tempB = temp1
             Call DoubleInterpolation(a_plateGBAta_b1, i_array_1, j_array_2, L1_b, B1_b, temp2)
             temp1 = temp2
             mBeta = LinearInterp(1.0#, tempB, 1.4, temp1, a_b)
         ElseIf a_b <= 2.0 Then
-            Call DoubleInterpolation(a_plateGBAta_b1, i_array_1, j_array_2, L1_b, B1_b, temp1)
+            Call DoubleInterpolation(a_plateGBAta_b1, i_array_1, j_array_2, Math.Min(L1_b, 1.4F), B1_b, temp1)
             tempB = temp1
             Call DoubleInterpolation(a_plateGBAta_b2, j_array_1, j_array_2, L1_b, B1_b, temp2)
             temp1 = temp2
@@ -1022,10 +1030,10 @@ Public Class frm_plates
         RoarkFile = FreeFile()
         FileOpen(RoarkFile, fname, OpenMode.Output)
         PrintLine(RoarkFile, "Roark Plates")
-        PrintLine(RoarkFile, mPlateL)
-        PrintLine(RoarkFile, mPlateB)
-        PrintLine(RoarkFile, mPlateT)
-        PrintLine(RoarkFile, mAppliedLoad)
+        PrintLine(RoarkFile, Str(mPlateL))
+        PrintLine(RoarkFile, Str(mPlateB))
+        PrintLine(RoarkFile, Str(mPlateT))
+        PrintLine(RoarkFile, Str(mAppliedLoad))
         PrintLine(RoarkFile, txt_input_4.Text)
         PrintLine(RoarkFile, txt_input_5.Text)
         PrintLine(RoarkFile, mintLoadCase)
@@ -1044,6 +1052,7 @@ Public Class frm_plates
 
         RoarkFile = FreeFile()
         FileOpen(RoarkFile, fname, OpenMode.Input)
+        Try
 
         ' The header line is read only to skip it; its content is not checked.
         textLine = LineInput(RoarkFile) 'first line contains text
@@ -1082,7 +1091,9 @@ Public Class frm_plates
         ' The description from the file replaces the one set by the recalculation.
         mstrLoadDescription = textLine
 
-        FileClose(RoarkFile)
+        Finally
+            FileClose(RoarkFile)
+        End Try
 
     End Sub
     Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click
