@@ -168,7 +168,8 @@ Partial Friend Class frm_sect_comp
         If mElementCount = 0 Then
             ' With no elements, the drawing image is released and labels 0 to 19 are blanked so no
             ' earlier results stay on screen.
-            Me.pic_sect.Image.Dispose()
+            If Me.pic_sect.Image IsNot Nothing Then Me.pic_sect.Image.Dispose()
+            Me.pic_sect.Image = Nothing
             lbl_out_0.Text = ""
             lbl_out_1.Text = ""
             lbl_out_2.Text = ""
@@ -234,7 +235,9 @@ Partial Friend Class frm_sect_comp
                 calc_sect_props()
 
                 ' draw the section
+                Dim oldImage As System.Drawing.Image = pic_sect.Image
                 pic_sect.Image() = DrawSectionBMP(chkDrawOrigin.Checked, chkDrawGeometricAxes.Checked, chkDrawPrincipalAxes.Checked, chkDrawPlasticAxes.Checked, chkElementNumbers.Checked, chkFillShapes.Checked, pic_sect.Width, pic_sect.Height)
+                If oldImage IsNot Nothing AndAlso oldImage IsNot pic_sect.Image Then oldImage.Dispose()
 
                 ' display the results
                 Display_results()
