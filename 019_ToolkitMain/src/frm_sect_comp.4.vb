@@ -80,7 +80,7 @@ Partial Friend Class frm_sect_comp
 
         ' Guards the Atan division when Ixx equals Iyy.
         If diff_I = 0 Then
-            mThetaSection = 0
+            mThetaSection = -45 * Sign(mI_xy)
         ElseIf mI_yy > mI_xx Then
             ' Atan returns radians within +/-90, so the half angle lies within +/-45 degrees. When
             ' Iyy is larger, the extra -90 moves the result to the other pair of quadrants.
@@ -117,9 +117,9 @@ Partial Friend Class frm_sect_comp
         Dim nPNAElements As Integer
         Dim SortX(,) As Double, SortY(,) As Double
         nPNAElements = mcElementsPNA.Count
-        ' UBound on a 2-D array gives the first dimension's bound, so the spare row nPNAElements
-        ' (coordinate 0, area 0) takes part in the sort along with the real rows.
-        ReDim SortX(nPNAElements, 2), SortY(nPNAElements, 2)
+        ' UBound on a 2-D array gives the first dimension's bound, so only the real rows
+        ' 0 to nPNAElements - 1 take part in the sort.
+        ReDim SortX(nPNAElements - 1, 2), SortY(nPNAElements - 1, 2)
         For I = 0 To nPNAElements - 1
             SortX(I, 1) = mcElementsPNA(I + 1).cofg.x
             SortX(I, 2) = mcElementsPNA(I + 1).area
@@ -155,7 +155,7 @@ Partial Friend Class frm_sect_comp
                 xplast = SortX(I, 1)
                 Exit For
             ElseIf cumarea >= HalfArea Then
-                xplast = SortX(I - 1, 1)
+                xplast = SortX(Max(I - 1, 0), 1)
                 Exit For
             End If
         Next
@@ -175,7 +175,7 @@ Partial Friend Class frm_sect_comp
                 yplast = SortY(I, 1)
                 Exit For
             ElseIf cumarea >= HalfArea Then
-                yplast = SortY(I - 1, 1)
+                yplast = SortY(Max(I - 1, 0), 1)
                 Exit For
             End If
         Next
@@ -362,7 +362,7 @@ Partial Friend Class frm_sect_comp
                 End If
                 ' The diameter must be at least twice the wall thickness so the inner diameter is
                 ' not negative.
-                If Val(txt_circ_0.Text) < (2 * txt_circ_1.Text) Then
+                If Val(txt_circ_0.Text) < (2 * Val(txt_circ_1.Text)) Then
                     Me.lbl_error.Text = "Diameter < 2 x tw"
                     Exit Sub
                 End If
