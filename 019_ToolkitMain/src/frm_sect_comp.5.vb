@@ -198,13 +198,11 @@ Partial Friend Class frm_sect_comp
         Lx = mXright - mXleft
         Ly = mYtop - mYbott
         ' LxNominal is minus the midpoint of the x extents. For example, mXleft = -50 and mXright
-        ' = 150 give Lx = 200 and LxNominal = -50, so the origin moves a quarter of wid left of
-        ' centre. Lx and Ly must not be zero, since both the offsets and the scales divide by
+        ' = 150 give Lx = 200 and LxNominal = -50, so the origin moves 50 times the drawing scale
+        ' left of centre. Lx and Ly must not be zero, since the scales divide by
         ' them.
         LxNominal = Lx / 2 - mXright
         LyNominal = Ly / 2 - mYtop
-        ' Translate axes to middle of rectangle
-        GFXbmp.TranslateTransform(CSng(wid / 2 + wid * LxNominal / Lx), CSng(hgt / 2 - hgt * LyNominal / Ly))
 
         'Transform to scale to fittheplotwindow
 
@@ -215,6 +213,9 @@ Partial Friend Class frm_sect_comp
         scale_Y = 0.8 * hgt / Math.Abs(Ly)
 
         Dim scale As Double = Math.Min(scale_X, scale_Y)
+
+        ' Translate axes to middle of rectangle
+        GFXbmp.TranslateTransform(CSng(wid / 2 + scale * LxNominal), CSng(hgt / 2 - scale * LyNominal))
 
         ' This will sort element pdf image so angles draw correctly ie less than 180 degrees.
         ' T drawn last should ensure that all angles are drawn correctly reagrdl of location.
@@ -477,6 +478,21 @@ Partial Friend Class frm_sect_comp
             GFXbmp.DrawLine(penBlue, X1ArcStart, -Y1ArcStart, X2ArcStart, -Y2ArcStart)
             GFXbmp.DrawString("v", fnt1, Brushes.Black, X2ArcStart, -Y2ArcStart)
         End If
+        penBlack.Dispose()
+        penBlack0.Dispose()
+        penDashdBlack.Dispose()
+        penBlue.Dispose()
+        penGreen.Dispose()
+        fnt1.Dispose()
+        fontBrushR.Dispose()
+        fontBrushBk.Dispose()
+        fontBrushBu.Dispose()
+        fontBrushRd.Dispose()
+        fontBrushWhite.Dispose()
+        brushR1.Dispose()
+        brushC1.Dispose()
+        brushT1.Dispose()
+        GFXbmp.Dispose()
         Return objBMP
     End Function
     Private Sub SortElements(ByRef colSorted As Collection)
