@@ -350,7 +350,7 @@ Partial Public Class frm_sect_props
 			Case "O"
 				' Rings are only drawn when the bore is positive. The white inner ellipse is
 				' painted over the black disc to leave the wall.
-				If (D > (2 * tw)) Then
+				If (DD > (2 * tw)) Then
 					g.DrawEllipse(Pen3, PBxc - DD / 2, PByc - DD / 2, DD, DD)
 					g.FillEllipse(SectFillBrush, PBxc - DD / 2, PByc - DD / 2, DD, DD)
 					g.DrawEllipse(Pen3, PBxc - DD / 2 + tw, PByc - DD / 2 + tw, DD - 2 * tw, DD - 2 * tw)
@@ -430,6 +430,16 @@ Partial Public Class frm_sect_props
 			g.DrawString(Format(mS.ybar, "0.00"), LabelFont, System.Drawing.Brushes.Black, CSng(PBxc - pic_width / 2), CSng(PByc - 20))
 		End If
 
+		g.Dispose()
+		Pen1.Dispose()
+		Pen2.Dispose()
+		Pen3.Dispose()
+		LabelFont.Dispose()
+		LabelBrush.Dispose()
+		SectOutlineBrush.Dispose()
+		SectFillBrush.Dispose()
+		AxisBrush.Dispose()
+		BGBrush.Dispose()
 		Return BMP
 
 ErrorHandler:
@@ -629,7 +639,9 @@ ErrorHandler:
 
 		' DrawSectionBMP returns Nothing if any drawing step raises an error, so the picture box
 		' is then left empty rather than showing a stale section.
+		Dim oldImg As System.Drawing.Image = pic_draw.Image
 		pic_draw.Image = DrawSectionBMP(False, pic_draw.Width, pic_draw.Height)
+		If oldImg IsNot Nothing Then oldImg.Dispose()
 	End Sub
 
 	Public Sub mnu_exit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnu_exit.Click
