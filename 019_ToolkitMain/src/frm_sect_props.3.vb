@@ -201,6 +201,8 @@ Partial Public Class frm_sect_props
         e.Graphics.DrawString(Footer2, fnt, Brushes.Black, LeftMargin, yPos)
         yPos += lineheight
         e.Graphics.DrawString(Footer3, fnt, Brushes.Black, LeftMargin, yPos)
+        fnt.Dispose()
+        fnt_bold.Dispose()
 
     End Sub
 
@@ -224,7 +226,7 @@ Partial Public Class frm_sect_props
             Case "I", "[", "[]"
 
                 sOut = sOut & "Depth" & vbTab & mS.Depth.ToString("0.000") & vbCrLf
-                sOut = sOut & "top flange    B" & vbTab & mS.Bflange1.ToString("0.00") & vbCrLf
+                sOut = sOut & "top flange    B" & vbTab & mS.Bflange1.ToString("0.000") & vbCrLf
                 sOut = sOut & "top flange    T" & vbTab & Format(mS.Tflange1, "0.000") & vbCrLf
                 sOut = sOut & "web          tw" & vbTab & Format(mS.tweb, "0.000") & vbCrLf
                 sOut = sOut & "bottom flange B" & vbTab & Format(mS.Bflange2, "0.000") & vbCrLf
