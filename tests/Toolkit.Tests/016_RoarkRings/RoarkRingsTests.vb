@@ -74,6 +74,40 @@ Namespace RoarkRingsTests
         End Sub
 
         <Fact>
+        Public Sub BatchRoarkCase9KeepsTheHorizontalForceConstant()
+            StartUp()
+            ' case 9, a vertical distributed load from theta = 120 degrees to the bottom: with no
+            ' horizontal load the horizontal force N cos x - V sin x is the same at every section
+            Dim b = RunBatch(BatchFile("ROARK", "", "9  100  120  0  0"))
+            Try
+                Assert.Contains("Maximum stress in ring", b.txtResult.Text)
+                Dim h0 = ROARK1.axial_tot(0)
+                For i = 0 To 36
+                    Dim x = i * Math.PI / 36
+                    Assert.Equal(h0, ROARK1.axial_tot(i) * Math.Cos(x) - ROARK1.shear_tot(i) * Math.Sin(x), 6)
+                Next
+            Finally
+                b.Close()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub Batch2DRestraintPastTheLastNode()
+            StartUp()
+            ' 357 degrees lies between the last node (355 degrees) and 360: the support goes to node 72
+            Dim b = RunBatch(BatchFile("2D", "RESTRAINT" & vbLf & "357   Fix" & vbLf, "91  100  0  0  0"))
+            Try
+                ' the reaction row of the support at 357: it carries the whole 100 kN, and its moment is
+                ' the load times the lever R sin 5 = 0.431 m of node 72 (none at node 1, under the load)
+                Dim f = b.txtResult.Text.Split({vbLf, vbCr}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("357.0")).Split(vbTab)
+                Assert.Equal(100.0, Math.Abs(Double.Parse(f(2), Globalization.CultureInfo.InvariantCulture)), 1)
+                Assert.Equal(43.1, Math.Abs(Double.Parse(f(3), Globalization.CultureInfo.InvariantCulture)), 1)
+            Finally
+                b.Close()
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub Batch2DRingGivesReactionsAndViews()
             StartUp()
             Dim file = BatchFile("2D", "RESTRAINT" & vbLf & "180   Fix" & vbLf, "91  100  0  0  0")
@@ -138,6 +172,38 @@ Namespace RoarkRingsTests
                 Assert.Contains(seen.Texts, Function(t) t.StartsWith("Shear stress factors"))
             Finally
                 g.Close()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub SectionShapeChangeDropsTheOldFlanges()
+            StartUp()
+            A_2D = True
+            redim_arrays()
+            Dim s = RoarkRings.My.MyProject.Forms.frm_section
+            s.Show()
+            Pump()
+            Dim webOnly = Function()
+                              ClickOn(s.Pic_sec_1)
+                              s.txt_sect2.Text = "200"
+                              s.txt_sect3.Text = "20"
+                              Return gcRing.StressFactorsAll.Cast(Of Double)().ToArray()
+                          End Function
+            Try
+                s.txt_sect6.Text = "5000"
+                Dim fresh = webOnly()
+                ' a section with both flanges, then the web-only shape: the ring is the web alone
+                ClickOn(s.Pic_sec_15)
+                s.txt_sect0.Text = "300"
+                s.txt_sect1.Text = "20"
+                s.txt_sect2.Text = "200"
+                s.txt_sect3.Text = "20"
+                s.txt_sect4.Text = "250"
+                s.txt_sect5.Text = "20"
+                Assert.NotEqual(fresh, gcRing.StressFactorsAll.Cast(Of Double)().ToArray())
+                Assert.Equal(fresh, webOnly())
+            Finally
+                s.Close()
             End Try
         End Sub
 
