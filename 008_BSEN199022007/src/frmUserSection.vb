@@ -505,7 +505,10 @@ Public Class frmUserSection
                     mFont.Dispose()
                     mBrush.Dispose()
                 End If
+                p1.Dispose()
         End Select
+        Im.Dispose() : p.Dispose() : mFont.Dispose() : mBrush.Dispose()
+        txtBrush.Dispose() : fillBrush.Dispose() : outBrush.Dispose() : whiteBrush.Dispose()
         Return bm
 Pic_draw_Err:
         MsgBox("In DrawSectionBMP. ERROR", MsgBoxStyle.Critical)
@@ -516,7 +519,7 @@ Pic_draw_Err:
         mLoadingForm = True
 
         mcPreviousSections = New Collection
-        mUnits = "mm"
+        If optUnits_inch.Checked Then mUnits = "in" Else mUnits = "mm"
         ' Index 1 matches optShape_UB, which the designer checks, so the shape, descriptor and
         ' sketch are set on first show.
         optShape_CheckedChanged(1)
@@ -556,12 +559,15 @@ Pic_draw_Err:
         End Select
         lblSectID.Text = labelString
         SetScreen()
+        Dim OldImage As System.Drawing.Image = Pic_draw.Image
         Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
+        If OldImage IsNot Nothing AndAlso OldImage IsNot Pic_draw.Image Then OldImage.Dispose()
     End Sub
     Private Sub txtIn_TextChanged(ByVal index As Short)
         If IsInitializing Then
             Exit Sub
         End If
+        Dim OldImage As System.Drawing.Image = Pic_draw.Image
         Select Case index
             Case 1, 2
                 Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
@@ -571,6 +577,7 @@ Pic_draw_Err:
                     Pic_draw.Image = DrawSectionBMP(Pic_draw.Width, Pic_draw.Height)
                 End If
         End Select
+        If OldImage IsNot Nothing AndAlso OldImage IsNot Pic_draw.Image Then OldImage.Dispose()
     End Sub
     ''' <summary>
     ''' Switching units only relabels the fields. Numbers already entered are not converted, and
