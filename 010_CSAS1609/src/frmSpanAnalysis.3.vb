@@ -160,6 +160,7 @@ Partial Public Class frmSpanAnalysis
                 End If
             End If
         Next
+        fnt.Dispose() : fntBold.Dispose()
     End Sub
     Private Sub PrintOutput(ByVal IsPrintPreview As Boolean)
         Dim pd As New System.Drawing.Printing.PrintDocument
@@ -270,6 +271,7 @@ Partial Public Class frmSpanAnalysis
             Else
                 ' If the header cannot be printed, nothing else is drawn. HasMorePages stays
                 ' False, so the document ends with this page.
+                fnt.Dispose() : fntBold.Dispose()
                 Exit Sub
             End If
             'Continuous beam section
@@ -425,6 +427,7 @@ Partial Public Class frmSpanAnalysis
             mPageCount = 0
             '----footer--------------------------------------------------------------------
         End If
+        fnt.Dispose() : fntBold.Dispose()
 
     End Sub
     ''' <summary>
@@ -546,7 +549,9 @@ Partial Public Class frmSpanAnalysis
             For i = 1 To mNumbSpans
                 mTotalLength = mTotalLength + mcBeams.Item(i).span
             Next
+            Dim OldImage As System.Drawing.Image = picLoading.Image
             picLoading.Image = DrawCombinationsBMP(picLoading.Width, picLoading.Height, cBeams_DrawLoads, False, False, False)
+            If OldImage IsNot Nothing Then OldImage.Dispose()
         End If
         ' The collection is returned even when a check failed, so callers get the current grid
         ' contents whatever the outcome.
