@@ -95,9 +95,8 @@ Partial Public Class frmSpanAnalysis
         'this sub only checks the loads in the collection
         Dim iRow As Short
         For Each bm As cBeamLoad In col
-            ' Index is already i + 1 from LoadCollectionFromGrid, so this adds one more to the row
-            ' number shown in the message.
-            iRow = bm.Index + 1 'adjust as dgv starts row index at 0 not 1
+            ' Index is already i + 1 from LoadCollectionFromGrid, so it is the row number shown.
+            iRow = bm.Index
             Select Case bm.Key
                 Case 1, 2
                     'point, moment load
@@ -407,6 +406,7 @@ Partial Public Class frmSpanAnalysis
 
         Catch
         End Try
+        pb.Dispose() : pdr.Dispose()
 
     End Sub
 End Class
