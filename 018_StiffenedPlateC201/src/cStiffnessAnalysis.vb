@@ -225,16 +225,18 @@ Friend Class cStiffnessAnalysis
         mCalcdetails = "" 'reset summary output for members etc.
         Dim u(,) As Double
         Dim x, y As Double
-        Dim m, n, m1, i As Short
+        Dim m, n, i As Short
+        Dim m1 As Double
         Dim p, mspr As Double
         Dim v, w As Double
-        Dim mV As Short
+        Dim mV As Double
         Dim SS() As Double
         Dim SP4, rest, WW, YY, ip As Double
 
         Dim x1, x2, XX2, XX3, XX4, ra1, ra2, ra3, ra4 As Double
         Dim n1, n2, nn11, nn12, nn13, n31, n32, n33 As Short
-        Dim nn, NT, NP As Short
+        Dim nn As Short
+        Dim NT, NP As Double
 
         If DEBUGSOLVE Then
             AddCalcDetails("Nodes")
@@ -359,8 +361,8 @@ Friend Class cStiffnessAnalysis
                 If EFR(i) = 0 Then GoTo Nextm
                 For v = i To 6
                     If EFR(v) = 0 Then GoTo NextV
-                    x = EFR(i)
-                    x2 = EFR(v) - x + 1
+                    x = Math.Min(EFR(i), EFR(v))
+                    x2 = Math.Abs(EFR(v) - EFR(i)) + 1
                     If x2 > mspr Then mspr = x2
                     u(x, x2) = u(x, x2) + EST(i, v)
 
@@ -381,7 +383,7 @@ NextNodeLoad:
             i = FR(i)
             ' A load on a restrained dof lands in SS(0) and is not solved; it is taken out of that
             ' support's reaction further down.
-            SS(i) = NLD(n, 3)
+            SS(i) = SS(i) + NLD(n, 3)
         Next n
 
         'Do member load calculations here
