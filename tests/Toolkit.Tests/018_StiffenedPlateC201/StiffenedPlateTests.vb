@@ -162,5 +162,62 @@ Namespace StiffenedPlate
             End Try
         End Sub
 
+        Private Shared Function CalcValue(report As String, pattern As String) As Double
+            Dim m = Text.RegularExpressions.Regex.Match(report, pattern & "\s*=\s*(-?[0-9.]+)")
+            Assert.True(m.Success, pattern)
+            Return Double.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
+        End Function
+
+        <Fact>
+        Public Sub TorsionAndBothLoadCasesUseTheirOwnInputs()
+            Dim f = Start()
+            Try
+                ' a weaker plate than stiffener: lambda.T (7.30) = sqrt(fy / fET) with the stiffener's fy
+                Panel(f, "14")
+                f.txtPlateFy.Text = "235"
+                f.cmdViewCalcs.PerformClick()
+                Dim calcs = CodeData()
+                Dim fET = CalcValue(calcs.txtData.Text, "f\.ET \(7\.32\)")
+                Assert.InRange(CalcValue(calcs.txtData.Text, "\(7\.30\)") - Math.Sqrt(355 / fET), -0.002, 0.002)
+                calcs.Close()
+
+                ' transverse compression gives p0 larger than a small suction pSd: q.Sd1 takes both
+                ' in the direction of pSd, q.Sd2 takes them opposed
+                f.txtSigmaY1.Text = "100"
+                f.txtSigmaY2.Text = "100"
+                f.txt_pSd.Text = "-1"
+                f.cmdViewCalcs.PerformClick()
+                calcs = CodeData()
+                Dim p0 = CalcValue(calcs.txtData.Text, "p0 \(7\.9,10\)")
+                Assert.True(p0 > 0.001, p0.ToString())
+                Assert.InRange(CalcValue(calcs.txtData.Text, "q\.Sd1 ") - (-0.001 - p0) * 600, -0.1, 0.1)
+                Assert.InRange(CalcValue(calcs.txtData.Text, "q\.Sd2 ") - (-0.001 + p0) * 600, -0.1, 0.1)
+                calcs.Close()
+            Finally
+                f.Close()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub ShearOnlyPanelReportsTheEquationsItShows()
+            Dim f = Start()
+            Try
+                ' no axial stress and no pressure: M2 = N.Sd z* = 0, stiffener side, 7.61 and 7.62 shown
+                Panel(f, "14")
+                f.txtSigmax.Text = "0"
+                f.txt_pSd.Text = "0"
+                f.txt_tauxy.Text = "10"
+                Assert.Equal("7.7.2 (7.61) =", f.lblCC1.Text)
+                f.cmdViewCalcs.PerformClick()
+                Dim calcs = CodeData()
+                Assert.Equal(Double.Parse(f.lblCodeOut1.Text, Globalization.CultureInfo.InvariantCulture),
+                             CalcValue(calcs.txtData.Text, " \(7\.61\) = [^\r\n]*"), 2)
+                Assert.DoesNotContain("(7.63)", calcs.txtData.Text)
+                calcs.Close()
+            Finally
+                f.Close()
+            End Try
+        End Sub
+
     End Class
 End Namespace
