@@ -222,7 +222,7 @@ Partial Friend Class frm_convert_units
                 ' "15.556" psi.
                 lbl_i_S_0.Text = Format(S * 2240 / 144, "#,0.000") 'psi
                 lbl_i_S_1.Text = Format(S * 2240, "#,0.000") 'psf
-                lbl_i_S_2.Text = Format(S * 2.224 / 144, "#,0.000") 'ksi
+                lbl_i_S_2.Text = Format(S * 2.24 / 144, "#,0.000") 'ksi
                 lbl_i_S_3.Text = Format(S * 1, "#,0.000") 'ton/ft2
 
 
