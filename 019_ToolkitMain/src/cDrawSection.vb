@@ -60,8 +60,8 @@ Friend Class cDrawSection
         Dim Lx As Double = mXright - mXleft
         Dim Ly As Double = mYtop - mYbott
         If Lx = 0 Or Ly = 0 Then Return objBMP
-        g.TranslateTransform(CSng(wid / 2 + wid * (Lx / 2 - mXright) / Lx), CSng(hgt / 2 - hgt * (Ly / 2 - mYtop) / Ly))
         Dim scale As Double = Math.Min(0.8 * wid / Math.Abs(Lx), 0.8 * hgt / Math.Abs(Ly))
+        g.TranslateTransform(CSng(wid / 2 + scale * (Lx / 2 - mXright)), CSng(hgt / 2 - scale * (Ly / 2 - mYtop)))
 
         ' Arcs first, then rings, then rectangles, so the white hollows never cover a rectangle.
         For Each sType As String In New String() {"A", "C", "R"}
@@ -165,6 +165,8 @@ Friend Class cDrawSection
         End If
 
         g.Dispose()
+        penBlack.Dispose() : penDashdBlack.Dispose() : penBlue.Dispose() : penGreen.Dispose()
+        fnt1.Dispose() : brushFill.Dispose() : brushWhite.Dispose()
         Return objBMP
     End Function
 
