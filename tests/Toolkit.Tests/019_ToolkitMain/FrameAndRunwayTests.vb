@@ -80,6 +80,33 @@ Public Class FrameAndRunwayTests
         main.Close()
     End Sub
 
+    ''' <summary>A brace from member 1-2 near node 2 to member 1-3 near node 3 (P2-L3) in a panel
+    ''' whose leg 1-3 leans, node 3 at (3, 10): the end B given for the brace lies on that leg
+    ''' (x = 0.3 y), set back from node 3 towards node 1.</summary>
+    <Fact>
+    Public Sub FrameGeometryBraceEndOnALeaningLeg()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frmFrameGeometry
+        ToolTests.ShowTool(f)
+        ClickOn(f.img_opt_8)
+        Dim nodes = {"0", "0", "0", "10", "0", "0", "3", "10", "0", "10", "10", "0"}
+        Dim boxes = {f.txt_node_0, f.txt_node_1, f.txt_node_2, f.txt_node_3, f.txt_node_4, f.txt_node_5,
+                     f.txt_node_6, f.txt_node_7, f.txt_node_8, f.txt_node_9, f.txt_node_10, f.txt_node_11}
+        For i = 0 To 11
+            boxes(i).Text = nodes(i)
+        Next
+        f.txt_input_2.Text = "1.0" : f.txt_input_4.Text = "1.0"
+        f.txt_input_6.Text = "0.8" : f.txt_input_7.Text = "0.8"
+        f.txt_input_8.Text = "0.6" : f.txt_input_9.Text = "0.075" : f.txt_input_10.Text = "0.075"
+        Assert.False(f.lbl_error.Visible, f.lbl_error.Text)
+        Dim xB = Double.Parse(f.lbl_coords_6.Text, Globalization.CultureInfo.InvariantCulture)
+        Dim yB = Double.Parse(f.lbl_coords_7.Text, Globalization.CultureInfo.InvariantCulture)
+        Assert.InRange(yB, 5.0, 9.9)
+        Assert.InRange(xB - 0.3 * yB, -0.005, 0.005)
+        f.Close()
+        main.Close()
+    End Sub
+
     ''' <summary>UB 305x165x40 (D 303.4, Ixx 85.03e6 mm4, A 5130 mm2) simply supported over 5 m,
     ''' SWL 20 kN electric (DAF 1.25) + trolley 2 kN on two wheels: P = 27 kN,
     ''' w = 5130 x 7.85e-6 x 9.81 = 0.395 N/mm, R1 = P + wL/2 = 28.0 kN,
