@@ -136,6 +136,84 @@ Public Class ToolTests
         main.Close()
     End Sub
 
+    ''' <summary>Roark case 1c with the load over the whole of a 1200 x 1000 plate (L1/B = 1.2,
+    ''' B1/B = 1): beta is 0.30 at a/b = 1 (its table ends at L1/B = 1, the full length) and 0.38
+    ''' at a/b = 1.4, so 0.34 at 1.2; 100 kN on t = 10 gives 0.34 x 100000 / 100 = 340 MPa.</summary>
+    <Fact>
+    Public Sub PlatesCase1cWithTheLoadOverTheWholePlate()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frm_plates
+        ShowTool(f)
+        Dim asked = Ui.Dismissing(Sub()
+                                      f.optCase1_2.Checked = True
+                                      f.optCase1_2.PerformClick()
+                                      f.txt_input_0.Text = "1200"
+                                      f.txt_input_1.Text = "1000"
+                                      f.txt_input_2.Text = "10"
+                                      f.txt_input_3.Text = "100"
+                                      f.txt_input_4.Text = "1200"
+                                      f.txt_input_5.Text = "1000"
+                                  End Sub)
+        Assert.Empty(asked.Texts)
+        Assert.Equal("Max. stress (MPa)= 340.00", f.lblResults_5.Text)
+        f.Close()
+        main.Close()
+    End Sub
+
+    ''' <summary>An equal angle: a 12 x 4 leg along x at (6, 2) and a 4 x 12 leg along y at
+    ''' (2, 6). Centroid (4, 4), Ixx = Iyy = 64 + 576 + 2 x 48 x 2^2 = 1024, Ixy = -384, so the
+    ''' principal axes lie at 45 degrees (Iuu = 1024 + 384 = 1408), and the drawing, sized to the
+    ''' extents -4..8 about the centroid, sits in the middle of the picture.</summary>
+    <Fact>
+    Public Sub ComplexSectionOfAnEqualAngle()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frm_sect_comp
+        ShowTool(f)
+        For Each leg In {({"12", "4", "0", "6", "2"}), ({"4", "12", "0", "2", "6"})}
+            f.txt_rect_0.Text = leg(0) : f.txt_rect_1.Text = leg(1) : f.txt_rect_2.Text = leg(2)
+            f.txt_rect_3.Text = leg(3) : f.txt_rect_4.Text = leg(4)
+            Assert.Empty(Ui.Dismissing(Sub() f.cmd_elem_0.PerformClick()).Texts)
+        Next
+        Assert.Equal("1,024.0", f.lbl_out_1.Text)
+        Assert.Equal("1,024.0", f.lbl_out_2.Text)
+        Assert.Equal("1,408.0", f.lbl_out_9.Text)
+        Assert.Equal("45.00", f.lbl_out_19.Text)
+
+        Dim bmp = CType(f.pic_sect.Image, Bitmap)
+        Dim left = bmp.Width, right = -1, top = bmp.Height, bottom = -1
+        For x = 0 To bmp.Width - 1
+            For y = 0 To bmp.Height - 1
+                Dim c = bmp.GetPixel(x, y)
+                If c.A > 0 AndAlso Not (c.R > 250 AndAlso c.G > 250 AndAlso c.B > 250) Then
+                    left = Math.Min(left, x) : right = Math.Max(right, x)
+                    top = Math.Min(top, y) : bottom = Math.Max(bottom, y)
+                End If
+            Next
+        Next
+        Assert.InRange((left + right) / 2 - bmp.Width / 2, -2, 2)
+        Assert.InRange((top + bottom) / 2 - bmp.Height / 2, -2, 2)
+        f.Close()
+        main.Close()
+    End Sub
+
+    ''' <summary>1 ft = 0.0003048 km, shown in the scientific form the inch and yard rows use;
+    ''' 100 ton/ft2 (long tons, 2240 lb) = 224,000 psf = 1,555.556 psi = 1.556 ksi.</summary>
+    <Fact>
+    Public Sub UnitConversionOfAFootAndOfTonsPerSquareFoot()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frm_convert_units
+        ShowTool(f)
+        f.opt_L_4.Checked = True
+        f.txt_L.Text = "1"
+        Assert.Equal("3.05E-04", f.lbl_m_L_2.Text)
+        f.opt_S_8.Checked = True
+        f.txt_S.Text = "100"
+        Assert.Equal("1,555.556", f.lbl_i_S_0.Text)
+        Assert.Equal("1.556", f.lbl_i_S_2.Text)
+        f.Close()
+        main.Close()
+    End Sub
+
     <Fact>
     Public Sub UnitConversionOfALength()
         Dim main = LauncherTests.StartLauncher()
