@@ -128,6 +128,9 @@ Partial Public Class BSEN_19931_8_joints
                 e.Graphics.DrawString(mIR(j, 1).ToString("0.00"), fBody, Brushes.Black, ColL, y) 'interaction ratio for supporting brace, from IRI
 
             Case mIs_2KT
+                Factored = mIR(1, 1)
+                Unfactored = mIR(1, 4)
+                EU = mIR(1, 5)
                 e.Graphics.DrawString("Brace 1", fBody, Brushes.Black, ColL, y)
                 y = y + LineH
 
