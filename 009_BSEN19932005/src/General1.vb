@@ -531,6 +531,11 @@ L2:
         ypos = ypos + cline
 
         e.Graphics.DrawString(mOutputTitle, MainTitleFont, Brushes.Black, Lmargin + 10, ypos)
+        sectionheadingfont.Dispose()
+        ProjTitleFont.Dispose()
+        BodyFont.Dispose()
+        BodyFontsml.Dispose()
+        MainTitleFont.Dispose()
 
     End Sub
     Public Sub PrintStandardHeaderNET(ByRef RegisteredUser As String, ByRef Project As String, ByRef jobno As String, ByRef Subject As String, ByRef Calcby As String, ByVal e As Printing.PrintPageEventArgs)
@@ -609,6 +614,11 @@ L2:
         ypos = ypos + cline
 
         e.Graphics.DrawString(mOutputTitle, MainTitleFont, Brushes.Black, Lmargin + 10, ypos)
+        sectionheadingfont.Dispose()
+        ProjTitleFont.Dispose()
+        BodyFont.Dispose()
+        BodyFontsml.Dispose()
+        MainTitleFont.Dispose()
 
     End Sub
     Public Sub PrintStandardHeaderMSword(ByRef mobjWord As Object, ByRef RegisteredUser As String, ByRef Project As String, ByRef jobno As String, ByRef Subject As String, ByRef Calcby As String)
@@ -625,8 +635,10 @@ L2:
                 ' The logo is pasted through the system clipboard, so whatever the user had copied
                 ' is lost and the clipboard is left empty.
                 My.Computer.Clipboard.Clear()
-                My.Computer.Clipboard.SetImage(Image.FromFile(My.Application.Info.DirectoryPath & "\userlogo.bmp"))
-                .Paste()
+                Using logoImage As Image = Image.FromFile(My.Application.Info.DirectoryPath & "\userlogo.bmp")
+                    My.Computer.Clipboard.SetImage(logoImage)
+                    .Paste()
+                End Using
                 .typetext(Chr(9))
                 My.Computer.Clipboard.Clear()
             Else
@@ -867,10 +879,10 @@ L2:
             adr = adr & Environment.MachineName.ToString()
             ' The record is a comma-separated line of application, user, date and machine name,
             ' sent as the single w parameter.
-            Dim QRY As System.Net.WebRequest = System.Net.WebRequest.Create("http://www.usage-records.example/record_use.php?w=" & adr)
+            Dim QRY As System.Net.WebRequest = System.Net.WebRequest.Create("http://www.usage-records.example/record_use.php?w=" & Uri.EscapeDataString(adr))
             ' GetResponse blocks the calling thread until the server answers or the request times
             ' out.
-            QRY.GetResponse()
+            QRY.GetResponse().Close()
 
         Catch ex As Exception
         End Try
