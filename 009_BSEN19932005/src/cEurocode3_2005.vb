@@ -1033,6 +1033,7 @@ Public Class cEurocode3_2005
 
         If LC = 0 Then
             mLoadCombDesc = "No loading applied."
+            mLoadCombNumberandDesc = "(" & LC & ") " & mLoadCombDesc
         Else
             mLoadCombDesc = sDesc
             mLoadCombNumberandDesc = "(" & LC & ") " & sDesc
@@ -1053,8 +1054,7 @@ Public Class cEurocode3_2005
         AddCalcDetails("6.3.3 Uniform members in bending and compression")
         AddCalcDetails("Use Annex B (Table B.2) to calculate kyy, kyz, kzy, kzz")
 
-        ' NRdy and Nrdz below are chi times Npl.Rd over GammaM1. mNplRd was set equal to Nc.Rd in
-        ' C_6_2_ResistanceOfCrossSections.
+        ' NRdy and Nrdz below are chi times Aeff·fy over GammaM1 (N.Rk / GammaM1, without GammaM0).
         Akyy = fnckyy()
         Akzz = fnckzz()
 
@@ -1072,8 +1072,8 @@ Public Class cEurocode3_2005
         Akzy = fnckzy()
 
         'From NCCI Inter 4.5.3.2
-        NRdy = mChiY * mNplRd / mGammaM1
-        Nrdz = mChiZ * mNplRd / mGammaM1
+        NRdy = mChiY * mS.EffArea * mFy / mGammaM1
+        Nrdz = mChiZ * mS.EffArea * mFy / mGammaM1
 
         mIR4 = mNed / NRdy
         ' The N·e terms use mEny and mEnz. These stay 0 unless set, and ReducedArea sets both to
@@ -1133,7 +1133,7 @@ Public Class cEurocode3_2005
         Dim ky2 As Double
         Dim NRd As Double
 
-        NRd = mChiY * mNplRd / mGammaM1
+        NRd = mChiY * mS.EffArea * mFy / mGammaM1
 
         If mSectionClassification <= 2 Then
             ky1 = mCmy * (1 + (mLambdaBarY - 0.2) * mNed / NRd)
@@ -1155,7 +1155,7 @@ Public Class cEurocode3_2005
         Dim kz2 As Double
         Dim NRd As Double
 
-        NRd = mChiZ * mNplRd / mGammaM1
+        NRd = mChiZ * mS.EffArea * mFy / mGammaM1
         If mSectionClassification <= 2 Then
             If mS.Shape = "[]" Then
                 kz1 = mCmz * (1 + (mLambdaBarZ - 0.2) * mNed / NRd)
@@ -1177,7 +1177,7 @@ Public Class cEurocode3_2005
         Dim ky2 As Double
         Dim ky3 As Double
         Dim NRd As Double
-        NRd = mChiZ * mNplRd / mGammaM1
+        NRd = mChiZ * mS.EffArea * mFy / mGammaM1
 
         If mSectionClassification <= 2 Then
             If mLambdaBarZ >= 0.4 Then
@@ -1845,8 +1845,8 @@ Public Class cEurocode3_2005
 
         ' These products need the factors from C_6_2_8_BendingAndShear, fncMny_Rd and fncMnz_Rd to
         ' be set first.
-        FyZ = mFy * mHighAxialFactorZ * mHighShearFactorZ
-        FyY = mFy * mHighAxialFactorY * mHighShearFactorY
+        FyZ = mFy * mHighAxialFactorZ * mHighShearFactorY
+        FyY = mFy * mHighAxialFactorY * mHighShearFactorZ
 
         '6.2.3 Tension
         mNtRd = mS.Area * mFy / mGammaM0
@@ -1873,16 +1873,16 @@ Public Class cEurocode3_2005
         ' major-axis moment.
         Select Case mSectionClassMajor
             Case 1, 2
-                mMcyRd = mS.Wply * FyY * mHighShearFactorZ / mGammaM0
+                mMcyRd = mS.Wply * FyY / mGammaM0
             Case Else
-                mMcyRd = mS.Weffy * FyY * mHighShearFactorZ / mGammaM0
+                mMcyRd = mS.Weffy * FyY / mGammaM0
         End Select
 
         Select Case mSectionClassMinor
             Case 1, 2
-                mMczRd = mS.Wplz * FyZ * mHighShearFactorY / mGammaM0
+                mMczRd = mS.Wplz * FyZ / mGammaM0
             Case Else
-                mMczRd = mS.Weffz * FyZ * mHighShearFactorY / mGammaM0
+                mMczRd = mS.Weffz * FyZ / mGammaM0
         End Select
 
         mIR6_12_Y = mMyed / mMcyRd
@@ -2243,7 +2243,7 @@ Public Class cEurocode3_2005
         'Now repeat for FA_i(z)
         Select Case mS.Shape
             Case "I", "["
-
+                mHighAxialFactorZ = 0
                 If mS.Shape = "I" And NEd <= (h_ws * mS.tweb * mFy / mGammaM0) Then   'web is fine
                     mHighAxialFactorZ = 1
                     If PrintIt Then AddCalcDetails("(6.35) is met. Mpl.z.Rd is not reduced.  M.N.z.Rd = Mpl.z.Rd")
@@ -2361,7 +2361,7 @@ Public Class cEurocode3_2005
                         Xw = 0.83 / lambda_bar_w
                     End If
                 Else
-                    If lambda_bar_w < 0.83 Then
+                    If lambda_bar_w < 0.83 / mNeta Then
                         Xw = mNeta
                     Else
                         Xw = 0.83 / lambda_bar_w
@@ -2452,7 +2452,7 @@ Public Class cEurocode3_2005
                         Xf = 0.83 / lambda_bar_f
                     End If
                 Else
-                    If lambda_bar_f < 0.83 Then
+                    If lambda_bar_f < 0.83 / mNeta Then
                         Xf = mNeta
                     Else
                         Xf = 0.83 / lambda_bar_f
@@ -3511,7 +3511,7 @@ Public Class cEurocode3_2005
 
                 effArea = (Alef + AlefBottom + Aleftweb)
 
-            ' Starts from the gross area and subtracts (Length - effective breadth)·t for each of
+            ' Starts from the gross area and subtracts (Breadth - effective breadth)·t for each of
             ' the four walls.
             Case "[]"
                 'continue
@@ -3520,7 +3520,7 @@ Public Class cEurocode3_2005
                     e = mcElements.Item(NElementID)
 
                     bCompOutput = System.Math.Min(e.Breadth, Class4IntEffectiveBreadth(e))
-                    dbc = e.Length - bCompOutput
+                    dbc = e.Breadth - bCompOutput
                     Alef = dbc * e.thickness
                     Aleftweb = Aleftweb - Alef
                     AddCalcDetails(" element (i) = " & NElementID & "  compression breadth =" & Format(e.Breadth, "0.0"))
