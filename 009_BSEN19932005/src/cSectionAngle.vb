@@ -77,7 +77,7 @@ Friend Class cSectionAngle
             Return mCalcDetails
         End Get
         Set(ByVal Value As String)
-            mUnits = Value
+            mCalcDetails = Value
         End Set
     End Property
 
@@ -837,6 +837,7 @@ Friend Class cSectionAngle
         m_Sxx *= f ^ 3
         m_Syy *= f ^ 3
         m_Jtorsion *= f ^ 4
+        m_EC_TorsionalConstant *= f ^ 4
         m_Iwarping *= f ^ 6
         m_Bw *= f
         m_w0 *= f
