@@ -39,6 +39,7 @@ Module modSectionPropertiesData
         ival = 0
         ' LineInput runs before EOF is tested, so a zero-length file raises an error on the first
         ' read rather than giving an empty table.
+        Try
         Do
             charline = LineInput(file_id)
             If Microsoft.VisualBasic.Left(charline, 1) = "*" Or Len(charline) = 0 Then
@@ -47,6 +48,10 @@ Module modSectionPropertiesData
                 ival = ival + 1
             End If
         Loop Until EOF(file_id)
+        Catch
+            FileClose(file_id)
+            Throw
+        End Try
         ' After the loop ival is the row count; ReDim takes an upper bound, so it is reduced by
         ' one. For example, 3 data lines give bounds 0 to 2.
         ival = ival - 1
@@ -440,7 +445,7 @@ Module modSectionPropertiesData
         t = t & "I calc.  = " & Format(ts.Imajor, "#,##0.000") & "    I used  = " & Format(s.Imajor, "#,##0.000") & vbCrLf
         t = t & "Radius of gyration used = " & Format(s.rmajor, "#,##0.000") & vbCrLf
         t = t & "Elastic modulus" & vbCrLf
-        t = t & "Calc.  Top  = " & Format(s.ZmajorTop, "#,##0.000") & "    Bottom = " & Format(s.ZmajorBot, "#,##0.000") & vbCrLf
+        t = t & "Calc.  Top  = " & Format(ts.ZmajorTop, "#,##0.000") & "    Bottom = " & Format(ts.ZmajorBot, "#,##0.000") & vbCrLf
         t = t & "Used   = " & Format(s.Zmajor, "#,##0.000") & vbCrLf
         t = t & "Plastic modulus" & vbCrLf
         t = t & "Calc.  = " & Format(ts.Smajor, "#,##0.000") & "     Used  = " & Format(s.Smajor, "#,##0.000") & vbCrLf
