@@ -338,6 +338,10 @@ Partial Public Class frmAngleMain
         y = y + 1 * oh10
         e.Graphics.DrawString(Footer3, fnt10, Brushes.Black, x, y)
 
+        fnt10.Dispose()
+        fnt10b.Dispose()
+        fnt12.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -411,6 +415,9 @@ Partial Public Class frmAngleMain
 
         End If
         y = y + oh10
+        fnt10.Dispose()
+        fnt10b.Dispose()
+        fnt10ub.Dispose()
 
     End Sub
 
@@ -433,6 +440,11 @@ Partial Public Class frmAngleMain
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
+        If mIsCodeChecked = False Then
+            MsgBox("No code check has been run so there is nothing to print", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+
         PrintOutput(False)
 
     End Sub
