@@ -203,4 +203,63 @@ Public Class Frame2DJobTests
         Assert.Contains("REACTIONS", w.txtResults.Text)
         Assert.Equal(path, w.Text)
     End Sub
+
+    ''' <summary>A pitched frame (eaves 5 m, ridge 8 m over the middle of the 8 m span, so 5 m
+    ''' rafters), four members of UB 203x133x25, under its self weight (density 78.5, factor 1)
+    ''' and a 1 kN push at the ridge: the bases carry the whole weight of the 20 m of members,
+    ''' and that weight is the structure weight reported.</summary>
+    <Fact>
+    Public Sub SelfWeightOfAPitchedFrameIsCarriedToTheBases()
+        Dim f = Frame2D_NET.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        f.txt_width.Text = "10"
+        Ui.Pump()
+        Dim pic As Control = f.pic_2D_frame
+        Dim s = pic.ClientRectangle.Width / 10.0
+        Dim o As New Point(CInt(pic.Width * 0.1), CInt(pic.Height * 0.9))
+        Dim at = Sub(x As Double, y As Double) Frame2DUi.Click(pic, CInt(o.X + x * s), CInt(o.Y - y * s))
+        f.tabStructure.SelectedIndex = 0
+        Ui.Pump()
+        at(0, 0) : at(0, 5) : at(4, 8) : at(8, 5) : at(8, 0)
+        f.tabStructure.SelectedIndex = 1
+        Ui.Pump()
+        at(0, 0) : at(0, 5)
+        at(0, 5) : at(4, 8)
+        at(4, 8) : at(8, 5)
+        at(8, 5) : at(8, 0)
+        f.tabStructure.SelectedIndex = 2
+        Ui.Pump()
+        Frame2DUi.Click(f.img_support_3, 5, 5) : at(0, 0)
+        Frame2DUi.Click(f.img_support_3, 5, 5) : at(8, 0)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Dim g = Frame2D_NET.My.MyProject.Forms.frm2DGeometry
+        Frame2DUi.GiveSection(g.grid_geometry, g.optUnitsmetres, g.lst_sections, "UB 203x133x25")
+        Ui.Dismissing(Sub() g.cmd_to_loading.PerformClick())
+        Dim l = Frame2D_NET.My.MyProject.Forms.frm2DLoading
+        l.cmdClearMemberLoads.PerformClick()
+        l.cmdClearNodeLoads.PerformClick()
+        l.chkSelfWeight.Checked = True
+        l.txtSelfWeightInput_0.Text = "78.5"
+        l.txtSelfWeightInput_1.Text = "1"
+        l.grid_node_loads.Rows(2).Cells(1).Value = "1"
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Assert.Equal(5, mod2D.gcolNodes.Count)
+        Dim weight = 78.5 * CDbl(mod2D.gcolMembers(1).Area) * 20
+        Dim react = Frame2DUi.Reactions(Frame2DUi.AnalysisOutput(mod_2D_mainW.gs_SaveDir))
+        Assert.Equal(weight, react(1)(1) + react(5)(1), 2)
+        Assert.Equal(weight, CDbl(mod2D.gStructureWeight), 3)
+    End Sub
+
+    ''' <summary>Results screen, member description and font panel: a font size of 1 is refused, so
+    ''' Done leaves the panel up with its message.</summary>
+    <Fact>
+    Public Sub FontSizeBelowTwoKeepsTheTextPanelOpen()
+        Dim r = Analysed()
+        r.mnuMemberDescrFont.PerformClick()
+        r.txtPlotFontsize.Text = "1"
+        r.cmdRotateFontDone.PerformClick()
+        Ui.Pump()
+        Assert.True(r.fraMemberDescr.Visible)
+        Assert.Equal("Font size is  < 0 or >50", r.lblRotateTextError.Text)
+    End Sub
 End Class
