@@ -597,6 +597,7 @@ Partial Friend Class frm2DResults
 			
 			.DrawImage(pic_plots.Image, logorect)
 		End With
+		PrintFont_Small.Dispose() : PrintFont_Bold.Dispose() : PrintFont_Normal.Dispose() : PrintPen.Dispose() : PrintPen_red.Dispose() : SharedRed.Dispose() : SharedBlack.Dispose()
 		
 	End Sub
 	
