@@ -217,6 +217,7 @@ Partial Class frm2DResults
       YPos = YPos + LineHeight
       e.Graphics.DrawString(Footer3, StringFont, Brushes.Black, _
       e.MarginBounds.Left, YPos)
+      StringFont.Dispose()
       mPageNumber = 0
       e.HasMorePages = False
 
@@ -298,6 +299,7 @@ Partial Class frm2DResults
 
     ' Cleared so the node table opens with its heading, not a continuation header.
     mPageCount = 0
+    SmallFont.Dispose() : FixedFont.Dispose() : BoldFixedFont.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
     Call PrintNodes(e, YPos)
 
   End Sub
@@ -382,6 +384,7 @@ Partial Class frm2DResults
         e.HasMorePages = True
         cn = NodeIdx + 1
         mPageCount = mPageCount + 1
+        SmallFont.Dispose() : FixedFont.Dispose() : BoldFixedFont.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         Exit Sub
       End If
 
@@ -393,6 +396,7 @@ Partial Class frm2DResults
 
   ' Cleared so PrintMembers starts with its own heading.
   mPageCount = 0
+  SmallFont.Dispose() : FixedFont.Dispose() : BoldFixedFont.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
   Call PrintMembers(e, y)
   End Sub
 
