@@ -475,7 +475,7 @@ Module modSectionPropertiesData
 		tempstring = tempstring & "Radius of gyration used = " & Format(s.rmajor, "#,##0.000") & vbCrLf
 
 		tempstring = tempstring & "Elastic modulus" & vbCrLf
-		tempstring = tempstring & "Calc.  Top  = " & Format(s.ZmajorTop, "#,##0.000") & "    Bottom = " & Format(s.ZmajorBot, "#,##0.000") & vbCrLf
+		tempstring = tempstring & "Calc.  Top  = " & Format(p.ZmajorTop, "#,##0.000") & "    Bottom = " & Format(p.ZmajorBot, "#,##0.000") & vbCrLf
 		tempstring = tempstring & "Used   = " & Format(s.Zmajor, "#,##0.000") & vbCrLf
 
 		tempstring = tempstring & "Plastic modulus" & vbCrLf
