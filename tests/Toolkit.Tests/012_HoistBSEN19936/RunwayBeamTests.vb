@@ -130,4 +130,33 @@ Public Class RunwayBeamTests
         Assert.True(g.mnuFileM.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text.Contains("runway_test.dat")))
         g.Close()
     End Sub
+
+    ''' <summary>
+    ''' Table 6.2 (c), flange end not supported, wheel pair 2000 apart, xe = 50: the end length
+    ''' 2(m+n)(xe/m + sqrt(1+(xe/m)^2)) is capped at 2 sqrt2 (m+n) + xe once xw >= 2 sqrt2 (m+n) + xe.
+    ''' A cantilever 2000 beyond a 6000 span: tip deflection P a^2 (L+a) / 3EI against mid-span
+    ''' P L^3 / 48EI gives 16 a^2 (L+a) / L^3 = 2.370 for any section.
+    ''' </summary>
+    <Fact>
+    Public Sub UnsupportedEndLengthAndCantileverTipDeflection()
+        Dim f = OpenWith("UB 457x191x67", "20")
+        f.txtWheelCentres.Text = "2000"
+        f.txtEndStopDistance.Text = "50"
+        Ui.Pump()
+        f.cmdViewCalcDetails.PerformClick()
+        Ui.Pump()
+        Dim d = Application.OpenForms.OfType(Of HoistBSEN1993_6.frmCodeData)().Single()
+        Dim m = Val(Text.RegularExpressions.Regex.Match(d.txtData.Text, "m= (\S+)").Groups(1).Value)
+        Dim leff = Val(Text.RegularExpressions.Regex.Match(d.txtData.Text, "End unsupported \(tbl 6.2 \(c\)\) l_eff= (\S+)").Groups(1).Value)
+        d.Close()
+        Assert.True(m > 0)
+        Assert.Equal(2 * Math.Sqrt(2) * (m + 20) + 50, leff, 1)
+
+        f.txtWheelCentres.Text = "0"
+        f.optSpanCantilever.Checked = True
+        f.txtSpan2.Text = "2000"
+        Ui.Pump()
+        Assert.InRange(Val(f.lblResults10.Text) / Val(f.lblResults8.Text), 2.3, 2.45)
+        f.Close()
+    End Sub
 End Class
