@@ -125,5 +125,25 @@ Namespace Norsok004
                 main.Close()
             End Try
         End Sub
+
+        ''' <summary>
+        ''' (6.57) takes the out-of-plane moment by its size: Mop.Rd = 355 x 25² x 500 x Quop / 1.15
+        ''' with Quop = 2.5 + 8.5 x 0.5^2.6 = 3.902, so 376.4 kNm; 0.35 + 300 / 376.4 = 1.15 fails
+        ''' whichever way the 300 kNm turns.
+        ''' </summary>
+        <Fact>
+        Public Sub OutOfPlaneMomentOfEitherSignCounts()
+            Dim main = NorsokMemberTests.Start()
+            Dim j = OpenJoint(main)
+            Try
+                TYJoint(j, "0", "1000")
+                j.txtInput_12.Text = "-300"
+                Pump()
+                Assert.Equal("X", j.lblPass_Fail_0.Text)
+            Finally
+                j.Close()
+                main.Close()
+            End Try
+        End Sub
     End Class
 End Namespace

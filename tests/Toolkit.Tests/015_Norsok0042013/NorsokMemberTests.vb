@@ -237,5 +237,27 @@ Namespace Norsok004
                 f.Close()
             End Try
         End Sub
+
+        ''' <summary>A moment of either sign is a load: a negative moment alone is checked on both routes.</summary>
+        <Fact>
+        Public Sub NegativeMomentAloneIsChecked()
+            Dim f = Start()
+            Try
+                For Each sect In {"CHS 219.1x8.0", "UB 203x133x25"}
+                    SelectSection(f, sect)
+                    Loads(f, "0", "-5")
+                    f.VsdInput.Text = "0"
+                    f.txtShearVy.Text = "0"
+                    Pump()
+                    Assert.True(Passes(f), sect)
+                    Loads(f, "0", "-300")
+                    f.VsdInput.Text = "0"
+                    Pump()
+                    Assert.True(Fails(f), sect)
+                Next
+            Finally
+                f.Close()
+            End Try
+        End Sub
     End Class
 End Namespace
