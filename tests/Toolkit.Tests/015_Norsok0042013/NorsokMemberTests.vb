@@ -259,5 +259,29 @@ Namespace Norsok004
                 f.Close()
             End Try
         End Sub
+
+        ''' <summary>
+        ''' The end cap option "Yes (code check uses Method B)" gives the method B check (cap load
+        ''' in N.Sd), as the option says.
+        ''' </summary>
+        <Fact>
+        Public Sub CapLoadInAxialLoadUsesMethodB()
+            Dim f = Start()
+            Try
+                SelectSection(f, "CHS 219.1x8.0")
+                Loads(f, "100", "5")
+                Driving(Of frmHydroData)(Sub() f.cmdHydroData.PerformClick(),
+                                         Sub(d)
+                                             d.txtHydroPresUnfact.Text = "200"
+                                             d.txtLoadFactor.Text = "1.3"
+                                             d.optCapForce_1.Checked = True
+                                             d.cmdApply.PerformClick()
+                                         End Sub)
+                Pump()
+                Assert.Contains("method B", f.lbl_res_5.Text)
+            Finally
+                f.Close()
+            End Try
+        End Sub
     End Class
 End Namespace
