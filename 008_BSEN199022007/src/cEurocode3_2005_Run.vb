@@ -692,12 +692,13 @@ Friend Class cEurocode3_2005_Run
             End Select
         End With
         ' ir32 is only set by load combinations 4 to 7; otherwise it stays 0 and ir31 decides
-        ' alone. Class 3 and 4 sections must also keep the stress ratio ir21 within 1. A
+        ' alone. Both shear ratios must also be within 1. Class 1 and 2 sections must keep the
+        ' (6.2) local yield sum within 1, and class 3 and 4 sections the stress ratio ir21. A
         ' combination code not handled above leaves both ratios at 0, and the check then counts as
-        ' passed. Shear ratios are shown on screen but take no part in this flag.
-        If ir31 <= 1 And ir32 <= 1 Then
+        ' passed.
+        If ir31 <= 1 And ir32 <= 1 And mCC.ir6_17_Z <= 1 And mCC.ir6_17_Y <= 1 Then
             If mS.SectionClass <= 2 Then
-                mCodeCheckPassed = True
+                mCodeCheckPassed = (mCC.ir1 + mCC.ir2 + mCC.ir3 <= 1)
             Else
                 If mCC.ir21 <= 1 Then
                     mCodeCheckPassed = True
