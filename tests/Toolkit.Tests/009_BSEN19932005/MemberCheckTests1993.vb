@@ -145,4 +145,32 @@ Public Class MemberCheckTests1993
         Assert.True(f.lblPass_Fail_2.BackColor = Color.Lime, f.lbl_res_15.Text)
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' A stocky beam whose only load is 250 kN of shear (over Vz,Rd, about 204 kN): the printed
+    ''' sheet's verdict follows the failed shear check.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintedVerdictCountsTheShearCheck()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        f.txtInput_3.Text = "500"
+        f.txtInput_4.Text = "500"
+        f.txtInput_5.Text = "500"
+        f.txtInput_7.Text = "0"
+        f.txtInput_8.Text = "0"
+        f.txtInput_9.Text = "0"
+        f.txtInput_10.Text = "250"
+        Ui.Pump()
+        Assert.Equal(Color.Red, f.lblPass_Fail_0.BackColor)
+        Dim before = Frame2DUi.Pdfs()
+        Ui.Dismissing(Function()
+                          f.mnuPrint.PerformClick()
+                          Return Nothing
+                      End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+        Dim text = Frame2DUi.PdfText(Frame2DUi.NewPdfs(before))
+        Assert.Contains("Section fails", text)
+        Assert.DoesNotContain("Section O.K.", text)
+        f.Close()
+    End Sub
 End Class
