@@ -317,6 +317,8 @@ Partial Class frmBeamAnalysisTorsion
 		' ReDim gives new zeroed arrays of the same i_points size used by the cursor display.
 		ReDim SF_tot(i_points)
 		ReDim BM_tot(i_points)
+		ReDim delta_tot(i_points)
+		ReDim rotation_tot(i_points)
 		
 		mcLoads = New Collection
 		
@@ -660,6 +662,8 @@ next_load:
 		'***Draw more extensive plotting
 		If blnDrawDeflectedShape Then DrawDeflectedShape(wid, hgt, udlWidth, g)
 		
+		g.Dispose() : plotFont.Dispose() : textBrush.Dispose() : stressPen.Dispose() : udlBrush.Dispose()
+		diagramBrush.Dispose() : momentPen.Dispose() : shearPen.Dispose() : axialPen.Dispose() : linePen.Dispose()
 		Return bmp
 		
 	End Function
@@ -785,7 +789,10 @@ next_load:
 			If bx <= 0 Then bx = 0
 			
 			g.DrawLine(Pens.Red, bx, 0, bx, .Height)
+			g.Dispose()
+			Dim oldImage As Image = .Image
 			.Image = bmp
+			If oldImage IsNot Nothing Then oldImage.Dispose()
 		End With
 		
 		' Scroll value 1 maps to 0 and i_points to the full span, e.g. value 251 of 501 gives half
