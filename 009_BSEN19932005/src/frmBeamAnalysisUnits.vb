@@ -335,6 +335,8 @@ Partial Friend Class frmBeamAnalysisUnits
         ' Shear and moment arrays go back to all zeros, sized to the current node count.
         ReDim SF_tot(i_points)
         ReDim BM_tot(i_points)
+        ReDim delta_tot(i_points)
+        ReDim rotation_tot(i_points)
         ' Drops every BeamLoad, so CombinationsBMP then draws no loads.
         mcLoads = New Collection
     End Sub
@@ -624,6 +626,8 @@ NEXTI:
 
         ' t_ is the number of pixels per node, wid / i_points.
         If blnDrawDeflectedShape Then DrawDeflectedShape(wid, hgt, t_, loadgraph)
+        loadgraph.Dispose() : hatched.Dispose() : bold.Dispose() : warrow.Dispose() : arrow.Dispose()
+        ut.Dispose() : aftext.Dispose() : ayBrush.Dispose() : ghostbrush.Dispose() : solidbrush.Dispose()
         Return loadbmp
     End Function
 
@@ -740,7 +744,10 @@ NEXTI:
             Dim cursorpos As Single = (CSng(newScrollValue - 1) / i_points) * .Width - 1
             If cursorpos <= 0 Then cursorpos = 0
             g.DrawLine(Pens.Red, cursorpos, 0, cursorpos, .Height)
+            g.Dispose()
+            Dim oldImage As Image = .Image
             .Image = bmp
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End With
         ' Nodes are equally spaced. Example: value 251 with 501 nodes and a span of 10 gives 250 /
         ' 500 * 10 = 5.00.
