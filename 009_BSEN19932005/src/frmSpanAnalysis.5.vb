@@ -305,6 +305,9 @@ Partial Public Class frmSpanAnalysis
             DrawDeflectedShape(wid, hgt, scaleX, g)
         End If
 
+        penCenterLine.Dispose() : penWave.Dispose() : penBeamSpline.Dispose() : penSimpleBeam.Dispose() : penDimension.Dispose()
+        font.Dispose() : myBrush.Dispose() : pointsBrush.Dispose() : supportBrush.Dispose() : supportpenBrush.Dispose()
+        g.Dispose()
         Return bmp
 
     End Function
@@ -471,6 +474,9 @@ Partial Public Class frmSpanAnalysis
 
         Next i
 
+        penCenterLine.Dispose() : penWave.Dispose() : penBeamSpline.Dispose() : penSimpleBeam.Dispose() : penDimension.Dispose()
+        font.Dispose() : myBrush.Dispose() : pointsBrush.Dispose() : supportBrush.Dispose() : supportpenBrush.Dispose()
+        g.Dispose()
         Return bmp
 
     End Function
