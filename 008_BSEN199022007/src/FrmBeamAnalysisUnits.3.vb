@@ -357,6 +357,8 @@ Partial Friend Class frmBeamAnalysisUnits
 		SF_tot = New Double(i_points) {}
 		' Rebuilt at the current i_points size, so each bound stays 0 to i_points.
 		BM_tot = New Double(i_points) {}
+		delta_tot = New Double(i_points) {}
+		rotation_tot = New Double(i_points) {}
 		mcLoads = New Collection
 	End Sub
 
