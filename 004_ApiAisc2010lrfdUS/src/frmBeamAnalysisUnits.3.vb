@@ -403,6 +403,8 @@ Partial Friend Class frmBeamAnalysisUnits
         ' These are resized to the current point count, which also resets every entry to zero.
         ReDim SF_tot(i_points) ' shear due to loading
         ReDim BM_tot(i_points) ' moment due to loading
+        ReDim delta_tot(i_points)
+        ReDim rotation_tot(i_points)
         ' A new collection drops all loads and restarts the numbering used by add_loadcomb.
         mcLoads = New Collection
 
