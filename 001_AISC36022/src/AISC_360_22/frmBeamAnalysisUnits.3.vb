@@ -443,6 +443,8 @@ Partial Friend Class frmBeamAnalysisUnits
         ' Reallocation leaves the totals zeroed, with indices 0 to i_points.
         ReDim SF_tot(i_points)
         ReDim BM_tot(i_points)
+        ReDim delta_tot(i_points)
+        ReDim rotation_tot(i_points)
         mcLoads = New Collection
     End Sub
 
