@@ -351,6 +351,8 @@ Partial Friend Class frmBeamAnalysisTorsion
 		
 		ReDim SF_tot(i_points)
 		ReDim BM_tot(i_points)
+		ReDim delta_tot(i_points)
+		ReDim rotation_tot(i_points)
 		' A new Collection drops all BeamLoad items, so CombinationsBMP draws no loads until more
 		' are added.
 		mcLoads = New Collection
