@@ -69,23 +69,31 @@ Public Class Issue40TestsB1993
     End Sub
 
     ''' <summary>
-    ''' Torsion beam analysis: loads added, then cleared: the cursor shows no deflection and no
-    ''' rotation for the unloaded beam.
+    ''' Torsion and main beam analyses: loads added, then cleared: the cursor shows no deflection
+    ''' and no rotation for the unloaded beam.
     ''' </summary>
     <Fact>
     Public Sub ClearedLoadsLeaveNoDeflectionAtTheCursor()
         Dim f = MemberCheckTests1993.OpenMain()
-        Dim b = OpenTorsionBeam(f)
-        AddLoad(b, b.img_UDL, "10", "0", "6")
-        b.hsc_cursor.Value = b.hsc_cursor.Maximum \ 2
+        Dim t = OpenTorsionBeam(f)
+        f.cmdBeamAnalysis.PerformClick()
         Ui.Pump()
-        Assert.NotEqual(0.0, Val(b.lbl_deflection.Text))
-        b.cmd_clear_loads.PerformClick()
-        b.hsc_cursor.Value = b.hsc_cursor.Maximum \ 2 + 1
-        Ui.Pump()
-        Assert.Equal(0.0, Val(b.lbl_deflection.Text))
-        Assert.Equal(0.0, Val(b.lbl_rotation.Text))
-        b.Close()
+        Dim u = Opened(Of BS_EN_1993_2005.frmBeamAnalysisUnits)()
+        u.txt_span.Text = "6"
+        For Each b As Form In New Form() {t, u}
+            Dim c = Function(n As String) b.Controls.Find(n, True).Single()
+            Dim bar = DirectCast(c("hsc_cursor"), HScrollBar)
+            AddLoad(b, c("img_UDL"), "10", "0", "6")
+            bar.Value = bar.Maximum \ 2
+            Ui.Pump()
+            Assert.NotEqual(0.0, Val(c("lbl_deflection").Text))
+            DirectCast(c("cmd_clear_loads"), Button).PerformClick()
+            bar.Value = bar.Maximum \ 2 + 1
+            Ui.Pump()
+            Assert.Equal(0.0, Val(c("lbl_deflection").Text))
+            Assert.Equal(0.0, Val(c("lbl_rotation").Text))
+            b.Close()
+        Next
         Opened(Of BS_EN_1993_2005.frmTorsionDev)().Close()
         f.Close()
     End Sub
