@@ -209,7 +209,7 @@ Partial Friend Class cBS5950_2000
                     Beff = mMinimum(Beff, 15 * mS.Tflange, Nothing, Nothing) * 2
                 End If
             Else
-                Beff = mMinimum(Beff, FlangeOutClass3(), Nothing, Nothing)
+                Beff = mMinimum(Beff, FlangeOutClass3() * mS.Tflange, Nothing, Nothing)
             End If
 
             AddCalcDetails(" comp. flange Beff = " & Format(Beff, "0.0"))
@@ -301,11 +301,12 @@ Partial Friend Class cBS5950_2000
                 'flange width
                 With CType(mcElements(1), cElement)
                     Dim bSect As Object
-                    bSect = FlangeOutClass3() * .Breadth
-                    If mS.Shape = "I" Then bSect = 2 * bSect
+                    bSect = FlangeOutClass3() * .thickness
                     'now select the least value
                     Dim d As Object
                     d = mMinimum(.Breadth, bSect, Nothing, Nothing)
+                    ' An I's .Breadth is one outstand, so the flange is two, plus the web if welded.
+                    If mS.Shape = "I" Then d = 2 * d + If(mWelded, mS.tweb, 0)
 
                     'now readjust the section's flange widths
                     Dim k As New cSectionProperties
