@@ -182,9 +182,7 @@ Partial Class cBS5950_2000
             Case "[]"
                 gamma = (1 - mS.Iyy / mS.Ixx) * (1 - mS.Jtorsion / (2.6 * mS.Ixx))
                 phi = ((mS.Sxx ^ 2 * gamma) / (mS.Area * mS.Jtorsion)) ^ 0.5
-                ' The RHS slenderness depends only on section properties and Beta_w. The lambda
-                ' argument is not used here.
-                lambda_Lt = 2.25 * (phi * gamma * Beta_w) ^ 0.5
+                lambda_Lt = 2.25 * (phi * lambda * Beta_w) ^ 0.5
                 AddCalcDetails("B.2.6 (RHS)")
                 AddCalcDetails("gamma = " & Format(gamma, "0.000") & "  phi = " & Format(phi, "0.000"))
         End Select
