@@ -73,7 +73,7 @@ Partial Class cBS5950_2000
                     If sn <= .tweb * .Depth / .Area Then
                         tSy = .Syy - (.Area ^ 2 / (4 * .Depth)) * sn ^ 2
                     Else
-                        tSy = .Area ^ 2 / (8 * .tweb)
+                        tSy = .Area ^ 2 / (8 * .Tflange)
                         tSy = tSy * (4 * .Bflange * .Tflange / .Area - 1 + sn) * (1 - sn)
                     End If
 
@@ -102,6 +102,7 @@ Partial Class cBS5950_2000
                 Case "O"
                     On Error Resume Next
                     tSx = .Sxx * Cos(sn * mPi / 2)
+                    If tSx < 0 Then tSx = 0
                     ' The circular section is symmetric, so the minor-axis modulus equals the
                     ' major one.
                     tSy = tSx
@@ -157,8 +158,8 @@ Partial Class cBS5950_2000
             S_Annex_I_2_Mrxy(Mrx, Mry)
             z1 = fnc4_8_2_3_Z(1)
             z2 = fnc4_8_2_3_Z(2)
-            mIR2 = (mMxx / Mrx) ^ z1 ' Replace Gir2
-            mIR3 = (mMyy / Mry) ^ z2 ' Replace Gir3
+            If Mrx = 0 Then mIR2 = 99 Else mIR2 = (mMxx / Mrx) ^ z1 ' Replace Gir2
+            If Mry = 0 Then mIR3 = 99 Else mIR3 = (mMyy / Mry) ^ z2 ' Replace Gir3
             ' This flag tells later code that mIR2 and mIR3 hold the more exact ratios.
             mS_4_8_2_3_used = True
             ' needed further below
