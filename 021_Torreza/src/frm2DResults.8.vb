@@ -90,6 +90,7 @@ Partial Friend Class frm2DResults
         e.HasMorePages = True
         cn = NodeIdx + 1
         mPageCount = mPageCount + 1
+        FixedFont.Dispose() : BoldFixedFont.Dispose() : BlackPen.Dispose() : RedPen.Dispose() : SmallFont.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         Exit Sub
       End If
 
@@ -101,6 +102,7 @@ Partial Friend Class frm2DResults
 
   ' Cleared so PrintMembers starts with its own heading.
   mPageCount = 0
+  FixedFont.Dispose() : BoldFixedFont.Dispose() : BlackPen.Dispose() : RedPen.Dispose() : SmallFont.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
   Call PrintMembers(e, y)
   End Sub
     Private Sub PrintMembers(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -218,11 +220,13 @@ Partial Friend Class frm2DResults
                 ' rest of this table and all later tables wait for the next page.
                 pi2 = i + 1
                 mPageCount = mPageCount + 1
+                MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                 Exit Sub
             End If
         Next i
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         ' The sections chain on the same page. y is passed ByRef, so each table starts where the
         ' previous one ended.
         PrintSupports(e, y) 'write next table
@@ -293,11 +297,13 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                     Exit Sub
                 End If
             Next i
         End If 'skip support header if zero supports
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         PrintSprings(e, y) 'write next table
     End Sub
     Private Sub PrintSprings(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -366,6 +372,7 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                     Exit Sub
                 End If
             Next i
@@ -373,6 +380,7 @@ Partial Friend Class frm2DResults
         ' Adds a blank row before the next table, whether or not any springs were printed.
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         PrintNodeLoads(e, y) 'write next table
     End Sub
     Private Sub PrintNodeLoads(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -456,12 +464,14 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                     Exit Sub
                 End If
             Next i
         End If 'skip if no, node loads
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         PrintTorreZaData(e, y) 'write next table
     End Sub
 
@@ -535,7 +545,6 @@ Partial Friend Class frm2DResults
             End If
         Else
             r = pi2
-            PrintCalcSheetContinuationHeaderNET(e, False)
             y = 180
         End If
         If gcolMemberLoads.Count > 0 Then
@@ -573,12 +582,14 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
                     Exit Sub
                 End If
             Next i
         End If 'skip if not member loads
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose() : RedPen.Dispose() : BlackPen.Dispose() : r2Font8.Dispose() : RedBrush.Dispose() : BlackBrush.Dispose()
         ' Displacements follow as the next table, only after every member load row fits.
         PrintDisplacements(e, y) 'write next table
     End Sub
@@ -642,6 +653,7 @@ Partial Friend Class frm2DResults
         End If
         y = y + CurrentRow
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose()
         PrintCurrentProfile(e, y) 'write next table
     End Sub
 
@@ -692,12 +704,14 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose()
                     Exit Sub
                 End If
             Next i
             y = y + CurrentRow
         End If
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose()
         PrintGrowthProfile(e, y) 'write next table
     End Sub
 
@@ -745,12 +759,14 @@ Partial Friend Class frm2DResults
                     e.HasMorePages = True
                     pi2 = i + 1
                     mPageCount = mPageCount + 1
+                    MathFont7.Dispose() : MathFont6.Dispose()
                     Exit Sub
                 End If
             Next i
             y = y + CurrentRow
         End If
         mPageCount = 0
+        MathFont7.Dispose() : MathFont6.Dispose()
         PrintMemberLoads(e, y) 'write next table
     End Sub
 
