@@ -270,4 +270,32 @@ Public Class TorreZaJobTests
         ' A tube's area, pi * t * (D - t) = pi * 7.11 * 161.19 = 3600 mm2.
         Assert.Equal(0.0036, CDbl(mod2D.gcolMembers(1).Area), 5)
     End Sub
+
+    ''' <summary>The portal with every member a welded 200 x 100 channel of 5 mm plate: its flange
+    ''' outstands (100 / 5 = 20 > 13 eps) are slender, so BS 5950 works out the effective section
+    ''' with the compression flange cut to 13 eps T = 65 mm, not to 13 mm (a bare 13 eps).</summary>
+    <Fact>
+    Public Sub SlenderChannelKeepsAnEffectiveFlangeOf13EpsT()
+        Dim path = Frame2DUi.WritePortalFile()
+        mFile = path
+        Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), "3        0.2       0.1       0.005     0.005", t)).ToArray()
+        IO.File.WriteAllLines(path, lines)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
+        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = 2
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        ' The column's section ratio; cutting the flange to 13 mm made it 0.132.
+        Assert.Equal(0.076, CDbl(mod2D.gMaxCodeIR(1, 1)), 3)
+    End Sub
 End Class
