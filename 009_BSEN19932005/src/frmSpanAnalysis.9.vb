@@ -481,7 +481,6 @@ Partial Public Class frmSpanAnalysis
                 Case 4
                     load_type = "trapz."
             End Select
-            WriteLoadToDGV(dgvSpan, mLoadKey, load_type, w1, w2, dist1, dist2)
 
             Select Case tabSpanLoads.SelectedIndex
                 Case 0
@@ -500,6 +499,7 @@ Partial Public Class frmSpanAnalysis
             ' On a failed check the method stops before the message is reset and before the
             ' redraw.
             If nogood = True Then Exit Sub
+            WriteLoadToDGV(dgvSpan, mLoadKey, load_type, w1, w2, dist1, dist2)
             ' The label is cleared first, then the current span is shown again.
             DisplayWarning(lblError, "CLEAR")
             Select Case tabSpanLoads.SelectedIndex
