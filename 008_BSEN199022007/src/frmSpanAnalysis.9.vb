@@ -480,8 +480,6 @@ Partial Public Class frmSpanAnalysis
 
         End Select
 
-        ' The load is written to the grid before check_load_data runs on it.
-        WriteLoadToDGV(dgv, mLoadKey, load_type, load_1, load_2, dist1, dist2)
 
         Select Case tabSpanLoads.SelectedIndex
             Case 0
@@ -500,6 +498,7 @@ Partial Public Class frmSpanAnalysis
 
         ' When clear_flag comes back True, the status reset and the redraw below are skipped.
         If clear_flag Then Exit Sub
+        WriteLoadToDGV(dgv, mLoadKey, load_type, load_1, load_2, dist1, dist2)
 
         DisplayWarning(lblError, "CLEAR")
         Select Case tabSpanLoads.SelectedIndex
