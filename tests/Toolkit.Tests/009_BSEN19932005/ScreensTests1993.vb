@@ -132,4 +132,26 @@ Public Class ScreensTests1993
         b.Close()
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' The continuous beam form, one 3 m span: a UDL to 5 m is refused with its message and leaves
+    ''' no row in the span's load grid.
+    ''' </summary>
+    <Fact>
+    Public Sub RefusedSpanLoadStaysOutOfTheGrid()
+        Dim f = MemberCheckTests1993.OpenMain()
+        f.cmdContinuousBeam.PerformClick()
+        Dim b = Opened(Of BS_EN_1993_2005.frmSpanAnalysis)()
+        b.cboSpans.SelectedIndex = 0
+        b.txtSpanL1.Text = "3"
+        ToolFormsTests19902.ClickPicture(b.picUDL)
+        b.txt_load_w_0.Text = "10"
+        b.txt_dist_l_0.Text = "0"
+        b.txt_dist_l_1.Text = "5"
+        b.cmdAddLoad.PerformClick()
+        Assert.Contains("> span", b.lblError.Text)
+        Assert.Equal(0, b.dgvSpan1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+        b.Close()
+        f.Close()
+    End Sub
 End Class
