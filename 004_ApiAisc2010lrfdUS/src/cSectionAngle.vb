@@ -514,8 +514,8 @@ Friend Class cSectionAngle
         m_Zvv3 = m_Ivv / Coor2(5, 1)
 
         'W0 & Z0 will be calculated here
-        m_w0 = Coor2(5, 1)
-        m_Z0 = Coor2(5, 2)
+        m_w0 = Coor2(6, 1)
+        m_Z0 = Coor2(6, 2)
 
         'RO will be calculated here
         m_r0 = Math.Sqrt(m_Z0 ^ 2 + m_w0 ^ 2 + (m_Iuu + m_Ivv) / m_Area)
