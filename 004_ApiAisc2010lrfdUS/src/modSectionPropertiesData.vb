@@ -51,7 +51,7 @@ Module modSectionPropertiesData
 
 
         FileOpen(iFile, fname, OpenMode.Input)
-
+        Try
         'Count how many lines in file
         lines = 0
         Do
@@ -73,10 +73,12 @@ Module modSectionPropertiesData
         'now know how many lines, so can dimension arrays
         ReDim mSectionIDArray(lines), mData(lines, 14)
 
-        ' Closing and reopening the same file number reads the file again from the start.
-        ReDim lArray(0)
-        lArray(0) = iFile
-        FileClose(lArray)
+        Finally
+            ' Closing and reopening the same file number reads the file again from the start.
+            ReDim lArray(0)
+            lArray(0) = iFile
+            FileClose(lArray)
+        End Try
         'rewind to start of file
         FileOpen(iFile, fname, OpenMode.Input)
 
@@ -517,7 +519,7 @@ Module modSectionPropertiesData
 
         'Ex.50.45.31.1 August 2010
         text1 = text1 & "Elastic modulus" & vbCrLf
-        text1 = text1 & "Calc.  Top  = " & Format(s.ZmajorTop, "#,##0.000") & "    Bottom = " & Format(s.ZmajorBot, "#,##0.000") & vbCrLf
+        text1 = text1 & "Calc.  Top  = " & Format(temp.ZmajorTop, "#,##0.000") & "    Bottom = " & Format(temp.ZmajorBot, "#,##0.000") & vbCrLf
         text1 = text1 & "Used   = " & Format(s.Zmajor, "#,##0.000") & vbCrLf
 
         text1 = text1 & "Plastic modulus" & vbCrLf
