@@ -91,6 +91,35 @@ Namespace ApiLrfd
             End Try
         End Sub
 
+        ''' <summary>User angle 6 x 4 x 1/2 in: the shear centre is where the leg midlines cross, so
+        ''' w0^2 + Z0^2 = (cx - t/2)^2 + (cy - t/2)^2 = 1.7368^2 + 0.7368^2, distance 1.887 in (the heel
+        ''' would give 2.218 in).</summary>
+        <Fact>
+        Public Sub UserAngleShearCentreIsAtTheLegMidlineCrossing()
+            Dim f = Start()
+            Try
+                f.mnuAngleSection.PerformClick()
+                Ui.Pump()
+                Dim a = Opened(Of frmAISC_360_angle)()
+                a.TabControl1.SelectedTab = a.TabPage2
+                Ui.Pump()
+                a.txtUserData_0.Text = "6"
+                a.txtUserData_1.Text = "4"
+                a.txtUserData_2.Text = "0.5"
+                a.txtPax.Text = "1"
+                a.cmdRun.PerformClick()
+                Ui.Pump()
+                a.cmdViewCalcs.PerformClick()
+                Ui.Pump()
+                Dim lines = Opened(Of ApiAisc2010lrfdUS.frmCodeData)().txtData.Lines
+                Dim w0 = Val(lines.First(Function(l) l.StartsWith("w0 = ")).Substring(5))
+                Dim z0 = Val(lines.First(Function(l) l.StartsWith("Z0 = ")).Substring(5))
+                Assert.Equal(1.887, Math.Sqrt(w0 ^ 2 + z0 ^ 2), 2)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         <Fact>
         Public Sub TeeSectionPassesAndFailsOnMoment()
             Dim f = Start()
