@@ -480,7 +480,6 @@ Partial Public Class frmSpanAnalysis
 
         End Select
 
-
         Select Case tabSpanLoads.SelectedIndex
             Case 0
                 ' Tab index n is checked against mcBeams(n + 1), so spans in mcBeams are numbered

@@ -502,8 +502,6 @@ Public Class frmUserSection
                     Im.FillEllipse(whiteBrush, rcX, rcY, rcW, rcH)
                 Else
                     Im.DrawString("ID>OD", mFont, mBrush, -10, 0)
-                    mFont.Dispose()
-                    mBrush.Dispose()
                 End If
                 p1.Dispose()
         End Select

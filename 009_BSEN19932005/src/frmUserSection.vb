@@ -525,8 +525,6 @@ Partial Public Class frmUserSection
                     objdrawing.FillEllipse(myBrushW, xnear, ynear, xfar, yfar)
                 Else
                     objdrawing.DrawString("ID>OD", drawFont, drawBrush, -10, 0)
-                    drawFont.Dispose()
-                    drawBrush.Dispose()
                 End If
                 mypen2.Dispose()
         End Select

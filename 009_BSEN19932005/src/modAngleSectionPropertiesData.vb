@@ -42,9 +42,6 @@ Module modAngleSectionPropertiesData
             lInputString = LineInput(lReadFile)
             If Left(lInputString, 1) = "*" Or Len(lInputString) = 0 Then Continue Do
             I = I + 1
-            If EOF(lReadFile) = True Then
-                Exit Do
-            End If
         Loop
         ' The first pass counts data lines, and arrays are zero-based, so the upper bound is one
         ' less. For example, 3 data lines give I = 3 and an upper bound of 2.
@@ -77,10 +74,6 @@ Module modAngleSectionPropertiesData
             mProp(I, 13) = Val(Mid(lInputString, 83, 7)) 'theta
 
             I = I + 1
-
-            If EOF(lReadFile) = True Then
-                Exit Do
-            End If
         Loop
         Catch
             FileClose(lReadFile)

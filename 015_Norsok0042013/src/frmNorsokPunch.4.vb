@@ -86,8 +86,8 @@ Partial Friend Class frmNorsokPunch
             ' to the printed sum.
             .typetext(Format(_interactionRatioOne, "#0.00") & " + " & Format(_interactionRatioTwo, "#0.00") & " + " & Format(_interactionRatioThree, "#0.00") & " = " & Format(mUR, "#0.00") & vbNewLine)
             .font.Bold = True
-            ' The verdict tests the sum of the three ratios against 1, so 0.45
-            ' + 0.30 + 0.40 = 1.15 prints FAILS.
+            ' The verdict tests the sum of the three ratios against 1, so 0.45 + 0.30 + 0.40 =
+            ' 1.15 prints FAILS.
             If (mUR <= 1) Then
                 .typetext(vbTab & vbTab & vbTab & vbTab)
                 .font.underline = True
