@@ -120,8 +120,8 @@ Class cGraphicsAngell
         ' s0 - translation from midpoint to origin
         ' pi_Axis - the system first axis to be aligned with the reference point
         ' theta_1 - rotation by theta_1 so that the reference point comes to X=Z plane and parallel to X
-        ' theta_2 - rotation so that the reference point comes parallel to X axis
-        ' phi_0 - rotation around X axis from original angle
+        ' theta_2 - rotation so that the reference point comes parallel to Z axis
+        ' phi_0 - rotation around Z axis from original angle
         ' temp1, temp2 - working variable
 
         ' Prepare transformation matrices
@@ -134,8 +134,8 @@ Class cGraphicsAngell
         theta_2 = AngleTan_1(dz, dz_xy)
         Rot3(2, theta_2, pi_Axis)
         Rot3(2, -theta_2, pi_Axis_Inv)
-        ' Phi_0 is built about axis 2, the same axis as pi_Axis.
-        Rot3(2, phi, Phi_0)
+        ' Phi_0 is built about axis 3, along which pi_Axis leaves the direction.
+        Rot3(3, phi, Phi_0)
         ' Matrix multiplication
         mult3(theta_1, s0, temp1)
         ' With the product above, the chain yields A = s0inv * theta_1_Inv * pi_Axis_Inv * Phi_0 *
@@ -345,23 +345,24 @@ Class cGraphicsAngell
         Dim at1, at2 As Int16
 
         For i As Int16 = 1 To 3
-            at1 = 1
+            at1 = i
             at2 = modulo(i, 3) + 1
             denom = L1xyz2(at1) * L2xyz2(at2) - L1xyz2(at2) * L2xyz2(at1)
             If Math.Abs(denom) < 0.0001 Then
+                ' The directions are parallel in this pair of coordinates: try the next pair.
                 Iexists = False
-                Exit For
+                Continue For
             End If
             ' calculate rmu1 and rmu2
             rmu1 = (L2xyz2(at2) * (L2xyz1(at1) - L1xyz1(at1)) - _
                 L2xyz2(at1) * (L2xyz1(at2) - L1xyz1(at2))) / denom
-            rmu2 = (L1xyz1(at2) * (L2xyz1(at1) - L1xyz1(at1)) - _
+            rmu2 = (L1xyz2(at2) * (L2xyz1(at1) - L1xyz1(at1)) - _
                 L1xyz2(at1) * (L2xyz1(at2) - L1xyz1(at2))) / denom
             ' calculate f
             Dim atV As Int16 = modulo(at2, 3) + 1
             Dim f As Double = L1xyz1(atV) + rmu1 * L1xyz2(atV) _
                               - L2xyz1(atV) - rmu2 * L2xyz2(atV)
-            If Math.Abs(f) < 0.0001 Then
+            If Math.Abs(f) >= 0.0001 Then
                 ' different routine is required
                 Iexists = False
                 Exit For
@@ -370,6 +371,7 @@ Class cGraphicsAngell
             P(1) = L1xyz1(1) + rmu1 * L1xyz2(1)
             P(2) = L1xyz1(2) + rmu1 * L1xyz2(2)
             P(3) = L1xyz1(3) + rmu1 * L1xyz2(3)
+            Exit For
         Next i
 
     End Sub
