@@ -190,8 +190,8 @@ Class cPileGroup
             ' with the pile's offset from the centroid of area. Example: a static Pz of 400 on 4
             ' piles gives 100 each before the moment terms.
             obj.LoadStaticZ = (mGroupStaticPz / numPiles) + _
-                                (mGroupStaticMxx * obj.YCoG / mIyyArea) + _
-                                (mGroupStaticMyy * obj.XCoG / mIxxArea)
+                                (mGroupStaticMxx * obj.YCoG / mIxxArea) + _
+                                (mGroupStaticMyy * obj.XCoG / mIyyArea)
 
             ' Lateral and dynamic loads are taken as magnitudes, so the result does not depend on
             ' the sign of the load or the offset.
@@ -202,8 +202,8 @@ Class cPileGroup
                             Math.Abs(mGroupMzz * obj.XCoG / mIzzArea)
 
             obj.LoadZ = Math.Abs(mGroupPz / numPiles) + _
-                            Math.Abs(mGroupMxx * obj.YCoG / mIyyArea) + _
-                            Math.Abs(mGroupMyy * obj.XCoG / mIxxArea)
+                            Math.Abs(mGroupMxx * obj.YCoG / mIxxArea) + _
+                            Math.Abs(mGroupMyy * obj.XCoG / mIyyArea)
 
             ' The dynamic load is added to and subtracted from the static load. Example: static
             ' 100 and dynamic 20 give a maximum of 120 and a minimum of 80.
@@ -233,6 +233,8 @@ Class cPileGroup
         Dim totalAreaYcoord As Double
 
         mTotalArea = 0 'This is the total of all the pile areas
+        mIxxArea = 0
+        mIyyArea = 0
         totalAreaXcoord = 0
         totalAreaYcoord = 0
         For Each objPile In mcolPileObjects
