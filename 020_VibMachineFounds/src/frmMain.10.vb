@@ -234,7 +234,6 @@ Partial Friend Class frmMain
             e.Graphics.DrawString("(a) (iii) Uncoupled ratios", PrintFont, System.Drawing.Brushes.Black, X1, y)
             y = y + LineHeightSingle
             e.Graphics.DrawString("fpx/fnx", PrintFont, System.Drawing.Brushes.Black, X1, y)
-            y = y + LineHeightSingle
             e.Graphics.DrawString("fpy/fny", PrintFont, System.Drawing.Brushes.Black, X2, y)
             e.Graphics.DrawString("fpz/fnz", PrintFont, System.Drawing.Brushes.Black, X3, y)
             e.Graphics.DrawString("fmx/fnrx", PrintFont, System.Drawing.Brushes.Black, X4, y)
@@ -250,6 +249,14 @@ Partial Friend Class frmMain
 
 
         End With
+
+        PrintFont.Dispose()
+        PrintFontBold.Dispose()
+        Pen.Dispose()
+        Pen1.Dispose()
+        _font.Dispose()
+        brush.Dispose()
+        brush2.Dispose()
 
         ' The print document raises another PrintPage event after this one. The code handling that
         ' next page must eventually set HasMorePages to False, or printing does not end.
