@@ -222,5 +222,13 @@ Partial Friend Class frmMain
 
 
         End With
+
+        fntPrintText.Dispose()
+        fntBold.Dispose()
+        fntSmallSize.Dispose()
+        LinePenBlack.Dispose()
+        LinePenRed.Dispose()
+        BrushRed.Dispose()
+        BrushBlack.Dispose()
     End Sub
 End Class
