@@ -280,6 +280,13 @@ Partial Friend Class frmMain
         'Clear objects
         result = Nothing
         m = Nothing
+        objFontC10R.Dispose()
+        objFontC10B.Dispose()
+        objFontA8B.Dispose()
+        objLinePen.Dispose()
+        objLinePenRed.Dispose()
+        objTextBrushRed.Dispose()
+        objTextBrushBlack.Dispose()
 
     End Sub
 #End Region
