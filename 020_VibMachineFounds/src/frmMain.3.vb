@@ -274,8 +274,17 @@ Partial Friend Class frmMain
 
         Next pileObj
 
+        picgraph.Dispose()
+        penfram.Dispose()
+        penred.Dispose()
+        fontArial8.Dispose()
+        brushAxisString.Dispose()
+        brushPileFill.Dispose()
+
         ' Each call replaces the displayed image with a freshly drawn one.
+        Dim oldImage As Image = picPlot.Image
         picPlot.Image = picbmp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
