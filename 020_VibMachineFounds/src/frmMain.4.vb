@@ -209,6 +209,7 @@ Partial Friend Class frmMain
 
 			'handle printpage events in the code below
 			AddHandler pd.PrintPage, AddressOf Print_Output
+			AddHandler pd.BeginPrint, AddressOf Print_Begin
 
 			' Preview and print use the same handler and the same page state.
 			If mIsPrintPreview Then
@@ -227,8 +228,14 @@ Partial Friend Class frmMain
 			' Removed once the modal preview closes or Print returns, so a later job does not get
 			' the handler twice.
 			RemoveHandler pd.PrintPage, AddressOf Print_Output
+			RemoveHandler pd.BeginPrint, AddressOf Print_Begin
 		End With
 
+	End Sub
+
+	Private Sub Print_Begin(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+		mPageNumber = 0
+		mPageCount = 0
 	End Sub
 
 	''' <summary>
@@ -377,6 +384,7 @@ Partial Friend Class frmMain
 
 		Dim brushRed As SolidBrush = New SolidBrush(Color.Red)
 		Dim brushBlack As SolidBrush = New SolidBrush(Color.Black)
+		Try
 
 		lineHeight = pPrintFont2.GetHeight(e.Graphics)
 
@@ -540,8 +548,8 @@ Partial Friend Class frmMain
 
 				ypos = ypos + lineHeight
 				' Checked after each item, so an item is never split across pages. Example: with
-				' Bottom = 1000 the page breaks once ypos reaches 950.
-				If ypos >= e.MarginBounds.Bottom * 0.95 Then
+				' Bottom = 1000 the page breaks once ypos reaches 950, unless that was the last item.
+				If ypos >= e.MarginBounds.Bottom * 0.95 And JJ < mcolMassObjects.Count Then
 					e.HasMorePages = True
 					' The next page resumes after this item. A nonzero mPageCount sends that page
 					' to the continuation branch.
@@ -556,6 +564,16 @@ Partial Friend Class frmMain
 		' Back to 0 after the last item, so Print_Output clears HasMorePages and a later job
 		' starts again at the first page.
 		mPageCount = 0
+
+		Finally
+			pPrintFont.Dispose()
+			pPrintFont2.Dispose()
+			pPrintFontHead.Dispose()
+			pPrintPen.Dispose()
+			pPrintPenR.Dispose()
+			brushRed.Dispose()
+			brushBlack.Dispose()
+		End Try
 
 	End Sub
 
