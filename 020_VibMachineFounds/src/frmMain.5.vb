@@ -70,6 +70,8 @@ Partial Friend Class frmMain
         smallRedTxtBrush = New SolidBrush(Color.Red)
         smallBlackTxtBrush = New SolidBrush(Color.Black)
 
+        Try
+
         'printing font height.
         lineHeight = Myfont.GetHeight(e.Graphics)
 
@@ -327,7 +329,7 @@ Partial Friend Class frmMain
             y = y + lineHeight
 
             'Print heading if page is full. 
-            If (y >= 0.95 * e.MarginBounds.Bottom) Then
+            If (y >= 0.95 * e.MarginBounds.Bottom) And Loop_i < mcolPileObjects.Count Then
 
                 e.HasMorePages = True
 
@@ -343,6 +345,16 @@ Partial Friend Class frmMain
         y = y + lineHeight
         ' Final page
         mPageCount = 0
+
+        Finally
+            Myfont.Dispose()
+            MyfontBold.Dispose()
+            MyfontSmall.Dispose()
+            MyPen.Dispose()
+            MyRedPen.Dispose()
+            smallRedTxtBrush.Dispose()
+            smallBlackTxtBrush.Dispose()
+        End Try
 
     End Sub
 
