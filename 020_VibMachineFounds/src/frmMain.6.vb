@@ -18,7 +18,7 @@ Partial Friend Class frmMain
         '----------------------------------------------------------------
         'Purpose:   Print pile group table info to Word
         '-----------------------------------------------------------------
-        Dim NumTabs As Short, i As Short, j As Short
+        Dim NumTabs As Short, i As Short, j As Single
         Dim PileObject As cPileObject, PileGroup_Renamed As cPileGroup
         Dim LoadMax As Double
         Dim RngTable As Object
@@ -45,7 +45,8 @@ Partial Friend Class frmMain
         ' Clears tab stops on the current paragraph so earlier report formatting does not shift
         ' the tabbed columns below.
         RngTable.Paragraphs(1).tabstops.clearall()
-        j = 0
+        ' Nine stops 50 points apart, the last at 450, inside the text width of a portrait page.
+        j = 0.5
         RngTable.Paragraphs.tabstops.Add(position:=j * 100S)
         RngTable.Paragraphs.tabstops.Add(position:=j * 200S)
         RngTable.Paragraphs.tabstops.Add(position:=j * 300S)
