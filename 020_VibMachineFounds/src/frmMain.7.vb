@@ -152,6 +152,13 @@ Partial Friend Class frmMain
 
         End With
 
+        Font8.Dispose()
+        Font10.Dispose()
+        FontBold10.Dispose()
+        linePen.Dispose()
+        linePenRed.Dispose()
+        RedBrush.Dispose()
+        BlackBrush.Dispose()
 
         ' Tells the print document to raise PrintPage again for a further page after this one.
         e.HasMorePages = True
