@@ -211,5 +211,13 @@ Partial Friend Class frmMain
 		' continues on a following page.
 		e.HasMorePages = True
 		
+		printFont.Dispose()
+		objFontBold.Dispose()
+		objFont.Dispose()
+		objPen1.Dispose()
+		objRedPen.Dispose()
+		objBrush.Dispose()
+		objBlackBrush.Dispose()
+		
 	End Sub
 End Class
