@@ -192,9 +192,10 @@ Partial Class frmMain
         'Convert from clipboard value "clipboardvalue" to Dictionary(Of Integer, Dictionary(Of Integer, String)) format
         Dim clpboarValue As String = clipboardvalue
 
-        ' Splitting on CRLF with StringSplitOptions.None keeps a trailing empty entry. Text
-        ' "1<tab>2 CRLF 3<tab>4 CRLF" gives three lines, the last one empty, and that counts as a
-        ' clipboard row. Text that uses bare LF stays a single line.
+        ' Splitting on CRLF with StringSplitOptions.None keeps a trailing empty entry. One trailing
+        ' CRLF is removed first, so text "1<tab>2 CRLF 3<tab>4 CRLF" gives two lines. Text that
+        ' uses bare LF stays a single line.
+        If clpboarValue.EndsWith(Environment.NewLine) Then clpboarValue = clpboarValue.Substring(0, clpboarValue.Length - Environment.NewLine.Length)
         Dim lines As String() = clpboarValue.Split(New String() {Environment.NewLine}, StringSplitOptions.None)
         Dim cellArray As String()
         Dim iRow As Integer
