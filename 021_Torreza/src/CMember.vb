@@ -110,10 +110,9 @@ Friend Class CMember
 	
 	Public Theta As Double
 	''' <summary>
-	''' mPi is rounded to five decimals, so angles built from it differ from Math.PI by about
-	''' 2.7e-6.
+	''' mPi holds Math.PI at full Double precision.
 	''' </summary>
-	Private Const mPi As Double = 3.14159
+	Private Const mPi As Double = System.Math.PI
 	
 	''' <summary>Class construction and destruction</summary>
 	''' <remarks></remarks>
@@ -551,7 +550,8 @@ Friend Class CMember
 		dx = m_startNX - m_endNX
 		dy = m_startNY - m_endNY
 		
-		' A vertical member returns 0 here, not a right angle.
+		' A vertical member returns 0 here, not a right angle: Frame2D's self-weight loading
+		' divides the load by Cos of this angle.
 		If (dx = 0) Then
 			ThetaZrad = 0
 		Else
@@ -610,8 +610,8 @@ Friend Class CMember
 							m_theta = mPi + System.Math.Atan(dy / dx) 'Member moving in global +ve X, DOWN in Global Y
 						Else
 							' Example: end (1,-1) from the origin gives 2pi + atan(-1) = 7pi/4.
-							' The literal 3.14159 matches mPi.
-							m_theta = (3.14159 * 2) + System.Math.Atan(dy / dx) 'Member moving in global -ve X, DOWN in Global Y
+							' The full turn is built from mPi.
+							m_theta = (mPi * 2) + System.Math.Atan(dy / dx) 'Member moving in global -ve X, DOWN in Global Y
 						End If
 					End If
 				End If
