@@ -555,7 +555,7 @@ Partial Friend Class cBS5950_2000
 
         'Reduce section properties if tube is class 4
         mS.EffArea = mS.Area * ((80 / b_to_t_ratio) * 275 / mFy) ^ 0.5
-        mS.EffZxx = mS.Zxx * ((140 / b_to_t_ratio) * 275 / mFy) ^ 0.25
+        mS.EffZxx = mS.Zxx * Math.Min(1.0, CDbl(((140 / b_to_t_ratio) * 275 / mFy) ^ 0.25))
     End Sub
 
     Private Sub S_3_6_SlenderXsections()
@@ -653,6 +653,8 @@ Partial Friend Class cBS5950_2000
 
         Else
 
+            mCHSisClass4_Axial = False
+
             ' The element list must be built before the per-axis element classes are set and read
             ' below.
             SetSectionElements()
@@ -677,12 +679,12 @@ Partial Friend Class cBS5950_2000
             AddCalcDetails(" Section class, minor axis (y-y) =" & CStr(mS.SectionClassMinor))
 
             ' The class used for the combined check depends on which loads are present. With no
-            ' load it is class 1. With axial load or a positive major moment and no minor moment,
+            ' load it is class 1. With axial load or a non-zero major moment and no minor moment,
             ' it is the major-axis class. With only a positive minor moment, it is the minor-axis
             ' class. Any other mix takes the higher of the two classes.
             If Math.Abs(mFc) = 0 And mMxx = 0 And mMyy = 0 Then
                 mS.SectionClass = 1
-            ElseIf ((Math.Abs(mFc)) > 0 Or mMxx > 0) And (mMyy = 0) Then
+            ElseIf ((Math.Abs(mFc)) > 0 Or Math.Abs(mMxx) > 0) And (mMyy = 0) Then
                 mS.SectionClass = Max_ClassMajor
             ElseIf (Math.Abs(mFc) = 0 And mMxx = 0 And mMyy > 0) Then
                 mS.SectionClass = Max_ClassMinor
