@@ -18,7 +18,7 @@ Partial Friend Class cBS5950_2000
         ElseIf mColdFormed Then
             WebRHSClass3 = mMaximum(105 * mEpsilon / (1 + 2 * r2), 35 * mEpsilon, Nothing, Nothing)
         Else
-            WebRHSClass3 = mMaximum(120 * mEpsilon * (1 + 2 * r2), 40 * mEpsilon, Nothing, Nothing)
+            WebRHSClass3 = mMaximum(120 * mEpsilon / (1 + 2 * r2), 40 * mEpsilon, Nothing, Nothing)
         End If
     End Function
 
@@ -71,9 +71,9 @@ Partial Friend Class cBS5950_2000
         End If
     End Function
     Private Function FlangeInternalClass3()
-        ' Fabricated is tested before mColdFormed, so a section not marked fabricated gets 40 *
-        ' mEpsilon even when mColdFormed is set.
-        If mS.Fabricated = False Then
+        ' A section not marked fabricated gets 40 * mEpsilon unless mColdFormed is set, in which
+        ' case it gets 35 * mEpsilon.
+        If mS.Fabricated = False And mColdFormed = False Then
             FlangeInternalClass3 = 40 * mEpsilon
         ElseIf mColdFormed = True Then
             FlangeInternalClass3 = 35 * mEpsilon
