@@ -100,6 +100,7 @@ Partial Friend Class cBS5950_2000
 
                 End If
 
+                ba = mcElements(3)
                 maxbf = 40 * mS.tweb * mEpsilon
 
                 If ba.Breadth > maxbf Then
@@ -470,7 +471,7 @@ Partial Friend Class cBS5950_2000
 
     Private Function WebIClass3(ByRef R1 As Object, ByRef r2 As Object) As Object
 
-        WebIClass3 = mMaximum(120 * mEpsilon / (1 + 2 * R1), 40 * mEpsilon)
+        WebIClass3 = mMaximum(120 * mEpsilon / (1 + 2 * r2), 40 * mEpsilon)
 
     End Function
 
