@@ -304,7 +304,9 @@ Partial Friend Class frm2DLoading
         Dim tmpCurrent2 As cCurrentData
         ' ----
 
+        Dim oldImage As Image = picPlotCurrent.Image
         picPlotCurrent.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
         If gWaveData.StillWaterDepth <= 0 Then
             DisplayError(lblErrorCurrent, "SWL not set")
@@ -349,7 +351,7 @@ Partial Friend Class frm2DLoading
         Scaley = CSng(0.8 * h / gWaveData.StillWaterDepth)
         ' The largest velocity spans half the width. For w=300 and xmax=2, Scalex=75, so a
         ' velocity of 1 draws 75 px.
-        Scalex = CSng(0.5 * w / xmax)
+        If xmax <> 0 Then Scalex = CSng(0.5 * w / xmax)
 
         x11 = CSng(-0.05 * w)
         y11 = 0.0
@@ -365,7 +367,7 @@ Partial Friend Class frm2DLoading
 
         tmpCurrent1 = gcolCurrentDataSets(1)
 
-        g.DrawString(Format(tmpCurrent1.Level * gWaveData.StillWaterDepth, "0.0"), fnt, brshblk, CSng(-0.2 * w), y12 - txtmeas.Height / 2)
+        g.DrawString(Format(tmpCurrent1.Level * gWaveData.StillWaterDepth, "0.0"), fnt, brshblk, CSng(-0.2 * w), CSng(-Scaley * tmpCurrent1.Level * gWaveData.StillWaterDepth) - txtmeas.Height / 2)
 
         For i = 1 To gcolCurrentDataSets.Count - 1
             tmpCurrent1 = gcolCurrentDataSets(i)
@@ -390,6 +392,13 @@ Partial Friend Class frm2DLoading
             g.DrawString(Format(tmpCurrent2.Level * gWaveData.StillWaterDepth, "0.0"), fnt, brshblk, CSng(-0.2 * w), y22 - txtmeas.Height / 2)
         Next i
 
+        g.Dispose()
+        penblack.Dispose()
+        pen1.Dispose()
+        pen2.Dispose()
+        fnt.Dispose()
+        brsh.Dispose()
+        brshblk.Dispose()
         picPlotCurrent.Image = myCan
     End Sub
 
@@ -415,7 +424,9 @@ Partial Friend Class frm2DLoading
         Dim tmpGrowth2 As cMarineGrowth
         ' ----
 
+        Dim oldImage As Image = picPlotMG.Image
         picPlotMG.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
         If gWaveData.StillWaterDepth <= 0 Then
             DisplayError(lblErrorGrowth, "SWL not set")
@@ -450,7 +461,7 @@ Partial Friend Class frm2DLoading
             xmax = Math.Max(xmax, tmpGrowth1.Thickness)
         Next i
 
-        Scalex = CSng(0.5 * w / xmax)
+        If xmax <> 0 Then Scalex = CSng(0.5 * w / xmax)
         ' Growth levels are added to StillWaterDepth rather than multiplied, so a level of
         ' -StillWaterDepth sits at the origin and the first level sets the top of the plot. For
         ' depth 50, first level 2 and h=200, Scaley=160/52≈3.08.
@@ -492,6 +503,13 @@ Partial Friend Class frm2DLoading
             g.DrawString(Format(tmpGrowth2.Level + gWaveData.StillWaterDepth, "0.0"), fnt, brshblk, CSng(-0.2 * w), y22 - txtmeas.Height / 2)
         Next i
 
+        g.Dispose()
+        penblack.Dispose()
+        pen1.Dispose()
+        pen2.Dispose()
+        fnt.Dispose()
+        brsh.Dispose()
+        brshblk.Dispose()
         picPlotMG.Image = myCan
     End Sub
 
