@@ -566,7 +566,7 @@ Partial Friend Class frm2DLoading
 
         ' Falls back to a default name when no structure file has been set.
         If gs_StructureFile = "" Then
-            gs_StructureFile = gs_SaveDir & "wv_safe.dat"
+            gs_StructureFile = gs_SaveDir & "tk_safe.dat"
         End If
         Save_2D_file(gs_SaveDir & "tk_safe.dat")
         m_MruList.Add(gs_SaveDir & "tk_safe.dat")
