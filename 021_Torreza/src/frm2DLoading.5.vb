@@ -58,7 +58,7 @@ Partial Friend Class frm2DLoading
         For i = 1 To NM
             Print(f, TAB(5), gcolMembers(i).Number, TAB(10), gcolMembers(i).startN)
             Print(f, TAB(16), gcolMembers(i).endN, TAB(20))
-            Print(f, gcolMembers(i).startRelease, TAB(23), gcolMembers(i).endRelease, TAB(28))
+            Print(f, gcolMembers(i).startRelease, TAB(23), gcolMembers(i).endRelease, TAB(30))
             Print(f, LTrim(RTrim(gcolMembers(i).ID)), TAB(45), CSng(MB(i, 3)), TAB(60))
             PrintLine(f, CSng(MB(i, 4)), TAB(75), Format(gcolMembers(i).Length, "0.000"))
         Next i
