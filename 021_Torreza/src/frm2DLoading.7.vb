@@ -97,21 +97,22 @@ Partial Friend Class frm2DLoading
                     uLoad.X_Y = "Y"
                     s_Load = Math.Cos(.ThetaZrad)
 
-                    ' Negative so the load acts down the global Y axis. Dividing by the cosine of
-                    ' ThetaZrad spreads it over the member length. Example: factor 1.2, Area 0.01,
-                    ' density 78.5 gives -0.942; at 60 degrees the cosine is 0.5, so val1 is
-                    ' -1.884. As ThetaZrad nears pi/2 the cosine nears zero and the load grows
-                    ' without bound.
+                    ' Negative so the load acts down the global Y axis. The analysis takes a global
+                    ' Y load per unit horizontal length, so the weight per unit member length is
+                    ' divided by the cosine of ThetaZrad. Example: factor 1.2, Area 0.01, density
+                    ' 78.5 gives -0.942; at 60 degrees the cosine is 0.5, so val1 is -1.884.
+                    ' ThetaZrad is 0 for a vertical member, so the divisor is 1 there.
                     uLoad.val1 = (((-mod2D.gLoadFactor2D_SW * .Area) * mod2D.gMaterialDensity) / s_Load)
                     uLoad.val2 = uLoad.val1
                     uLoad.Ls = 0
                     uLoad.l = .Length
-                    ' Adds the total factored load on the member. Example: |-1.884 x 4| = 7.536.
-                    mod2D.gStructureWeight = mod2D.gStructureWeight + Math.Abs(uLoad.val1 * uLoad.l)
+                    ' Adds the factored weight per unit member length times the length. Example:
+                    ' |-1.884 x 0.5 x 4| = 3.768.
+                    mod2D.gStructureWeight = mod2D.gStructureWeight + Math.Abs(uLoad.val1 * s_Load * uLoad.l)
                 End With
                 mColSelfWeightLoads.Add(uLoad)
             Next i
-            ' Removes the self-weight factor again. Example: 7.536 / 1.2 = 6.28. A factor of zero
+            ' Removes the self-weight factor again. Example: 3.768 / 1.2 = 3.14. A factor of zero
             ' makes this a division by zero.
             mod2D.gStructureWeight = mod2D.gStructureWeight / mod2D.gLoadFactor2D_SW
 
