@@ -238,6 +238,7 @@ Cleanup:
             e.Graphics.DrawString(Footer2, oFont, Brushes.Black, e.MarginBounds.Left, YPosition)
             YPosition = YPosition + lineheight
             e.Graphics.DrawString(Footer3, oFont, Brushes.Black, e.MarginBounds.Left, YPosition)
+            oFont.Dispose()
 
             ' The only place that ends the job.
             mPageNumber = 0
@@ -308,6 +309,7 @@ Cleanup:
         MyPen = New Pen(Color.Black, 1)
         MyPen2 = New Pen(Color.Red, 1)
         FontSize = 8
+        HatchFont.Dispose()
         HatchFont = New Font("Arial", FontSize, FontStyle.Regular)
         HatchBrush = New SolidBrush(Color.Red)
         blackBrush = New SolidBrush(Color.Black)
@@ -339,6 +341,14 @@ Cleanup:
         YPosition = YPosition + 2 * lineheight
         mPageCount = 0
         PrintNodes(e, YPosition)
+
+        SmallFont.Dispose()
+        oFont.Dispose()
+        HatchFont.Dispose()
+        MyPen.Dispose()
+        MyPen2.Dispose()
+        HatchBrush.Dispose()
+        blackBrush.Dispose()
 
     End Sub
 
