@@ -138,7 +138,7 @@ Partial Friend Class frm2DResults
                 e.Graphics.DrawString(CSng(gDelta_Y(node)), printFont, Brushes.Black, col5, y)
             End If
             If System.Math.Abs(gDelta_RZ(node)) < 1000000.0# Then
-                e.Graphics.DrawString(CSng(gDelta_RZ(node)), printFont, Brushes.Black, col7, y)
+                e.Graphics.DrawString(Format(gDelta_RZ(node), "0.000000"), printFont, Brushes.Black, col7, y)
             Else
                 e.Graphics.DrawString(CSng(gDelta_RZ(node)), printFont, Brushes.Black, col7, y)
             End If
@@ -153,6 +153,7 @@ Partial Friend Class frm2DResults
                 ' there.
                 dp_PageCount = node + 1
                 mPageCount = mPageCount + 1
+                DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
                 Exit Sub
             End If
         Next
@@ -164,6 +165,8 @@ Partial Friend Class frm2DResults
         mPageCount = 0
 
         PrintMemberForces(e, y)
+
+        DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
 
     End Sub
 
@@ -277,34 +280,34 @@ Partial Friend Class frm2DResults
         y = y + lineheight
 
         'First determine the maximum BM, axial, front viewe shear, side view shear
-        FX1_max = gElemForces(1, 1)
-        FY1_max = gElemForces(1, 2)
-        MZ1_max = gElemForces(1, 3)
-        FX2_max = gElemForces(1, 4)
-        FY2_max = gElemForces(1, 5)
-        MZ2_max = gElemForces(1, 6)
+        FX1_max = System.Math.Abs(gElemForces(1, 1))
+        FY1_max = System.Math.Abs(gElemForces(1, 2))
+        MZ1_max = System.Math.Abs(gElemForces(1, 3))
+        FX2_max = System.Math.Abs(gElemForces(1, 4))
+        FY2_max = System.Math.Abs(gElemForces(1, 5))
+        MZ2_max = System.Math.Abs(gElemForces(1, 6))
 
         ' The loop starts at 2 because member 1 seeded the maxima, so at least one member must
         ' exist. The maxima are taken over all members on every call, so the same number format
         ' holds on every page of the table.
         For SearchMember = 2 To gcolMembers.Count
-            If gElemForces(SearchMember, 1) > FX1_max Then
-                FX1_max = gElemForces(SearchMember, 1)
+            If System.Math.Abs(gElemForces(SearchMember, 1)) > FX1_max Then
+                FX1_max = System.Math.Abs(gElemForces(SearchMember, 1))
             End If
-            If gElemForces(SearchMember, 2) > FY1_max Then
-                FY1_max = gElemForces(SearchMember, 2)
+            If System.Math.Abs(gElemForces(SearchMember, 2)) > FY1_max Then
+                FY1_max = System.Math.Abs(gElemForces(SearchMember, 2))
             End If
-            If gElemForces(SearchMember, 3) > MZ1_max Then
-                MZ1_max = gElemForces(SearchMember, 3)
+            If System.Math.Abs(gElemForces(SearchMember, 3)) > MZ1_max Then
+                MZ1_max = System.Math.Abs(gElemForces(SearchMember, 3))
             End If
-            If gElemForces(SearchMember, 4) > FX2_max Then
-                FX2_max = gElemForces(SearchMember, 4)
+            If System.Math.Abs(gElemForces(SearchMember, 4)) > FX2_max Then
+                FX2_max = System.Math.Abs(gElemForces(SearchMember, 4))
             End If
-            If gElemForces(SearchMember, 5) > FY2_max Then
-                FY2_max = gElemForces(SearchMember, 5)
+            If System.Math.Abs(gElemForces(SearchMember, 5)) > FY2_max Then
+                FY2_max = System.Math.Abs(gElemForces(SearchMember, 5))
             End If
-            If gElemForces(SearchMember, 6) > MZ2_max Then
-                MZ2_max = gElemForces(SearchMember, 6)
+            If System.Math.Abs(gElemForces(SearchMember, 6)) > MZ2_max Then
+                MZ2_max = System.Math.Abs(gElemForces(SearchMember, 6))
             End If
         Next SearchMember
 
@@ -376,6 +379,7 @@ Partial Friend Class frm2DResults
                 ' split across pages.
                 dq_PageCount = member + 1
                 mPageCount = mPageCount + 1
+                DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
                 Exit Sub
             End If
         Next
@@ -421,6 +425,8 @@ Partial Friend Class frm2DResults
         mPageCount = 0
 
         PrintReactions(e, y)
+
+        DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
 
     End Sub
 
@@ -556,6 +562,7 @@ Partial Friend Class frm2DResults
                 ' next call.
                 dr_PageCount = node + 1
                 mPageCount = mPageCount + 1
+                DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
                 Exit Sub
             End If
         Next
@@ -563,6 +570,14 @@ Partial Friend Class frm2DResults
         ' This is reset so that printing again starts at the first support.
         mPageCount = 0
 
+        DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
+
+    End Sub
+
+    Private Sub DisposePrintObjects(ByVal ParamArray items() As IDisposable)
+        For Each item As IDisposable In items
+            If item IsNot Nothing Then item.Dispose()
+        Next
     End Sub
 
 #End Region
