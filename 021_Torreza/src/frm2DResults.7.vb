@@ -108,7 +108,7 @@ Partial Friend Class frm2DResults
 
             GetFramePlottingScale(pic_plots.Width, modelRect, mScaleFactor, mOffsetX, mOffsetY)
 
-            ' Any error while redrawing is dropped, so a failed zoom keeps the current plot.
+            ' Any error while redrawing is reported to the user.
             Try
 
                 maxs = 1.0E+50
@@ -119,7 +119,7 @@ Partial Friend Class frm2DResults
                 End If
 
             Catch ex
-
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
@@ -164,6 +164,7 @@ Partial Friend Class frm2DResults
         ' next repaint and is never copied or printed.
         tmpGraph = pic_plots.CreateGraphics
         DrawBand(tmpGraph, tmpRect)
+        tmpGraph.Dispose()
     End Sub
 
     Private Sub DrawBand(ByVal eg As System.Drawing.Graphics, ByVal Rect As System.Drawing.Rectangle)
@@ -171,9 +172,13 @@ Partial Friend Class frm2DResults
         Dim BandColor As System.Drawing.Color
 
         BandColor = Color.FromArgb(255, 51, 153, 255)
-        eg.DrawRectangle(New System.Drawing.Pen(BandColor), Rect)
+        Using bandPen As New System.Drawing.Pen(BandColor)
+            eg.DrawRectangle(bandPen, Rect)
+        End Using
         ' An alpha of 64 out of 255 lets the plot show through the fill.
-        eg.FillRectangle(New System.Drawing.SolidBrush(Color.FromArgb(64, BandColor)), Rect)
+        Using bandBrush As New System.Drawing.SolidBrush(Color.FromArgb(64, BandColor))
+            eg.FillRectangle(bandBrush, Rect)
+        End Using
     End Sub
     '******************************************************************************************************************
     '************************** Help About handling of the frame***************************************
