@@ -182,7 +182,7 @@ Partial Friend Class frm2DStructure
             Beep()
             Exit Sub
         End If
-        ' Deleting the only node leaves no frame, so members and supports are cleared too.
+        ' Deleting the only node leaves no frame, so members, supports and loads are cleared too.
         If gcolNodes.Count = 1 Then
             gcolNodes = New Collection
             grid_Nodes.Rows.Clear()
@@ -193,6 +193,10 @@ Partial Friend Class frm2DStructure
 
             gcolAllSupports = New Collection
             grid_Supports.Rows.Clear()
+
+            gcolMemberLoads = New Collection
+            gcolNodeLoads = New Collection
+            pic_2D_frame.Image = Nothing
 
 
         Else
@@ -207,7 +211,7 @@ Partial Friend Class frm2DStructure
                 oMember = gcolMembers.Item(S)
                 If ONode.ID = oMember.endN Or ONode.ID = oMember.startN Then
                     'remove that member
-                    gcolMembers.Remove(S)
+                    Call DeleteMember(S)
                 End If
             Next S
             For S = gcolAllSupports.Count To 1 Step -1
@@ -244,6 +248,8 @@ Partial Friend Class frm2DStructure
         gcolNodes = New Collection
         gcolMembers = New Collection
         gcolAllSupports = New Collection
+        gcolMemberLoads = New Collection
+        gcolNodeLoads = New Collection
 
 
         'grids
