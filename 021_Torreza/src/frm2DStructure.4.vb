@@ -60,6 +60,13 @@ Partial Friend Class frm2DStructure
 
         Next N
 
+        penRed.Dispose()
+        fontarial.Dispose()
+        brushRed.Dispose()
+        brushGreen.Dispose()
+        brushBlack.Dispose()
+        grScreen.Dispose()
+
         pic_2D_frame.Image = bmScreen
 
     End Sub
