@@ -30,6 +30,7 @@ Partial Friend Class frm2DStructure
             Exit Sub
         End Try
 
+        Try
 read_next_member:
 
         scrap = LineInput(f)
@@ -386,7 +387,7 @@ read_node_loads:
 find_member_loads:
             ' Member loads form the last section and have no closing keyword. They are read until
             ' end of file.
-            Do
+            Do Until EOF(f)
                 memberLoad = New CMemberLoad
                 scrap = LineInput(f)
 
@@ -397,12 +398,12 @@ find_member_loads:
                     memberLoad.Description = LTrim(RTrim(Mid(scrap, 12, 6))) 'D, L, As, Aw, Tx, Ty
                     memberLoad.G_L = LTrim(RTrim(Mid(scrap, 18, 1))) 'G on member, L on local axes
                     memberLoad.X_Y = LTrim(RTrim(Mid(scrap, 19, 1))) 'X, Y, or Z direction of members local axes
-                    ' These four fields must hold numbers. CDbl, unlike Val, raises an error on
+                    ' These four fields must hold numbers. Double.Parse, unlike Val, raises an error on
                     ' blank or non-numeric text.
-                    memberLoad.val1 = CDbl(Mid(scrap, 25, 10)) '   -83900        0      122145        0        0 (load magnitudes and factors or start and end loads)
-                    memberLoad.Ls = CDbl(Mid(scrap, 35, 10))
-                    memberLoad.val2 = CDbl(Mid(scrap, 45, 10))
-                    memberLoad.l = CDbl(Mid(scrap, 55, 20))
+                    memberLoad.val1 = Double.Parse(Mid(scrap, 25, 10), System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture) '   -83900        0      122145        0        0 (load magnitudes and factors or start and end loads)
+                    memberLoad.Ls = Double.Parse(Mid(scrap, 35, 10), System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture)
+                    memberLoad.val2 = Double.Parse(Mid(scrap, 45, 10), System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture)
+                    memberLoad.l = Double.Parse(Mid(scrap, 55, 20), System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture)
                     ' The load is tied to its member's node positions, as the analysis reads them.
                     For nn = 1 To gcolMembers.Count
                         If gcolMembers.Item(nn).Number = memberLoad.Member Then
@@ -414,10 +415,14 @@ find_member_loads:
                     gcolMemberLoads.Add(memberLoad)
                 End If
 
-            Loop Until EOF(f)
+            Loop
 
             FileClose(f)
         End If
+        Catch ex As Exception
+            FileClose(f)
+            Throw
+        End Try
 
 
     End Sub
