@@ -649,15 +649,15 @@ Partial Friend Class frm2DStructure
 	Private Sub cmdIncrementsApply_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdIncrementsApply.Click
 		Dim tmp As Long
         tmp = CLng(Val(txtincrements_0.Text))
-        ' Values of 1 or less are ignored and the previous increment stays. Values above 32767
+        ' Values below 1 are ignored and the previous increment stays. Values above 32767
         ' make CShort raise an overflow.
-        If tmp > 1 Then
+        If tmp >= 1 Then
             mNodeNumberIncrement = CShort(tmp)
         End If
 		
 		
         tmp = CLng(Val(txtincrements_1.Text))
-        If tmp > 1 Then
+        If tmp >= 1 Then
             mMemberNumberIncrement = CShort(tmp)
         End If
 		
