@@ -59,6 +59,7 @@ Partial Friend Class frmCodeCheckIn
         cFile = gs_SaveDir & mCodeCheckSumm2
         FileOpen(cOutFile2, cFile, OpenMode.Output)
 
+        Try
         PrintLine(J_i, SPC(7), "File : " & gs_StructureFile)
         PrintLine(J_i, SPC(7), DateTime_dd_mm_yyyy_hr_min() & "      Code check ver: " & m2DCodeCheckVersion)
         PrintLine(cOutFile1, "File : " & gs_StructureFile)
@@ -170,8 +171,8 @@ Partial Friend Class frmCodeCheckIn
 
             Case "BSEN1993"
 
-                ' The Eurocode order is Lb, Ly, Lx, matching the data row in the BSEN1993 branch
-                ' below, so Lcr.y is Ly and Lcr.z is Lx.
+                ' The Eurocode order is Lb, Lx, Ly, matching the data row in the BSEN1993 branch
+                ' below, so Lcr.y is Lx and Lcr.z is Ly, as the check takes them.
                 Print(cOutFile1, "Lcr.LTB", TAB(nBs(3)), " Lcr.y", TAB(nBs(4)), " Lcr.z", TAB(nBs(5)))
 
                 Print(cOutFile1, " CmLT", TAB(nBs(6)), " Cmy", TAB(nBs(7)), " Cmz", TAB(nBs(8)), " C1", TAB(nBs(9)))
@@ -237,9 +238,9 @@ Partial Friend Class frmCodeCheckIn
                         PrintLine(J_i, SPC(6), "mLT = " & Format(gcolMembers(F_i).mLT5950, "0.00") & "   mx = " & gcolMembers(F_i).mx5950 & "   my = " & gcolMembers(F_i).my5950 & "   myx = " & gcolMembers(F_i).myx5950)
 
                     Case "BSEN1993"
-                        ' For Eurocode 3 the Lb, Ly, Lx and Cb fields are reported as Lcr.LTB,
+                        ' For Eurocode 3 the Lb, Lx, Ly and Cb fields are reported as Lcr.LTB,
                         ' Lcr.y, Lcr.z and CmLT.
-                        PrintLine(J_i, SPC(6), "Lcr.LTB = " & Format(gcolMembers(F_i).Lb, "0.00") & "   Lcr.y = " & Format(gcolMembers(F_i).Ly, "0.00") & "   Lcr.z = " & Format(gcolMembers(F_i).Lx, "0.00"))
+                        PrintLine(J_i, SPC(6), "Lcr.LTB = " & Format(gcolMembers(F_i).Lb, "0.00") & "   Lcr.y = " & Format(gcolMembers(F_i).Lx, "0.00") & "   Lcr.z = " & Format(gcolMembers(F_i).Ly, "0.00"))
                         PrintLine(J_i, SPC(6), "CmLT = " & Format(gcolMembers(F_i).Cb, "0.00") & "   Cmy = " & gcolMembers(F_i).Cmy & "   Cmz = " & gcolMembers(F_i).cMz & "  C1 = " & gcolMembers(F_i).EC3_C1)
 
                 End Select
@@ -335,11 +336,11 @@ Partial Friend Class frmCodeCheckIn
 
 
                     Case "BSEN1993"
-                        'UPGRADE_WARNING: Couldn't resolve default property of object gcolMembers().Ly. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-                        Print(cOutFile1, Format(gcolMembers(F_i).Ly, "0.00"), TAB(nBs(4)))
-
                         'UPGRADE_WARNING: Couldn't resolve default property of object gcolMembers().Lx. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-                        Print(cOutFile1, Format(gcolMembers(F_i).Lx, "0.00"), TAB(nBs(5)))
+                        Print(cOutFile1, Format(gcolMembers(F_i).Lx, "0.00"), TAB(nBs(4)))
+
+                        'UPGRADE_WARNING: Couldn't resolve default property of object gcolMembers().Ly. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+                        Print(cOutFile1, Format(gcolMembers(F_i).Ly, "0.00"), TAB(nBs(5)))
 
                         'UPGRADE_WARNING: Couldn't resolve default property of object gcolMembers().Cb. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                         Print(cOutFile1, Format(gcolMembers(F_i).Cb, "0.00"), TAB(nBs(6)))
@@ -379,12 +380,15 @@ NextFmem:
 
         Next F_i
 
+        Finally
         ' All three reports stay open across the whole member loop and are closed together here.
         FileClose(J_i)	'Close the code check output file
 
         FileClose(cOutFile1)
         FileClose(cOutFile2)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+        Me.Cursor = Cursors.Default
+        End Try
 
         ' The plot and results menu are enabled only after the reports are closed, so they open
         ' complete files.
