@@ -38,6 +38,7 @@ Partial Friend Class frmCodeCheckIn
                 ' and column 3 shear.
                 If gMaxCodeIR(i, 1) < mCodeIR(1) + mCodeIR(2) + mCodeIR(3) Then gMaxCodeIR(i, 1) = mCodeIR(1) + mCodeIR(2) + mCodeIR(3)
                 If gMaxCodeIR(i, 2) < mCodeIR(4) + mCodeIR(5) + mCodeIR(6) Then gMaxCodeIR(i, 2) = mCodeIR(4) + mCodeIR(5) + mCodeIR(6)
+                If gMaxCodeIR(i, 3) < mCodeIR(21) Then gMaxCodeIR(i, 3) = mCodeIR(21)
             Else ' Compression
                 If gMaxCodeIR(i, 1) < mCodeIR(1) + mCodeIR(2) + mCodeIR(3) Then gMaxCodeIR(i, 1) = mCodeIR(1) + mCodeIR(2) + mCodeIR(3)
                 ' In compression, column 2 keeps the largest of three sums: 10 to 12, 13 to 15,
@@ -152,10 +153,10 @@ Partial Friend Class frmCodeCheckIn
                 PrintLine(f, " = " & Format(mCodeIR(1) + mCodeIR(2) + mCodeIR(3), "0.00"))
                 Print(f, SPC(6), "(6.2.9) " & Format(mCodeIR(21), "0.00") & " + " & Format(mCodeIR(22), "0.00") & " + " & Format(mCodeIR(23), "0.00"))
                 PrintLine(f, " = " & Format(mCodeIR(21) + mCodeIR(22) + mCodeIR(23), "0.00"))
-                Print(f, SPC(6), "(6.61) " & Format(mCodeIR(7), "0.00") & " + " & Format(mCodeIR(8), "0.00") & " + " & Format(mCodeIR(9), "0.00"))
+                Print(f, SPC(6), "(6.61) " & Format(mCodeIR(4), "0.00") & " + " & Format(mCodeIR(5), "0.00") & " + " & Format(mCodeIR(6), "0.00"))
+                PrintLine(f, " = " & Format(mCodeIR(4) + mCodeIR(5) + mCodeIR(6), "0.00"))
+                Print(f, SPC(6), "(6.62) " & Format(mCodeIR(7), "0.00") & " + " & Format(mCodeIR(8), "0.00") & " + " & Format(mCodeIR(9), "0.00"))
                 PrintLine(f, " = " & Format(mCodeIR(7) + mCodeIR(8) + mCodeIR(9), "0.00"))
-                Print(f, SPC(6), "(6.62) " & Format(mCodeIR(7), "0.00") & " + " & Format(mCodeIR(8), "0.00"))
-                PrintLine(f, " = " & Format(mCodeIR(7) + mCodeIR(8), "0.00"))
 
             End If
 
