@@ -236,7 +236,7 @@ Partial Friend Class frmCodeCheckIn
                         row.Fy, Format(row.Lb, "0.000"), Format(row.Lx, "0.000"), Format(row.Ly, "0.000"), row.mLT5950, row.mx5950, row.my5950, row.myx5950)
                     Case "BSEN1993"
                         .Rows.Insert(rowPos, row.Number, LTrim(RTrim(row.ID)), _
-                        row.Fy, Format(row.Lb, "0.000"), Format(row.Lx, "0.000"), Format(row.Ly, "0.000"), row.Cb, row.Cmy, row.Cmx, row.EC3_C1)
+                        row.Fy, Format(row.Lb, "0.000"), Format(row.Lx, "0.000"), Format(row.Ly, "0.000"), row.Cb, row.Cmy, row.cMz, row.EC3_C1)
 
                 End Select
 
@@ -295,9 +295,9 @@ Partial Friend Class frmCodeCheckIn
                         gcolMembers(rowPos).myx5950 = CDbl(.Rows(j).Cells(g).Value.ToString)
                     Case "BSEN1993"
                         g = g + 1
-                        gcolMembers(rowPos).Ly = CDbl(.Rows(j).Cells(g).Value.ToString)
-                        g = g + 1
                         gcolMembers(rowPos).Lx = CDbl(.Rows(j).Cells(g).Value.ToString)
+                        g = g + 1
+                        gcolMembers(rowPos).Ly = CDbl(.Rows(j).Cells(g).Value.ToString)
                         g = g + 1
                         gcolMembers(rowPos).Cb = CDbl(.Rows(j).Cells(g).Value.ToString)
                         g = g + 1
