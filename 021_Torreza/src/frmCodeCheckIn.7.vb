@@ -332,6 +332,7 @@ Partial Friend Class frmCodeCheckIn
 				mPageNumber = 1
 			Else
 				' If the first-page header cannot be printed, the job ends with no pages.
+				printFont.Dispose() : fontForHeightCalculation.Dispose()
 				e.HasMorePages = False : Exit Sub
 			End If
 		Else
@@ -339,11 +340,10 @@ Partial Friend Class frmCodeCheckIn
 		End If
 		mPageNumber = 1
 		If mPageCount = 0 Then
-			j = 1
-			lNextLine = 1
+			j = 0
+			lNextLine = 0
 		Else
 			j = lNextLine
-			PrintCalcSheetContinuationHeaderNET(e, False)
 			topMargin = 180
 		End If
 
@@ -357,11 +357,14 @@ Partial Friend Class frmCodeCheckIn
 				lNextLine = i + 1
 
 				mPageCount = mPageCount + 1 'print these frames
+				printFont.Dispose() : fontForHeightCalculation.Dispose()
 				Exit Sub
 			End If
 		Next
-		' Reset so the next job starts with the full first-page header.
+		' Reset so the next job starts with the full first-page header at the first line.
 		mPageNumber = 0
+		mPageCount = 0
+		printFont.Dispose() : fontForHeightCalculation.Dispose()
 
 	End Sub
 
