@@ -223,6 +223,9 @@ Friend Class frmCodeCheckResults
 		'...and supports
 		If chkDisplaySupports.Checked Then PlotSupports(bmp_Renamed, mOffsetX, mOffsetY, mScaleFactor, False, Color.Black)
 
+		fi.Dispose() : blackBrush.Dispose() : pn.Dispose()
+		g_Renamed.Dispose()
+
 		DrawCodeResultsBMP = bmp_Renamed
 
 	End Function
@@ -255,7 +258,7 @@ Friend Class frmCodeCheckResults
 		' optPlotVal_0 is already checked from the designer, so this line raises no CheckedChanged
 		' event and the plot must be drawn explicitly on the next line.
 		Me.optPlotVal_0.Checked = True
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click
@@ -475,7 +478,7 @@ Friend Class frmCodeCheckResults
 			'Calculate the x- and y-offsets to shift the centre of the frame into the 
 			'centre of the screen
 
-			ofsx = (e.MarginBounds.Width + e.MarginBounds.X) / 2 - FrameMidX * scale : ofsy = 180 + (e.MarginBounds.Bottom - 5 * lineHeight - 180) / 2 + FrameMidY * scale
+			ofsx = e.MarginBounds.X + e.MarginBounds.Width / 2 - FrameMidX * scale : ofsy = 180 + (e.MarginBounds.Bottom - 5 * lineHeight - 180) / 2 + FrameMidY * scale
 			'Print out the structure...................................
 
 			e.Graphics.TranslateTransform(ofsx, ofsy)
@@ -547,6 +550,10 @@ Friend Class frmCodeCheckResults
 		e.Graphics.DrawString(Footer2, fonth, System.Drawing.Brushes.Black, e.MarginBounds.X, sngPostY)
 		sngPostY = sngPostY + lineHeight
 		e.Graphics.DrawString(Footer3, fonth, System.Drawing.Brushes.Black, e.MarginBounds.X, sngPostY)
+
+		fontFrames.Dispose() : fonth.Dispose() : fonta.Dispose() : fontg.Dispose() : fontm.Dispose()
+		pn.Dispose() : pnm.Dispose() : pen1.Dispose() : pen2.Dispose() : pen3.Dispose()
+		hatchBrush1.Dispose() : hatchBrush2.Dispose() : hatchBrush3.Dispose() : blackBrush.Dispose() : textBrush.Dispose()
 
 
 	End Sub
@@ -669,7 +676,7 @@ Friend Class frmCodeCheckResults
 		Dim j As Short
 		Dim i As Short
 
-		If mPageCount = 0 Then i = 1 : b = 1 Else i = b : General1.PrintCalcSheetContinuationHeaderNET(e, False) : sngPosY = 180
+		If mPageCount = 0 Then i = 0 : b = 0 Else i = b : sngPosY = 180
 
 		' work through the array til we reach the end of the page 
 		' we leave when we exceed the proportion of the page to print
@@ -683,6 +690,7 @@ Friend Class frmCodeCheckResults
 				e.HasMorePages = True
 				b = j + 1
 				mPageCount = mPageCount + 1
+				fo.Dispose() : fontb.Dispose()
 				Exit Sub
 			End If
 		Next
@@ -690,6 +698,7 @@ Friend Class frmCodeCheckResults
 		' switch off np if we have processed the last line of the array
 		mPageNumber = 0
 		mPageCount = 0
+		fo.Dispose() : fontb.Dispose()
 	End Sub
 
 	Private Sub PrintFile_nu(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -739,7 +748,7 @@ Friend Class frmCodeCheckResults
 		' at a width of 600.
 		mOffsetX = mOffsetX - (0.01 * picCodeResults.Width)
 		mOffsetY = mOffsetY + (0.01 * picCodeResults.Width)
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	''' <summary>
@@ -764,7 +773,7 @@ Friend Class frmCodeCheckResults
 		mScaleFactor = mScaleFactor * 0.95
 		mOffsetX = mOffsetX + (0.01 * picCodeResults.Width)
 		mOffsetY = mOffsetY - (0.01 * picCodeResults.Width)
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub cmd_zoom_1_MouseDown() Handles cmd_zoom_1.MouseDown
@@ -783,7 +792,7 @@ Friend Class frmCodeCheckResults
 	Private Sub cmd_zoom_2_Click() Handles cmd_zoom_2.Click
 		' move to left
 		mOffsetX = mOffsetX - (0.03 * picCodeResults.Width)
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub cmd_zoom_2_MouseDown() Handles cmd_zoom_2.MouseDown
@@ -801,7 +810,7 @@ Friend Class frmCodeCheckResults
 	Private Sub cmd_zoom_3_Click() Handles cmd_zoom_3.Click
 		'move to right
 		mOffsetX = mOffsetX + (0.03 * picCodeResults.Width)
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub cmd_zoom_3_MouseDown() Handles cmd_zoom_3.MouseDown
@@ -819,7 +828,7 @@ Friend Class frmCodeCheckResults
 	Private Sub cmd_zoom_4_Click() Handles cmd_zoom_4.Click
 		' move down
 		mOffsetY = mOffsetY - (0.03 * picCodeResults.Width)
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub cmd_zoom_4_MouseDown() Handles cmd_zoom_4.MouseDown
@@ -837,7 +846,7 @@ Friend Class frmCodeCheckResults
 	Private Sub cmd_zoom_5_Click() Handles cmd_zoom_5.Click
 		'zoom up
 		mOffsetY = mOffsetY + (0.03 * picCodeResults.Width)
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub cmd_zoom_5_MouseDown() Handles cmd_zoom_5.MouseDown
@@ -861,7 +870,7 @@ Friend Class frmCodeCheckResults
 		'Centre the plot in the picture box
 		GetFramePlottingScale(picCodeResults.Width, 0.15, mScaleFactor, mOffsetX, mOffsetY)
 
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	''' <summary>
@@ -870,27 +879,27 @@ Friend Class frmCodeCheckResults
 	''' </summary>
 	Private Sub optPlotVal_0_CheckedChanged() Handles optPlotVal_0.CheckedChanged
 
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub optPlotVal_1_CheckedChanged() Handles optPlotVal_1.CheckedChanged
 
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub optPlotVal_2_CheckedChanged() Handles optPlotVal_2.CheckedChanged
 
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub optPlotVal_3_CheckedChanged() Handles optPlotVal_3.CheckedChanged
 
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub optPlotVal_4_CheckedChanged() Handles optPlotVal_4.CheckedChanged
 
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub txtUFrange_0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUFrange_0.TextChanged
@@ -906,10 +915,10 @@ Friend Class frmCodeCheckResults
 	End Sub
 
 	Private Sub chkDisplayLoads_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkDisplayLoads.CheckStateChanged
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 	Private Sub chkDisplaySupports_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkDisplaySupports.CheckStateChanged
-		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		DrawCodeResults()
 	End Sub
 
 	Private Sub mnuSummaryPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSummaryPrint.Click
@@ -977,6 +986,8 @@ Friend Class frmCodeCheckResults
 	''' Lets other forms redraw the plot with the current zoom, options and thresholds.
 	''' </summary>
 	Public Sub DrawCodeResults()
+		Dim oldImage As Image = Me.picCodeResults.Image
 		Me.picCodeResults.Image = DrawCodeResultsBMP(picCodeResults.Width, picCodeResults.Height)
+		If oldImage IsNot Nothing Then oldImage.Dispose()
 	End Sub
 End Class
