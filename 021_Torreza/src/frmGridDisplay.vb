@@ -195,7 +195,16 @@ Friend Class frmGridDisplay
             cr = cr * 4
             g.DrawEllipse(m_pen, scallerx - cr / 2, scallery - cr / 2, cr, cr)
         End If
+        g.Dispose()
+        m_pen.Dispose()
+        m_penRed.Dispose()
+        m_penBlack.Dispose()
+        m_penThick.Dispose()
+        m_brush.Dispose()
+        m_font.Dispose()
+        Dim oldImage As Image = pic.Image
         pic.Image = pict
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     ''' <summary>
     ''' i is the row and j the column. The surface readouts use only j, so they belong to the
@@ -370,12 +379,11 @@ FoundNode:
         Call cmd_zoom_5_Click()
     End Sub
     ''' <summary>
-    ''' The reset view is rebuilt from the width alone with 0.1, not from the smaller side with 0.2
-    ''' as in ReLoad and Resize.
+    ''' The reset view is rebuilt from the smaller side with 0.2, as in ReLoad and Resize.
     ''' </summary>
     Private Sub cmd_zoom_6_Click() Handles cmd_zoom_6.Click
         'Reset image coordingates to original view
-        GetFramePlottingScale(picWaveGrid.Width, 0.1, mXYarray, mScale, mOffsetX, mOffsetY)
+        GetFramePlottingScale(System.Math.Min(picWaveGrid.Width, picWaveGrid.Height), 0.2, mXYarray, mScale, mOffsetX, mOffsetY)
 
         Call PlotGridData(picWaveGrid, False)
     End Sub
