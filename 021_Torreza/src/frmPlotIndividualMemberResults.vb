@@ -63,7 +63,10 @@ Friend Class frmPlotIndividualMemberResults
                 line_pixels = .Width - 5
             End If
             g.DrawLine(System.Drawing.Pens.Red, line_pixels, 0, line_pixels, .Height)
+            g.Dispose()
+            Dim oldImage As System.Drawing.Image = .Image
             .Image = picBitmap
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End With
 
         ' mArray_i runs 0 to g2DNpts and indexes the plot arrays. mDistance below is the same
@@ -208,6 +211,12 @@ Friend Class frmPlotIndividualMemberResults
             picY2 = PlotArray(mSelMemberi, isMemberIndex) * picDeltaY
             picGraphics.DrawLine(picPenPlot, picX1, -picY1, picX2, -picY2)
         Next
+
+        picGraphics.Dispose()
+        picPenAxis.Dispose()
+        picPenPlot.Dispose()
+        picFont.Dispose()
+        picBrushText.Dispose()
 
         PlotForce = picBitmap
 
@@ -417,7 +426,7 @@ Friend Class frmPlotIndividualMemberResults
         '---------------------------------------------------------------
         'Find the peak shear force
         PeakForce = 0
-        For JJ = 1 To g2DNpts
+        For JJ = 0 To g2DNpts
             If System.Math.Abs(gShearF_plot(mSelMemberi, JJ)) > PeakForce Then
                 PeakForce = System.Math.Abs(gShearF_plot(mSelMemberi, JJ))
             End If
@@ -547,6 +556,16 @@ Friend Class frmPlotIndividualMemberResults
 
             Next  'M_plot
         End If
+
+        HSheet.Dispose()
+        MSheet.Dispose()
+        SolidPD.Dispose()
+        PD.Dispose()
+        G_plotPD.Dispose()
+        B_plotPD.Dispose()
+        f.Dispose()
+        clr.Dispose()
+        blk.Dispose()
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 
