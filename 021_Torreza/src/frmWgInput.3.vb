@@ -17,6 +17,12 @@ Partial Friend Class frmWgInput
     Private hu As Short
     Private hv As Short
 
+    Private Sub DisposePrintObjects(ByVal ParamArray items As IDisposable())
+        For Each item As IDisposable In items
+            If item IsNot Nothing Then item.Dispose()
+        Next
+    End Sub
+
     ''' <summary>
     ''' Prints the first page: the calculation sheet header, the wave and current parameters and the
     ''' axis notes, then the surface table fills the rest of the page. The caller passes y by
@@ -112,13 +118,12 @@ Partial Friend Class frmWgInput
         e.Graphics.DrawString("Wavelength = " & Format(mWave.WaveLength, "0.00"), PrintFont3, System.Drawing.Brushes.Black, x5, y)
         y = y + 1 * LineHeight
         e.Graphics.DrawString("Crest elev  = " & Format(mWave.CrestHeight, "0.00"), PrintFont3, System.Drawing.Brushes.Black, x1, y)
-        ' Lambda and kd are printed only for Stokes fifth order, and only that case moves down an
-        ' extra line.
+        ' Lambda and kd are printed only for Stokes fifth order, on the crest elevation line.
         If mWave.WaveTheoryKey = ModWaveAnal.enumWaveTheory.StokesFifth Then
             e.Graphics.DrawString("Lambda = " & Format(mWave.Lambda, "0.00000"), PrintFont3, System.Drawing.Brushes.Black, x5, y)
             e.Graphics.DrawString("kd = " & Format(mWave.K_D, "0.000"), PrintFont3, System.Drawing.Brushes.Black, x8, y)
-            y = y + 1 * LineHeight
         End If
+        y = y + 1 * LineHeight
         s = "Wave kinematics factor applied to horizontal wave velocity and acceleration = " & mWaveKinematicsFactor
         e.Graphics.DrawString(s, PrintFont3, System.Drawing.Brushes.Black, x1, y)
         y = y + 2 * LineHeight
@@ -136,6 +141,7 @@ Partial Friend Class frmWgInput
         ' The surface table starts straight after the parameters, on the same page.
         mPageNumber = 1
         Call PrintSurfaceData(e, y)
+        DisposePrintObjects(PrintFont3, PrintFont4, pFont1, pen1, pen2, brushBlue, brushBlack)
     End Sub
     ''' <summary>
     ''' Prints the surface table one row per x point, from index 1, splitting it over pages. Between
@@ -227,6 +233,7 @@ Partial Friend Class frmWgInput
                 ' Row i is already printed, so the next page resumes at the following row.
                 ht = i + 1
                 mPageCount = mPageCount + 1
+                DisposePrintObjects(PrintFont3, PrintFont4, pFont1, pen1, pen2, brushBlue, brushBlack)
                 Exit Sub
             End If
         Next i
@@ -236,6 +243,7 @@ Partial Friend Class frmWgInput
         mPageCount = 0
 
         y = y + LineHeight
+        DisposePrintObjects(PrintFont3, PrintFont4, pFont1, pen1, pen2, brushBlue, brushBlack)
 
     End Sub
 
@@ -336,6 +344,7 @@ Partial Friend Class frmWgInput
                     hv = j + 1
                     mPageCount = mPageCount + 1
                     e.HasMorePages = True
+                    DisposePrintObjects(PrintFont3, PrintFont4, pFont1, pen1, pen2, brushBlue, brushBlack)
                     Exit Sub
                 End If
             Next
@@ -348,5 +357,6 @@ Partial Friend Class frmWgInput
         ' Cleared after the last level so that a fresh print run starts both tables from the
         ' beginning.
         mPageCount = 0
+        DisposePrintObjects(PrintFont3, PrintFont4, pFont1, pen1, pen2, brushBlue, brushBlack)
     End Sub
 End Class
