@@ -37,7 +37,7 @@ Partial Friend Class frmWgInput
 		Print(f, mWave.WaveTheory)
 		' Lambda is written only for Stokes 5th.
 		If mWave.WaveTheory = "Stokes 5th" Then
-			Print(f, " Stokes 5th,   Lambda " & Format(mWave.Lambda, "0.00000"))
+			Print(f, ",   Lambda " & Format(mWave.Lambda, "0.00000"))
 		End If
 		PrintLine(f, TAB(c), "Wavelength = " & Format(mWave.WaveLength, "0.00"))
 		PrintLine(f, TAB(c), "Crest elev  = " & Format(mWave.CrestHeight, "0.00"))
