@@ -146,8 +146,13 @@ Partial Friend Class frmWgInput
             xEnd = xStart : yEnd = -1 * y1 * Yrange + centre
             fl.DrawLine(penT, xStart, yStart, xEnd, yEnd)
             fl.DrawString(" Wave", fnt8ah, brushK, xStart, yStart)
+            fl.Dispose() : fnt8ah.Dispose()
+            penK.Dispose() : brushK.Dispose() : penR.Dispose() : brushR.Dispose() : penB.Dispose() : brushB.Dispose()
+            penBl.Dispose() : brushBl.Dispose() : penP.Dispose() : brushP.Dispose() : penT.Dispose() : brushT.Dispose()
 
+            Dim oldImage As Image = .Image
             .Image = flBitMap
+            If oldImage IsNot Nothing Then oldImage.Dispose()
 
         End With
     End Sub
@@ -343,7 +348,9 @@ errorhandle:
         Dim CurrScale, Hscale As Single
         Dim CurrMax As Double
         With Me.picWGplotCurrent
+            Dim oldImage As Image = .Image
             .Image = Nothing
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             If mWave.StillWaterDepth <= 0 Then
                 DisplayError(Me.lbl_error, "SWL not set")
                 Exit Sub
@@ -371,7 +378,7 @@ errorhandle:
             CurrMax = Math.Abs(v_pair1.Velocity)
             ' vdir is the sign (+1 or -1) of the top velocity. It decides which side of the
             ' picture the origin goes, so the bars have room to extend.
-            Dim vdir As Double = v_pair1.Velocity / CurrMax
+            Dim vdir As Double = If(v_pair1.Velocity < 0, -1.0, 1.0)
             Dim i As Short
 
             For i = 2 To mcolCurrentDataSets.Count
@@ -381,7 +388,7 @@ errorhandle:
 
             ' The largest speed spans half the picture width. Example: w1 = 400 and CurrMax = 2
             ' gives 100 pixels per unit of velocity.
-            CurrScale = 0.5 * w1 / CurrMax
+            CurrScale = If(CurrMax > 0, 0.5 * w1 / CurrMax, 0)
             ' The full depth spans 80% of the height. The origin at 90% of the height is the
             ' seabed (level 0). Example: h1 = 300 and depth 20 gives 12 pixels per unit depth, so
             ' level 0.5 is drawn at y = -120.
@@ -404,7 +411,7 @@ errorhandle:
             fl.DrawLine(axispen, x1, y1, x2, y2)
             v_pair1 = mcolCurrentDataSets.Item(1)
             fl.DrawString(Format(v_pair1.Level * mWave.StillWaterDepth, "0.0"), fnt7arial, brushK, _
-                        -0.2 * w1, y2 - (stringSize.Height / 2))
+                        -0.2 * w1, -Hscale * v_pair1.Level * mWave.StillWaterDepth - (stringSize.Height / 2))
 
 
             ' Each pair draws a horizontal bar at both levels and joins the bar tips in blue.
@@ -429,6 +436,8 @@ errorhandle:
                 fl.DrawString(Format(v_pair2.Level * mWave.StillWaterDepth, "0.0"), fnt7arial, brushK, _
                         -0.2 * w1, y4 - (stringSize.Height / 2))
             Next
+            fl.Dispose() : fnt7arial.Dispose() : brushR.Dispose() : brushK.Dispose()
+            axispen.Dispose() : profilepen.Dispose() : profilepen2.Dispose()
             .Image = flBitMap
         End With
     End Sub
