@@ -142,6 +142,7 @@ Module mod2D
         If PlotSupports = True Then
             DrawSupport(gr, scalefactor, PlotReactions)
         End If
+        gr.Dispose() : penmember.Dispose() : Nodepen.Dispose() : Nodefont.Dispose() : NodeBrush.Dispose() : memberBrush.Dispose()
         Return bmp
     End Function
     ''' <summary>
@@ -424,9 +425,9 @@ Module mod2D
         ' wide margin and a 20 wide frame give 26 px per unit across.
         PlotScale = Math.Min(RtScale, DnScale)
 
-        ' The centre of the bounding box maps to x = (MarginBounds.Width + MarginBounds.X) / 2 on
+        ' The centre of the bounding box maps to x = MarginBounds.X + MarginBounds.Width / 2 on
         ' the page.
-        xo = (e.MarginBounds.Width + e.MarginBounds.X) / 2 - locX * PlotScale
+        xo = e.MarginBounds.X + e.MarginBounds.Width / 2 - locX * PlotScale
         ' The centre is placed halfway down the band. locY is added because model Y is negated
         ' when plotted.
         yo = 180 + (e.MarginBounds.Bottom - 5 * ht - 180) / 2 + locY * PlotScale
@@ -777,9 +778,9 @@ Module mod2D
                 ' divisor.
                 If xa = 0 Then
                     If ey > sy Then
-                        theta = Math.PI * 0.5
-                    Else
                         theta = Math.PI * 1.5
+                    Else
+                        theta = Math.PI * 0.5
                     End If
 
                 ElseIf ya = 0 Then
@@ -891,6 +892,7 @@ Module mod2D
                 gr.DrawString(CType(Nd.ID, String), Nodefont, NodeBrush, midx, midy)
             End If
         Next
+        gr.Dispose() : Nodepen.Dispose() : Nodefont.Dispose() : NodeBrush.Dispose()
     End Sub
     ''' <summary>
     ''' Draws a fixed-size arrow or arc for each node load onto an existing bitmap.
@@ -1002,6 +1004,7 @@ Module mod2D
             End Select
 
         Next
+        gr.Dispose() : Nodepen.Dispose() : Nodefont.Dispose() : NodeBrush.Dispose() : ArrowPen.Dispose()
     End Sub
     ''' <summary>
     ''' Draws member point, moment and distributed loads onto an existing bitmap. Positions are
@@ -1265,7 +1268,7 @@ Module mod2D
                                 For pt = 1 To 3
                                     NewX = X + pt * (Xe - X) / 3
                                     NewY = Y + pt * (Ye - Y) / 3
-                                    gr.DrawLine(ArrowPen, NewX, -NewY, NewX - ArrowY, -(NewY - ArrowX))
+                                    gr.DrawLine(ArrowPen, NewX, -NewY, NewX + ArrowY, -(NewY + ArrowX))
                                 Next
                             End If
                             NewY = -NewY
@@ -1320,6 +1323,7 @@ Module mod2D
 
 
         Next
+        gr.Dispose() : Pen.Dispose() : Font.Dispose() : memberBrush.Dispose() : ArrowPen.Dispose() : LightenLinePen.Dispose()
     End Sub
     ''' <summary>
     ''' Draws a force diagram for every member from PlotArray(member, point). Points run from 0 to
@@ -1410,6 +1414,7 @@ Module mod2D
             Next
 
         Next
+        gr.Dispose() : Pen.Dispose() : Font.Dispose() : Brush.Dispose()
 
     End Sub
     ''' <summary>
@@ -1654,6 +1659,7 @@ Module mod2D
                 gr.DrawString(" mz " & Format(Supp.MZ, "0.0"), Font, DotBrush, x, y + 2 * ht)
             Next
         End If
+        gr.Dispose() : Font.Dispose()
 
     End Sub
 
@@ -1941,6 +1947,7 @@ Module mod2D
             FileOpen(filehandle, fname, OpenMode.Output)
         Catch IOex As System.IO.IOException
             MsgBox(IOex.ToString, vbExclamation, "file save error")
+            Exit Sub
         End Try
 
 
