@@ -299,9 +299,18 @@ Private Sub PlotSlabBMP()
     g.DrawString("1", MyFont, MyBrush1, node1.X * Scale, _
                                  - node1.Y * Scale)
 
+    g.Dispose()
+    LinePen.Dispose()
+    MyPen.Dispose()
+    MyFont.Dispose()
+    MyBrush.Dispose()
+    MyBrush1.Dispose()
+
     ' The image is assigned only after all drawing is done, so the picture box never shows a
     ' partly drawn bitmap.
+    Dim oldImage As Image = picSlabPlot.Image
     picSlabPlot.Image = BMP
+    If oldImage IsNot Nothing Then oldImage.Dispose()
 
 	
 
