@@ -193,5 +193,33 @@ Namespace VibMachineFoundation
                 f.Close()
             End Try
         End Sub
+
+        ''' <summary>
+        ''' Four piles at x = +/-2, y = +/-1 (Ixx = sum y^2 = 4, Iyy = sum x^2 = 16) under the block
+        ''' moved to y = 0.5: the static moment W x 0.5 and the dynamic moment Pz x 0.5 about X share
+        ''' out by y / Ixx.
+        ''' </summary>
+        <Fact>
+        Public Sub PileLoadsShareTheMomentAboutXBySumOfYSquared()
+            Dim f = Start()
+            Try
+                f.gridMass.Rows(0).Cells(8).Value = "0.5"
+                For Each xy In {"-2,-1", "2,-1", "2,1", "-2,1"}
+                    f.gridPiles.Rows.Add(xy.Split(","c)(0), xy.Split(","c)(1))
+                Next
+                f.txtPileData_0.Text = "0.3"
+                f.txtPileSoilProps_0.Text = "100000"
+                f.txtPileSoilProps_1.Text = "50000"
+                f.txtPileSoilProps_2.Text = "1"
+                f.txtPileSoilProps_3.Text = "1"
+                f.txtPileSoilProps_4.Text = "0"
+                f.tabMain.SelectedTab = f._tabMain_TabPage3
+                f.cmdRunPiles.PerformClick()
+                ' pile 3 at (2, 1): PZ = 1/4 + 0.5 x 1/4 = 0.375; Pz (static) = 98.1/4 + 49.05 x 1/4 = 36.79
+                Assert.Contains("3  2.00   1.00  0.00E+00   0.00E+00   3.75E-01   3.68E+01", f.txtResults.Text)
+            Finally
+                f.Close()
+            End Try
+        End Sub
     End Class
 End Namespace
