@@ -221,5 +221,24 @@ Namespace VibMachineFoundation
                 f.Close()
             End Try
         End Sub
+
+        <Fact>
+        Public Sub PastingRowsThatEndWithALineBreakFillsTheSelectedCells()
+            Dim f = Start()
+            Try
+                f.gridMass.Rows.Add("motor", "E", "2", "L", "1", "1", "1", "0", "0", "2")
+                f.gridMass.Rows.Add("pump", "E", "3", "L", "1", "1", "1", "0", "0", "2")
+                ' two masses copied from a spreadsheet column, pasted over the two equipment masses
+                Clipboard.SetText("5" & Environment.NewLine & "6" & Environment.NewLine)
+                f.gridMass.CurrentCell = f.gridMass.Rows(1).Cells(2)
+                f.gridMass.Rows(2).Cells(2).Selected = True
+                Dim answered = Ui.Dismissing(Sub() f.dgvContextPaste.PerformClick())
+                Assert.Empty(answered.Texts)
+                Assert.Equal("5", CStr(f.gridMass.Rows(1).Cells(2).Value))
+                Assert.Equal("6", CStr(f.gridMass.Rows(2).Cells(2).Value))
+            Finally
+                f.Close()
+            End Try
+        End Sub
     End Class
 End Namespace
