@@ -298,4 +298,84 @@ Public Class TorreZaJobTests
         ' The column's section ratio; cutting the flange to 13 mm made it 0.132.
         Assert.Equal(0.076, CDbl(mod2D.gMaxCodeIR(1, 1)), 3)
     End Sub
+
+    ''' <summary>Opens the portal file with every member given the section line (shape code and
+    ''' dimensions in metres) and the node load lines added, analyses it and runs the BS 5950 code
+    ''' check; returns, for each point of member 1 in compression, its axial force, its major-axis
+    ''' moment and its (4.8.3.2) and (4.8.3.3.1) ratio lines' numbers.</summary>
+    Private Function ColumnBS5950(section As String, ParamArray nodeLoads() As String) As List(Of Double())
+        Dim path = Frame2DUi.WritePortalFile()
+        mFile = path
+        Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), section, t)).ToList()
+        lines.InsertRange(lines.FindIndex(Function(t) t.Trim() = "* node") + 1, nodeLoads)
+        IO.File.WriteAllLines(path, lines)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
+        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = 2
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Dim report = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
+        report = report.Substring(0, report.IndexOf("Member : 2."))
+        Dim nums = Function(t As String) Text.RegularExpressions.Regex.Matches(Text.RegularExpressions.Regex.Replace(t, "\(.*?\)", ""), "-?\d+\.\d+").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Double.Parse(m.Value, Globalization.CultureInfo.InvariantCulture)).ToArray()
+        Dim points As New List(Of Double())
+        Dim at = report.Split({vbLf}, StringSplitOptions.None)
+        For k = 0 To at.Length - 3
+            If at(k).Trim().StartsWith("Section ") AndAlso at(k + 1).Contains("C (4.8.3.2)") Then
+                Dim forces = nums(at(k))
+                points.Add({forces(0), forces(1)}.Concat(nums(at(k + 1))).Concat(nums(at(k + 2))).ToArray())
+            End If
+        Next
+        Return points
+    End Function
+
+    ''' <summary>A welded 400 x 100 channel of 5 mm plate, as every member of the portal, with 300 kN
+    ''' down on each column top: slender flanges and a slender web (d/t = 390 / 5 = 78 > 40 eps), so
+    ''' the column's area is cut for both: A = 2 * 100 * 5 + 390 * 5 = 2950 mm2, less 2 * (100 - 13
+    ''' * 5) * 5 = 350 for the flanges and (390 - 40 * 5) * 5 = 950 for the web: 1650 mm2. The
+    ''' (4.8.3.2) axial ratio is then P / (1650 mm2 * 275 MPa).</summary>
+    <Fact>
+    Public Sub SlenderChannelWebIsCutTo40EpsT()
+        Dim points = ColumnBS5950("3        0.4       0.1       0.005     0.005", "2             FY   -300", "3             FY   -300")
+        Assert.NotEmpty(points)
+        For Each p In points
+            Assert.Equal(p(0) / (1650 * 0.275), p(2), 2)
+        Next
+    End Sub
+
+    ''' <summary>A 400 mm tube of 4 mm wall (D/t = 100, between 80 and 140 eps^2) as every member,
+    ''' pushed sideways by 80 kN and loaded down by 200 kN on each column top: class 3 in bending,
+    ''' so its elastic modulus stays the gross Z = pi (400^4 - 392^4) / (32 * 400) = 487770 mm3,
+    ''' and the (4.8.3.3.1) moment term is mx Mx / (275 MPa * Z) with mx = 1.</summary>
+    <Fact>
+    Public Sub TubeBetween80And140EpsSquaredKeepsItsGrossModulus()
+        Dim points = ColumnBS5950("2        0.4       0.004", "2             FX   80", "2             FY   -200", "3             FY   -200")
+        Dim p = points.OrderByDescending(Function(q) Math.Abs(q(1))).First()
+        Assert.True(Math.Abs(p(1)) > 50, "Mx " & p(1))
+        Assert.Equal(Math.Abs(p(1)) / (275 * 487770 / 1000000.0), p(7), 2)
+    End Sub
+
+    ''' <summary>A rolled 400 x 150 I of 10 mm flanges and a 6 mm web, as every member of the portal,
+    ''' with 300 kN down on each column top. The web (d/t = 380 / 6 = 63.3) is class 3: its limit
+    ''' 120 eps / (1 + 2 r2), with r2 = P / (A py) about 0.2, is about 85 (with r1 = P / (d t py),
+    ''' about 0.47, in its place it would be 62 and the web slender). So the column keeps its full
+    ''' area A = 2 * 150 * 10 + 380 * 6 = 5280 mm2 and the (4.8.3.2) axial ratio is P / (5280 mm2
+    ''' * 275 MPa).</summary>
+    <Fact>
+    Public Sub IWebUnderAxialLoadTakesItsClass3LimitFromR2()
+        Dim points = ColumnBS5950("0        0.4       0.15      0.01      0.006", "2             FY   -300", "3             FY   -300")
+        Assert.NotEmpty(points)
+        For Each p In points
+            Assert.Equal(p(0) / (5280 * 0.275), p(2), 2)
+        Next
+    End Sub
 End Class
