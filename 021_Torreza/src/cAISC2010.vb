@@ -978,8 +978,8 @@ Class cAISC2010
             Case "[]"
                 GetAxialCompactness_RHS_iterated()
             Case "O"
-                ' Qa applies only from D/t >= 1.1E/Fy, which is 638 for Fy = 50.
-                If (mS.Depth / mS.tweb) >= (1.1 * mE_Young / mFy) Then
+                ' Qa applies only from D/t >= 0.11E/Fy, which is 63.8 for Fy = 50.
+                If (mS.Depth / mS.tweb) >= (0.11 * mE_Young / mFy) Then
                     mQ_a = ((1102.0 / (mFy * (mS.Depth / mS.tweb))) + (2 / 3))
                 End If
                 mQ_s = 1.0
@@ -1275,13 +1275,13 @@ Class cAISC2010
                 End If
             Else
                 'Rectangle
-                If (flange_h_t <= 1.49 * Math.Sqrt(mE_Young / fWebcomp)) Then
+                If (fWebcomp < 0) OrElse (flange_h_t <= 1.49 * Math.Sqrt(mE_Young / fWebcomp)) Then
                     AddCalcDetails("Flange (x-x) is compact in uniform compression (E7.2(a))")
                 Else
                     AddCalcDetails("Flange (x-x) of HSS (RHS) is slender in uniform compression")
                     is_Qa_flange_SL = True
                 End If
-                If (web_h_t <= 1.49 * Math.Sqrt(mE_Young / fWebcomp)) Then
+                If (fWebcomp < 0) OrElse (web_h_t <= 1.49 * Math.Sqrt(mE_Young / fWebcomp)) Then
                     AddCalcDetails("Web (x-x) is compact in uniform compression (E7.2(a)")
                 Else
                     AddCalcDetails("Web (x-x) of HSS (RHS) is slender in uniform compression")
@@ -2690,6 +2690,8 @@ Class cAISC2010
         Dim leq As Double
         Dim ctemp0, ctemp, Fcrv As Double
         Dim stringa As String = ""
+        Dim phiV_entry As Single = mPhi_v
+        Dim omegaV_entry As Single = mOmega_v
         AddCalcDetails("Chapter G Shear.")
         mIR10 = 0.0
 
@@ -2829,6 +2831,8 @@ Class cAISC2010
         End If
         AddCalcDetails("Vr/Vcap = " & Format((mVuy / mVn_cap), "0.00") & vbCrLf)
         If mIR10 > 99.99 Then mIR10 = 99.99
+        mPhi_v = phiV_entry
+        mOmega_v = omegaV_entry
     End Sub
     Private Sub Chapt_H3() 'Round section and RHS
         Select Case mS.Shape
@@ -2889,14 +2893,14 @@ Class cAISC2010
     End Sub
     ''' <summary>
     ''' Stress form H2-1. Bending stresses use the smaller elastic modulus on each axis, which gives
-    ''' the extreme fibre. fa keeps the sign of mPu, while the available stresses are positive.
+    ''' the extreme fibre. fa, fbw and fbz are magnitudes; the available stresses are positive.
     ''' </summary>
     Private Sub H2_()
         Dim fa, fbw, fbz, Fbz_cap, Fa_cap, Fbw_cap As Double
         'Combined axial load and major/minor axis bending
-        fa = mPu / mS.Area
+        fa = Math.Abs(mPu) / mS.Area
         fbw = Math.Abs(mB1_Mux / Math.Min(mS.ZmajorTop, mS.ZmajorBot))
-        fbz = mB1_Muy / Math.Min(mS.ZminorLeft, mS.ZminorRight)
+        fbz = Math.Abs(mB1_Muy / Math.Min(mS.ZminorLeft, mS.ZminorRight))
         If mPu < 0 Then
             Fa_cap = Math.Abs(mPnt_cap / mS.Area)    'minus load is a tension load
         Else
@@ -2956,7 +2960,7 @@ Class cAISC2010
         xbar = hc * ((mS.Bflange1 ^ 3) / (mS.Bflange1 ^ 3 + mS.Bflange2 ^ 3)) + mS.Tflange2 / 2
         xt = xbar - mS.xbar
         xo_pow = xsc ^ 2 + xt ^ 2 + (mS.Ixx + mS.Iyy) / mS.Area
-        R_section = 1 - xsc ^ 2 / xo_pow
+        R_section = 1 - (xsc ^ 2 + xt ^ 2) / xo_pow
         ' A zero length would divide by zero, so 0.01 is used, which gives a very large Fey.
         If columnL = 0 Then
             'This can happen for a RHS column/beam
