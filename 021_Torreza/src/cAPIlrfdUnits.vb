@@ -777,13 +777,13 @@ Class cAPIlrfdUnits
         ' A zero slenderness, such as a zero column length, skips the division and gives no
         ' amplification.
         If mLambdaX > 0 Then
-            Fex = mFy / mLambdaX ^ 2
+            Fex = Math.Min(mFxe, mFxc) / mLambdaX ^ 2
             fac_x = mfa / (Phi_c * Fex)
         Else
             fac_x = 0.0
         End If
         If mLambdaY > 0 Then
-            Fey = mFy / mLambdaY ^ 2
+            Fey = Math.Min(mFxe, mFxc) / mLambdaY ^ 2
             fac_y = mfa / (Phi_c * Fey)
         Else
             fac_y = 0.0
@@ -1069,7 +1069,7 @@ Class cAPIlrfdUnits
         ' Output ring dimensions
         '****************************************************************
 
-        If mUnits = "US" Then
+        If mcvW = 1 Then
             AddCalcDetails("weight of a ring (web+flange) = " & Format(mRingWeight * mcvW, "0.00") & " lb" & vbCrLf)
         Else
             AddCalcDetails("weight of a ring (web+flange) = " & Format(mRingWeight * mcvW, "0.00") & " kg" & vbCrLf)
