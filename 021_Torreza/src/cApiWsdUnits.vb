@@ -620,7 +620,7 @@ Friend Class cApiWsdUnits
         End If
 
         If Fac1x < Fac1y Then mSFx = Fac1x Else mSFx = Fac1y
-        AddCalcDetails("SFx for (3.3.4-3) = " & Format(mSFx * mcvF, "0.00"))
+        AddCalcDetails("SFx for (3.3.4-3) = " & Format(mSFx, "0.00"))
         AddCalcDetails("")
 
         'For bending allowable stress
