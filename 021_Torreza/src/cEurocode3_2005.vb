@@ -936,8 +936,8 @@ Public Class cEurocode3_2005
     End If
     kzy = fnckzy()
     ' These are recomputed from the chi values rather than taken from mNbyRd and mNbzRd.
-    Nbyrk = mChiY * mNplRd / mGammaM1
-    Nbzrk = mChiZ * mNplRd / mGammaM1
+    Nbyrk = mChiY * mS.EffArea * mFy / mGammaM1
+    Nbzrk = mChiZ * mS.EffArea * mFy / mGammaM1
 
     mIR4 = mNed / Nbyrk
     mIR5 = kyy * (mMyed + Math.Abs(mNed) * mEny) / mMbRd
@@ -991,7 +991,7 @@ Public Class cEurocode3_2005
     Dim Nbyrk As Double
     ' Depends on mChiY and mLambdaBarY from C_6_3_1_CompressionBuckling, so it is only meaningful
     ' when N.Ed > 0.
-    Nbyrk = mChiY * mNplRd / mGammaM1
+    Nbyrk = mChiY * mS.EffArea * mFy / mGammaM1
 
     If mSectionClassification <= 2 Then
       k1 = mCmy * (1 + (mLambdaBarY - 0.2) * mNed / Nbyrk)
@@ -1010,7 +1010,7 @@ Public Class cEurocode3_2005
     Dim k2 As Double
     Dim Nbzrk As Double
 
-    Nbzrk = mChiZ * mNplRd / mGammaM1
+    Nbzrk = mChiZ * mS.EffArea * mFy / mGammaM1
 
     If mSectionClassification <= 2 Then
       ' Hollow rectangular sections use the same coefficients as kyy. Other shapes use 2 lambda -
@@ -1039,7 +1039,7 @@ Public Class cEurocode3_2005
 
     Dim Nbzrk As Double
 
-    Nbzrk = mChiZ * mNplRd / mGammaM1
+    Nbzrk = mChiZ * mS.EffArea * mFy / mGammaM1
 
 
     If mSectionClassification <= 2 Then
@@ -1119,7 +1119,7 @@ Public Class cEurocode3_2005
       If lambda_bar_LT <= lambda_LT_0 Or (mMyed / My_Cr) <= lambda_LT_0 ^ 2 Then
         mLTBcheckIsRequired = False
         AddWarning("6.3.2.2(4) LTB effects may be ignored.")
-        mMbRd = Wy * mFy
+        mMbRd = Wy * mFy / mGammaM1
         AddCalcDetails("6.3.2.2 (4)")
         If lambda_bar_LT <= lambda_LT_0 Then AddCalcDetails(" " & mchrLambda & " bar.LT =" & Format(lambda_bar_LT, "0.00") & " <= " & lambda_LT_0 & "  No LTB check required (X.LT = 1).")
         If (mMyed / My_Cr) <= lambda_LT_0 ^ 2 Then
@@ -1189,7 +1189,7 @@ Public Class cEurocode3_2005
       AddCalcDetails(" X_LT.mod = " & mChiLT.ToString("0.00"))
     End If
 
-    ' mMbRd here is either the exempt value Wy*Fy or the reduced resistance from above.
+    ' mMbRd here is either the exempt value Wy*Fy/GammaM1 or the reduced resistance from above.
     mIR6_54 = mMyed / mMbRd
 
     AddCalcDetails(" Wy = " & Format(Wy, "0.00"))
@@ -1558,7 +1558,7 @@ Public Class cEurocode3_2005
 
     If PrintIt Then AddCalcDetails("6.2.8 Bending and shear")
     'Inputs tau, VplRd and Fy
-    tau = mVzEd
+    tau = Math.Abs(mVzEd)
     Av_z = ShearAreaAvZ()
     VplRd = Av_z * mFy / Math.Sqrt(3)
     w = (2 * tau / VplRd - 1) ^ 2
@@ -1581,7 +1581,7 @@ Public Class cEurocode3_2005
 
 
     'check tau, VplRd and Fy
-    tau = mVyEd
+    tau = Math.Abs(mVyEd)
     Av_Y = ShearAreaAvY()
     VplRd = Av_Y * mFy / Math.Sqrt(3)
     w = (2 * tau / VplRd - 1) ^ 2
@@ -1603,8 +1603,9 @@ Public Class cEurocode3_2005
 #End Region
   End Sub
   ''' <summary>
-  ''' Cross-section resistances. Fy is reduced by both the axial and the shear factors, so
-  ''' fncMny_Rd, fncMnz_Rd and the 6.2.8 pass must have run first.
+  ''' Cross-section resistances. Fy for My is reduced by the y axial factor and the Vz shear factor,
+  ''' Fy for Mz by the z axial factor and the Vy shear factor, so fncMny_Rd, fncMnz_Rd and the 6.2.8
+  ''' pass must have run first.
   ''' </summary>
   Private Sub C_6_2_ResistanceOfCrossSections()
     '6.2.9
@@ -1612,8 +1613,8 @@ Public Class cEurocode3_2005
     Dim fyYred As Double
     'NOTE. Fy used is reduced by axial load and by shear (Z) and (Y)
 
-    fyZred = mFy * mHighAxialFactorZ * mHighShearFactorZ
-    fyYred = mFy * mHighAxialFactorY * mHighShearFactorY
+    fyZred = mFy * mHighAxialFactorZ * mHighShearFactorY
+    fyYred = mFy * mHighAxialFactorY * mHighShearFactorZ
 
     ' Tension uses the gross area, compression the effective area.
     mNtRd = mS.Area * mFy / mGammaM0
@@ -1630,15 +1631,15 @@ Public Class cEurocode3_2005
     mMplyRd = mS.Wply * fyYred / mGammaM0
     Select Case mSectionClassMajor
       Case 1, 2
-        mMcyRd = mS.Wply * fyYred * mHighShearFactorZ / mGammaM0
+        mMcyRd = mS.Wply * fyYred / mGammaM0
       Case Else
-        mMcyRd = mS.Weffy * fyYred * mHighShearFactorZ / mGammaM0
+        mMcyRd = mS.Weffy * fyYred / mGammaM0
     End Select
     Select Case mSectionClassMinor
       Case 1, 2
-        mMczRd = mS.Wplz * fyZred * mHighShearFactorY / mGammaM0
+        mMczRd = mS.Wplz * fyZred / mGammaM0
       Case Else
-        mMczRd = mS.Weffz * fyZred * mHighShearFactorY / mGammaM0
+        mMczRd = mS.Weffz * fyZred / mGammaM0
     End Select
 
     mIR6_12_Y = mMyed / mMcyRd
@@ -1738,15 +1739,15 @@ Public Class cEurocode3_2005
     AddCalcDetails("The resistance moments McyRd and MczRd can be affected by high shear or high axial load.")
 
     AddCalcDetails("Shear effects:")
-    If mHighShearFactorZ = 1 Then
+    If mHighShearFactorY = 1 Then
       AddCalcDetails("Mcz.Rd is not reduced by high Y direction shear")
     Else
-      AddCalcDetails("Mcz.Rd is reduced by " & ((1 - mHighShearFactorZ) * 100).ToString("0.00") & " %")
+      AddCalcDetails("Mcz.Rd is reduced by " & ((1 - mHighShearFactorY) * 100).ToString("0.00") & " %")
     End If
-    If mHighShearFactorY = 1 Then
+    If mHighShearFactorZ = 1 Then
       AddCalcDetails("Mcy.Rd is not reduced by high Z direction shear")
     Else
-      AddCalcDetails("Mcy.Rd is reduced by " & ((1 - mHighShearFactorY) * 100).ToString("0.00") & " %")
+      AddCalcDetails("Mcy.Rd is reduced by " & ((1 - mHighShearFactorZ) * 100).ToString("0.00") & " %")
     End If
 
     AddCalcDetails("Axial effects:")
@@ -1952,8 +1953,7 @@ Public Class cEurocode3_2005
           mHighAxialFactorZ = 1.0
           If PrintIt Then AddCalcDetails("(6.35) is met. Mpl.z.Rd is not reduced.  M.N.z.Rd = Mpl.z.Rd")
 
-        End If
-        If mHighAxialFactorZ <> 1.0 Then '*if Mz.Rd not met then ... mpl.rd reduced
+        Else '*if (6.35) not met then ... mpl.rd reduced
           a = Math.Min(0.5, (mS.Area - 2 * mS.Bflange * mS.Tflange) / mS.Area)
           If n <= a Then
             mHighAxialFactorZ = 1.0
@@ -1984,7 +1984,7 @@ Public Class cEurocode3_2005
       Case Else
         mHighAxialFactorZ = 1.0
     End Select
-    fncMnz_Rd = mHighShearFactorZ
+    fncMnz_Rd = mHighAxialFactorZ
 
   End Function
 
@@ -2072,7 +2072,7 @@ Public Class cEurocode3_2005
     AddCalcDetails(" VczRd  (kN) = " & Format(mVcRd * mNTokN, "0.0"))
 
     ' A zero resistance gives infinity, which the cap turns into 99.99.
-    mIR6_17_Z = mVzEd / mVcRd
+    mIR6_17_Z = Math.Abs(mVzEd) / mVcRd
     If mIR6_17_Z > 99.99 Then mIR6_17_Z = 99.99
     AddCalcDetails(" VzEd / VczRd = " & Format(mIR6_17_Z, "0.00") & "   (6.17)")
     AddCalcDetails("")
@@ -2154,7 +2154,7 @@ Public Class cEurocode3_2005
     End If
 
     AddCalcDetails(" VcyRd  (kN) = " & Format(mVcyRd * mNTokN, "0.0"))
-    mIR6_17_Y = mVyEd / mVcyRd
+    mIR6_17_Y = Math.Abs(mVyEd) / mVcyRd
     If mIR6_17_Y > 99.99 Then mIR6_17_Y = 99.99
     AddCalcDetails(" VyEd / Vcy.Rd = " & Format(mIR6_17_Y, "0.00") & "   (6.17)")
     AddCalcDetails("")
@@ -3116,7 +3116,7 @@ Public Class cEurocode3_2005
           c = mcElements.Item(x)
           b = Math.Min(c.Breadth, Class4IntEffectiveBreadth(c))
           Dim e As Double
-          e = c.Length - b
+          e = c.Breadth - b
           At = e * c.thickness
           Ar = Ar - At
           AddCalcDetails(" element (i) = " & CStr(x) & "  compression breadth =" & Format(c.Breadth, "0.0"))
