@@ -191,6 +191,64 @@ Public Class TorreZaJobTests
         Next
     End Sub
 
+    ''' <summary>The 4 m cantilever of WriteCantileverFile (standing up from its base where
+    ''' upright) with its section line, its column lengths Lx = Ly = l (m) and its tip loads
+    ''' (direction and kN, e.g. "FY -5") replaced, analysed and checked to the code at index code of
+    ''' the code list.</summary>
+    Private Sub CheckCantilever(section As String, l As String, loads As String(), code As Integer, Optional upright As Boolean = False)
+        Dim path = Frame2DUi.WriteCantileverFile("0")
+        mFile = path
+        Dim lines = IO.File.ReadAllLines(path).ToList()
+        Dim s = lines.FindIndex(Function(x) x.StartsWith("0        0.2032"))
+        lines(s) = section
+        lines(s + 1) = "0".PadRight(14) & l.PadRight(15) & l.PadRight(15) & "0".PadRight(15) & "0"
+        s = lines.FindIndex(Function(x) x.Contains("FY"))
+        lines.RemoveAt(s)
+        lines.InsertRange(s, loads.Select(Function(x) "2".PadRight(14) & x.Split(" "c)(0).PadRight(5) & x.Split(" "c)(1)))
+        If upright Then
+            s = lines.FindIndex(Function(x) x.StartsWith("2 ") And x.Contains("4.000"))
+            lines(s) = lines(s).Replace("4.000", "0.000").Replace("5.000", "9.000")
+        End If
+        IO.File.WriteAllLines(path, lines)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Dim ld = Torreza.My.MyProject.Forms.frm2DLoading
+        Ui.Dismissing(Sub() ld.cmdGenerateTorreZas.PerformClick())
+        Ui.Dismissing(Sub() ld.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = code
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub ThinTubeAmplifiesItsMomentByTheEulerStress()
+        ' A 600 x 4 mm tube cantilever (D/t = 150 > 60, so lambda takes Fxc = 0.835 Fy) with KL = 40
+        ' m, 170 kN along it and 5 kN across its tip: at the root fa = 22.70 MPa and fb = 21.97 kNm /
+        ' 1.1086E6 mm3 = 19.82 MPa. Fe = pi^2 E/(KL/r)^2 = 54.77 MPa (r = 210.7 mm), which is also
+        ' Fcn, so (D.3.2-1) = 22.70/(0.85*54.77) + 0.85*19.82/(1 - 0.488)/(0.95*Fbn 276.1) = 0.488 +
+        ' 0.125 = 0.613. Fe taken as Fy/lambda^2 = 65.58 MPa gave 0.596.
+        CheckCantilever("2        0.6       0.004", "40", {"FY -5", "FX -170"}, 1)
+        Assert.Equal(0.613, CDbl(mod2D.gMaxCodeIR(1, 1)), 3)
+    End Sub
+
+    <Fact>
+    Public Sub SlenderBoxColumnLosesOnlyTheIneffectivePartOfEachWall()
+        ' A 400 x 400 x 5 mm box standing 4 m high with 1100 kN on top (EN 1993, rolled): each
+        ' wall's flat, 400 - 3*5 = 385 mm, has b/t = 77 and lambda_p = 77/(28.4*0.924*2) = 1.466,
+        ' so rho = (1.466 - 0.22)/1.466^2 = 0.580 and 161.9 mm of it is lost. Aeff = 7900 -
+        ' 4*161.9*5 = 4663 mm2 and, with the self weight, N/(Aeff fy) = 1101.0 kN/(4663*275) = 0.859.
+        ' Cutting the wall's full length (400 or 390 mm) less its effective width gave 0.897.
+        CheckCantilever("4        0.4       0.4       0.005     0.005", "1", {"FY -1100"}, 3, True)
+        Assert.Equal(0.859, CDbl(mod2D.gMaxCodeIR(1, 1)), 3)
+    End Sub
+
     <Fact>
     Public Sub FullyRestrainedBeamWithNoAxialForceGetsItsMomentRatio()
         ' A cantilever with Lcr.LTB = 0 and only a tip load: no axial force, so the summary takes
