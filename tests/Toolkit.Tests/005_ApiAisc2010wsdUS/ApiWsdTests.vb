@@ -453,5 +453,25 @@ Namespace ApiWsd
                 CloseAll(f)
             End Try
         End Sub
+
+        ''' <summary>A tubular checked in metric units: its calculation sheet gives the axial safety
+        ''' factor SFx (5/3 to 23/12, no unit) as it is; it was scaled by ksi to MPa, about 11.5 to 13.2.</summary>
+        <Fact>
+        Public Sub MetricTubeCheckShowsItsSafetyFactorUnscaled()
+            Dim f = Start()
+            Try
+                f.optUnits_1.Checked = True
+                f.cmdShape_CHS.PerformClick()
+                f.lstSections.SelectedIndex = f.lstSections.Items.Count - 1
+                f.txtInput_4.Text = "3"
+                f.txtInput_5.Text = "3"
+                f.txtInput_7.Text = "20"
+                Ui.Pump()
+                f.cmdMoreData.PerformClick()
+                Assert.Matches("SFx for \(3\.3\.4-3\) = 1\.\d\d\r?\n", Opened(Of ApiAisc2010wsdUS.frmCodeData)().txtData.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
     End Class
 End Namespace
