@@ -169,6 +169,123 @@ Public Class TorreZaJobTests
         Assert.Contains(a.Texts, Function(t) t.Contains("over released"))
     End Sub
 
+    ''' <summary>The wave-loaded portal analysed and code checked to list entry code, after edit
+    ''' (if any) has filled the member parameter grid; returns the full report.</summary>
+    Private Function PortalCodeCheckReport(code As Integer, Optional edit As Action(Of DataGridView) = Nothing) As String
+        Dim l = WaveLoaded()
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DResults.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = code
+        Ui.Pump()
+        If edit IsNot Nothing Then edit(c.grdParameters)
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Return IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
+    End Function
+
+    ''' <summary>BS EN 1993: the column's Lcr.y and Lcr.z typed in the parameter grid reach the
+    ''' check as typed (Lcr.y the in-plane length Lx), and the grid's Cmz column holds Cmz (none
+    ''' in the file, so the 0.9 default), not the file's Cmx of 0.85.</summary>
+    <Fact>
+    Public Sub EurocodeGridKeepsItsLengthsAndCmz()
+        Dim full = PortalCodeCheckReport(3, Sub(g)
+                                                g.Rows(0).Cells(4).Value = "5"
+                                                g.Rows(0).Cells(5).Value = "2.5"
+                                            End Sub)
+        Assert.Equal(5.0, CDbl(mod2D.gcolMembers(1).Lx))
+        Assert.Contains("Lcr.y = 5.00   Lcr.z = 2.50", full)
+        Assert.Contains("Cmz = 0.9  C1", full)
+    End Sub
+
+    ''' <summary>BS EN 1993 on the portal, its members braced out of plane at 0.5 m (Lcr.z) with
+    ''' Cmy 1, so that (6.61) governs: the member checks (6.61) and (6.62) the report prints are
+    ''' the ones kept, so each compressed member's largest printed one is its stored member
+    ''' ratio.</summary>
+    <Fact>
+    Public Sub EurocodeReportPrintsTheMemberChecksItKeeps()
+        Dim blocks = PortalCodeCheckReport(3, Sub(g)
+                                                  For j = 0 To 2
+                                                      g.Rows(j).Cells(5).Value = "0.5"
+                                                      g.Rows(j).Cells(7).Value = "1"
+                                                  Next
+                                              End Sub).Split({"Member : "}, StringSplitOptions.None)
+        Dim compressed = 0
+        For i = 1 To 3
+            Dim sums = Text.RegularExpressions.Regex.Matches(blocks(i), "\((6\.61|6\.62)\) .* = (\S+)").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) CDbl(m.Groups(2).Value)).ToList()
+            If sums.Count = 0 Then Continue For
+            compressed += 1
+            Assert.Equal(Format(mod2D.gMaxCodeIR(i, 2), "0.00"), Format(sums.Max(), "0.00"))
+        Next
+        Assert.True(compressed > 0)
+    End Sub
+
+    ''' <summary>BS 5950: the 4 m cantilever pulled along its length by 50 kN at its tip as well
+    ''' as the 5 kN down: every point is in tension, and the shear ratio kept for the member
+    ''' (shown by the results plot's shear option) is the root's, Fv / Pv = (5 + 0.246 * 4) kN /
+    ''' (0.6 * 275 MPa * 5.7 mm * 203.2 mm = 191.1 kN) = 0.031.</summary>
+    <Fact>
+    Public Sub Bs5950KeepsTheShearRatioOfAMemberInTension()
+        Dim path = Frame2DUi.WriteCantileverFile("4")
+        mFile = path
+        Dim lines = IO.File.ReadAllLines(path).ToList()
+        lines.Insert(lines.FindIndex(Function(t) t.Contains("FY")) + 1, "2".PadRight(14) & "FX".PadRight(5) & "50")
+        IO.File.WriteAllLines(path, lines)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
+        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DResults.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = 2
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Dim full = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
+        Assert.Contains("T (4.8.2)", full)
+        Assert.DoesNotContain("C (4.8.3.2)", full)
+        Assert.Equal(0.031, CDbl(mod2D.gMaxCodeIR(1, 3)), 3)
+    End Sub
+
+    ''' <summary>The text of the PDFs printed since before, waiting up to 20 s for one that holds
+    ''' expected (other jobs may print to the same PDF printer meanwhile).</summary>
+    Private Function PrintedTextWith(before As String(), expected As String) As String
+        Dim text = ""
+        For i = 1 To 40
+            text = Frame2DUi.PdfText(Frame2DUi.Pdfs().Except(before).ToList())
+            If text.Contains(expected) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Return text
+    End Function
+
+    ''' <summary>The full report printed from the code check screen and the summary printed from
+    ''' the results plot both begin with the report's first line, the structure file.</summary>
+    <Fact>
+    Public Sub PrintedCodeCheckReportsKeepTheirFirstLine()
+        PortalCodeCheckReport(2)
+        Dim first = "File : " & mod_2D_mainW.gs_StructureFile
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        Dim before = Frame2DUi.Pdfs()
+        Ui.Dismissing(Function()
+                          c.mnuFullPrint.PerformClick()
+                          Return Nothing
+                      End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+        Assert.Contains(first, PrintedTextWith(before, first))
+        c.cmd_View_plot.PerformClick()
+        Ui.Pump()
+        Dim r = Torreza.My.MyProject.Forms.frmCodeCheckResults
+        before = Frame2DUi.Pdfs()
+        Ui.Dismissing(Function()
+                          r.mnuSummaryPrint.PerformClick()
+                          Return Nothing
+                      End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+        Assert.Contains(first, PrintedTextWith(before, first))
+    End Sub
+
     <Theory>
     <InlineData(1, "API RP 2A-LRFD")>
     <InlineData(3, "BS EN 1993:2005")>
