@@ -57,6 +57,63 @@ Public Class TorreZaJobTests
         Assert.Equal(0, mod2D.gcolNodes.Count)
     End Sub
 
+    ''' <summary>Results screen, Output > Print to the PDF printer: every node's displacements, the
+    ''' rotation RZ too, print with six decimals.</summary>
+    <Fact>
+    Public Sub OutputPrintGivesEveryDisplacementSixDecimals()
+        Dim l = WaveLoaded()
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Dim before = Frame2DUi.Pdfs()
+        Ui.Dismissing(Function()
+                          r.mnuOutputPrint.PerformClick()
+                          Return Nothing
+                      End Function, DialogResult.OK, AddressOf Frame2DUi.PressPrint)
+        Dim text = Frame2DUi.PdfText(Frame2DUi.NewPdfs(before))
+        Dim d = "\s+-?\d+\.\d{6}"
+        Assert.Matches("Node\s+X\s+Y\s+RZ\s+1" & d & d & d & "\s+2" & d & d & d & "\s+3" & d & d & d & "\s+4" & d & d & d & "\s", text)
+    End Sub
+
+    ''' <summary>Delete Node on the wave-loaded portal: node 2 goes with members 1 and 2 that meet it,
+    ''' off the member grid too, and with their wave loads.</summary>
+    <Fact>
+    Public Sub DeletingANodeTakesItsMembersAndTheirLoadsAway()
+        Dim l = WaveLoaded()
+        Ui.Dismissing(Sub() l.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_structure.PerformClick())
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Assert.True(f.Visible)
+        f.tabStructure.SelectedIndex = 0
+        Ui.Pump()
+        GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(f.grid_Nodes, {New DataGridViewCellMouseEventArgs(-1, 1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+        f.cmdDeleteNode.PerformClick()
+        Ui.Pump()
+        Assert.Equal(3, mod2D.gcolNodes.Count)
+        Assert.Equal(1, mod2D.gcolMembers.Count)
+        Assert.Equal(1, Rows(f.grid_Members))
+        Assert.Equal("3", CStr(f.grid_Members.Rows(0).Cells(0).Value))
+        Assert.NotEmpty(mod2D.gcolMemberLoads)
+        Assert.All(mod2D.gcolMemberLoads.Cast(Of CMemberLoad)(), Sub(m) Assert.Equal(3, CInt(m.Member)))
+    End Sub
+
+    ''' <summary>A structure file that ends on its "Member loads" line, with no loads after it,
+    ''' opens from the recent-files list.</summary>
+    <Fact>
+    Public Sub StructureFileEndingOnTheMemberLoadsLineOpens()
+        Dim path = Frame2DUi.WritePortalFile()
+        mFile = path
+        IO.File.AppendAllText(path, "    Member loads" & vbCrLf)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Assert.Equal(4, mod2D.gcolNodes.Count)
+        Assert.Equal(3, Rows(f.grid_Members))
+        Assert.Equal(0, mod2D.gcolMemberLoads.Count)
+        Assert.Equal(path, f.lblStructureFile_1.Text)
+    End Sub
+
     <Fact>
     Public Sub RecentStructureFileOpensWithItsWaveAndSectionData()
         Dim f = OpenPortal()
