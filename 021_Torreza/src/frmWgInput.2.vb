@@ -257,7 +257,8 @@ Partial Friend Class frmWgInput
 		ReDim wgs_normal(x_points)
 		
 		' Rows run from 0 to x_points*(y_points+1), e.g. 10 by 5 points gives rows 0 to 60. The
-		' grid loop fills rows 1 to x_points*y_points, and row 0 is never written.
+		' grid loop fills rows 1 to x_points*y_points, the surface the last x_points rows, and row
+		' 0 is never written.
 		ReDim mXYarray(x_points * (y_points + 1), 2)
 		
         '---
@@ -289,9 +290,10 @@ Partial Friend Class frmWgInput
 		Dim udotx As Double
 		Dim vdotx As Double
 		Dim vloc As Double
-		' n restarts at 0, so the surface loops write over rows 1 to x_points of mXYarray: column
-		' 1 here and column 2 further down, through m.
-		n = 0
+		' n continues after the grid rows, so the surface loops fill the reserved rows of
+		' mXYarray: column 1 here and column 2 further down, through m.
+		n = x_points * y_points
+		m = n
 		For ix = 1 To x_points
 			wgs_uloc(ix) = (u_offset + (ix - 1) * u_step)
 			n = n + 1
@@ -524,7 +526,8 @@ Partial Friend Class frmWgInput
             'In file frmWgInput print
 			PrintNodeResults(e, yPos)
 			If mPageCount = 0 Then
-				mPageNumber = 0
+				mPageNumber = mPageNumber + 1
+				e.HasMorePages = True
 			End If
 		Else
 			
@@ -537,6 +540,10 @@ Partial Friend Class frmWgInput
 			e.Graphics.DrawString(Footer2, myFont, System.Drawing.Brushes.Black, e.MarginBounds.Left, yPos)
 			yPos = yPos + LineHeight
 			e.Graphics.DrawString(Footer3, myFont, System.Drawing.Brushes.Black, e.MarginBounds.Left, yPos)
+			myFont.Dispose()
+			' The footer page ends the job; the reset lets a print started from the preview begin
+			' at the first page again.
+			mPageNumber = 0
 			e.HasMorePages = False
 		End If
 		
