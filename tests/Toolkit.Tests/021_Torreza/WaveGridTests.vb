@@ -30,4 +30,30 @@ Public Class WaveGridTests
         Assert.True(Torreza.My.MyProject.Forms.frmGridDisplay.Visible)
         Assert.True(Torreza.My.MyProject.Forms.frmMDIParentGrid.Visible)
     End Sub
+
+    <Fact>
+    Public Sub CurrentProfileWithNoSurfaceCurrentStaysInThePicture()
+        ' 0 m/s at the surface, 1 m/s from mid-depth down to the seabed: the bars point right, so
+        ' the profile's lower part (blue, from mid-depth to the seabed) must be inside the picture.
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Dim w = Torreza.My.MyProject.Forms.frmWgInput
+        w.Show()
+        Ui.Pump()
+        w.txtStillWaterDepth.Text = "8"
+        Ui.Reveal(w.grdWGCurrent)
+        w.grdWGCurrent.Rows.Add("1.0", "0")
+        w.grdWGCurrent.Rows.Add("0.5", "1")
+        w.grdWGCurrent.Rows.Add("0.0", "1")
+        Ui.Dismissing(Sub() w.cmdWGCurrentApply.PerformClick())
+        Assert.Equal("", w.lbl_error.Text)
+        Dim pic = CType(w.picWGplotCurrent.Image, Bitmap)
+        Dim blue = 0
+        ' Mid-depth is drawn at half the picture's height, the seabed at 90% of it.
+        For y = CInt(0.55 * pic.Height) To CInt(0.85 * pic.Height)
+            For x = 0 To pic.Width - 1
+                If pic.GetPixel(x, y).ToArgb() = Color.Blue.ToArgb() Then blue += 1
+            Next
+        Next
+        Assert.True(blue > 0, "no profile below mid-depth")
+    End Sub
 End Class
