@@ -44,6 +44,7 @@ Partial Friend Class cBS5950_2000
 
                 ' The web deduction is added to the flange deduction, so the flange part must be
                 ' worked out first.
+                element = mcElements(3)
                 Tf = 40 * mS.tweb * mEpsilon
                 If (element.Breadth > Tf) Then
                     area_deduction = area_deduction + (element.Breadth - Tf) * mS.tweb
@@ -317,7 +318,7 @@ Partial Friend Class cBS5950_2000
     End Function
     Private Function WebIClass3(ByRef R1 As Object, ByRef r2 As Object) As Object
         'All class 3
-        WebIClass3 = mMaximum(120 * mEpsilon / (1 + 2 * R1), 40 * mEpsilon)
+        WebIClass3 = mMaximum(120 * mEpsilon / (1 + 2 * r2), 40 * mEpsilon)
     End Function
 
     'RHS web limits: BS 5950-1 Table 12:
