@@ -57,7 +57,7 @@ Partial Class frm2DLoading
         For m As Int16 = 1 To NM
             Print(f, TAB(5), m, TAB(10), MB(m, 1))
             Print(f, TAB(16), MB(m, 2), TAB(20))
-            Print(f, mod2D.gcolMembers(m).startRelease(), TAB(23), mod2D.gcolMembers(m).endRelease(), TAB(28))
+            Print(f, mod2D.gcolMembers(m).startRelease(), TAB(23), mod2D.gcolMembers(m).endRelease(), TAB(30))
             ' Area and Ix are narrowed to Single only for printing.
             Print(f, LTrim(RTrim(CStr(mod2D.gcolMembers(m).ID))), TAB(45), CSng(MB(m, 3)), TAB(60))
             PrintLine(f, CSng(MB(m, 4)), TAB(75), Format(mod2D.gcolMembers(m).Length, "0.000"))
