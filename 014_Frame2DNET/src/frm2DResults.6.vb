@@ -936,12 +936,12 @@ Partial Friend Class frm2DResults
             Try
                 ' A click without dragging gives a zero-size region. The scale computed from it is
                 ' still stored, but the frame is redrawn only while the scale is below 1e50, and
-                ' any exception from DrawFrame is discarded.
+                ' any exception from DrawFrame is reported to the user.
                 Dim maxscale As Double
                 maxscale = 1.0E+50
                 If mScaleFactor < maxscale Then Call DrawFrame()
             Catch exc As Exception
-
+                MessageBox.Show(exc.Message)
             End Try
 
         End If
