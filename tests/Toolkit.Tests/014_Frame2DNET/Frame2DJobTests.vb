@@ -262,4 +262,41 @@ Public Class Frame2DJobTests
         Assert.True(r.fraMemberDescr.Visible)
         Assert.Equal("Font size is  < 0 or >50", r.lblRotateTextError.Text)
     End Sub
+
+    ''' <summary>The portal file with every member a welded 400 x 100 channel of 5 mm plate and 300 kN
+    ''' down on each column top, analysed and BS 5950 checked: slender flanges and a slender web (d/t
+    ''' = 390 / 5 = 78 > 40 eps), so the column's area is cut for both: A = 2950 mm2, less 2 * (100 -
+    ''' 13 * 5) * 5 = 350 for the flanges and (390 - 40 * 5) * 5 = 950 for the web: 1650 mm2. Each
+    ''' (4.8.3.2) axial ratio of member 1 is then P / (1650 mm2 * 275 MPa).</summary>
+    <Fact>
+    Public Sub SlenderChannelWebIsCutTo40EpsT()
+        Dim path = Frame2DUi.WritePortalFile()
+        Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), "3        0.4       0.1       0.005     0.005", t)).ToList()
+        lines.InsertRange(lines.FindIndex(Function(t) t.Trim() = "* node") + 1, {"2             FY   -300", "3             FY   -300"})
+        IO.File.WriteAllLines(path, lines)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Frame2D_NET.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Frame2D_NET.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Ui.Dismissing(Sub() Frame2D_NET.My.MyProject.Forms.frm2DLoading.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Ui.Dismissing(Sub() Frame2D_NET.My.MyProject.Forms.frm2DResults.cmdCodeCheck.PerformClick())
+        Dim c = Frame2D_NET.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = 2
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Dim report = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
+        Dim at = report.Substring(0, report.IndexOf("Member : 2.")).Split({vbLf}, StringSplitOptions.None)
+        Dim checked = 0
+        For k = 0 To at.Length - 2
+            If at(k).Trim().StartsWith("Section ") AndAlso at(k + 1).Contains("C (4.8.3.2)") Then
+                Dim p = Text.RegularExpressions.Regex.Match(at(k), "-?\d+\.\d+").Value
+                Dim ir = Text.RegularExpressions.Regex.Match(at(k + 1), "\) (-?\d+\.\d+)").Groups(1).Value
+                Assert.Equal(CDbl(Val(p)) / (1650 * 0.275), CDbl(Val(ir)), 2)
+                checked += 1
+            End If
+        Next
+        Assert.True(checked > 0, report)
+    End Sub
 End Class
