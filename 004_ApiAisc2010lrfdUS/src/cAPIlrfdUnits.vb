@@ -878,15 +878,15 @@ Friend Class cAPIlrfdUnits
         Dim faxIRx As Double, faxIRy As Double
 
         If mLambdaX > 0 Then
-            ' Fy/lambda^2 equals pi^2 E/(KL/r)^2, the elastic Euler stress.
-            Fex = mFy / mLambdaX ^ 2
+            ' min(Fxe, Fxc)/lambda^2 equals pi^2 E/(KL/r)^2, the elastic Euler stress.
+            Fex = Math.Min(mFxe, mFxc) / mLambdaX ^ 2
             faxIRx = mfa / (Phi_c * Fex)
         Else
             faxIRx = 0
         End If
 
         If mLambdaY > 0 Then
-            Fey = mFy / mLambdaY ^ 2
+            Fey = Math.Min(mFxe, mFxc) / mLambdaY ^ 2
             faxIRy = (mfa) / (Phi_c * Fey)
         Else
             faxIRy = 0
@@ -911,14 +911,14 @@ Friend Class cAPIlrfdUnits
 
         Dim bm As Single, cmy As Single, cmx As Single
         bm = 1 / (mPhi_b * mFbn)
-        ' With amplification undefined, any positive moment forces a term of 99, so IR2 fails the
+        ' With amplification undefined, any nonzero moment forces a term of 99, so IR2 fails the
         ' check. With zero moment the term drops out.
         If mfac_Fey_warn Then
-            If mfby > 0 Then cmy = 99 Else cmy = 0
+            If mfby <> 0 Then cmy = 99 Else cmy = 0
         Else : cmy = mCmy * mfby / (1 - faxIRy)
         End If
         If mfac_Fex_warn Then
-            If mfbx > 0 Then cmx = 99 Else cmx = 0
+            If mfbx <> 0 Then cmx = 99 Else cmx = 0
         Else : cmx = mCmx * mfbx / (1 - faxIRx)
         End If
 
