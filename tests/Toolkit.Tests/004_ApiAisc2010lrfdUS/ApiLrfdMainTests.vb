@@ -695,5 +695,36 @@ Namespace ApiLrfd
                 CloseAll(f)
             End Try
         End Sub
+
+        ''' <summary>
+        ''' A user tube 30 x 0.2 in (D/t = 150 > 60, so lambda takes Fxc = 30.06 ksi, Fy 36) with KL = 100
+        ''' ft, Pu = 200 kip and Mx = 100 kip-ft: fa = 10.68 ksi, fb = 8.66 ksi, Fcn = 19.82 ksi. Fe =
+        ''' pi^2 E/(KL/r)^2 = 22.06 ksi (r = 10.54 in), so (D.3.2-1) = 10.68/(0.85*19.82) + 0.85*8.66/
+        ''' (1 - 0.570)/(0.95*36.84) = 0.63 + 0.49 = 1.12. Fe taken as Fy/lambda^2 = 26.42 ksi gave 1.03.
+        ''' </summary>
+        <Fact>
+        Public Sub ThinTubeAmplifiesItsMomentByTheEulerStress()
+            Dim f = Start()
+            Try
+                f.cmdUserSection.PerformClick()
+                Ui.Pump()
+                Dim u = ApiAisc2010lrfdUS.My.MyProject.Forms.frmUserSection
+                u.optShape_CHS.Checked = True
+                u.txtIn_1.Text = "30"
+                u.txtIn_2.Text = "0.2"
+                Ui.Dismissing(Sub() u.cmdApply.PerformClick())
+                Ui.Pump()
+                f.txtInput_3.Text = "0"
+                f.txtInput_4.Text = "100"
+                f.txtInput_5.Text = "100"
+                f.txtInput_7.Text = "200"
+                f.txtInput_8.Text = "100"
+                Ui.Pump()
+                Assert.Equal("(D.3.2-1)", f.lblCodeCheck_0.Text.Trim())
+                Assert.Equal("1.12", f.lblCodeCheck_4.Text)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
     End Class
 End Namespace
