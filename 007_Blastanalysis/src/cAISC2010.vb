@@ -2734,7 +2734,7 @@ Partial Friend Class cAISC2010
         Dim fa As Double
         Dim fa_x As Double
         Dim fa_y As Double
-        fa = mPu / mS.Area
+        fa = Math.Abs(mPu) / mS.Area
         ' The smaller elastic modulus of each axis gives the extreme-fibre stress.
         fa_x = Math.Abs(((mB1_Mux)) / Math.Min(mS.ZmajorTop, mS.ZmajorBot))
         fa_y = (((mB1_Muy))) / Math.Min(mS.ZminorLeft, mS.ZminorRight)
@@ -2810,7 +2810,7 @@ Partial Friend Class cAISC2010
         ' flanges give mid-depth.
         yo = cy - mS.xbar
         ro_2 = (e_bar ^ 2) + yo ^ 2 + (mS.Ixx + mS.Iyy) / mS.Area
-        H = 1 - (e_bar ^ 2) / ro_2
+        H = 1 - (e_bar ^ 2 + yo ^ 2) / ro_2
 
         If KL = 0 Then
             ' KL = 0 is replaced by 0.01 to avoid dividing by zero. This makes Fey very large, so
