@@ -344,3 +344,32 @@ Public Class AiscJointTests
         End Try
     End Sub
 End Class
+
+''' <summary>The tee screen's member check (H2-1 for a tee whose flange holds nearly all of Iy).</summary>
+<Collection("AISC 360")>
+Public Class AiscTeeTests
+    ''' <summary>
+    ''' Tee 250 x 200 mm, flange 12, stem 10, Fy 345 MPa, LRFD, in tension only: Ag = 200 x 12 +
+    ''' 238 x 10 = 4780 mm2, phi.Pn = 0.9 x 345 x 4780 = 1484.19 kN, so Pr = -742.1 kN gives
+    ''' fa/Fa = 0.50 (a magnitude, not -0.50).
+    ''' </summary>
+    <Fact>
+    Public Sub TeeInTensionCountsItsAxialRatio()
+        Dim f = AiscMemberTests.StartForm()
+        Try
+            f.mnuTeeSection.PerformClick()
+            Dim t = AiscMemberTests.Opened(Of frmAISC360_Tee)()
+            t.optUnits_SI.Checked = True
+            t.txtTeeIn_0.Text = "250"
+            t.txtTeeIn_1.Text = "200"
+            t.txtTeeIn_2.Text = "12"
+            t.txtTeeIn_3.Text = "10"
+            t.txtIn_0.Text = "345"
+            t.txtIn_4.Text = "-742.1"
+            Assert.StartsWith("H2-1", t.lblCodeCheck_5.Text)
+            Assert.Equal("0.50", t.lblCodeCheck_9.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+End Class
