@@ -2043,16 +2043,15 @@ Public Class cEurocode3_2005
         AddCalcDetails("")
     End Sub
     ''' <summary>
-    ''' Cross-section resistances, with fy scaled by the axial and shear factors set earlier. Mcy.Rd
-    ''' takes the Z shear factor explicitly on top of Fy_Y_new, and Mcz.Rd takes the Y factor on top
-    ''' of Fy_Z_new, so each moment resistance carries both shear factors.
+    ''' Cross-section resistances, with fy scaled by the axial and shear factors set earlier. Fy_Y_new
+    ''' (Mcy.Rd) takes the Z shear factor and Fy_Z_new (Mcz.Rd) the Y shear factor.
     ''' </summary>
     Private Sub C_6_2_ResistanceOfCrossSections()
         'Fy reduced for high shear and high axial load
         Dim Fy_Z_new, Fy_Y_new As Double
 
-        Fy_Z_new = mFy * mHighAxialFactorZ * mHighShearFactorZ
-        Fy_Y_new = mFy * mHighAxialFactorY * mHighShearFactorY
+        Fy_Z_new = mFy * mHighAxialFactorZ * mHighShearFactorY
+        Fy_Y_new = mFy * mHighAxialFactorY * mHighShearFactorZ
 
         '************************************************************************************************************
 
@@ -2093,16 +2092,16 @@ Public Class cEurocode3_2005
         ' 4.
         Select Case mSectionClassMajor
             Case 1, 2
-                mMcyRd = mS.Wply * Fy_Y_new * mHighShearFactorZ / mGammaM0
+                mMcyRd = mS.Wply * Fy_Y_new / mGammaM0
             Case Else
-                mMcyRd = mS.Weffy * Fy_Y_new * mHighShearFactorZ / mGammaM0
+                mMcyRd = mS.Weffy * Fy_Y_new / mGammaM0
         End Select
 
         Select Case mSectionClassMinor
             Case 1, 2
-                mMczRd = mS.Wplz * Fy_Z_new * mHighShearFactorY / mGammaM0
+                mMczRd = mS.Wplz * Fy_Z_new / mGammaM0
             Case Else
-                mMczRd = mS.Weffz * Fy_Z_new * mHighShearFactorY / mGammaM0
+                mMczRd = mS.Weffz * Fy_Z_new / mGammaM0
         End Select
 
         ' These ratios use signed moments, so a negative My.Ed gives a negative ratio. Eq_6_2 uses
@@ -2240,16 +2239,16 @@ Public Class cEurocode3_2005
         AddCalcDetails("The resistance moments McyRd and MczRd can be affected by high shear or high axial load.")
         AddCalcDetails("Shear effects:")
 
-        If mHighShearFactorZ = 1 Then
+        If mHighShearFactorY = 1 Then
             AddCalcDetails("Mcz.Rd is not reduced by high Y direction shear")
         Else
-            AddCalcDetails("Mcz.Rd is reduced by " & ((1 - mHighShearFactorZ) * 100).ToString("0.00") & " %")
+            AddCalcDetails("Mcz.Rd is reduced by " & ((1 - mHighShearFactorY) * 100).ToString("0.00") & " %")
         End If
 
-        If mHighShearFactorY = 1 Then
+        If mHighShearFactorZ = 1 Then
             AddCalcDetails("Mcy.Rd is not reduced by high Z direction shear")
         Else
-            AddCalcDetails("Mcy.Rd is reduced by " & ((1 - mHighShearFactorY) * 100).ToString("0.00") & " %")
+            AddCalcDetails("Mcy.Rd is reduced by " & ((1 - mHighShearFactorZ) * 100).ToString("0.00") & " %")
         End If
 
         AddCalcDetails("Axial effects:")
@@ -2609,7 +2608,7 @@ Public Class cEurocode3_2005
 
         End Select
 
-        Return mHighShearFactorZ
+        Return mHighAxialFactorZ
 
     End Function
     ''' <summary>
