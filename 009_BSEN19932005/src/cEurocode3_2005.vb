@@ -1993,16 +1993,16 @@ Public Class cEurocode3_2005
         AddCalcDetails("6.2.10 Bending, shear and axial force")
         AddCalcDetails("The resistance moments McyRd and MczRd can be affected by high shear or high axial load.")
         AddCalcDetails("Shear effects:")
-        If mHighShearFactorZ = 1 Then
+        If mHighShearFactorY = 1 Then
             AddCalcDetails("Mcz.Rd is not reduced by high Y direction shear")
         Else
-            AddCalcDetails("Mcz.Rd is reduced by " & ((1 - mHighShearFactorZ) * 100).ToString("0.00") & " %")
+            AddCalcDetails("Mcz.Rd is reduced by " & ((1 - mHighShearFactorY) * 100).ToString("0.00") & " %")
         End If
 
-        If mHighShearFactorY = 1 Then
+        If mHighShearFactorZ = 1 Then
             AddCalcDetails("Mcy.Rd is not reduced by high Z direction shear")
         Else
-            AddCalcDetails("Mcy.Rd is reduced by " & ((1 - mHighShearFactorY) * 100).ToString("0.00") & " %")
+            AddCalcDetails("Mcy.Rd is reduced by " & ((1 - mHighShearFactorZ) * 100).ToString("0.00") & " %")
         End If
 
         AddCalcDetails("Axial effects:")
@@ -2291,7 +2291,7 @@ Public Class cEurocode3_2005
             Case Else
                 mHighAxialFactorZ = 1
         End Select
-        Return mHighShearFactorZ
+        Return mHighAxialFactorZ
     End Function
 
 
