@@ -189,4 +189,39 @@ Public Class MemberCheckTests19902
         view.Close()
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' EC3 6.2.8: 150 kN of z shear (over half of Vpl,z,Rd, about 204 kN) reduces Mc,y,Rd only:
+    ''' Mc,z,Rd stays as with no shear, and the 6.2.10 lines pair each factor with its own axis.
+    ''' </summary>
+    <Fact>
+    Public Sub HighZShearReducesOnlyTheMajorAxisMoment()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        f.txtInput_3.Text = "2000"
+        f.txtInput_4.Text = "2000"
+        f.txtInput_5.Text = "2000"
+        f.txtInput_7.Text = "0"
+        f.txtInput_8.Text = "30"
+        f.txtInput_10.Text = "0"
+        Ui.Pump()
+        Dim calc = Function()
+                       f.cmdViewCalcData.PerformClick()
+                       Ui.Pump()
+                       Dim view = Application.OpenForms.OfType(Of BS_EN_19902_2007.frmMainTextEditor)().Last()
+                       Dim t = view.rtbDoc.Text
+                       view.Close()
+                       Return t
+                   End Function
+        Dim mcz0 = System.Text.RegularExpressions.Regex.Match(calc(), "MczRd = ([0-9.]+)").Groups(1).Value
+        f.txtInput_10.Text = "150"
+        Ui.Pump()
+        Dim text = calc()
+        Assert.NotEqual("", mcz0)
+        Assert.Equal(mcz0, System.Text.RegularExpressions.Regex.Match(text, "MczRd = ([0-9.]+)").Groups(1).Value)
+        Assert.Contains("Mcz.Rd is not reduced by high Y direction shear", text)
+        Assert.Contains("Mcy.Rd is reduced by", text)
+        f.Close()
+    End Sub
 End Class

@@ -173,4 +173,29 @@ Public Class MemberCheckTests1993
         Assert.DoesNotContain("Section O.K.", text)
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' 6.2.10: 150 kN of z shear (over half of Vpl,z,Rd, about 204 kN) is reported as reducing
+    ''' Mc,y,Rd, not Mc,z,Rd.
+    ''' </summary>
+    <Fact>
+    Public Sub HighZShearIsReportedOnTheMajorAxisMoment()
+        Dim f = OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        f.txtInput_3.Text = "2000"
+        f.txtInput_4.Text = "2000"
+        f.txtInput_5.Text = "2000"
+        f.txtInput_7.Text = "0"
+        f.txtInput_8.Text = "30"
+        f.txtInput_10.Text = "150"
+        Ui.Pump()
+        f.cmdMoreData.PerformClick()
+        Ui.Pump()
+        Dim view = Application.OpenForms.OfType(Of BS_EN_1993_2005.frmMainTextEditor)().Last()
+        Dim text = view.rtbDoc.Text
+        view.Close()
+        Assert.Contains("Mcz.Rd is not reduced by high Y direction shear", text)
+        Assert.Contains("Mcy.Rd is reduced by", text)
+        f.Close()
+    End Sub
 End Class
