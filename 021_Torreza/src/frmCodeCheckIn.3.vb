@@ -394,7 +394,6 @@ NextFmem:
         ' complete files.
         cmd_View_plot.Enabled = True
         mnuResultsFilesM.Enabled = True
-        Me.Cursor = Cursors.Default
         cmd_View_plot.Enabled = True
     End Sub
 End Class
