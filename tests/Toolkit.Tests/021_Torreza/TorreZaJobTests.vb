@@ -18,9 +18,8 @@ Public Class TorreZaJobTests
         Return g.Rows.Count - If(g.AllowUserToAddRows, 1, 0)
     End Function
 
-    ''' <summary>Opens the portal file from the structure screen's recent-files list.</summary>
-    Private Function OpenPortal() As frm2DStructure
-        Dim path = Frame2DUi.WritePortalFile()
+    ''' <summary>Opens the structure file at path from the structure screen's recent-files list.</summary>
+    Private Function OpenRecentFile(path As String) As frm2DStructure
         mFile = path
         SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
         Dim f = Torreza.My.MyProject.Forms.frm2DStructure
@@ -28,6 +27,28 @@ Public Class TorreZaJobTests
         Frame2DUi.OpenRecent(f.mnuFileM, path)
         Return f
     End Function
+
+    ''' <summary>Opens the portal file from the structure screen's recent-files list.</summary>
+    Private Function OpenPortal() As frm2DStructure
+        Return OpenRecentFile(Frame2DUi.WritePortalFile())
+    End Function
+
+    ''' <summary>Opens the structure file at path, goes on through member properties and loading,
+    ''' generates the loads, analyses and runs the code check at index code of the code list.</summary>
+    Private Sub CodeCheckFile(path As String, code As Integer)
+        Dim f = OpenRecentFile(path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
+        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = code
+        Ui.Pump()
+        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+    End Sub
 
     ''' <summary>Structure, member properties, loading: wave loads generated.</summary>
     Private Function WaveLoaded() As frm2DLoading
@@ -104,10 +125,7 @@ Public Class TorreZaJobTests
         Dim path = Frame2DUi.WritePortalFile()
         mFile = path
         IO.File.AppendAllText(path, "    Member loads" & vbCrLf)
-        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
-        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
-        Frame2DUi.StartNew(f)
-        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Dim f = OpenRecentFile(path)
         Assert.Equal(4, mod2D.gcolNodes.Count)
         Assert.Equal(3, Rows(f.grid_Members))
         Assert.Equal(0, mod2D.gcolMemberLoads.Count)
@@ -213,10 +231,7 @@ Public Class TorreZaJobTests
         Dim s1 = lines.FindIndex(Function(t) t.StartsWith("1 ") And t.Contains("x   y  rz"))
         lines(s1) = lines(s1).Replace("123", "12 ")
         IO.File.WriteAllLines(path, lines)
-        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
-        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
-        Frame2DUi.StartNew(f)
-        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Dim f = OpenRecentFile(path)
         Assert.Equal(0S, CShort(mod2D.gcolMembers(1).startRelease))
         Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
         Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
@@ -287,20 +302,7 @@ Public Class TorreZaJobTests
         Dim lines = IO.File.ReadAllLines(path).ToList()
         lines.Insert(lines.FindIndex(Function(t) t.Contains("FY")) + 1, "2".PadRight(14) & "FX".PadRight(5) & "50")
         IO.File.WriteAllLines(path, lines)
-        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
-        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
-        Frame2DUi.StartNew(f)
-        Frame2DUi.OpenRecent(f.mnuFileM, path)
-        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
-        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
-        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
-        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
-        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
-        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DResults.cmdCodeCheck.PerformClick())
-        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
-        c.lstCodeToUse.SelectedIndex = 2
-        Ui.Pump()
-        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        CodeCheckFile(path, 2)
         Dim full = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
         Assert.Contains("T (4.8.2)", full)
         Assert.DoesNotContain("C (4.8.3.2)", full)
@@ -384,21 +386,7 @@ Public Class TorreZaJobTests
             lines(s) = lines(s).Replace("4.000", "0.000").Replace("5.000", "9.000")
         End If
         IO.File.WriteAllLines(path, lines)
-        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
-        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
-        Frame2DUi.StartNew(f)
-        Frame2DUi.OpenRecent(f.mnuFileM, path)
-        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
-        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
-        Dim ld = Torreza.My.MyProject.Forms.frm2DLoading
-        Ui.Dismissing(Sub() ld.cmdGenerateTorreZas.PerformClick())
-        Ui.Dismissing(Sub() ld.cmd_analyse.PerformClick(), DialogResult.Yes)
-        Dim r = Torreza.My.MyProject.Forms.frm2DResults
-        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
-        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
-        c.lstCodeToUse.SelectedIndex = code
-        Ui.Pump()
-        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        CodeCheckFile(path, code)
     End Sub
 
     <Fact>
@@ -428,23 +416,7 @@ Public Class TorreZaJobTests
         ' A cantilever with Lcr.LTB = 0 and only a tip load: no axial force, so the summary takes
         ' the (6.54) ratio at the root, My.Ed / Mc.y.Rd = (5 kN * 4 m + self weight 0.246 kN/m *
         ' 4 m^2 / 2 = 21.97 kNm) / (Wpl.y 253.2 cm3 * 275 MPa = 69.62 kNm) = 0.316.
-        Dim path = Frame2DUi.WriteCantileverFile("0")
-        mFile = path
-        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
-        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
-        Frame2DUi.StartNew(f)
-        Frame2DUi.OpenRecent(f.mnuFileM, path)
-        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
-        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
-        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
-        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
-        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
-        Dim r = Torreza.My.MyProject.Forms.frm2DResults
-        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
-        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
-        c.lstCodeToUse.SelectedIndex = 3
-        Ui.Pump()
-        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        CodeCheckFile(Frame2DUi.WriteCantileverFile("0"), 3)
         Assert.Contains("(6.54)", IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt"))
         Assert.Equal(0.316, CDbl(mod2D.gMaxCodeIR(1, 1)), 3)
     End Sub
@@ -458,21 +430,7 @@ Public Class TorreZaJobTests
         mFile = path
         Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), ("4        0.2       0.1       " & tf).PadRight(39) & "0.008", t)).ToArray()
         IO.File.WriteAllLines(path, lines)
-        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
-        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
-        Frame2DUi.StartNew(f)
-        Frame2DUi.OpenRecent(f.mnuFileM, path)
-        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
-        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
-        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
-        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
-        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
-        Dim r = Torreza.My.MyProject.Forms.frm2DResults
-        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
-        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
-        c.lstCodeToUse.SelectedIndex = 1
-        Ui.Pump()
-        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        CodeCheckFile(path, 1)
         Return {mod2D.gMaxCodeIR(1, 1), mod2D.gMaxCodeIR(2, 1), mod2D.gMaxCodeIR(3, 1)}
     End Function
 
@@ -512,21 +470,7 @@ Public Class TorreZaJobTests
         mFile = path
         Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), "3        0.2       0.1       0.005     0.005", t)).ToArray()
         IO.File.WriteAllLines(path, lines)
-        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
-        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
-        Frame2DUi.StartNew(f)
-        Frame2DUi.OpenRecent(f.mnuFileM, path)
-        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
-        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
-        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
-        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
-        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
-        Dim r = Torreza.My.MyProject.Forms.frm2DResults
-        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
-        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
-        c.lstCodeToUse.SelectedIndex = 2
-        Ui.Pump()
-        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        CodeCheckFile(path, 2)
         ' The column's section ratio; cutting the flange to 13 mm made it 0.132.
         Assert.Equal(0.076, CDbl(mod2D.gMaxCodeIR(1, 1)), 3)
     End Sub
@@ -541,21 +485,7 @@ Public Class TorreZaJobTests
         Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), section, t)).ToList()
         lines.InsertRange(lines.FindIndex(Function(t) t.Trim() = "* node") + 1, nodeLoads)
         IO.File.WriteAllLines(path, lines)
-        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
-        Dim f = Torreza.My.MyProject.Forms.frm2DStructure
-        Frame2DUi.StartNew(f)
-        Frame2DUi.OpenRecent(f.mnuFileM, path)
-        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
-        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
-        Dim l = Torreza.My.MyProject.Forms.frm2DLoading
-        Ui.Dismissing(Sub() l.cmdGenerateTorreZas.PerformClick())
-        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
-        Dim r = Torreza.My.MyProject.Forms.frm2DResults
-        Ui.Dismissing(Sub() r.cmdCodeCheck.PerformClick())
-        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
-        c.lstCodeToUse.SelectedIndex = 2
-        Ui.Pump()
-        Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        CodeCheckFile(path, 2)
         Dim report = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
         report = report.Substring(0, report.IndexOf("Member : 2."))
         Dim nums = Function(t As String) Text.RegularExpressions.Regex.Matches(Text.RegularExpressions.Regex.Replace(t, "\(.*?\)", ""), "-?\d+\.\d+").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Double.Parse(m.Value, Globalization.CultureInfo.InvariantCulture)).ToArray()
