@@ -54,8 +54,6 @@ Public Module Ui
                           End Function, answer)
     End Function
 
-    ''' <summary>Runs job, answering the file dialog it opens as a user would: the file name in
-    ''' the dialog's name box and its Open/Save button pressed; other windows are answered OK.</summary>
     ''' <summary>
     ''' A path for a test's file in a small folder of its own: Mono's file dialog lists the folder
     ''' before it answers, which in a crowded temp folder takes longer than a test waits.
@@ -68,6 +66,8 @@ Public Module Ui
         Return f
     End Function
 
+    ''' <summary>Runs job, answering the file dialog it opens as a user would: the file name in
+    ''' the dialog's name box and its Open/Save button pressed; other windows are answered OK.</summary>
     Public Function WithFile(dialog As FileDialog, fname As String, job As Action) As Answered
         Dim bf = BindingFlags.NonPublic Or BindingFlags.Instance
         Dim button = CType(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(dialog), Button)
