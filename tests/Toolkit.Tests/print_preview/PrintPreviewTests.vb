@@ -15,7 +15,6 @@ Namespace PrintPreview
         ''' </summary>
         <Fact>
         Public Sub PreviewAsksForTheHeaderOnceAndShowsThePage()
-            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
             Dim f = CSA_S16_09.My.MyProject.Forms.frmMain
             f.Show()
             Pump()
