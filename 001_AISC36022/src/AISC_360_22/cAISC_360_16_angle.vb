@@ -951,8 +951,8 @@ Public Class cAISC_360_16_angle
 
         Dim Fe2ndEst As Double
 
-        Dim E As Double = 11200
-        ' With H_kk at zero the warping term drops out, leaving Fez = E * J / (Ag * r0^2).
+        Dim G As Double = 11200
+        ' With H_kk at zero the warping term drops out, leaving Fez = G * J / (Ag * r0^2).
         Dim H_kk As Double = 0
 
         '1. Flexural buckling value about x-axis
@@ -960,7 +960,7 @@ Public Class cAISC_360_16_angle
         '2. y-axis
         FeyaxialComp = Pow(PI, 2) * mEyoung / Pow(Lcy / ry, 2)
         '3. torsional buckling
-        FezaxialComp = (Pow(PI, 2) * mEyoung * H_kk / Pow(Lcz, 2) + E * mS.Jtorsion) _
+        FezaxialComp = (Pow(PI, 2) * mEyoung * H_kk / Pow(Lcz, 2) + G * mS.Jtorsion) _
                                             * 1 / (mS.Area * Pow(mS.r0, 2))
         c3 = 1 - (Pow(mS.Z0, 2) + Pow(mS.w0, 2)) / Pow(mS.r0, 2)
 
