@@ -811,7 +811,7 @@ Public Class cAISC_360_16_angle
         AddCalcDetails(s)
 
         Dim bt As Double = System.Math.Max(mS.Depth, mS.Breadth) / mS.thickness
-        Dim lb As Double = Sqrt(29000 / mFy)
+        Dim lb As Double = Sqrt(mEyoung / mFy)
 
         If bt <= 0.71 * lb Then '0.71 sqrt(E/Fy) E.5(5)
             ' fncFcr never returns more than Fy for a positive Fe, so setting Fcr_TB = Fy makes
@@ -866,7 +866,7 @@ Public Class cAISC_360_16_angle
         Dim s As String
 
         bt = B / T
-        lamb_r = 0.45 * Math.Sqrt(29000 / mFy)
+        lamb_r = 0.45 * Math.Sqrt(mEyoung / mFy)
 
         ' The slender limit grows as Fcr falls. Example: Fy = 36 gives lambda-r = 12.77 at Fcr =
         ' Fy.
@@ -1074,7 +1074,7 @@ Public Class cAISC_360_16_angle
 
         End If
 
-        kl_rEquiv = System.Math.PI * Sqrt(29000 / Fe)
+        kl_rEquiv = System.Math.PI * Sqrt(mEyoung / Fe)
 
     End Sub
 
