@@ -339,8 +339,7 @@ Partial Public Class frmAISC360_22_joints
         ' This solves the eccentricity formula for the gap and negates it. With the same section
         ' sizes and angles, feeding in ex = -19.29 gives 141.42 - 161.42 = -20, which is minus the
         ' gap. An overlapped joint, whose gap is negative, therefore gives a positive lov.
-        Dim lov As Double = term_i + term_j - (ex + halfChord) / factor
-        Return lov
+        Return term_i + term_j - (ex + halfChord) / factor
     End Function
 
     ''' <summary>
