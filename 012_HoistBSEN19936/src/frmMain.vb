@@ -170,7 +170,7 @@ Option Explicit On
     ''' </summary>
     Const mE_Young As Integer = 205000
     Const mG_shear As Integer = 80000
-    ' N_kN (N to kN, 1.0E-03) is declared in frmMain.2.vb.
+    ' N_kN (N to kN, 1.0E-03) is declared in frmMain.Recalculate.vb.
     ''' <summary>
     ''' Multiply a moment in N·mm by this to report it in kNm, e.g. 48,000,000 N·mm × 1.0E-06 = 48
     ''' kNm. Using N_kN here instead would be out by a factor of 1000.
