@@ -14,7 +14,7 @@ Partial Public Class frmTorsionDev
     Inherits System.Windows.Forms.Form
 
     ' Expanded (True) or normal layout of the top-10, flexure points and results grids.
-    Private ew, ex, ey As Boolean
+    Private mTop10Expanded, mFlexPointsExpanded, mResultsExpanded As Boolean
 
 #Region " frmMain.frm"
     'static form, no dynamic controls created
@@ -364,10 +364,10 @@ Partial Public Class frmTorsionDev
     Private Sub dgvTop10_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTop10.CellDoubleClick
         ' The grid toggles between expanded and normal layouts. Both keep the bottom edge at 261
         ' (0 + 261 and 82 + 179).
-        ew = Not ew
+        mTop10Expanded = Not mTop10Expanded
         With dgvTop10
             .BringToFront()
-            If ew Then
+            If mTop10Expanded Then
                 .Top = 0
                 .Height = 261
             Else
@@ -380,10 +380,10 @@ Partial Public Class frmTorsionDev
 
     Private Sub dgvFlexPoints_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFlexPoints.CellDoubleClick
         ' Each click on a cell toggles between the tall layout at the top and the normal position.
-        ex = Not ex
+        mFlexPointsExpanded = Not mFlexPointsExpanded
         With dgvFlexPoints
             .BringToFront()
-            If ex Then
+            If mFlexPointsExpanded Then
                 .Top = 0
                 .Height = 260
             Else
@@ -395,10 +395,10 @@ Partial Public Class frmTorsionDev
     End Sub
     Private Sub dgvResults_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvResults.CellDoubleClick
         ' Both layouts keep the bottom edge at 622 (36 + 586 and 416 + 206).
-        ey = Not ey
+        mResultsExpanded = Not mResultsExpanded
         With dgvResults
             .BringToFront()
-            If ey Then
+            If mResultsExpanded Then
                 .Top = 36
                 .Height = 586
             Else
