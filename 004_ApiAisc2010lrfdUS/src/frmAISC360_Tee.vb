@@ -779,7 +779,7 @@ Public Class frmAISC360_Tee
                         FontStyle.Regular)
         Dim constboldFont As New Font("Courier New", 10, _
                         FontStyle.Bold)
-        Dim constlineheight As Single = CSng(constFont.GetHeight(e.Graphics))
+        Dim constlineheight As Single = constFont.GetHeight(e.Graphics)
 
         Dim vT As New SizeF(e.MarginBounds.X, e.MarginBounds.Y)
 
@@ -979,9 +979,9 @@ Public Class frmAISC360_Tee
         Y = Y + constlineheight
         ' Lengths and radii are both in screen units once RunCodeCheck has converted back, so the
         ' ratio is unit-free. For example, 3000 mm / 50 mm = 60.0.
-        e.Graphics.DrawString("Lx/rx = " & Format(CDbl(mLcolx / mS.rxx), "###0.0 "), _
+        e.Graphics.DrawString("Lx/rx = " & Format(mLcolx / mS.rxx, "###0.0 "), _
             constFont, Brushes.Black, CSng(XMargin), Y)
-        e.Graphics.DrawString("Ly/ry = " & Format(CDbl(mLcoly / mS.ryy), "###0.0 "), _
+        e.Graphics.DrawString("Ly/ry = " & Format(mLcoly / mS.ryy, "###0.0 "), _
             constFont, Brushes.Black, X4, Y)
 
         Y = Y + (2 * constlineheight)
