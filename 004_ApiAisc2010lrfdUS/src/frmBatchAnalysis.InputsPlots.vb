@@ -3,8 +3,8 @@ Imports System.Drawing.Printing
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 
-' The pieces the form lacked here (its input properties, Load, grids, run/save/delete/new
-' handlers and print routines), as 001's frmBatchAnalysis (the same form) holds them.
+' The form's input properties, Load, grids, run/save/delete/new handlers, and the printing of
+' its loads, combinations and plots.
 Partial Friend Class frmBatchAnalysis
     Inherits System.Windows.Forms.Form
 
