@@ -193,7 +193,7 @@ Partial Friend Class frmMain
             ' mLoading and mResponseType do not change inside the loop, so every row takes the
             ' same branch and uses the same formula.
             Select Case mLoading
-                Case LoadingPattern.Sand 'applies sand model
+                Case LoadingPattern.PinPinUDL 'pin-pin UDL
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.39 * mResponse(i, StartColumnTotal) + 0.11 * mResponse(i, 2) 'max
@@ -205,7 +205,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.38 * mResponse(i, StartColumnTotal) + 0.12 * mResponse(i, 2) 'min
                         ComboDesc = "V = 0.38*Rm + 0.12*F "
                     End If
-                Case LoadingPattern.Gravel 'applies gravel model
+                Case LoadingPattern.PinPinCentral 'pin-pin central load
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.78 * mResponse(i, StartColumnTotal) - 0.28 * mResponse(i, 2) 'max
@@ -218,7 +218,7 @@ Partial Friend Class frmMain
                         ComboDesc = "V = 0.75*Rm - 0.25*F "
                     End If
 
-                Case LoadingPattern.Clay 'applies clay model
+                Case LoadingPattern.PinPinThirds 'pin-pin third-point loads
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.62 * mResponse(i, StartColumnTotal) - 0.12 * mResponse(i, 2) 'max
@@ -230,7 +230,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.52 * mResponse(i, StartColumnTotal) - 0.02 * mResponse(i, 2) 'min
                         ComboDesc = "V = 0.52*Rm - 0.02*F "
                     End If
-                Case LoadingPattern.Sand_Gravel 'applies sand_gravel model
+                Case LoadingPattern.PinFixUDL 'pin-fixed UDL
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.26 * mResponse(i, StartColumnTotal) + 0.12 * mResponse(i, 2) 'max
@@ -247,7 +247,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.38 * mResponse(i, StartColumnTotal) + 0.12 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.38*R + 0.12*F - Mp/L,   V2 = 0.38*Rm + 0.12*F + Mp/L"
                     End If
-                Case LoadingPattern.Sand_Clay 'applies sand_clay model
+                Case LoadingPattern.PinFixCentral 'pin-fixed central load
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.54 * mResponse(i, StartColumnTotal) + 0.14 * mResponse(i, 2) 'max
@@ -264,7 +264,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.75 * mResponse(i, StartColumnTotal) - 0.25 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.75*R - 0.25*F - Mp/L,   V2 = 0.75*Rm - 0.25*F  + Mp/L"
                     End If
-                Case LoadingPattern.Clay_Sand 'applies clay_sand model
+                Case LoadingPattern.PinFixThirds 'pin-fixed third-point loads
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.17 * mResponse(i, StartColumnTotal) + 0.17 * mResponse(i, 2) 'max
@@ -281,7 +281,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.52 * mResponse(i, StartColumnTotal) - 0.02 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.52*R - 0.02*F - Mp/L,   V2 = 0.52*Rm - 0.02*F  + Mp/L"
                     End If
-                Case LoadingPattern.Sand_Sand 'applies sand_sand model
+                Case LoadingPattern.FixFixUDL 'fixed-fixed UDL
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.36 * mResponse(i, StartColumnTotal) + 0.14 * mResponse(i, 2) 'max
@@ -298,7 +298,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.38 * mResponse(i, StartColumnTotal) + 0.12 * mResponse(i, 2) 'min
                         ComboDesc = "V = 0.38*Rm + 0.12*F"
                     End If
-                Case LoadingPattern.Clay_Clay 'applies clay_clay model
+                Case LoadingPattern.FixFixCentral 'fixed-fixed central load
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.71 * mResponse(i, StartColumnTotal) - 0.21 * mResponse(i, 2) 'max
@@ -310,7 +310,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.75 * mResponse(i, StartColumnTotal) - 0.25 * mResponse(i, 2) 'min
                         ComboDesc = "V = 0.75*Rm - 0.25*F"
                     End If
-                Case LoadingPattern.Sand_Gravel_Clay_Sand 'applies sand_gravel_clay_sand model
+                Case LoadingPattern.FixFixThirds 'fixed-fixed third-point loads
                     If mResponseType = ShortResponseType.Elastic Then
                         'Elastic
                         mResponse(i, 9) = 0.48 * mResponse(i, StartColumnTotal) + 0.02 * mResponse(i, 2) 'max
@@ -322,7 +322,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.52 * mResponse(i, StartColumnTotal) - 0.02 * mResponse(i, 2) 'min
                         ComboDesc = "V = 0.52*Rm - 0.02*F"
                     End If
-                Case LoadingPattern.Free 'total shear
+                Case LoadingPattern.CantileverEnd 'total shear
                     If mResponseType = ShortResponseType.Elastic Then
                         ' For this pattern support 1 carries no reaction and support 2 takes the
                         ' whole combination (0.63 + 0.37 = 1).
@@ -334,7 +334,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.75 * mResponse(i, StartColumnTotal) + 0.25 * mResponse(i, 2)
                         ComboDesc = "V = 0.75*Rm + 0.25*F"
                     End If
-                Case LoadingPattern.Simple_Method_new
+                Case LoadingPattern.CantileverUDL
                     If (mMassPattern = MassDistribution.SimpleSupportMass) Then
                         If mResponseType = ShortResponseType.Elastic Then
                             ' Use 1.26*R - 0.26*F

@@ -11,17 +11,17 @@ Friend Module modBlastResponse
 
     ''' <summary>Support and load case (optLoad index): pin-pin, pin-fixed, fixed-fixed, cantilever.</summary>
     Public Enum LoadingPattern As Short
-        Sand = 0                    'pin-pin UDL
-        Gravel = 1                  'pin-pin central load
-        Clay = 2                    'pin-pin third-point loads
-        Sand_Gravel = 3             'pin-fixed UDL
-        Sand_Clay = 4               'pin-fixed central load
-        Clay_Sand = 5               'pin-fixed third-point loads
-        Sand_Sand = 6               'fixed-fixed UDL
-        Clay_Clay = 7               'fixed-fixed central load
-        Sand_Gravel_Clay_Sand = 8   'fixed-fixed third-point loads
-        Free = 9                    'cantilever end load
-        Simple_Method_new = 10      'cantilever UDL
+        PinPinUDL = 0       'pin-pin UDL
+        PinPinCentral = 1   'pin-pin central load
+        PinPinThirds = 2    'pin-pin third-point loads
+        PinFixUDL = 3       'pin-fixed UDL
+        PinFixCentral = 4   'pin-fixed central load
+        PinFixThirds = 5    'pin-fixed third-point loads
+        FixFixUDL = 6       'fixed-fixed UDL
+        FixFixCentral = 7   'fixed-fixed central load
+        FixFixThirds = 8    'fixed-fixed third-point loads
+        CantileverEnd = 9   'cantilever end load
+        CantileverUDL = 10  'cantilever UDL
     End Enum
 
     ''' <summary>optMass index.</summary>
