@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.IO
 
 ' The input handlers, data file, menus, print and Word report of the 2000 form, as in the
-' 1993 form it was made from (frmApiPunchWSD_1993.6.vb and .7.vb).
+' 1993 form it was made from (frmApiPunchWSD_1993.FilesAndUnits.vb and .Printing.vb).
 Partial Friend Class frmApiPunchWSD_2000
 	Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,5 @@
 ' The joint calculation, results display and printing of the 2000 form: the same punching
-' shear method (Section 4, Qq and Qf) as the 1993 form it was made from (frmApiPunchWSD_1993.3.vb).
+' shear method (Section 4, Qq and Qf) as the 1993 form it was made from (frmApiPunchWSD_1993.StressCalcs.vb).
 Option Explicit On
 Option Strict On
 
