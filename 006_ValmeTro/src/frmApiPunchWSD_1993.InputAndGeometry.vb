@@ -289,7 +289,7 @@ Partial Friend Class frmApiPunchWSD_1993
 
         penChord = New Pen(Color.DarkSlateGray, 1)
         penBrace = New Pen(Color.Black, 1)
-        myFont = New System.Drawing.Font("Arial", CSng(sngFONT_HEIGHT), _
+        myFont = New System.Drawing.Font("Arial", sngFONT_HEIGHT, _
                         FontStyle.Regular)
         Dim solidBrush1 As New SolidBrush(Color.DarkSlateGray)
         Dim solidBrush2 As New SolidBrush(Color.Gray)
