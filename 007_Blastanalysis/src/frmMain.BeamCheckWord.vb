@@ -60,7 +60,7 @@ Partial Friend Class frmMain
 
             ' Response type 1 reports the elastic moment capacity; every other value reports the
             ' plastic one.
-            If mResponseType = 1 Then
+            If mResponseType = RESP_ELASTIC Then
                 .typetext("Mp used = " & Format(mMpx_el, "0.0") & vbCrLf)
             Else
                 .typetext("Mp used = " & Format(mMpx_pl, "0.0") & vbCrLf)
