@@ -549,12 +549,12 @@ Partial Friend Class frmMain
         lblBMDOut_2.Text = ""
 
         ' Plot BMD diagram
-        If mResponseType = 1 Then
+        If mResponseType = RESP_ELASTIC Then
 
             fraBMD.Enabled = True
             PlotBMD()
 
-        ElseIf mResponseType = 2 Then
+        ElseIf mResponseType = RESP_ELASTOPLASTIC Then
 
             ' For response type 2 with mLoading outside 3–8, nothing is drawn and picBMD keeps its
             ' earlier image.
@@ -567,12 +567,12 @@ Partial Friend Class frmMain
 
             End Select
 
-        ElseIf mResponseType = 3 Then
+        ElseIf mResponseType = RESP_PLASTIC Then
 
             DrawBMDPlasticResponseText("  Plastic hinge(s) have formed.", "  Bending moments not calculated.")
             fraBMD.Enabled = False
 
-        ElseIf mResponseType = 4 Then
+        ElseIf mResponseType = RESP_RB_PLASTIC Then
 
             DrawBMDPlasticResponseText("  Both primary and secondary", "  responses are PLASTIC.", "  Bending moments are therefore irrelevant.")
             fraBMD.Enabled = False
