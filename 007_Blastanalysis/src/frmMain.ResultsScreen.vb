@@ -237,7 +237,7 @@ Partial Friend Class frmMain
         'called from RunDuctilityCheck
         'Called from ClearResultsScreen
 
-        If mResponseType = 1 Then 'elastic results
+        If mResponseType = RESP_ELASTIC Then 'elastic results
             fraDuctilityCheck.Visible = False
             mnuPrintDuctility.Enabled = False
         Else
