@@ -168,7 +168,7 @@ Partial Friend Class frmMain
         y += dy
         ' A response type of 1 uses the elastic moment capacity. Any other value uses the plastic
         ' capacity.
-        If mResponseType = 1 Then
+        If mResponseType = RESP_ELASTIC Then
             e.Graphics.DrawString("Mp used = " & VB.Format(mMpx_el, "0.0"), fnt, Brushes.Black, tab_1, y)
         Else
             e.Graphics.DrawString("Mp used = " & VB.Format(mMpx_pl, "0.0"), fnt, Brushes.Black, tab_1, y)
