@@ -45,7 +45,7 @@ Partial Class frmMain
         Else
             mDuctilityE = mOsc.Ductility
             mtdur_T = mtdur / mOsc.Period
-            mResponseType = 1           'elastic
+            mResponseType = RESP_ELASTIC           'elastic
 
             AddCalcDetails("SDOF Oscillator.")
             AddCalcDetails("Run SDOF using elastic equivalent properties")
@@ -112,15 +112,15 @@ Partial Class frmMain
                         ' (elasto-plastic), because the elastic pass yielded. All other loadings
                         ' are classed at least 3 (plastic).
                         If mOsc.HavePositiveYield = True And mOsc.HaveNegativeYield = True Then
-                            mResponseType = 4
+                            mResponseType = RESP_RB_PLASTIC
                         ElseIf mOsc.HavePositiveYield = True Or mOsc.HaveNegativeYield = True Then
-                            mResponseType = 3
-                        Else : mResponseType = 2
+                            mResponseType = RESP_PLASTIC
+                        Else : mResponseType = RESP_ELASTOPLASTIC
                         End If
                     Case Else
                         If mOsc.HavePositiveYield = True And mOsc.HaveNegativeYield = True Then
-                            mResponseType = 4
-                        Else : mResponseType = 3
+                            mResponseType = RESP_RB_PLASTIC
+                        Else : mResponseType = RESP_PLASTIC
                         End If
                 End Select
                 ' The period changes with the new mass and stiffness, so td/T must be recomputed.
@@ -387,7 +387,7 @@ Partial Class frmMain
             ' The split depends on mResponseType, so RunSDOFresponse must run first. For example,
             ' Wstatic = 10000 N with an elastic response gives R1 = 3750 and R2 = 6250.
             Case 3, 4, 5
-                If mResponseType = 1 Then    'the SDOF load is elastic
+                If mResponseType = RESP_ELASTIC Then    'the SDOF load is elastic
                     'therefore take the Biggs' linear static load distribtion for a 6 point loaded beam.
                     mStatFacReaction1 = 0.375 : mStatFacReaction2 = 0.625
                 Else : mStatFacReaction1 = 0.5 : mStatFacReaction2 = 0.5    'simply supported reaction
