@@ -124,7 +124,7 @@ Partial Friend Class frmMain
             .typetext("Mp plastic   = " & Format$(mMpx_pl, "0.0") & vbCrLf)
             ' A response type of 1 selects the elastic moment. Every other value selects the
             ' plastic moment.
-            If mResponseType = 1 Then
+            If mResponseType = RESP_ELASTIC Then
                 .typetext("Mp used = " & Format$(mMpx_el, "0.0") & vbCrLf)
             Else
                 .typetext("Mp used = " & Format$(mMpx_pl, "0.0") & vbCrLf)
