@@ -76,7 +76,7 @@ Partial Public Class frmMain_117
             .typetext("Mp plastic" & vbTab & "= " & Format(mMpx_pl, "0.0") & vbCrLf)
             ' Response type 1 uses the elastic moment capacity; every other type uses the plastic
             ' one.
-            If mResponseType = 1 Then
+            If mResponseType = RESP_ELASTIC Then
                 .typetext("Mp used = " & Format(mMpx_el, "0.0") & vbCrLf)
             Else
                 .typetext("Mp used = " & Format(mMpx_pl, "0.0") & vbCrLf)
