@@ -235,7 +235,7 @@ Partial Public Class frmMain_117
             '----------------------------------------------
             Select Case mLoading
                 Case 0
-                    If mResponseType = 1 Then
+                    If mResponseType = RESP_ELASTIC Then
                         ' Column 7 holds the resistance R and column 2 the load F, as the formula
                         ' text shows. Column 9 is the end 1 reaction and column 10 the end 2
                         ' reaction. For example, R = 100000 and F = 50000 gives 39000 + 5500 =
