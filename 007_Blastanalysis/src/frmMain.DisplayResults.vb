@@ -242,7 +242,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.39 * mResponse(i, StartColumnTotal) + 0.11 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.39*R + 0.11*F - Mp/L,   V2 = 0.39*Rm + 0.11*F + Mp/L"
                     Else
-                        'GUARD
+                        'Plastic or rebound plastic
                         mResponse(i, 9) = 0.38 * mResponse(i, StartColumnTotal) + 0.12 * mResponse(i, 2) - mMpx_pl * 1000 / (mSpan / 1000) 'max
                         mResponse(i, 10) = 0.38 * mResponse(i, StartColumnTotal) + 0.12 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.38*R + 0.12*F - Mp/L,   V2 = 0.38*Rm + 0.12*F + Mp/L"
@@ -259,7 +259,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.78 * mResponse(i, StartColumnTotal) - 0.28 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.78*R - 0.28*F - Mp/L,   V2 = 0.78*Rm - 0.28*F  + Mp/L"
                     Else
-                        'FRAME40T model
+                        'Plastic or rebound plastic
                         mResponse(i, 9) = 0.75 * mResponse(i, StartColumnTotal) - 0.25 * mResponse(i, 2) - mMpx_pl * 1000 / (mSpan / 1000) 'max
                         mResponse(i, 10) = 0.75 * mResponse(i, StartColumnTotal) - 0.25 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.75*R - 0.25*F - Mp/L,   V2 = 0.75*Rm - 0.25*F  + Mp/L"
@@ -276,7 +276,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.62 * mResponse(i, StartColumnTotal) - 0.12 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.62*R - 0.12*F - Mp/L,   V2 = 0.62*Rm - 0.12*F  + Mp/L"
                     Else
-                        'FRAME40C  model
+                        'Plastic or rebound plastic
                         mResponse(i, 9) = 0.52 * mResponse(i, StartColumnTotal) - 0.02 * mResponse(i, 2) - mMpx_pl * 1000 / (mSpan / 1000) 'max
                         mResponse(i, 10) = 0.52 * mResponse(i, StartColumnTotal) - 0.02 * mResponse(i, 2) + mMpx_pl * 1000 / (mSpan / 1000) 'min
                         ComboDesc = "V1 = 0.52*R - 0.02*F - Mp/L,   V2 = 0.52*Rm - 0.02*F  + Mp/L"
@@ -293,7 +293,7 @@ Partial Friend Class frmMain
                         mResponse(i, 10) = 0.39 * mResponse(i, StartColumnTotal) + 0.11 * mResponse(i, 2) 'min
                         ComboDesc = "V = 0.39*Rm + 0.11*F"
                     Else
-                        'GUARD
+                        'Plastic or rebound plastic
                         mResponse(i, 9) = 0.38 * mResponse(i, StartColumnTotal) + 0.12 * mResponse(i, 2) 'max
                         mResponse(i, 10) = 0.38 * mResponse(i, StartColumnTotal) + 0.12 * mResponse(i, 2) 'min
                         ComboDesc = "V = 0.38*Rm + 0.12*F"
