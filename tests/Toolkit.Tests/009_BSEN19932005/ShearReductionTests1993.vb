@@ -1,8 +1,8 @@
 Imports Xunit
 
-''' <summary>Issue 40: BS_EN_1993_2005's member check through its main form.</summary>
+''' <summary>BS_EN_1993_2005's member check through its main form: shear in z and the moment resistances.</summary>
 <Collection("BS EN programs")>
-Public Class Issue40TestsA1993
+Public Class ShearReductionTests1993
 
     ''' <summary>
     ''' Shear in z reduces Mc,y,Rd only (6.2.8): a UB 203x133x25 in S 275 has Vpl,z about 204 kN,
