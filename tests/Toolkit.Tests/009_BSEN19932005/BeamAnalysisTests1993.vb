@@ -1,11 +1,11 @@
 Imports Xunit
 
 ''' <summary>
-''' Issue 40: the beam analyses BS_EN_1993_2005 opens from its main form and from its torsion
+''' The beam analyses BS_EN_1993_2005 opens from its main form and from its torsion
 ''' screen, driven as a user would.
 ''' </summary>
 <Collection("BS EN programs")>
-Public Class Issue40TestsB1993
+Public Class BeamAnalysisTests1993
 
     Private Shared Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().LastOrDefault()
