@@ -6,7 +6,7 @@ Partial Friend Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region " modChannels - Code, variables etc. specific to this app type "
-    ' On txtInput_9 (its handler is in frmMain.5.vb):
+    ' On txtInput_9 (its handler is in frmMain.ControlEvents.vb):
         'index.html#beams_restrained_torsionally_at_supports_c_2_c.htm
         'Effective length coefficients k
         'In this software, as in many other programs and in BS 5400: Part 3, k = LT/L.
