@@ -3,8 +3,8 @@ Imports CSA_S16_09
 
 Namespace CsaS1609
 
-    ''' <summary>Issue 40: CSA S16-09 member checks that gave wrong resistances.</summary>
-    Public Class Issue40TestsCsa
+    ''' <summary>CSA S16-09 resistances of a slender tube, a fabricated box in shear and a slender-web girder.</summary>
+    Public Class CsaResistanceTests
 
         ''' <summary>
         ''' A 900 x 6.35 tube has D/t = 141.7, above 23 000/Fy: it is class 4 and its area is taken
