@@ -104,7 +104,7 @@ Class cNorsokCHS
     End Property
     ReadOnly Property YoungsModulus As Double
         Get
-            Return 210000
+            Return mE_Young
         End Get
     End Property
     WriteOnly Property LcolY As Double
@@ -557,7 +557,7 @@ Class cNorsokCHS
         Call AddCalcDetails("Elastic buckling stresses")
 
         v = 0.3
-        mfcle = 2 * v * 210000 * mS.tweb / mS.Depth
+        mfcle = 2 * v * mE_Young * mS.tweb / mS.Depth
 
         Dim rlambda = mS.Depth / mS.tweb
 
@@ -590,7 +590,7 @@ Class cNorsokCHS
 
         ' fhe must be set before fnc_fcl and before the fh selection below. Method
         ' c6_3_6_2_RingStiff also reads it for Ic.
-        mfhe = 2 * Chbar * 210000 / rlambda
+        mfhe = 2 * Chbar * mE_Young / rlambda
 
         mfcl = fnc_fcl()
 
@@ -720,10 +720,10 @@ Class cNorsokCHS
     Private Sub c6_3_3_compression()
 
         ' minor axis
-        Dim lambday = mLcolY / (Math.PI * mS.ryy) * Math.Sqrt(mfcl / 210000)
+        Dim lambday = mLcolY / (Math.PI * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
 
         ' major axis
-        Dim lambdaz = mLcolZ / (Math.PI * mS.ryy) * Math.Sqrt(mfcl / 210000)
+        Dim lambdaz = mLcolZ / (Math.PI * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
 
         ' Nc.Rd uses the more slender axis. Ncy.Rd and Ncz.Rd keep the per-axis values for
         ' callers.
@@ -796,7 +796,7 @@ Class cNorsokCHS
 
         ' equation 6.34. apart from stress limitation, moments interactive
         '
-        Dim lim = mFy * mS.Depth / (210000 * mS.tweb)
+        Dim lim = mFy * mS.Depth / (mE_Young * mS.tweb)
         Dim eqn As String
         Select Case lim
             Case Is < 0.0517
@@ -805,12 +805,12 @@ Class cNorsokCHS
             Case Is <= 0.1034
                 mfm = (1.13 - 2.58 * lim) * mS.Sxx / mS.Zxx * mFy
                 eqn = "(6.11)"
-            Case Is <= (120 * mFy / 210000)
+            Case Is <= (120 * mFy / mE_Young)
                 mfm = (0.94 - 0.76 * lim) * mS.Syy / mS.Zxx * mFy
                 eqn = "(6.12)"
             ' Beyond this slenderness fm is fixed at 10 MPa and eqn is left empty, so the logged
             ' equation reference is blank.
-            Case Is > (120 * mFy / 210000)
+            Case Is > (120 * mFy / mE_Young)
                 MsgBox("D/t * fy/E > 120. fm set = 10 MPa")
                 mfm = 10 ' MPa, an arbitary limit
             ' Only a NaN lim reaches here, and End terminates the whole application rather than
@@ -829,7 +829,7 @@ Class cNorsokCHS
         If mApplyHydro = False Then
             comment = "6.3.4 Bending"
             Call AddCalcDetails(comment)
-            comment = "120 fy/E = " & Format(120 * mFy / 210000, "0.0000")
+            comment = "120 fy/E = " & Format(120 * mFy / mE_Young, "0.0000")
             Call AddCalcDetails(comment)
             comment = "fyD/Et = " & Format(lim, "0.0000")
             Call AddCalcDetails(comment)
@@ -989,11 +989,11 @@ Class cNorsokCHS
             Dnew = mS.Depth - 2 * mS.tweb + 2 * xbar         ' subtract original beam web thickness.
             ' Only "EXT" in any letter case uses (6.23). Any other ring type value uses (6.22)
             ' with the full Depth.
-            mIcRing = 0.125 * mS.tweb * mRingSpacing * Dnew ^ 2 * mfhe / 210000
+            mIcRing = 0.125 * mS.tweb * mRingSpacing * Dnew ^ 2 * mfhe / mE_Young
             Debug.Print("Dnew = " & Format(Dnew, "0.00"))
         Else
             ' eq 6.22
-            mIcRing = 0.125 * mfhe * mS.tweb * mRingSpacing * mS.Depth ^ 2 / 210000
+            mIcRing = 0.125 * mfhe * mS.tweb * mRingSpacing * mS.Depth ^ 2 / mE_Young
         End If
 
         comment = "Ring I = " & Format(mRingI * 1, "0.00E+00")
@@ -1393,9 +1393,9 @@ Class cNorsokCHS
 
         ' additional code for Ncy.Rd and Ncz.Rd 
         ' minor axis
-        Ncy = mLcolY / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)
+        Ncy = mLcolY / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
         ' major axis
-        Ncz = mLcolZ / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)
+        Ncz = mLcolZ / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
         mNcyRd = fncFchRd(fqsd, Ncy) * mS.Area / 1000
         mNczRd = fncFchRd(fqsd, Ncz) * mS.Area / 1000
 
@@ -1493,9 +1493,9 @@ Class cNorsokCHS
 
         ' additional code for Ncy.Rd and Ncz.Rd 
         ' minor axis
-        Ncy = mLcolY / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)
+        Ncy = mLcolY / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
         ' major axis
-        Ncz = mLcolZ / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)
+        Ncz = mLcolZ / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
         mNcyRd = fncFchRd(fqsd, Ncy) * mS.Area / 1000
         mNczRd = fncFchRd(fqsd, Ncz) * mS.Area / 1000
 
@@ -1740,7 +1740,7 @@ Class cNorsokCHS
         Dim lbar, alfaSt, fchRd As Double
         Dim str As String
         If lam < 0 Then
-            lbar = (Math.Max(mLcolY, mLcolZ) / (mPi * mS.ryy)) * Math.Sqrt(mfcl / 210000)
+            lbar = (Math.Max(mLcolY, mLcolZ) / (mPi * mS.ryy)) * Math.Sqrt(mfcl / mE_Young)
         Else
             lbar = lam
         End If
