@@ -36,7 +36,7 @@ Partial Friend Class cBS5950_2000
         Dim LOverRy = mLe / mS.rminor ' beware do not use rxx, is the slenderness in default rotation plane rxx not necessarily min....
         ' E is taken as 205000 N/mm². With Fy = 275 this gives 0.4 * sqrt(9.87 * 205000 / 275),
         ' about 0.4 * 85.8 = 34.3.
-        Dim LamberdaLIMIT = 0.4 * ((PI ^ 2 * 205000 / mFy) ^ 0.5)
+        Dim LamberdaLIMIT = 0.4 * ((PI ^ 2 * mE_Young / mFy) ^ 0.5)
 
         ' 1. 4.3.6.5 clause (9), table 19, conditions where no check is required
         ' 9 no neg check required if solid or CHS shape
@@ -98,7 +98,7 @@ Partial Friend Class cBS5950_2000
         Dim pb As Object
         '   ry = min of i the two radii of gyration (lateral and vertical), changed to r min to avoid correction factor to the most critical type of lateral instability. Leads to lambda_LT > lambda, thus a small increase in phi LT and slignty lower Mb
         Dim lambda = mLe / mS.rminor
-        Dim mug_SEIw = 0.4 * ((PI ^ 2 * 205000 / mFy) ^ 0.5)
+        Dim mug_SEIw = 0.4 * ((PI ^ 2 * mE_Young / mFy) ^ 0.5)
         ' now do B_2_3 calcs but which lambda?
         ' lambda_LT
         Dim lambda_LT = fncLambda_LT(lambda)
@@ -149,7 +149,7 @@ Partial Friend Class cBS5950_2000
                     nLT = nLT_limited * (lambda_LT - mug_SEIw) / 1000
                 End If
                 ' B.2.3(5) Eq B.9
-                pE = PI ^ 2 * 205000 / lambda_LT ^ 2 ' = pi^2*E/lambdaLT^2
+                pE = PI ^ 2 * mE_Young / lambda_LT ^ 2 ' = pi^2*E/lambdaLT^2
                 phi_LT = (mFy + (nLT + 1) * pE) / 2
                 ' Perry-Robertson root. phi_LT is at least (py + pE)/2, so phi_LT^2 - pE*py never
                 ' goes negative and pb never exceeds the smaller of py and pE.
@@ -270,7 +270,7 @@ Partial Friend Class cBS5950_2000
             py = mFy
         End If
         ' With Fy = 275 this is 0.2 * 85.8, about 17.2. At or below this slenderness neta is zero.
-        lambda0 = 0.2 * Sqrt(PI ^ 2 * 205000 / mFy)
+        lambda0 = 0.2 * Sqrt(PI ^ 2 * mE_Young / mFy)
 
         ' Calculate Non-dimensional Slenderness
 
@@ -376,7 +376,7 @@ Partial Friend Class cBS5950_2000
             AddCalcDetails("lambda = 0, pc set as py (py-20 if welded)")
         Else
             'theta
-            pe = PI ^ 2 * 205000 / lambda ^ 2 ' = pi^2*E/lambda^2
+            pe = PI ^ 2 * mE_Young / lambda ^ 2 ' = pi^2*E/lambda^2
             theta = (py + (neta + 1) * pe) / 2
             pc = (pe * py) / (theta + Sqrt(theta ^ 2 - pe * py))
             AddCalcDetails("neta = " & Format(neta, "0.000") & "  theta = " & Format(theta, "0.000"))
