@@ -155,12 +155,12 @@ Partial Friend Class frmNorsokPunch
         Dim chrd_Zel As Double
 
         'Calc section properties at the joint
-        brac_A = 3.14159265 / 4 * (mBraceD ^ 2 - (mBraceD - 2 * mBraceT) ^ 2)
-        brac_I = 3.14159265 / 64 * (mBraceD ^ 4 - (mBraceD - 2 * mBraceT) ^ 4)
+        brac_A = mPi / 4 * (mBraceD ^ 2 - (mBraceD - 2 * mBraceT) ^ 2)
+        brac_I = mPi / 64 * (mBraceD ^ 4 - (mBraceD - 2 * mBraceT) ^ 4)
 
         brac_Zel = brac_I * 2 / mBraceD
-        chrd_A = 3.14159265 / 4 * (mChordD ^ 2 - (mChordD - 2 * mChordT) ^ 2)
-        chrd_I = 3.14159265 / 64 * (mChordD ^ 4 - (mChordD - 2 * mChordT) ^ 4)
+        chrd_A = mPi / 4 * (mChordD ^ 2 - (mChordD - 2 * mChordT) ^ 2)
+        chrd_I = mPi / 64 * (mChordD ^ 4 - (mChordD - 2 * mChordT) ^ 4)
 
         chrd_Zel = chrd_I * 2 / mChordD
 
