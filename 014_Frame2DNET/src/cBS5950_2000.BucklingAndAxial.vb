@@ -98,11 +98,11 @@ Partial Friend Class cBS5950_2000
         Dim pb As Object
         '   ry = min of i the two radii of gyration (lateral and vertical), changed to r min to avoid correction factor to the most critical type of lateral instability. Leads to lambda_LT > lambda, thus a small increase in phi LT and slignty lower Mb
         Dim lambda = mLe / mS.rminor
-        Dim mug_SEIw = 0.4 * ((PI ^ 2 * mE_Young / mFy) ^ 0.5)
+        Dim lambda_LTo = 0.4 * ((PI ^ 2 * mE_Young / mFy) ^ 0.5)
         ' now do B_2_3 calcs but which lambda?
         ' lambda_LT
         Dim lambda_LT = fncLambda_LT(lambda)
-        AddCalcDetails("Lambda = " & Format(lambda, "0.000") & "   Lambda Lo= " & Format(mug_SEIw, "0.000"))
+        AddCalcDetails("Lambda = " & Format(lambda, "0.000") & "   Lambda Lo= " & Format(lambda_LTo, "0.000"))
         Dim pE, nLT, phi_LT As Object ' out vars
         ' B.2.3   Buckling resistance moment mb
         ' nLT = 0 for lam <= Lmda_LTo
@@ -119,7 +119,7 @@ Partial Friend Class cBS5950_2000
             AddCalcDetails("pb = " & Format(mFy, "0.000") & vbCrLf)
 
         Else ' Ixx >= Iyy
-            If lambda_LT < mug_SEIw Then
+            If lambda_LT < lambda_LTo Then
 
 
                 ' B.2.3(4) pb = py
@@ -132,21 +132,21 @@ Partial Friend Class cBS5950_2000
 
                 Dim nLT_limited As Object = 7.0 ' nLT limit for all sections. This allows interpolation of nLT at the limit nLT = 7 and interpolating linearly (approximately becasue the b2.3 curves are interpolated between lambda_LTo (pEult/py) and lambdall_LT and the magnification factor 0.5*(py+(nlt+1)*pE, is non linear( Sstn lambda_LT intrp equ (lambda-lambdalTo)/(lambdaLT - lambdaLTo or ..0)
                 If mRolled Then
-                    ' This branch is only reached with lambda_LT at or above mug_SEIw, so the
-                    ' difference is not negative. For example, lambda_LT 80 and mug_SEIw 34.3 give
+                    ' This branch is only reached with lambda_LT at or above lambda_LTo, so the
+                    ' difference is not negative. For example, lambda_LT 80 and lambda_LTo 34.3 give
                     ' nLT = 7*45.7/1000 = 0.32.
-                    nLT = mMaximum(nLT_limited * (lambda_LT - mug_SEIw) / 1000, 0, Nothing, Nothing) ' 5.5.2.3 (p15) conservative approximation To
-                ElseIf lambda_LT <= mug_SEIw Then
+                    nLT = mMaximum(nLT_limited * (lambda_LT - lambda_LTo) / 1000, 0, Nothing, Nothing) ' 5.5.2.3 (p15) conservative approximation To
+                ElseIf lambda_LT <= lambda_LTo Then
                     nLT = 0
-                ElseIf mug_SEIw < lambda_LT And lambda_LT <= 2 * mug_SEIw Then
-                    nLT = 2 * nLT_limited * (lambda_LT - mug_SEIw) / 1000
-                ElseIf 2 * mug_SEIw < lambda_LT And lambda_LT <= 3 * mug_SEIw Then
-                    ' Between 2 and 3 times mug_SEIw, nLT is held flat at 14*mug_SEIw/1000. This
+                ElseIf lambda_LTo < lambda_LT And lambda_LT <= 2 * lambda_LTo Then
+                    nLT = 2 * nLT_limited * (lambda_LT - lambda_LTo) / 1000
+                ElseIf 2 * lambda_LTo < lambda_LT And lambda_LT <= 3 * lambda_LTo Then
+                    ' Between 2 and 3 times lambda_LTo, nLT is held flat at 14*lambda_LTo/1000. This
                     ' matches the rising branch above at its top end and the last branch below at
                     ' its start, so the nLT curve has no jumps.
-                    nLT = 2 * nLT_limited * mug_SEIw / 1000
+                    nLT = 2 * nLT_limited * lambda_LTo / 1000
                 Else
-                    nLT = nLT_limited * (lambda_LT - mug_SEIw) / 1000
+                    nLT = nLT_limited * (lambda_LT - lambda_LTo) / 1000
                 End If
                 ' B.2.3(5) Eq B.9
                 pE = PI ^ 2 * mE_Young / lambda_LT ^ 2 ' = pi^2*E/lambdaLT^2
