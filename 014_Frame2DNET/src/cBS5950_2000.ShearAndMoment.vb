@@ -266,57 +266,57 @@ Partial Friend Class cBS5950_2000
         'values given in Table 19 p145 of blue book
 
         'internal data:
-        Dim DureB As Object
-        Dim ArrayDureB_L_r(,) As Object
+        Dim DoverB As Object
+        Dim ArrayDoverB_L_r(,) As Object
         Dim yy As Object
         Dim i As Object
 
 
-        DureB = D / B
+        DoverB = D / B
         ' Only rows 1 to 12 and columns 1 to 2 are filled. The loop bound comes from UBound, so a
         ' row added here must also be filled.
-        ReDim ArrayDureB_L_r(12, 12)
+        ReDim ArrayDoverB_L_r(12, 12)
 
-        ArrayDureB_L_r(1, 1) = 1.25
-        ArrayDureB_L_r(1, 2) = 770
-        ArrayDureB_L_r(2, 1) = 1.33
-        ArrayDureB_L_r(2, 2) = 670
-        ArrayDureB_L_r(3, 1) = 1.4
-        ArrayDureB_L_r(3, 2) = 580
-        ArrayDureB_L_r(4, 1) = 1.44
-        ArrayDureB_L_r(4, 2) = 550
-        ArrayDureB_L_r(5, 1) = 1.5
-        ArrayDureB_L_r(5, 2) = 515
-        ArrayDureB_L_r(6, 1) = 1.67
-        ArrayDureB_L_r(6, 2) = 435
-        ArrayDureB_L_r(7, 1) = 1.75
-        ArrayDureB_L_r(7, 2) = 410
-        ArrayDureB_L_r(8, 1) = 1.8
-        ArrayDureB_L_r(8, 2) = 395
-        ArrayDureB_L_r(9, 1) = 2
-        ArrayDureB_L_r(9, 2) = 340
-        ArrayDureB_L_r(10, 1) = 2.5
-        ArrayDureB_L_r(10, 2) = 275
-        ArrayDureB_L_r(11, 1) = 3
-        ArrayDureB_L_r(11, 2) = 225
-        ArrayDureB_L_r(12, 1) = 4
-        ArrayDureB_L_r(12, 2) = 170
+        ArrayDoverB_L_r(1, 1) = 1.25
+        ArrayDoverB_L_r(1, 2) = 770
+        ArrayDoverB_L_r(2, 1) = 1.33
+        ArrayDoverB_L_r(2, 2) = 670
+        ArrayDoverB_L_r(3, 1) = 1.4
+        ArrayDoverB_L_r(3, 2) = 580
+        ArrayDoverB_L_r(4, 1) = 1.44
+        ArrayDoverB_L_r(4, 2) = 550
+        ArrayDoverB_L_r(5, 1) = 1.5
+        ArrayDoverB_L_r(5, 2) = 515
+        ArrayDoverB_L_r(6, 1) = 1.67
+        ArrayDoverB_L_r(6, 2) = 435
+        ArrayDoverB_L_r(7, 1) = 1.75
+        ArrayDoverB_L_r(7, 2) = 410
+        ArrayDoverB_L_r(8, 1) = 1.8
+        ArrayDoverB_L_r(8, 2) = 395
+        ArrayDoverB_L_r(9, 1) = 2
+        ArrayDoverB_L_r(9, 2) = 340
+        ArrayDoverB_L_r(10, 1) = 2.5
+        ArrayDoverB_L_r(10, 2) = 275
+        ArrayDoverB_L_r(11, 1) = 3
+        ArrayDoverB_L_r(11, 2) = 225
+        ArrayDoverB_L_r(12, 1) = 4
+        ArrayDoverB_L_r(12, 2) = 170
 
         ' The loop does not exit on a match. A D/B that sits exactly on a table node matches two
         ' intervals, and both give that node's value. A D/B below 1.25 matches none, so yy stays
         ' unassigned.
-        For i = 1 To UBound(ArrayDureB_L_r, 1) - 1
-            If DureB >= ArrayDureB_L_r(i, 1) And DureB <= ArrayDureB_L_r(i + 1, 1) Then
-                yy = LinearInterp(ArrayDureB_L_r(i, 1), ArrayDureB_L_r(i, 2), _
-                    ArrayDureB_L_r(i + 1, 1), ArrayDureB_L_r(i + 1, 2), DureB)
+        For i = 1 To UBound(ArrayDoverB_L_r, 1) - 1
+            If DoverB >= ArrayDoverB_L_r(i, 1) And DoverB <= ArrayDoverB_L_r(i + 1, 1) Then
+                yy = LinearInterp(ArrayDoverB_L_r(i, 1), ArrayDoverB_L_r(i, 2), _
+                    ArrayDoverB_L_r(i + 1, 1), ArrayDoverB_L_r(i + 1, 2), DoverB)
             End If
         Next
         ' Above 4 the last segment is extrapolated. For example, D/B = 5 gives 170 + (170 -
         ' 225)*(5 - 4)/(4 - 3) = 115.
-        If DureB > ArrayDureB_L_r(12, 1) Then
+        If DoverB > ArrayDoverB_L_r(12, 1) Then
             i = 11
-            yy = LinearInterp(ArrayDureB_L_r(i, 1), ArrayDureB_L_r(i, 2), _
-                ArrayDureB_L_r(i + 1, 1), ArrayDureB_L_r(i + 1, 2), DureB)
+            yy = LinearInterp(ArrayDoverB_L_r(i, 1), ArrayDoverB_L_r(i, 2), _
+                ArrayDoverB_L_r(i + 1, 1), ArrayDoverB_L_r(i + 1, 2), DoverB)
         End If
         ' The table value is scaled by 275/Fy. For example, Fy = 355 with yy = 515 gives
         ' 515*275/355 = 398.9.
