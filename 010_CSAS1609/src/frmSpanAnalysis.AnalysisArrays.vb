@@ -12,7 +12,7 @@ Partial Public Class frmSpanAnalysis
         mNumbNodesTotal = (mNumbSpans * mNumBeamNodes) - (mNumbSpans - 1)
         Dim thisspan As cBeam
         Dim MemberLength As Double
-        Dim startChainageTeam As Double
+        Dim startChainage As Double
         Dim Nds As Int32
         Dim MemberCount As Int32
         Dim nsp As Int32
@@ -29,7 +29,7 @@ Partial Public Class frmSpanAnalysis
         'mNodesX is a module level variable - could be optimised
         ReDim mNodesX(Nds)
 
-        startChainageTeam = 0
+        startChainage = 0
 
         ND(1, 1) = 0
         ND(1, 2) = 0
@@ -45,7 +45,7 @@ Partial Public Class frmSpanAnalysis
             'loop over the number of beam nodes in the span ignoring the last node
             '(it will be included as the first node of the next span)
             For k = 1 To mNumBeamNodes - 1
-                ND(Node2, 1) = startChainageTeam + (k * MemberLength)
+                ND(Node2, 1) = startChainage + (k * MemberLength)
                 ND(Node2, 2) = 0
                 mNodesX(Node2) = ND(Node2, 1)
                 Node2 = Node2 + 1
@@ -53,7 +53,7 @@ Partial Public Class frmSpanAnalysis
 
             ' The next span's chainage starts at this span's last node, which is the shared
             ' support.
-            startChainageTeam = ND(Node2 - 1, 1)
+            startChainage = ND(Node2 - 1, 1)
 
         Next nsp
 
