@@ -167,11 +167,11 @@ Partial Public Class frm_calc_forces
         End If
         array_count = array_count + 1
         comb_(array_count, 1) = array_count
-        comb_(array_count, 2) = Val(vals(0))
-        comb_(array_count, 3) = Val(vals(1))
-        comb_(array_count, 4) = Val(vals(2)) * Math.PI / 180
-        comb_(array_count, 5) = Val(vals(3)) * Math.PI / 180
-        comb_(array_count, 6) = Val(vals(4)) * Math.PI / 180
+        comb_(array_count, conCOMBCASE) = Val(vals(0))
+        comb_(array_count, conCOMBLOAD) = Val(vals(1))
+        comb_(array_count, conCOMBTHETA) = Val(vals(2)) * Math.PI / 180
+        comb_(array_count, conCOMBPHI) = Val(vals(3)) * Math.PI / 180
+        comb_(array_count, conCOMBPHASE) = Val(vals(4)) * Math.PI / 180
         DrawModel()
     End Sub
 
@@ -271,8 +271,8 @@ Partial Public Class frm_calc_forces
         mNodeLoads = 0
         mMemberLoads = 0
         For i = 1 To array_count
-            If comb_(i, 3) <> 0 Then
-                Select Case comb_(i, 2)
+            If comb_(i, conCOMBLOAD) <> 0 Then
+                Select Case comb_(i, conCOMBCASE)
                     Case 90, 91, 95
                         mNodeLoads = mNodeLoads + 1
                     Case 92
