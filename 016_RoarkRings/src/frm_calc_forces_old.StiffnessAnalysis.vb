@@ -40,8 +40,8 @@ Partial Public Class frm_calc_forces
         Dim temp_val As Int16
 
         For i1 = 1 To nPoints
-            nod(i1, 1) = ROARK1.gNode_Array(i1, 1) / 1000
-            nod(i1, 2) = ROARK1.gNode_Array(i1, 2) / 1000
+            nod(i1, 1) = ROARK1.gNode_Array(i1, conNODE_X) / 1000
+            nod(i1, 2) = ROARK1.gNode_Array(i1, conNODE_Y) / 1000
         Next
 
         ' Closed ring: member i joins node i to i + 1, and the last member closes the loop
@@ -86,21 +86,21 @@ Partial Public Class frm_calc_forces
         ' Rows with 0 in column 3 are skipped, and column 2 selects the load builder. An
         ' unknown code stops the analysis before any result is written.
         For i1 = 1 To ROARK1.array_count
-            If ROARK1.comb_(i1, 3) = 0 Then
+            If ROARK1.comb_(i1, conCOMBLOAD) = 0 Then
             Else
-                Select Case ROARK1.comb_(i1, 2)
+                Select Case ROARK1.comb_(i1, conCOMBCASE)
                     Case 90
-                        calc_point_x(ROARK1.comb_(i1, 3), ROARK1.comb_(i1, 4))
+                        calc_point_x(ROARK1.comb_(i1, conCOMBLOAD), ROARK1.comb_(i1, conCOMBTHETA))
                     Case 91
-                        calc_point_y(ROARK1.comb_(i1, 3), ROARK1.comb_(i1, 4))
+                        calc_point_y(ROARK1.comb_(i1, conCOMBLOAD), ROARK1.comb_(i1, conCOMBTHETA))
                     Case 92
-                        calc_point_92(ROARK1.comb_(i1, 3), ROARK1.comb_(i1, 6))
+                        calc_point_92(ROARK1.comb_(i1, conCOMBLOAD), ROARK1.comb_(i1, conCOMBPHASE))
                     Case 95
-                        calc_mom(ROARK1.comb_(i1, 3), ROARK1.comb_(i1, 6))
+                        calc_mom(ROARK1.comb_(i1, conCOMBLOAD), ROARK1.comb_(i1, conCOMBPHASE))
                     Case 93
-                        calc_UDL_loc(ROARK1.comb_(i1, 3), ROARK1.comb_(i1, 4), ROARK1.comb_(i1, 6), nod)
+                        calc_UDL_loc(ROARK1.comb_(i1, conCOMBLOAD), ROARK1.comb_(i1, conCOMBTHETA), ROARK1.comb_(i1, conCOMBPHASE), nod)
                     Case 94
-                        calc_UDL_94(ROARK1.comb_(i1, 3), ROARK1.comb_(i1, 4), ROARK1.comb_(i1, 6), nod)
+                        calc_UDL_94(ROARK1.comb_(i1, conCOMBLOAD), ROARK1.comb_(i1, conCOMBTHETA), ROARK1.comb_(i1, conCOMBPHASE), nod)
                         ' mLoads is read again from mMemberLoads after a type 94 load, because
                         ' the later loops use mLoads as the member-load count.
                         mLoads = mMemberLoads
