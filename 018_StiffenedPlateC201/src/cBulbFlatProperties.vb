@@ -832,8 +832,7 @@ Public Class cBulbFlatProperties
         ' Open-section torsion constant as the sum of b*t^3/3. The web length is cut by Tf so the
         ' web-flange overlap is not counted twice. Example: Hw 200, Tw 10, Bf 40, Tf 15 gives
         ' 61667 + 45000 = 106667.
-        Dim Imm As Double = (Hw - Tf) * Tw ^ 3 / 3 + Bf * Tf ^ 3 / 3
-        Return Imm
+        Return (Hw - Tf) * Tw ^ 3 / 3 + Bf * Tf ^ 3 / 3
     End Function
 
 
