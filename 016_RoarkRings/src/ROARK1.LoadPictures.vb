@@ -289,7 +289,7 @@ Partial Module ROARK1
     ''' <summary>
     ''' Hoop (axial) load, compression plotted inside the ring.
     ''' </summary>
-    Public Function DrawShearForceBMP(ByVal wid As Single, ByVal hgt As Single) As Bitmap
+    Public Function DrawHoopLoadBMP(ByVal wid As Single, ByVal hgt As Single) As Bitmap
         Return DrawRingDiagram(axial_tot, wid, hgt, Color.Red, True)
     End Function
 

@@ -219,7 +219,7 @@ Partial Module ROARK1
         '-------------------
         box.X = e.MarginBounds.Left
         box.Y = 700
-        e.Graphics.DrawImage(DrawShearForceBMP(box.Width, box.Height), box)
+        e.Graphics.DrawImage(DrawHoopLoadBMP(box.Width, box.Height), box)
 
         cx = box.X + (box.Width / 2)
         cy = box.Y + box.Height + texthigh

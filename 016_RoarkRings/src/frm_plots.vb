@@ -44,7 +44,7 @@ Public Class frm_plots
         ' the 2D ring also shows its supports and deflected shape
         If A_2D Then DrawDeflectedShape(picLoading)
         picMoment.Image = DrawBendingMomentBMP(picMoment.Width, picMoment.Height)
-        picHoop.Image = DrawShearForceBMP(picHoop.Width, picHoop.Height)
+        picHoop.Image = DrawHoopLoadBMP(picHoop.Width, picHoop.Height)
         picShear.Image = DrawAxialforceBMP(picShear.Width, picShear.Height)
     End Sub
 
