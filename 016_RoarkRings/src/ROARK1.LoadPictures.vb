@@ -296,7 +296,7 @@ Partial Module ROARK1
     ''' <summary>
     ''' Radial shear.
     ''' </summary>
-    Public Function DrawAxialforceBMP(ByVal wid As Single, ByVal hgt As Single) As Bitmap
+    Public Function DrawRadialShearBMP(ByVal wid As Single, ByVal hgt As Single) As Bitmap
         Return DrawRingDiagram(shear_tot, wid, hgt, Color.Green, True)
     End Function
 #End Region

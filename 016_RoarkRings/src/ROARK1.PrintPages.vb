@@ -238,7 +238,7 @@ Partial Module ROARK1
 
         box.X = 400
         box.Y = 700
-        e.Graphics.DrawImage(DrawAxialforceBMP(box.Width, box.Height), box)
+        e.Graphics.DrawImage(DrawRadialShearBMP(box.Width, box.Height), box)
 
         cx = box.X + (box.Width / 2)
         cy = box.Y + box.Height + texthigh

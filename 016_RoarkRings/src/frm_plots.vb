@@ -45,7 +45,7 @@ Public Class frm_plots
         If A_2D Then DrawDeflectedShape(picLoading)
         picMoment.Image = DrawBendingMomentBMP(picMoment.Width, picMoment.Height)
         picHoop.Image = DrawHoopLoadBMP(picHoop.Width, picHoop.Height)
-        picShear.Image = DrawAxialforceBMP(picShear.Width, picShear.Height)
+        picShear.Image = DrawRadialShearBMP(picShear.Width, picShear.Height)
     End Sub
 
     Private Sub cmdMoments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMoments.Click
