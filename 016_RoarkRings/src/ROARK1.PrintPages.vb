@@ -215,8 +215,8 @@ Partial Module ROARK1
         LS = e.Graphics.MeasureString(t, MF1)
         e.Graphics.DrawString(t, MF1, System.Drawing.Brushes.Black, cx - LS.Width / 2, cy + 2 * texthigh)
 
-        'Print plot of Shear
-        '-------------------
+        'Print plot of Hoop load
+        '-----------------------
         box.X = e.MarginBounds.Left
         box.Y = 700
         e.Graphics.DrawImage(DrawHoopLoadBMP(box.Width, box.Height), box)
@@ -233,8 +233,8 @@ Partial Module ROARK1
         LS = e.Graphics.MeasureString(t, MF1)
         e.Graphics.DrawString(t, MF1, System.Drawing.Brushes.Black, cx - LS.Width / 2, cy + 2 * texthigh)
 
-        'Print plot of Axial force
-        '-------------------------
+        'Print plot of Radial shear
+        '--------------------------
 
         box.X = 400
         box.Y = 700
