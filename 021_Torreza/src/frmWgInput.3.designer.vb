@@ -1,3 +1,0 @@
-Partial Class frmWgInput
-    Inherits System.Windows.Forms.Form
-End Class
