@@ -5,9 +5,9 @@ Partial Friend Class frm2DResults
     Inherits System.Windows.Forms.Form
 
     ' Next row of the displacement, member force and reaction tables after a page break.
-    Private dp_PageCount As Short
-    Private dq_PageCount As Short
-    Private dr_PageCount As Short
+    Private mNextDisplacementNode As Short
+    Private mNextForceMember As Short
+    Private mNextReactionNode As Short
 
   Private Sub PrintNodes(ByVal e As System.Drawing.Printing.PrintPageEventArgs,
                          ByRef y As Single)

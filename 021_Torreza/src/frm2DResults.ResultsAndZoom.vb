@@ -11,7 +11,7 @@ Partial Friend Class frm2DResults
     ''' <summary>
     ''' Prints the node displacement table for one page. When it finishes, it goes straight on to
     ''' the member forces on the same page, passing y along by reference. Between pages it resumes
-    ''' from the node saved in dp_PageCount. mPageCount is 0 on a first call and non-zero after a
+    ''' from the node saved in mNextDisplacementNode. mPageCount is 0 on a first call and non-zero after a
     ''' page break.
     ''' </summary>
     Private Sub PrintDisplacements(ByVal e As Printing.PrintPageEventArgs, ByRef y As Single)
@@ -96,11 +96,11 @@ Partial Friend Class frm2DResults
         ' next table starts at its first row and not at a saved resume index.
         If mPageCount = 0 Then
             start_position = 1
-            dp_PageCount = start_position
+            mNextDisplacementNode = start_position
         Else
             ' This is a continuation page, so the page header is redrawn and the rows start at a
             ' fixed y of 180, below that header.
-            start_position = dp_PageCount
+            start_position = mNextDisplacementNode
             PrintCalcSheetContinuationHeaderNET(e, False) ' False means dont use large foramt
             y = 180
         End If
@@ -151,7 +151,7 @@ Partial Friend Class frm2DResults
                 e.HasMorePages = True
                 ' This saves the next node to print, so the following PrintPage call resumes
                 ' there.
-                dp_PageCount = node + 1
+                mNextDisplacementNode = node + 1
                 mPageCount = mPageCount + 1
                 DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
                 Exit Sub
@@ -161,7 +161,7 @@ Partial Friend Class frm2DResults
         y = y + lineheight
 
         ' This must be reset before chaining, or PrintMemberForces would treat its first call as a
-        ' continuation and use a stale dq_PageCount.
+        ' continuation and use a stale mNextForceMember.
         mPageCount = 0
 
         PrintMemberForces(e, y)
@@ -259,9 +259,9 @@ Partial Friend Class frm2DResults
 
         If mPageCount = 0 Then
             start_position = 1
-            dq_PageCount = start_position
+            mNextForceMember = start_position
         Else
-            start_position = dq_PageCount
+            start_position = mNextForceMember
             PrintCalcSheetContinuationHeaderNET(e, False) ' False means dont use large foramt
             y = 180
         End If
@@ -377,7 +377,7 @@ Partial Friend Class frm2DResults
                 e.HasMorePages = True
                 ' Printing resumes at the next whole member, so a member's two rows are never
                 ' split across pages.
-                dq_PageCount = member + 1
+                mNextForceMember = member + 1
                 mPageCount = mPageCount + 1
                 DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
                 Exit Sub
@@ -510,9 +510,9 @@ Partial Friend Class frm2DResults
 
         If mPageCount = 0 Then
             start_position = 1
-            dr_PageCount = start_position
+            mNextReactionNode = start_position
         Else
-            start_position = dr_PageCount
+            start_position = mNextReactionNode
             PrintCalcSheetContinuationHeaderNET(e, False) ' False means dont use large foramt
             y = 180
         End If
@@ -560,7 +560,7 @@ Partial Friend Class frm2DResults
                 e.HasMorePages = True
                 ' This saves the position of the next support, matched against the counter on the
                 ' next call.
-                dr_PageCount = node + 1
+                mNextReactionNode = node + 1
                 mPageCount = mPageCount + 1
                 DisposePrintObjects(printFont, printFontContinued, printFontSubsc, printFontBold, lineFont, pen, penred, brushred, brushblack)
                 Exit Sub
