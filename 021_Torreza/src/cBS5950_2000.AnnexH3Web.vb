@@ -6,12 +6,12 @@ Partial Friend Class cBS5950_2000
     Dim mFv As Object 'Double
     Dim mIR22, mIR23 As Object
 
-    Private Sub Annex_H_3_web(ByRef Vw, ByRef Pv_Renamed)
+    Private Sub Annex_H_3_web(ByRef Vw, ByRef Pv)
         ' Only a web whose shear Vw is below Pv is checked. Otherwise both ratios are set to 0 and
         ' no formulas run.
-        If Vw < Pv_Renamed Then
+        If Vw < Pv Then
             AddCalcDetails("Annex H.3 Webs under combined effects")
-            AddCalcDetails("Pv =" & Pv_Renamed & "  Vw = " & Format(Vw, "0.00"))
+            AddCalcDetails("Pv =" & Pv & "  Vw = " & Format(Vw, "0.00"))
             '-- H.3.2
             Dim Mw, zw, rho, Mcw0 As Object
             If mFv <= 0.6 * Vw Then
