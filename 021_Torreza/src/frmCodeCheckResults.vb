@@ -116,9 +116,9 @@ Friend Class frmCodeCheckResults
 		Dim bmp_Renamed As System.Drawing.Bitmap
 		bmp_Renamed = New Bitmap(CInt(wid), CInt(hgt), System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
 
-		Dim g_Renamed As Graphics = Graphics.FromImage(bmp_Renamed)
+		Dim g As Graphics = Graphics.FromImage(bmp_Renamed)
 
-		g_Renamed.Clear(Color.White)
+		g.Clear(Color.White)
 
 		'----------------------------------------------------------------------------------
 
@@ -170,7 +170,7 @@ Friend Class frmCodeCheckResults
 		' Member coordinates are multiplied by mScaleFactor, Y is negated so positive Y points up,
 		' and then the drawing is shifted by mOffsetX and mOffsetY. With scale 50 and offsets
 		' (100, 500), a node at (2, 3) lands on pixel (200, 350).
-		g_Renamed.TranslateTransform(mOffsetX, mOffsetY)
+		g.TranslateTransform(mOffsetX, mOffsetY)
 
 		For i = 1 To gcolMembers.Count
 
@@ -179,17 +179,17 @@ Friend Class frmCodeCheckResults
 			sx1 = member.startNX * mScaleFactor : sy1 = -member.startNY * mScaleFactor
 			sx2 = member.endNX * mScaleFactor : sy2 = -member.endNY * mScaleFactor
 			If (bMemberNumbers = True Or bMemberIDs = True) Then
-				g_Renamed.DrawLine(Pens.Black, sx1, sy1, sx2, sy2)
+				g.DrawLine(Pens.Black, sx1, sy1, sx2, sy2)
 			Else
 				' Red is tested first, so a ratio equal to UFred is red and a ratio equal to
 				' UFblue is green. With the defaults of 1.0 and 0.5, the ratios 1.0, 0.75 and 0.5
 				' draw red, blue and green.
 				If gdRatio(i) >= UFred Then
-					g_Renamed.DrawLine(Pens.Red, sx1, sy1, sx2, sy2)
+					g.DrawLine(Pens.Red, sx1, sy1, sx2, sy2)
 				ElseIf gdRatio(i) > UFblue Then
-					g_Renamed.DrawLine(Pens.Blue, sx1, sy1, sx2, sy2)
+					g.DrawLine(Pens.Blue, sx1, sy1, sx2, sy2)
 				Else
-					g_Renamed.DrawLine(Pens.Green, sx1, sy1, sx2, sy2)
+					g.DrawLine(Pens.Green, sx1, sy1, sx2, sy2)
 				End If
 			End If
 
@@ -200,15 +200,15 @@ Friend Class frmCodeCheckResults
 			'of the member on a line bbetween the starting and ending property (when properties added)
 			sxmid = (sx1 + sx2) / 2 : symid = (sy1 + sy2) / 2
 			If (bMemberNumbers = True) Then
-				g_Renamed.DrawString(CStr(member.Number), fi, blackBrush, sxmid, symid)
+				g.DrawString(CStr(member.Number), fi, blackBrush, sxmid, symid)
 			ElseIf (bMemberIDs = True) Then
-				g_Renamed.DrawString(member.ID, fi, blackBrush, sxmid, symid)
+				g.DrawString(member.ID, fi, blackBrush, sxmid, symid)
 			ElseIf gdRatio(i) > 1 Then
 				' Only ratios strictly above 1 get the x suffix, so 1.234 shows as "1.23x" and
 				' exactly 1 shows as "1.00".
-				g_Renamed.DrawString(Format(gdRatio(i), "0.00x"), fi, blackBrush, sxmid, symid)
+				g.DrawString(Format(gdRatio(i), "0.00x"), fi, blackBrush, sxmid, symid)
 			Else
-				g_Renamed.DrawString(Format(gdRatio(i), "0.00"), fi, blackBrush, sxmid, symid)
+				g.DrawString(Format(gdRatio(i), "0.00"), fi, blackBrush, sxmid, symid)
 			End If
 
 		Next i
@@ -224,7 +224,7 @@ Friend Class frmCodeCheckResults
 		If chkDisplaySupports.Checked Then PlotSupports(bmp_Renamed, mOffsetX, mOffsetY, mScaleFactor, False, Color.Black)
 
 		fi.Dispose() : blackBrush.Dispose() : pn.Dispose()
-		g_Renamed.Dispose()
+		g.Dispose()
 
 		DrawCodeResultsBMP = bmp_Renamed
 
