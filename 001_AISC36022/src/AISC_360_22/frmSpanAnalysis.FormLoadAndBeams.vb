@@ -3,7 +3,7 @@ Imports System.Math
 Imports System.IO
 #End Region
 
-' The span analysis's start, run, plots and menus, as 008_BSEN199022007/src/frmSpanAnalysis.3.vb holds them
+' The span analysis's start, run, plots and menus, as 008_BSEN199022007/src/frmSpanAnalysis.FormStart.vb holds them
 ' (this form is AISC_360_22.frmSpanAnalysis, so that piece cannot be linked: a partial class
 ' merges only within its own namespace).
 Namespace AISC_360_22

@@ -2,7 +2,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Runtime.InteropServices
 
-' The span analysis's start, run, plots and menus, as 008_BSEN199022007/src/frmSpanAnalysis.10.vb holds them
+' The span analysis's start, run, plots and menus, as 008_BSEN199022007/src/frmSpanAnalysis.ScreenEvents.vb holds them
 ' (this form is AISC_360_22.frmSpanAnalysis, so that piece cannot be linked: a partial class
 ' merges only within its own namespace).
 Namespace AISC_360_22
