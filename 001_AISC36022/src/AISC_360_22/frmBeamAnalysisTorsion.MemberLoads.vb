@@ -739,7 +739,7 @@ Next_Load:
 		
 	End Function
 	
-	Private Sub frmBeamAnalysisUnits_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub frmBeamAnalysisTorsion_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
 		'Create the MRU list.
 		m_MruList = New cMruList("BeamAnalysis_MRU", "frmBeamanalysis", mnuFileM, 5)
