@@ -405,7 +405,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub frmMain_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
+    Private Sub frmTorsionDev_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 
         Dim str1 As String = ""
         Dim stra As String
@@ -522,10 +522,10 @@ Partial Public Class frmTorsionDev
     End Sub
 
     ''' <summary>
-    ''' The section file name saved here is read back in frmMain_Load. An unknown name is taken as
+    ''' The section file name saved here is read back in frmTorsionDev_Load. An unknown name is taken as
     ''' it stands, except "Your data file".
     ''' </summary>
-    Private Sub frmMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmTorsionDev_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         SaveSetting("BS1993Torsion", "Sectionfile", "datafile", cboSectionFile.Text)
     End Sub

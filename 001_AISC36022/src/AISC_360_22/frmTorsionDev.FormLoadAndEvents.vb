@@ -276,7 +276,7 @@ Partial Public Class frmTorsionDev
     End Sub
 
 
-    Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTorsionDev_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim idx As Short
         Dim strmsg As String = ""
 
@@ -385,7 +385,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub frmMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmTorsionDev_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dim idx As Short
         If optUnits_0.Checked Then
             idx = 0
@@ -401,7 +401,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTorsionDev_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim result As DialogResult
 
         '==============================================================
