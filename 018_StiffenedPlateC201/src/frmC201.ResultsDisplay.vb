@@ -784,7 +784,7 @@ Partial Public Class frmC201
         Call Lost_focus_txt(txt_Lt)
     End Sub
 
-    Private Sub txtLe_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lt.TextChanged
+    Private Sub txt_Lt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lt.TextChanged
         ' mLt is 0 when the box is empty or non-numeric.
         mLt = Val(txt_Lt.Text)
         Call RecalculateAll()
