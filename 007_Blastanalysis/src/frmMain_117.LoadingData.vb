@@ -10,7 +10,7 @@ Imports SecureOnCloudClient
 Partial Public Class frmMain_117
 	Inherits System.Windows.Forms.Form
 
-	Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub frmMain_117_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
         Dim BadRegistration As Boolean
         Dim Objsecuritycheck As New UserData_NET.SecurityCheck
