@@ -64,7 +64,7 @@ Public Class MemberCheckTests19902
         Ui.Pump()
         Assert.True(Failed(f.lblPass_Fail_0) Or Failed(f.lblPass_Fail_1) Or Failed(f.lblPass_Fail_2))
 
-        ' The torsional-flexural buckling length is its own input (it used to overwrite kc) and
+        ' The torsional-flexural buckling length is its own input, apart from kc, and
         ' reaches the calculation the user views.
         f.txtInput_8.Text = "0"
         f.txtInput_7.Text = "100"
