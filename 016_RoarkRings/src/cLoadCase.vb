@@ -47,9 +47,9 @@ Public Class cLoadCase
         End Set
     End Property
 
-    Public ReadOnly Property ThetaRad() As Integer
+    Public ReadOnly Property ThetaRad() As Double
         Get
-            Return CInt(mTheta * Math.PI / 180)
+            Return mTheta * Math.PI / 180
         End Get
     End Property
 
