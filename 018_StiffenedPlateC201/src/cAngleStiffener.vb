@@ -24,8 +24,8 @@ Public Class cAngleStiffener
     Private mIpo, mIt As Double
     Private mCalcDetails As String = ""
 
-    Public Function CopySection() As cBulbFlatProperties
-        Return DirectCast(Me.MemberwiseClone, cBulbFlatProperties)
+    Public Function CopySection() As cAngleStiffener
+        Return DirectCast(Me.MemberwiseClone, cAngleStiffener)
     End Function
     ''' <summary>
     ''' Each entry becomes one line of CalculationDetails, and CalculateAll clears the text before
