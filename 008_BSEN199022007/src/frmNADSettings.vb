@@ -218,15 +218,16 @@ Friend Class frmNADSettings
         End If
 
         ' Settings are written only after every check passes, so a rejected value is never stored.
-        SaveSetting("EC3_2005", "NAD", "GammaM0", mGammaM0)
-        SaveSetting("EC3_2005", "NAD", "GammaM1", mGammaM1)
-        SaveSetting("EC3_2005", "NAD", "GammaM5", mGammaM5)
-        SaveSetting("EC3_2005", "NAD", "Neta", mNeta)
+        ' They are written with a period as the decimal mark, whatever the locale, as Val reads them back.
+        SaveSetting("EC3_2005", "NAD", "GammaM0", mGammaM0.ToString(System.Globalization.CultureInfo.InvariantCulture))
+        SaveSetting("EC3_2005", "NAD", "GammaM1", mGammaM1.ToString(System.Globalization.CultureInfo.InvariantCulture))
+        SaveSetting("EC3_2005", "NAD", "GammaM5", mGammaM5.ToString(System.Globalization.CultureInfo.InvariantCulture))
+        SaveSetting("EC3_2005", "NAD", "Neta", mNeta.ToString(System.Globalization.CultureInfo.InvariantCulture))
 
-        SaveSetting("EC3_2005", "NAD", "aLT_a", mAlphaLT_a)
-        SaveSetting("EC3_2005", "NAD", "aLT_b", mAlphaLT_b)
-        SaveSetting("EC3_2005", "NAD", "aLT_c", mAlphaLT_c)
-        SaveSetting("EC3_2005", "NAD", "aLT_d", mAlphaLT_d)
+        SaveSetting("EC3_2005", "NAD", "aLT_a", mAlphaLT_a.ToString(System.Globalization.CultureInfo.InvariantCulture))
+        SaveSetting("EC3_2005", "NAD", "aLT_b", mAlphaLT_b.ToString(System.Globalization.CultureInfo.InvariantCulture))
+        SaveSetting("EC3_2005", "NAD", "aLT_c", mAlphaLT_c.ToString(System.Globalization.CultureInfo.InvariantCulture))
+        SaveSetting("EC3_2005", "NAD", "aLT_d", mAlphaLT_d.ToString(System.Globalization.CultureInfo.InvariantCulture))
 
         ' All eight values are assigned before RunCodeCheck, so the check runs on the full new
         ' set.
