@@ -102,27 +102,35 @@ Friend Class frmNADSettings
     End Sub
 
     Private Sub txtAlphaLT_a_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaLT_a.TextChanged
+        lblError.Visible = False
+        cmdApply.Enabled = True
         ' Val reads only the leading number, with a period as the decimal mark. "0.34x" gives
         ' 0.34, "0,34" gives 0 and empty text gives 0, which Checkdata then rejects.
         mAlphaLT_a = Val(txtAlphaLT_a.Text)
 
     End Sub
     Private Sub txtAlphaLT_b_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaLT_b.TextChanged
+        lblError.Visible = False
+        cmdApply.Enabled = True
         mAlphaLT_b = Val(txtAlphaLT_b.Text)
 
     End Sub
     Private Sub txtAlphaLT_c_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaLT_c.TextChanged
+        lblError.Visible = False
+        cmdApply.Enabled = True
         mAlphaLT_c = Val(txtAlphaLT_c.Text)
 
     End Sub
     Private Sub txtAlphaLT_d_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaLT_d.TextChanged
+        lblError.Visible = False
+        cmdApply.Enabled = True
         mAlphaLT_d = Val(txtAlphaLT_d.Text)
 
     End Sub
 
     ''' <summary>
-    ''' Shared handler for the four txtIn boxes, where Index selects the field. Only these edits
-    ''' hide the error and turn Apply back on.
+    ''' Shared handler for the four txtIn boxes, where Index selects the field. Like an edit of a
+    ''' curve factor box, an edit here hides the error and turns Apply back on.
     ''' </summary>
     Private Sub txtIn_TextChanged(ByVal Index As Short)
 
@@ -146,7 +154,7 @@ Friend Class frmNADSettings
         lblError.Text = t
         lblError.Visible = True
 
-        ' Apply stays disabled until one of the txtIn boxes changes.
+        ' Apply stays disabled until one of the boxes changes.
         cmdApply.Enabled = False
     End Sub
     ''' <summary>
