@@ -353,15 +353,15 @@ Friend Class frmCm_EC3_2005
 	End Sub
 	
 	Private Sub txtMoments_0_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMoments_0.TextChanged
-		cmdExit_1.Enabled = True
+		EnableCalculateButton()
 	End Sub
 	
 	Private Sub txtMoments_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMoments_1.TextChanged
-		cmdExit_1.Enabled = True
+		EnableCalculateButton()
 	End Sub
 	
 	Private Sub txtMoments_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMoments_2.TextChanged
-		cmdExit_1.Enabled = True
+		EnableCalculateButton()
 	End Sub
 	
 	Private Sub optLoadType_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optLoadType_0.CheckedChanged
