@@ -139,7 +139,7 @@ Partial Friend Class frmMain
         setting = Val(GetSetting("EC3_2005", "NAD", "Neta"))
         If setting = 0 Then
             mNeta = 1.2
-            SaveSetting("EC3_2005", "NAD", "Neta", mNeta)
+            SaveSetting("EC3_2005", "NAD", "Neta", mNeta.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mNeta = setting
         End If
@@ -148,7 +148,7 @@ Partial Friend Class frmMain
         setting = Val(GetSetting("EC3_2005", "NAD", "aLT_a"))
         If setting = 0 Then
             mAlphaLT_a = 0.21
-            SaveSetting("EC3_2005", "NAD", "aLT_a", mAlphaLT_a)
+            SaveSetting("EC3_2005", "NAD", "aLT_a", mAlphaLT_a.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_a = setting
         End If
@@ -156,7 +156,7 @@ Partial Friend Class frmMain
         setting = Val(GetSetting("EC3_2005", "NAD", "aLT_b"))
         If setting = 0 Then
             mAlphaLT_b = 0.34
-            SaveSetting("EC3_2005", "NAD", "aLT_b", mAlphaLT_b)
+            SaveSetting("EC3_2005", "NAD", "aLT_b", mAlphaLT_b.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_b = setting
         End If
@@ -164,7 +164,7 @@ Partial Friend Class frmMain
         setting = Val(GetSetting("EC3_2005", "NAD", "aLT_c"))
         If setting = 0 Then
             mAlphaLT_c = 0.49
-            SaveSetting("EC3_2005", "NAD", "aLT_c", mAlphaLT_c)
+            SaveSetting("EC3_2005", "NAD", "aLT_c", mAlphaLT_c.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_c = setting
         End If
@@ -172,7 +172,7 @@ Partial Friend Class frmMain
         setting = Val(GetSetting("EC3_2005", "NAD", "aLT_d"))
         If setting = 0 Then
             mAlphaLT_d = 0.76
-            SaveSetting("EC3_2005", "NAD", "aLT_d", mAlphaLT_d)
+            SaveSetting("EC3_2005", "NAD", "aLT_d", mAlphaLT_d.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_d = setting
         End If
