@@ -350,7 +350,7 @@ Partial Friend Class frmMain
         TempSetting = Val(GetSetting("EC3_2005", "NAD", "Neta", ""))
         If (TempSetting = 0) Then
             mNeta = 1.2
-            SaveSetting("EC3_2005", "NAD", "Neta", mNeta)
+            SaveSetting("EC3_2005", "NAD", "Neta", mNeta.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mNeta = TempSetting
         End If
@@ -358,7 +358,7 @@ Partial Friend Class frmMain
         TempSetting = Val(GetSetting("EC3_2005", "NAD", "aLT_a", ""))
         If (TempSetting = 0) Then
             mAlphaLT_a = 0.21
-            SaveSetting("EC3_2005", "NAD", "aLT_a", mAlphaLT_a)
+            SaveSetting("EC3_2005", "NAD", "aLT_a", mAlphaLT_a.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_a = TempSetting
         End If
@@ -366,7 +366,7 @@ Partial Friend Class frmMain
         TempSetting = Val(GetSetting("EC3_2005", "NAD", "aLT_b", ""))
         If (TempSetting = 0) Then
             mAlphaLT_b = 0.34
-            SaveSetting("EC3_2005", "NAD", "aLT_b", mAlphaLT_b)
+            SaveSetting("EC3_2005", "NAD", "aLT_b", mAlphaLT_b.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_b = TempSetting
         End If
@@ -374,7 +374,7 @@ Partial Friend Class frmMain
         TempSetting = Val(GetSetting("EC3_2005", "NAD", "aLT_c", ""))
         If (TempSetting = 0) Then
             mAlphaLT_c = 0.49
-            SaveSetting("EC3_2005", "NAD", "aLT_c", mAlphaLT_c)
+            SaveSetting("EC3_2005", "NAD", "aLT_c", mAlphaLT_c.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_c = TempSetting
         End If
@@ -382,7 +382,7 @@ Partial Friend Class frmMain
         TempSetting = Val(GetSetting("EC3_2005", "NAD", "aLT_d", ""))
         If (TempSetting = 0) Then
             mAlphaLT_d = 0.76
-            SaveSetting("EC3_2005", "NAD", "aLT_d", mAlphaLT_d)
+            SaveSetting("EC3_2005", "NAD", "aLT_d", mAlphaLT_d.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_d = TempSetting
         End If
