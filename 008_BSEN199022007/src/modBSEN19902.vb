@@ -54,7 +54,7 @@ Module modBSEN19902
             If Temp = 0 Then
                 ' This default is 1.05, unlike the 1.0 used for the other factors.
                 .GammaMj = 1.05
-                SaveSetting("BSEN19902", "NAD", "GammaMj", CStr(1.05))
+                SaveSetting("BSEN19902", "NAD", "GammaMj", "1.05")
             Else
                 .GammaMj = Temp
             End If
@@ -71,7 +71,7 @@ Module modBSEN19902
             Temp = Val(GetSetting("BSEN19902", "NAD", "aLT_a", ""))
             If Temp = 0 Then
                 .aLT_a = 0.21
-                SaveSetting("BSEN19902", "NAD", "aLT_a", CStr(0.21))
+                SaveSetting("BSEN19902", "NAD", "aLT_a", "0.21")
             Else
                 .aLT_a = Temp
             End If
@@ -79,7 +79,7 @@ Module modBSEN19902
             Temp = Val(GetSetting("BSEN19902", "NAD", "aLT_b", ""))
             If Temp = 0 Then
                 .aLT_b = 0.34
-                SaveSetting("BSEN19902", "NAD", "aLT_b", CStr(0.34))
+                SaveSetting("BSEN19902", "NAD", "aLT_b", "0.34")
             Else
                 .aLT_b = Temp
             End If
@@ -87,7 +87,7 @@ Module modBSEN19902
             Temp = Val(GetSetting("BSEN19902", "NAD", "aLT_c", ""))
             If Temp = 0 Then
                 .aLT_c = 0.49
-                SaveSetting("BSEN19902", "NAD", "aLT_c", CStr(0.49))
+                SaveSetting("BSEN19902", "NAD", "aLT_c", "0.49")
             Else
                 .aLT_c = Temp
             End If
@@ -95,7 +95,7 @@ Module modBSEN19902
             Temp = Val(GetSetting("BSEN19902", "NAD", "aLT_d", ""))
             If Temp = 0 Then
                 .aLT_d = 0.76
-                SaveSetting("BSEN19902", "NAD", "aLT_d", CStr(0.76))
+                SaveSetting("BSEN19902", "NAD", "aLT_d", "0.76")
             Else
                 .aLT_d = Temp
             End If
