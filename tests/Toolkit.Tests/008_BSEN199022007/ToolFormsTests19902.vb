@@ -278,4 +278,108 @@ Public Class ToolFormsTests19902
         End Try
     End Sub
 
+    ''' <summary>
+    ''' An unloaded span with ends 100/50 gives Cm = 0.80; once end 2 is changed to -100 (psi = -1,
+    ''' Cm = 0.40 on the floor) Apply writes only the recalculated value to Cmy.
+    ''' </summary>
+    <Fact>
+    Public Sub CmScreenAppliesOnlyARecalculatedCm()
+        Dim f = MemberCheckTests19902.OpenMain()
+        f.lstSections.SelectedItem = "UB 203x133x25"
+        Ui.Pump()
+        Norsok004.NorsokMemberTests.Driving(Of BS_EN_19902_2007.frmCm_EC3_2005)(
+            Sub() f.cmdBetaFactors.PerformClick(),
+            Sub(d)
+                d.optBeta_1.Checked = True
+                d.optLoaded_1.Checked = True
+                d.txtMoments_0.Text = "100"
+                d.txtMoments_2.Text = "50"
+                d.cmdExit_1.PerformClick()
+                d.txtMoments_2.Text = "-100"
+                d.cmdExit_2.PerformClick()
+                d.cmdExit_1.PerformClick()
+                d.cmdExit_2.PerformClick()
+            End Sub)
+        Dim cmy = f.txtInput_1.Text
+        f.Close()
+        Assert.Equal("0.4", cmy)
+    End Sub
+
+    Private Shared ReadOnly NadKeys As String() = {"GammaM0", "GammaM1", "GammaM5", "Neta", "aLT_a", "aLT_b", "aLT_c", "aLT_d"}
+
+    ''' <summary>Runs job and then puts the stored NAD factors back as they were.</summary>
+    Private Shared Sub KeepingNadSettings(job As Action)
+        Dim kept = NadKeys.Select(Function(k) GetSetting("EC3_2005", "NAD", k, "")).ToArray()
+        Try
+            job()
+        Finally
+            For i = 0 To NadKeys.Length - 1
+                If kept(i) = "" Then DeleteSetting("EC3_2005", "NAD", NadKeys(i)) Else SaveSetting("EC3_2005", "NAD", NadKeys(i), kept(i))
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A curve b factor of 0 is refused; once the box is corrected to 0.36, Apply stores it.
+    ''' </summary>
+    <Fact>
+    Public Sub NadSettingsApplyACorrectedCurveFactor()
+        KeepingNadSettings(
+            Sub()
+                Dim f = MemberCheckTests19902.OpenMain()
+                f.lstSections.SelectedItem = "UB 203x133x25"
+                Ui.Pump()
+                Dim refused As String = Nothing
+                Norsok004.NorsokMemberTests.Driving(Of BS_EN_19902_2007.frmNADSettings)(
+                    Sub() f.mnuSettings.PerformClick(),
+                    Sub(d)
+                        d.txtAlphaLT_b.Text = "0"
+                        d.cmdApply.PerformClick()
+                        refused = d.lblError.Text
+                        d.txtAlphaLT_b.Text = "0.36"
+                        d.cmdApply.PerformClick()
+                        If d.Visible Then d.cmdCancel.PerformClick()
+                    End Sub)
+                f.Close()
+                Assert.Equal("curve b factor must be > 0", refused)
+                Assert.Equal("0.36", GetSetting("EC3_2005", "NAD", "aLT_b"))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' On a machine whose decimal mark is a comma, the factors the program stores (the eta default
+    ''' 1.2 at start, a gamma M0 of 1.15 applied in the NAD screen) show again as 1.2 and 1.15.
+    ''' </summary>
+    <Fact>
+    Public Sub NadSettingsKeepTheirDecimalsInACommaLocale()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        KeepingNadSettings(
+            Sub()
+                Try
+                    DeleteSetting("EC3_2005", "NAD", "Neta")
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                    Dim f = MemberCheckTests19902.OpenMain()
+                    f.lstSections.SelectedItem = "UB 203x133x25"
+                    Ui.Pump()
+                    Dim shown As New List(Of Double)
+                    For Each gammaM0 In {"1.15", Nothing}
+                        Norsok004.NorsokMemberTests.Driving(Of BS_EN_19902_2007.frmNADSettings)(
+                            Sub() f.mnuSettings.PerformClick(),
+                            Sub(d)
+                                shown.Add(Val(d.txtIn_3.Text))
+                                shown.Add(Val(d.txtIn_0.Text))
+                                If gammaM0 IsNot Nothing Then d.txtIn_0.Text = gammaM0
+                                d.cmdApply.PerformClick()
+                                If d.Visible Then d.cmdCancel.PerformClick()
+                            End Sub)
+                    Next
+                    f.Close()
+                    Assert.Equal({1.2, 1.15}, shown.Skip(2))
+                    Assert.Equal(1.2, shown(0))
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = culture
+                End Try
+            End Sub)
+    End Sub
+
 End Class
