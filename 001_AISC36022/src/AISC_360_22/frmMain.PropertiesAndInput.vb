@@ -459,9 +459,14 @@ Partial Public Class frmMain
         PrintLine(fnum, mDesignMethod)
         PrintLine(fnum, mSteelThicknessCode)
 
-        ' This format version is written last. A reader can use it to tell which layout of the
-        ' fields above it has.
+        ' This format version follows the fields above. A reader can use it to tell which layout of
+        ' those fields it has.
         PrintLine(fnum, "1.0") 'MODEL VERSION NUMBER
+
+        ' Lc.z, Mrz and G5 Lv come after the version line, so the fields above keep their places.
+        PrintLine(fnum, mLcolz)
+        PrintLine(fnum, mMuz)
+        PrintLine(fnum, mG5_Lv)
 
         FileClose(fnum)
 
