@@ -157,6 +157,15 @@ Partial Public Class frmMain
         ' warning, the file's method is used from here on.
         mSteelThicknessCode = LineInput(fmsg).Trim
 
+        ' The model version line, then Lc.z, Mrz and G5 Lv, which files saved before they were
+        ' kept do not hold.
+        If Not EOF(fmsg) Then LineInput(fmsg)
+        If Not EOF(fmsg) Then
+            mLcolz = CSng(LineInput(fmsg).Trim)
+            mMuz = LineInput(fmsg).Trim
+            mG5_Lv = CSng(LineInput(fmsg).Trim)
+        End If
+
         Catch
             FileClose(fmsg)
             Throw
@@ -209,6 +218,9 @@ Partial Public Class frmMain
         txtInput_8.Text = CStr(mMux / cvShow)
         txtInput_9.Text = CStr(mMuy / cvShow)
         txtInput_10.Text = CStr(mVuy)
+        txt_KzL.Text = CStr(mLcolz)
+        txtMz_Torsion.Text = CStr(mMuz)
+        txtG5_Lv.Text = CStr(mG5_Lv)
 
         ' PassInputData is called once, after all fields and option buttons are restored.
         PassInputData()
