@@ -218,8 +218,8 @@ Partial Public Class frmMain
         txtInput_8.Text = CStr(mMux / cvShow)
         txtInput_9.Text = CStr(mMuy / cvShow)
         txtInput_10.Text = CStr(mVuy)
-        txt_KzL.Text = CStr(mLcolz)
-        txtMz_Torsion.Text = CStr(mMuz)
+        txt_KzL.Text = CStr(mLcolz / cvShow)
+        txtMz_Torsion.Text = CStr(mMuz / cvShow)
         txtG5_Lv.Text = CStr(mG5_Lv)
 
         ' PassInputData is called once, after all fields and option buttons are restored.
@@ -292,10 +292,18 @@ Partial Public Class frmMain
                 mVuy = Val(txtInput_10.Text)
 
             Case 11 'only used for tubular shapes
-                mLcolz = CSng(Val(txt_KzL.Text))
+                If mLoadUnits = "US" Then
+                    mLcolz = CSng(Val(txt_KzL.Text) * 12)
+                Else
+                    mLcolz = CSng(Val(txt_KzL.Text))
+                End If
             Case 12 'torsional moment for tubular members
 
-                mMuz = Val(txtMz_Torsion.Text)
+                If mLoadUnits = "US" Then
+                    mMuz = Val(txtMz_Torsion.Text) * 12
+                Else
+                    mMuz = Val(txtMz_Torsion.Text)
+                End If
 
             Case 13 'Limited shear span for the G5 web shear strength.
                 'LEAVE UNITS
