@@ -122,6 +122,10 @@ Partial Public Class frmMain
         PrintLine(isav, mDesignMethod)
         PrintLine(isav, mSteelThicknessCode)
         PrintLine(isav, "1.0")
+        ' Lc.z, Mrz and G5 Lv come after the version line, so the fields above keep their places.
+        PrintLine(isav, mLcolz)
+        PrintLine(isav, mMuz)
+        PrintLine(isav, mG5_Lv)
 
         FileClose(isav)
 
