@@ -75,6 +75,14 @@ Partial Public Class frmMain
         mLoadUnits = LineInput(fno).Trim
         mDesignMethod = LineInput(fno).Trim
         mSteelThicknessCode = LineInput(fno).Trim
+        ' The model version line, then Lc.z, Mrz and G5 Lv, which files saved before they were
+        ' kept do not hold.
+        If Not EOF(fno) Then LineInput(fno)
+        If Not EOF(fno) Then
+            mLcolz = LineInput(fno).Trim
+            mMuz = LineInput(fno).Trim
+            mG5_Lv = LineInput(fno).Trim
+        End If
         Dim f1(0) As Integer
         f1(0) = fno
         FileClose(f1)
@@ -116,6 +124,9 @@ Partial Public Class frmMain
         txtInput_8.Text = mMux
         txtInput_9.Text = mMuy
         txtInput_10.Text = mVuy
+        txt_KzL.Text = mLcolz
+        txtMz_Torsion.Text = mMuz
+        txtG5_Lv.Text = mG5_Lv
 
         Call PassInputData()
     End Sub
