@@ -115,17 +115,19 @@ Partial Public Class frmMain
         txtInput_0.Text = mCb
         txtInput_1.Text = mCmx
         txtInput_2.Text = mCmy
-        txtInput_3.Text = mLb
-        txtInput_4.Text = mLcolx
-        txtInput_5.Text = mLcoly
+        ' US lengths and moments are held in inches and kip-in but typed in feet and kip-ft.
+        Dim cvShow As Single = If(mLoadUnits = "US", 12, 1)
+        txtInput_3.Text = mLb / cvShow
+        txtInput_4.Text = mLcolx / cvShow
+        txtInput_5.Text = mLcoly / cvShow
 
 
         txtInput_7.Text = mPu
-        txtInput_8.Text = mMux
-        txtInput_9.Text = mMuy
+        txtInput_8.Text = mMux / cvShow
+        txtInput_9.Text = mMuy / cvShow
         txtInput_10.Text = mVuy
-        txt_KzL.Text = mLcolz
-        txtMz_Torsion.Text = mMuz
+        txt_KzL.Text = mLcolz / cvShow
+        txtMz_Torsion.Text = mMuz / cvShow
         txtG5_Lv.Text = mG5_Lv
 
         Call PassInputData()
@@ -169,8 +171,18 @@ Partial Public Class frmMain
                     mMuy = Val(txtInput_9.Text)
                 End If
             Case 10 : mVuy = Val(txtInput_10.Text)
-            Case 11 : mLcolz = Val(txt_KzL.Text)
-            Case 12 : mMuz = Val(txtMz_Torsion.Text)
+            Case 11
+                If mLoadUnits = "US" Then
+                    mLcolz = Val(txt_KzL.Text) * 12.0#
+                Else
+                    mLcolz = Val(txt_KzL.Text)
+                End If
+            Case 12
+                If mLoadUnits = "US" Then
+                    mMuz = Val(txtMz_Torsion.Text) * 12.0#
+                Else
+                    mMuz = Val(txtMz_Torsion.Text)
+                End If
             Case 13 : mG5_Lv = Val(txtG5_Lv.Text)
 
         End Select
