@@ -408,7 +408,7 @@ Partial Public Class frmAISC360_16_joints
             Else
 
 
-                Answer = Math.Min(Pc_360_10_K2_8, Math.Min(Pc_360J10_2, Pc_360J10_3))
+                Answer = Math.Min(Math.Min(Pc_360_10_K2_8, Pc_360_10_K2_12), Math.Min(Pc_360J10_2, Pc_360J10_3))
                 ' Answer is an exact copy of one of the candidates, so equality picks its
                 ' equation. On a tie the earlier equation in this chain wins.
                 If Answer = Pc_360_10_K2_8 Then
@@ -431,6 +431,11 @@ Partial Public Class frmAISC360_16_joints
                     Phi = 0.75
                     Omega = 2
 
+                ElseIf Answer = Pc_360_10_K2_12 Then
+
+                    mP_c_case(1) = PcEqn_Pc_360_10_K2_12
+                    Phi = 0.95
+                    Omega = 1.58
 
                 End If
                 If mJointType = "X" Then
