@@ -418,6 +418,10 @@ Partial Class frmAISCwebCrushing
             writer.WriteLine(chkWSB.Checked)
             writer.WriteLine(chkCBWend.Checked)
             writer.WriteLine(chkCBW.Checked)
+
+            ' The root radius (for ho in J10-6 and J10-7) comes last, so the lines above keep their
+            ' places.
+            writer.WriteLine(mS.radius)
         End Using
 
 
@@ -500,6 +504,7 @@ Partial Class frmAISCwebCrushing
             chkCBWend.Checked = reader.ReadLine
             chkCBW.Checked = reader.ReadLine
 
+            mS.radius = ParseSavedNumber(reader.ReadLine)
         End Using
 
         'Recalculate
