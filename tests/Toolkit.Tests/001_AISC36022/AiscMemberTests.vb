@@ -207,6 +207,65 @@ Public Class AiscMemberTests
     End Sub
 
     ''' <summary>
+    ''' US units: Lc.z is typed in feet and Mrz in kip-ft, as the form's headings say. W8X31 in
+    ''' compression, Lb = Lc.x = Lc.y = 0, Lc.z = 10 ft: Fe (E4-2) = (pi^2 x 29000 x 530 / 120^2 +
+    ''' 11200 x 0.536) / (110 + 37.1) = 112.4 ksi, Fcr = 0.658^(36/112.4) x 36 = 31.48 ksi, Pc = 0.9 x
+    ''' 31.48 x 9.13 = 258.7 kips, so Pr = 129.4 kips gives 0.50. HSS6X6X3/8 with Mrz = 20 kip-ft
+    ''' = 240 kip-in alone: Tc = 429.9 kip-in, Tr/Tc = 0.56 > 0.2, so H3-6 gives 0.56^2 = 0.31.
+    ''' </summary>
+    <Fact>
+    Public Sub UsTorsionLengthAndTorqueAreTypedInFeetAndKipFt()
+        Dim f = StartForm()
+        Try
+            PickSection(f, "W8X31")
+            f.txtInput_3.Text = "0" : f.txtInput_4.Text = "0" : f.txtInput_5.Text = "0"
+            f.txtInput_8.Text = "0" : f.txtMz_Torsion.Text = "0"
+            f.txt_KzL.Text = "10"
+            f.txtInput_7.Text = "129.4"
+            Assert.Equal("0.50", f.lblCodeCheck_4.Text)
+            PickSection(f, "HSS6X6X3/8")
+            f.txtInput_7.Text = "0"
+            f.txtMz_Torsion.Text = "20"
+            Assert.StartsWith("H3-6", f.lblCodeCheck_0.Text)
+            Assert.Equal("0.31", f.lblCodeCheck_4.Text)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' An HSS member saved with its z-z column length, torsional moment and G5 shear span reopens,
+    ''' from the recent-files list, with those three inputs and the same check.
+    ''' </summary>
+    <Fact>
+    Public Sub HssLengthTorqueAndShearSpanSurviveSaveAndReopen()
+        Dim f = StartForm()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "aisc360_test_" & Guid.NewGuid().ToString("N") & ".dat")
+        Try
+            PickSection(f, "HSS6X6X3/8")
+            f.txtInput_3.Text = "0"
+            f.txtInput_8.Text = "50"
+            f.txt_KzL.Text = "12"
+            f.txtMz_Torsion.Text = "5"
+            f.txtG5_Lv.Text = "30"
+            Dim ratio = f.lblCodeCheck_4.Text
+            GetType(AISC_360_22.frmMain).GetMethod("SaveData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {file})
+            f.txt_KzL.Text = "1"
+            f.txtMz_Torsion.Text = "0"
+            f.txtG5_Lv.Text = "0"
+            Dim recent = f.mnuFileM.DropDownItems.OfType(Of ToolStripItem)().First(Function(m) m.Text.Contains(IO.Path.GetFileName(file)))
+            Ui.Dismissing(Sub() recent.PerformClick())
+            Assert.Equal("12", f.txt_KzL.Text)
+            Assert.Equal("5", f.txtMz_Torsion.Text)
+            Assert.Equal("30", f.txtG5_Lv.Text)
+            Assert.Equal(ratio, f.lblCodeCheck_4.Text)
+        Finally
+            CloseAll()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' UK units, PFC 200x90x30 at a typed Fy of 800 MPa: its flanges are not compact (an F13
     ''' error). Saved then and reopened, at Fy = 275 MPa with Lb = 0 and Mrx = 20 kNm it must give
     ''' Mrx/Mcx = 20 / (0.9 x 275 x 291e3 N.mm) = 20 / 72.0 = 0.28 and pass, in the 360-22 check

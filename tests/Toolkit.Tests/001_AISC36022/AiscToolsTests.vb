@@ -66,6 +66,35 @@ Public Class AiscToolsTests
     End Sub
 
     ''' <summary>
+    ''' A web local loads design saved with W8X31 and reopened from the recent files after another
+    ''' section (UC 254x254x73, larger root radius) was picked: the J10-6 capacity, which takes
+    ''' ho = d - 2 tf - 2 r, comes back as it was saved.
+    ''' </summary>
+    <Fact>
+    Public Sub WebLocalLoadsDesignReopensToTheSameCapacity()
+        Dim f = AiscMemberTests.StartForm()
+        Dim file = Ui.FileIn("aisc360_web_local_loads.txt")
+        Try
+            AiscMemberTests.PickSection(f, "W8X31")
+            f.mnuWebCrippling.PerformClick()
+            Dim w = AiscMemberTests.Opened(Of AISC_360_22.frmAISCwebCrushing)()
+            w.chkWSBrestrained.Checked = True
+            w.txtUnbracedL.Text = "60"
+            w.txtFBForce.Text = "10"
+            w.txtMua_WSB.Text = "0"
+            Dim saved = w.lblWSB2.Text
+            GetType(AISC_360_22.frmAISCwebCrushing).GetMethod("FileSave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, {file})
+            w.lstSections.SelectedIndex = w.lstSections.FindStringExact("UC 254x254x73")
+            Assert.NotEqual(saved, w.lblWSB2.Text)
+            w.mnuFileM.DropDownItems.OfType(Of ToolStripItem)().First(Function(m) m.Text.Contains(IO.Path.GetFileName(file))).PerformClick()
+            Assert.Equal("W8X31", w.lblSection.Text)
+            Assert.Equal(saved, w.lblWSB2.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Tee 250 x 200 mm, flange 12, stem 10, Fy 345 MPa: the shear ratio is Vr/Vc, so 100 kN
     ''' passes and ten times that fails with ten times the ratio.
     ''' </summary>
@@ -341,6 +370,34 @@ Public Class AiscJointTests
             Assert.Equal("", j.lblOut_5.Text)
         Finally
             AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The 360-16 joint screen, RHS T joint, chord 8 x 8 x 0.5, brace 4 x 4 x 0.1875 (Fy 46 ksi,
+    ''' LRFD), brace in compression: the brace's uneven-load yielding, 0.95 x 46 x 0.1875 x (2 x 4 +
+    ''' 2 x 4 - 4 x 0.1875) = 124.95 kips, is below punching shear (170.43) and the chord web
+    ''' limits, so it governs.
+    ''' </summary>
+    <Fact>
+    Public Sub Rhs16TJointThinBraceGovernedByUnevenLoad()
+        Dim j As New AISC_360_16_10.frmAISC360_16_joints
+        Try
+            j.DesignMethod = "LRFD"
+            j.Units = "US"
+            j.Show()
+            Ui.Pump()
+            j.optUnits_US.Checked = True
+            j.optSectionRHS.Checked = True
+            j.optUserSection.Checked = True
+            j.optJoint_0.Checked = True
+            j.txtIn_01.Text = "8" : j.txtIn_02.Text = "8" : j.txtIn_03.Text = "0.5" : j.txtIn_04.Text = "46"
+            j.txtIn_11.Text = "4" : j.txtIn_12.Text = "4" : j.txtIn_13.Text = "0.1875" : j.txtIn_14.Text = "46" : j.txtIn_15.Text = "90"
+            j.txtIn_Lend.Text = "20"
+            j.txtIn_16.Text = "10"
+            Assert.Equal("Pc 1    = 124.95   (360-10 (K2-12))", j.lblOut_5.Text)
+        Finally
+            j.Dispose()
         End Try
     End Sub
 End Class
