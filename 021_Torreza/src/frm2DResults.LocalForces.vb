@@ -465,7 +465,7 @@ Partial Friend Class frm2DResults
         End With
     End Sub
     Private Sub cmdMemberDescr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Dim index As Short
+        Dim index As Short = Array.IndexOf(New Object() {cmdMemberDescr_0, cmdMemberDescr_1}, eventSender)
         Dim mChecked As Boolean
         Select Case index
             Case 0 'Execute the code
@@ -541,7 +541,7 @@ Partial Friend Class frm2DResults
 
     Public Sub mnuScreen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim frmCalcResults As Object
-        Dim index As Short
+        Dim index As Short = Array.IndexOf(New Object() {_mnuScreen_0, _mnuScreen_1, _mnuScreen_2, _mnuScreen_3}, eventSender)
         Select Case index
             Case 0 'Main frame structure
                 BMD_plotted = False
@@ -566,7 +566,7 @@ Partial Friend Class frm2DResults
 
     'Display properties of the selected item
     Public Sub ViewProperties(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Dim index As Short
+        Dim index As Short = Array.IndexOf(New Object() {mnuViewNodes, mnuViewMembers, mnuViewSupports}, eventSender)
         Dim list1 As ListBox
         Select Case index
             Case 0 'Nodes
