@@ -173,6 +173,9 @@ Public Class frmViewResults_rchtxt
     End Sub
 
     Private Sub m_MruList_OpenFile(ByVal file_name As String) Handles m_MruList.OpenFile
+        If mIsDirty Then
+            SaveChangesQuery()
+        End If
         If FileExists(file_name) Then
 
             Try
