@@ -184,7 +184,7 @@ Partial Friend Class frmCodeCheckIn
 	Public Sub mnuFile_Click(ByVal Index As Short)
 
 
-		dlgSave.FileName = "*.*" : dlgSave.Filter = "*.*"
+		dlgSave.FileName = "*.*" : dlgSave.Filter = "All files (*.*)|*.*"
 
 
 		Select Case Index
