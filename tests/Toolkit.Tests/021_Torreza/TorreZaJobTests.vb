@@ -540,4 +540,54 @@ Public Class TorreZaJobTests
             Assert.Equal(p(0) / (5280 * 0.275), p(2), 2)
         Next
     End Sub
+
+    ''' <summary>The results screen's go-to-screen and view-properties handlers act on the item
+    ''' chosen: Members lists the member properties, Loading shows the loading screen.</summary>
+    <Fact>
+    Public Sub ResultsScreenHandlersFollowTheChosenItem()
+        Dim l = WaveLoaded()
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Dim shown = Ui.Dismissing(Sub() r.ViewProperties(r.mnuViewMembers, EventArgs.Empty))
+        Assert.Contains(shown.Texts, Function(t) t.Contains("Member properties"))
+        r.mnuScreen_Click(r._mnuScreen_2, EventArgs.Empty)
+        Ui.Pump()
+        Assert.True(Torreza.My.MyProject.Forms.frm2DLoading.Visible)
+        Assert.False(Torreza.My.MyProject.Forms.frm2DStructure.Visible)
+    End Sub
+
+    ''' <summary>Code check screen, File > Save structure file, the offered name accepted: the
+    ''' structure file is written.</summary>
+    <Fact>
+    Public Sub CodeCheckScreenSavesTheStructureFile()
+        Dim l = WaveLoaded()
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DResults.cmdCodeCheck.PerformClick())
+        Dim c = Torreza.My.MyProject.Forms.frmCodeCheckIn
+        Dim saved = mod_2D_mainW.gs_StructureFile
+        IO.File.Delete(saved)
+        Ui.WithFile(c.dlgSave, saved, Sub() c.mnuSave.PerformClick())
+        Assert.Contains("Nodes", IO.File.ReadAllText(saved))
+    End Sub
+
+    ''' <summary>The text editor, a document typed in, then a recent file picked: the editor asks
+    ''' whether to save the changes before the file replaces them.</summary>
+    <Fact>
+    Public Sub EditorAsksToSaveTypedChangesBeforeOpeningARecentFile()
+        Dim recent = Ui.FileIn("recent.txt")
+        IO.File.WriteAllText(recent, "the recent file")
+        For i = 1 To 5
+            SaveSetting("Editor_MRU", "frmViewResults_rchtxt", "FileName" & i, If(i = 1, recent, ""))
+        Next
+        Dim ed As New Torreza.frmViewResults_rchtxt
+        ed.Show()
+        Ui.Pump()
+        ed.txtResults.Text = "typed"
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(ed.txtResults, {New KeyEventArgs(Keys.D)})
+        Dim item = ed.mnuRecentFiles.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text.EndsWith(recent))
+        Dim asked = Ui.Dismissing(Sub() item.PerformClick(), DialogResult.No)
+        ed.Dispose()
+        Assert.Contains(asked.Texts, Function(t) t.Contains("save changes"))
+    End Sub
 End Class
