@@ -337,21 +337,22 @@ Partial Friend Class frmMain
         Using sw As StreamWriter = New StreamWriter(fname)
             ' The "***" in the header marks a file saved with a user-set yield strength.
             If mIsUserFy Then
-                message = "BSEN_1993 *** v2"
+                message = "BSEN_1993 ***"
             Else
-                message = "BSEN_1993 v2"
+                message = "BSEN_1993"
             End If
+            ' "v2" tells FileRead that list positions and a section name follow, not properties.
+            If mIsUserSection = False Then message = message & " v2"
 
             sw.WriteLine(message)
 
-            ' SelectedIndex is written as -1 when nothing is selected.
-            sw.WriteLine(cboSectionsFile.SelectedIndex)
-            sw.WriteLine(lstSteelGrade.SelectedIndex)
-
-            ' A library section is saved by its ID only. A user section has all its properties
-            ' written out, because it has no catalogue entry to look up.
+            ' A library section is saved by its list positions and ID only. A user section has all
+            ' its properties written out, because it has no catalogue entry to look up.
             If mIsUserSection = False Then
 
+                ' SelectedIndex is written as -1 when nothing is selected.
+                sw.WriteLine(cboSectionsFile.SelectedIndex)
+                sw.WriteLine(lstSteelGrade.SelectedIndex)
                 sw.WriteLine(mS.ID)
                 sw.WriteLine(mCmLT)
                 sw.WriteLine(mCmy)
@@ -367,8 +368,7 @@ Partial Friend Class frmMain
                 sw.WriteLine(mMySd)
                 sw.WriteLine(mMzSd)
                 sw.WriteLine(mVsd)
-                ' Only this branch saves mVyEd, and it writes mFy after the loads rather than
-                ' before.
+                ' This branch writes mFy after the loads rather than before.
                 sw.WriteLine(mVyEd)
 
                 sw.WriteLine(mFy)
@@ -376,7 +376,8 @@ Partial Friend Class frmMain
 
                 Dim sect As cSectionProperties = mS
                 sw.WriteLine(sect.UserDescription)
-                sw.WriteLine(sect.ID)
+                ' ID reads back the description, so the section type goes in its place.
+                sw.WriteLine(sect.Descriptor)
                 sw.WriteLine(sect.Shape)
                 sw.WriteLine(sect.Depth)
                 sw.WriteLine(sect.Bflange1)
@@ -418,8 +419,8 @@ Partial Friend Class frmMain
                 sw.WriteLine(mMySd)
                 sw.WriteLine(mMzSd)
                 sw.WriteLine(mVsd)
-                ' Only the user-section branch saves load units and the thickness code. It does
-                ' not save mVyEd.
+                sw.WriteLine(mVyEd)
+                ' Only the user-section branch saves load units and the thickness code.
                 sw.WriteLine(mLoadUnits)
 
                 sw.WriteLine(mSteelThicknesscode)
