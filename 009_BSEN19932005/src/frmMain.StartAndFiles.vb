@@ -49,6 +49,9 @@ Partial Friend Class frmMain
 				lstSteelGrade.SelectedIndex = myReader.ReadLine() 'Grade
 				Dim si As Integer
 				Dim ss As String = myReader.ReadLine.Trim()
+				' Cleared first so that the list loads the section even when it is already selected,
+				' as it stays while a user section is in use.
+				lstSections.SelectedIndex = -1
 				lstSections.SelectedItem = ss
 				' If the saved name is not in the reloaded list, IndexOf gives -1 and the
 				' selection is cleared.
@@ -69,7 +72,6 @@ Partial Friend Class frmMain
 				txtInput_8.Text = CDbl(myReader.ReadLine.Trim()) 'My
 				txtInput_9.Text = CDbl(myReader.ReadLine.Trim()) 'Mz
 				txtInput_10.Text = CDbl(myReader.ReadLine.Trim()) 'V
-				' Only the v2 layout has a Vy shear line. The property layout below does not.
 				txtShearVy.Text = CDbl(myReader.ReadLine.Trim()) 'Shear_Vy
 				mFy = myReader.ReadLine.Trim() 'Fy
 				If FirstWord = True Then
@@ -82,8 +84,10 @@ Partial Friend Class frmMain
 			If SectionRecord = False Then
 				
 				With S1
-					.UserDescription = myReader.ReadLine.Trim() 'UserDescription
+					' ID and UserDescription share one field, so the description is set after the ID.
+					Dim UserDescription As String = myReader.ReadLine.Trim() 'UserDescription
                     .ID = myReader.ReadLine.Trim() 'ID
+                    .UserDescription = UserDescription
                     .Shape = myReader.ReadLine.Trim() 'mShape
                     .Depth = myReader.ReadLine.Trim() 'mDepth
                     .Bflange1 = myReader.ReadLine.Trim() 'mBflange1
@@ -135,6 +139,7 @@ Partial Friend Class frmMain
                 txtInput_8.Text = CDbl(myReader.ReadLine.Trim()) 'My
                 txtInput_9.Text = CDbl(myReader.ReadLine.Trim()) 'Mz
                 txtInput_10.Text = CDbl(myReader.ReadLine.Trim()) 'V
+                txtShearVy.Text = CDbl(myReader.ReadLine.Trim()) 'Shear_Vy
 				' Load units and the thickness code come only from this layout. The v2 branch
 				' keeps the current values.
 				mLoadUnits = myReader.ReadLine.Trim() 'mLoadUnits
@@ -153,6 +158,7 @@ Partial Friend Class frmMain
                 End If
 
                 ' mS receives a copy of the section, so later changes to S1 do not reach mS.
+                mIsUserSection = True
                 mS = S1.CopySection()
                 PassInputData()
 			End If
