@@ -427,7 +427,8 @@ Partial Friend Class frmMain
 
 		With mS
 			PrintLine(ic, .UserDescription)
-			PrintLine(ic, .ID)
+			' ID reads back the description, so the section type goes in its place.
+			PrintLine(ic, .Descriptor)
 			PrintLine(ic, .Shape)
 			PrintLine(ic, .Depth)
 			PrintLine(ic, .Bflange1)
