@@ -25,8 +25,10 @@ Partial Friend Class frmMain
         Else
 
             With S
-                .UserDescription = LineInput(FileNumber).Trim
+                ' ID and UserDescription share one field, so the description is set after the ID.
+                Dim UserDescription As String = LineInput(FileNumber).Trim
                 .ID = LineInput(FileNumber).Trim
+                .UserDescription = UserDescription
                 .Shape = LineInput(FileNumber).Trim
                 .Depth = LineInput(FileNumber).Trim
                 .Bflange1 = LineInput(FileNumber).Trim
