@@ -155,7 +155,8 @@ Partial Friend Class frmMain
 		PrintLine(nFile, "BSEN_1993_6")
 		With _section
 			PrintLine(nFile, .UserDescription)
-			PrintLine(nFile, .ID)
+			' ID reads back the description, so the section type goes in its place.
+			PrintLine(nFile, .Descriptor)
 			PrintLine(nFile, .Shape)
 			PrintLine(nFile, .Depth)
 			PrintLine(nFile, .Bflange1)
@@ -221,8 +222,10 @@ Partial Friend Class frmMain
 		End If
 
 		With S1
-			.UserDescription = LineInput(nFile).Trim
+			' ID and UserDescription share one field, so the description is set after the ID.
+			Dim UserDescription As String = LineInput(nFile).Trim
 			.ID = LineInput(nFile).Trim
+			.UserDescription = UserDescription
 			.Shape = LineInput(nFile).Trim
 			.Depth = LineInput(nFile).Trim
 			.Bflange1 = LineInput(nFile).Trim
