@@ -31,6 +31,50 @@ Public Class FileTests1993
     End Sub
 
     ''' <summary>
+    ''' A job on a section typed in by the user opens again to that section and both shears, and
+    ''' still does once saved again; a library job opened while the user section is in use brings
+    ''' back its own section, though the list still shows it.
+    ''' </summary>
+    <Fact>
+    Public Sub UserSectionJobOpensToItsSectionAndShears()
+        Dim f = MemberCheckTests1993.OpenMain()
+        f.lstSections.SelectedItem = "UB 254x146x31"
+        Ui.Pump()
+        Dim libFile = Ui.FileIn("tk009_library.dat")
+        Ui.WithFile(f.dlgSave, libFile, Sub() f.mnuSave.PerformClick())
+        f.cmdUserSection.PerformClick()
+        Ui.Pump()
+        Dim u = Application.OpenForms.OfType(Of BS_EN_1993_2005.frmUserSection)().Single()
+        u.cboPreviousSections.Text = "Girder 600x300"
+        u.txtIn_1.Text = "600"
+        u.txtIn_2.Text = "300"
+        u.txtIn_3.Text = "20"
+        u.txtIn_4.Text = "12"
+        u.cmdFinished_1.PerformClick()
+        f.txtInput_10.Text = "20"
+        f.txtShearVy.Text = "35"
+        Ui.Pump()
+        Dim userFile = Ui.FileIn("tk009_user.dat")
+        Ui.WithFile(f.dlgSave, userFile, Sub() f.mnuSave.PerformClick())
+
+        Ui.WithFile(f.dlgOpen, libFile, Sub() f.mnuOpen.PerformClick())
+        Assert.Equal("UB 254x146x31", f.SectionObject.ID.Trim())
+        Dim reopened = Ui.WithFile(f.dlgOpen, userFile, Sub() f.mnuOpen.PerformClick())
+        Assert.DoesNotContain(reopened.Texts, Function(t) t.StartsWith("ERROR"))
+        Assert.Equal("Girder 600x300", f.SectionObject.UserDescription)
+        Assert.Equal(600.0, f.SectionObject.Depth)
+        Assert.Equal(20.0, Val(f.txtInput_10.Text))
+        Assert.Equal(35.0, Val(f.txtShearVy.Text))
+
+        Ui.WithFile(f.dlgSave, userFile, Sub() f.mnuSave.PerformClick())
+        Ui.WithFile(f.dlgOpen, libFile, Sub() f.mnuOpen.PerformClick())
+        Ui.WithFile(f.dlgOpen, userFile, Sub() f.mnuOpen.PerformClick())
+        Assert.Equal("Girder 600x300", f.SectionObject.UserDescription)
+        u.Close()
+        f.Close()
+    End Sub
+
+    ''' <summary>
     ''' The continuous beam, two 6 m spans under 10 kN/m, saved and opened again in a new beam form
     ''' through its File menu: both spans' loads come back, so the moments stay -wL²/8 = -45.00
     ''' over the middle support and 9wL²/128 = 25.31 in the spans.

@@ -131,6 +131,32 @@ Public Class RunwayBeamTests
         g.Close()
     End Sub
 
+    ''' <summary>A job on a section typed in by the user opens again under its name, with no error.</summary>
+    <Fact>
+    Public Sub UserSectionJobOpensAgainUnderItsName()
+        Dim file = Ui.FileIn("runway_user.dat")
+        Dim f = OpenWith("UB 356x171x51", "30")
+        f.cmdUserSection.PerformClick()
+        Ui.Pump()
+        Dim u = Application.OpenForms.OfType(Of HoistBSEN1993_6.frmUserSection)().Single()
+        u.cboPreviousSections.Text = "Girder 600x300"
+        u.txtIn_1.Text = "600"
+        u.txtIn_2.Text = "300"
+        u.txtIn_3.Text = "20"
+        u.txtIn_4.Text = "12"
+        u.cmdFinished_1.PerformClick()
+        Ui.Pump()
+        Ui.WithFile(f.dlgSave, file, Sub() f.mnuSave.PerformClick())
+        u.Close()
+        f.Close()
+
+        Dim g = OpenWith("UB 203x133x25", "5")
+        Dim opened = Ui.WithFile(g.dlgOpen, file, Sub() g.mnuOpen.PerformClick())
+        Assert.DoesNotContain(opened.Texts, Function(t) t.StartsWith("ERROR"))
+        Assert.StartsWith("Girder 600x300   b = 300", g.lblSection.Text)
+        g.Close()
+    End Sub
+
     ''' <summary>
     ''' Table 6.2 (c), flange end not supported, wheel pair 2000 apart, xe = 50: the end length
     ''' 2(m+n)(xe/m + sqrt(1+(xe/m)^2)) is capped at 2 sqrt2 (m+n) + xe once xw >= 2 sqrt2 (m+n) + xe.
