@@ -16,7 +16,7 @@ Partial Friend Class frmMain
         ' Negative or other nonzero values are taken as they are.
         If Val(strTemp) = 0 Then
             mGammaM0 = 1.0
-            SaveSetting("EC3_2005", "NAD", "GammaM0", CStr(mGammaM0))
+            SaveSetting("EC3_2005", "NAD", "GammaM0", mGammaM0.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             ' Val reads only the leading number and always uses a period as the decimal mark,
             ' whatever the locale. For example, "1.05" gives 1.05, "1,05" gives 1 and "abc" gives
@@ -27,7 +27,7 @@ Partial Friend Class frmMain
         strTemp = GetSetting("EC3_2005", "NAD", "GammaM1")
         If Val(strTemp) = 0 Then
             mGammaM1 = 1.0
-            SaveSetting("EC3_2005", "NAD", "GammaM1", CStr(mGammaM1))
+            SaveSetting("EC3_2005", "NAD", "GammaM1", mGammaM1.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mGammaM1 = Val(strTemp)
         End If
@@ -35,7 +35,7 @@ Partial Friend Class frmMain
         strTemp = GetSetting("EC3_2005", "NAD", "GammaM5")
         If Val(strTemp) = 0 Then
             mGammaM5 = 1.0
-            SaveSetting("EC3_2005", "NAD", "GammaM5", CStr(mGammaM5))
+            SaveSetting("EC3_2005", "NAD", "GammaM5", mGammaM5.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mGammaM5 = Val(strTemp)
         End If
@@ -46,7 +46,7 @@ Partial Friend Class frmMain
             ' This default applies only when the stored value is missing or zero, by the same rule
             ' as the gamma factors above.
             mNeta = 1.2
-            SaveSetting("EC3_2005", "NAD", "Neta", CStr(mNeta))
+            SaveSetting("EC3_2005", "NAD", "Neta", mNeta.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mNeta = Val(strTemp)
         End If
@@ -57,7 +57,7 @@ Partial Friend Class frmMain
             ' There are four imperfection factors, for buckling curves a to d. Each is read and
             ' defaulted on its own, so one bad entry does not reset the others.
             mAlphaLT_a = 0.21
-            SaveSetting("EC3_2005", "NAD", "aLT_a", CStr(mAlphaLT_a))
+            SaveSetting("EC3_2005", "NAD", "aLT_a", mAlphaLT_a.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_a = Val(strTemp)
         End If
@@ -65,7 +65,7 @@ Partial Friend Class frmMain
         strTemp = GetSetting("EC3_2005", "NAD", "aLT_b")
         If Val(strTemp) = 0 Then
             mAlphaLT_b = 0.34
-            SaveSetting("EC3_2005", "NAD", "aLT_b", CStr(mAlphaLT_b))
+            SaveSetting("EC3_2005", "NAD", "aLT_b", mAlphaLT_b.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_b = Val(strTemp)
         End If
@@ -73,7 +73,7 @@ Partial Friend Class frmMain
         strTemp = GetSetting("EC3_2005", "NAD", "aLT_c")
         If Val(strTemp) = 0 Then
             mAlphaLT_c = 0.49
-            SaveSetting("EC3_2005", "NAD", "aLT_c", CStr(mAlphaLT_c))
+            SaveSetting("EC3_2005", "NAD", "aLT_c", mAlphaLT_c.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_c = Val(strTemp)
         End If
@@ -81,7 +81,7 @@ Partial Friend Class frmMain
         strTemp = GetSetting("EC3_2005", "NAD", "aLT_d")
         If Val(strTemp) = 0 Then
             mAlphaLT_d = 0.76
-            SaveSetting("EC3_2005", "NAD", "aLT_d", CStr(mAlphaLT_d))
+            SaveSetting("EC3_2005", "NAD", "aLT_d", mAlphaLT_d.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Else
             mAlphaLT_d = Val(strTemp)
         End If
