@@ -356,7 +356,7 @@ Public Class ToolFormsTests19902
         KeepingNadSettings(
             Sub()
                 Try
-                    DeleteSetting("EC3_2005", "NAD", "Neta")
+                    If GetSetting("EC3_2005", "NAD", "Neta", "") <> "" Then DeleteSetting("EC3_2005", "NAD", "Neta")
                     Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
                     Dim f = MemberCheckTests19902.OpenMain()
                     f.lstSections.SelectedItem = "UB 203x133x25"

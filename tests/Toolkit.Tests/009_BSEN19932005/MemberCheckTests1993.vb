@@ -67,6 +67,25 @@ Public Class MemberCheckTests1993
     End Sub
 
     ''' <summary>
+    ''' On a machine whose decimal mark is a comma, the start stores the default eta so that it
+    ''' reads back as 1.2, not 1.
+    ''' </summary>
+    <Fact>
+    Public Sub DefaultNetaIsStoredReadablyInACommaLocale()
+        Dim kept = GetSetting("EC3_2005", "NAD", "Neta", "")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        If kept <> "" Then DeleteSetting("EC3_2005", "NAD", "Neta")
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            OpenMain().Close()
+            Assert.Equal(1.2, Val(GetSetting("EC3_2005", "NAD", "Neta", "")))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            If kept = "" Then DeleteSetting("EC3_2005", "NAD", "Neta") Else SaveSetting("EC3_2005", "NAD", "Neta", kept)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The partial factor gamma M5 set on the NAD settings screen is still there after the program
     ''' starts again: the settings screen shows the stored 1.25, not a 1.0 default.
     ''' </summary>
