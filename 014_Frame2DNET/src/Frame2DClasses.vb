@@ -568,10 +568,10 @@ Friend Class CMember
     End Property
     Public Property cMz() As Double '  the moment amplification factor
         Get
-            cMz = m_Cmx
+            cMz = m_Cmz
         End Get
         Set(ByVal Value As Double)
-            m_Cmx = Value
+            m_Cmz = Value
         End Set
     End Property
     Public Property Fy() As Double
