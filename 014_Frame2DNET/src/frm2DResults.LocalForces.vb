@@ -254,10 +254,10 @@ Partial Friend Class frm2DResults
 			End If
 		Else
 			If LD.X_Y = "X" Then
-				Wa = 0
-				Wb = 0
 				Wxa = Wa
 				Wxb = Wb
+				Wa = 0
+				Wb = 0
 			Else
 				Wxa = 0
 				Wxb = 0
