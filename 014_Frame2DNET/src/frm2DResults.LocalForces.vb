@@ -231,20 +231,20 @@ Partial Friend Class frm2DResults
 		If LD.G_L = "G" Then
 			If LD.X_Y = "X" Then
 				' For a global X load the intensity is scaled by (Ly/L2)*|Ly/L2|, and Wxa is taken
-				' from the already scaled Wa. E.g. Lx = 3, Ly = 4, Wa = 10 gives Wa = -6.4 and Wxa
-				' = -3.072.
-				Wa = (-Wa * (Ly / L2)) * (System.Math.Abs(Ly / L2))
-				Wb = (-Wb * (Ly / L2)) * (System.Math.Abs(Ly / L2))
+				' from the load before that scaling. E.g. Lx = 3, Ly = 4, Wa = 10 gives Wa = -6.4
+				' and Wxa = 4.8.
 				Wxa = (Wa * System.Math.Abs(Ly / L2)) * (Lx / L2)
 				Wxb = (Wb * System.Math.Abs(Ly / L2)) * (Lx / L2)
+				Wa = (-Wa * (Ly / L2)) * (System.Math.Abs(Ly / L2))
+				Wb = (-Wb * (Ly / L2)) * (System.Math.Abs(Ly / L2))
 			Else
 				' A vertical member (Lx = 0) takes no global Y distributed load, which also keeps
 				' |Lx| out of the divisor.
 				If Lx <> 0 Then
-					Wa = (Wa * Lx / System.Math.Abs(Lx)) * System.Math.Pow(Lx / L2, 2)
-					Wb = (Wb * Lx / System.Math.Abs(Lx)) * System.Math.Pow(Lx / L2, 2)
 					Wxa = Wa * System.Math.Abs(Lx / L2) * Ly / L2
 					Wxb = Wb * System.Math.Abs(Lx / L2) * Ly / L2
+					Wa = (Wa * Lx / System.Math.Abs(Lx)) * System.Math.Pow(Lx / L2, 2)
+					Wb = (Wb * Lx / System.Math.Abs(Lx)) * System.Math.Pow(Lx / L2, 2)
 				Else
 					Wa = 0
 					Wb = 0
