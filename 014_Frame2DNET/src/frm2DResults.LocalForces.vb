@@ -660,7 +660,7 @@ Partial Friend Class frm2DResults
 	
 	Public Sub mnuScreen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 		' shows results form
-		Dim Index As Short
+		Dim Index As Short = Array.IndexOf(New Object() {_mnuScreen_0, _mnuScreen_1, _mnuScreen_2}, eventSender)
 		
 		' Every screen change except code check clears BMD_plotted so results recompute on return.
 		' Code check computes the results first.
