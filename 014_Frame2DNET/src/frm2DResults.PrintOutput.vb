@@ -4,7 +4,7 @@ Partial Class frm2DResults
   Public Sub ViewProperties(ByVal eventSender As System.Object,
                         ByVal eventArgs As System.EventArgs)
 
-    Dim kdx As Short
+    Dim kdx As Short = Array.IndexOf(New Object() {mnuViewNodes, mnuViewMembers, mnuViewSupports}, eventSender)
 
     Select Case kdx
       Case 0 ' Nodes
