@@ -18,20 +18,23 @@ Public Class Frame2DJobTests
         Return g.Rows.Count - If(g.AllowUserToAddRows, 1, 0)
     End Function
 
-    ''' <summary>Draws the portal and gives every member the library section.</summary>
-    Private Function Geometry() As frm2DGeometry
+    ''' <summary>Draws the portal (or opens the structure file given) and gives every member the
+    ''' library section.</summary>
+    Private Function Geometry(Optional path As String = Nothing) As frm2DGeometry
+        If path IsNot Nothing Then SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
         Dim f = Frame2D_NET.My.MyProject.Forms.frm2DStructure
         Frame2DUi.StartNew(f)
-        Frame2DUi.DrawPortal(f)
+        If path Is Nothing Then Frame2DUi.DrawPortal(f) Else Frame2DUi.OpenRecent(f.mnuFileM, path)
         Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
         Dim g = Frame2D_NET.My.MyProject.Forms.frm2DGeometry
         Frame2DUi.GiveSection(g.grid_geometry, g.optUnitsmetres, g.lst_sections, "UB 203x133x25")
         Return g
     End Function
 
-    ''' <summary>Loading screen: a UDL of 10 kN/m down the beam, no self weight, then analysis.</summary>
-    Private Function Analysed() As frm2DResults
-        Dim g = Geometry()
+    ''' <summary>Loading screen: a UDL of 10 kN/m down the beam (or another member, axes and end b),
+    ''' no self weight, then analysis.</summary>
+    Private Function Analysed(Optional memb As String = "2", Optional gl As String = "G", Optional xy As String = "Y", Optional b As String = "8", Optional path As String = Nothing) As frm2DResults
+        Dim g = Geometry(path)
         Ui.Dismissing(Sub() g.cmd_to_loading.PerformClick())
         Dim l = Frame2D_NET.My.MyProject.Forms.frm2DLoading
         l.chkSelfWeight.Checked = False
@@ -39,8 +42,8 @@ Public Class Frame2DJobTests
         l.cmdClearNodeLoads.PerformClick()
         Frame2DUi.Click(l.img_memb_load_1, 5, 5)
         Dim row = l.grid_memb_loads.Rows(0)
-        row.Cells(1).Value = "2" : row.Cells(3).Value = "G" : row.Cells(4).Value = "Y"
-        row.Cells(5).Value = "-10" : row.Cells(6).Value = "0" : row.Cells(7).Value = "-10" : row.Cells(8).Value = "8"
+        row.Cells(1).Value = memb : row.Cells(3).Value = gl : row.Cells(4).Value = xy
+        row.Cells(5).Value = "-10" : row.Cells(6).Value = "0" : row.Cells(7).Value = "-10" : row.Cells(8).Value = b
         Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
         Return Frame2D_NET.My.MyProject.Forms.frm2DResults
     End Function
@@ -128,6 +131,50 @@ Public Class Frame2DJobTests
         Dim plot = Ui.Dismissing(Sub() r.cmd_member_plot.PerformClick())
         Assert.Equal("", r.memb_lbl_error.Text)
         Assert.Single(plot.Texts)
+    End Sub
+
+    ''' <summary>A UDL of 10 kN/m along the left column's own axis (local X, down the column): its
+    ''' axial force falls by 10 kN/m * 5 m = 50 kN from base to top, and at the top it is the force the
+    ''' analysis gives that end.</summary>
+    <Fact>
+    Public Sub AxialLoadAlongAColumnChangesItsAxialForce()
+        Dim r = Analysed("1", "L", "X", "5")
+        r.txt_memb.Text = "1"
+        Ui.Dismissing(Sub() r.cmd_member_plot.PerformClick())
+        Dim n = mod2D.g2DNpts
+        Assert.Equal(50.0, mod2D.gAxial_plot(1, 0) - mod2D.gAxial_plot(1, n), 3)
+        Assert.Equal(-mod2D.gAxial(1, 2), mod2D.gAxial_plot(1, n), 3)
+    End Sub
+
+    ''' <summary>The portal with its right column raised to 11 m, so the beam climbs 6 m over 8 m (10 m
+    ''' long, cos 0.8, sin 0.6), under 10 kN/m down (global Y) along it: 10 * 0.8 * 0.6 = 4.8 kN/m
+    ''' acts along the beam, so its axial force changes by 48 kN and ends at the analysis's end force.</summary>
+    <Fact>
+    Public Sub GravityLoadOnASlopingBeamChangesItsAxialForce()
+        Dim path = Frame2DUi.WritePortalFile()
+        Dim lines = IO.File.ReadAllLines(path)
+        Dim k = Array.FindIndex(lines, Function(t) t.Trim() = "Nodes") + 3
+        lines(k) = lines(k).Replace("5.000", "11.000")
+        IO.File.WriteAllLines(path, lines)
+        Dim r = Analysed("2", "G", "Y", "10", path)
+        r.txt_memb.Text = "2"
+        Ui.Dismissing(Sub() r.cmd_member_plot.PerformClick())
+        Dim n = mod2D.g2DNpts
+        Assert.Equal(48.0, mod2D.gAxial_plot(2, 0) - mod2D.gAxial_plot(2, n), 3)
+        Assert.Equal(-mod2D.gAxial(2, 2), mod2D.gAxial_plot(2, n), 3)
+    End Sub
+
+    ''' <summary>The results screen's View properties and Go to screen handlers act on the item
+    ''' chosen: members lists the member properties, geometry opens the member screen.</summary>
+    <Fact>
+    Public Sub ResultsMenuHandlersFollowTheChosenItem()
+        Dim r = Analysed()
+        Ui.Dismissing(Sub() r.ViewProperties(r.mnuViewMembers, EventArgs.Empty))
+        Assert.Equal(" Member properties", Frame2D_NET.My.MyProject.Forms.frmDisplay.Text)
+        r.mnuScreen_Click(r._mnuScreen_1, EventArgs.Empty)
+        Ui.Pump()
+        Assert.True(Frame2D_NET.My.MyProject.Forms.frm2DGeometry.Visible)
+        Assert.False(Frame2D_NET.My.MyProject.Forms.frm2DStructure.Visible)
     End Sub
 
     <Fact>
