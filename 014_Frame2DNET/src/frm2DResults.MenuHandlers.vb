@@ -62,16 +62,19 @@ Partial Friend Class frm2DResults
 	Private Sub _mnuScreen_0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _mnuScreen_0.Click
         ' The target screen is shown before this one closes.
         frm2DStructure.Show()
+        mToLoading = True ' not the program's end
         Me.Close()
     End Sub
 	
 	Private Sub _mnuScreen_1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _mnuScreen_1.Click
         frm2DGeometry.Show()
+        mToLoading = True ' not the program's end
         Me.Close()
     End Sub
 	
 	Private Sub _mnuScreen_2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _mnuScreen_2.Click
         frm2DLoading.Show()
+        mToLoading = True ' not the program's end
         Me.Close()
     End Sub
 	
