@@ -177,6 +177,17 @@ Public Class Frame2DJobTests
         Assert.False(Frame2D_NET.My.MyProject.Forms.frm2DStructure.Visible)
     End Sub
 
+    ''' <summary>Results screen, Go to screen > Loading: the loading screen opens and the program goes on
+    ''' (the results screen closes, not the program).</summary>
+    <Fact>
+    Public Sub GoToScreenLoadingKeepsTheProgramRunning()
+        Dim r = Analysed()
+        r._mnuScreen_2.PerformClick()
+        Ui.Pump()
+        Assert.True(r.IsDisposed)
+        Assert.True(Frame2D_NET.My.MyProject.Forms.frm2DLoading.Visible)
+    End Sub
+
     <Fact>
     Public Sub Bs5950CheckPassesTheBeam()
         Dim r = Analysed()
