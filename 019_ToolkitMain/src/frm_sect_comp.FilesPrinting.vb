@@ -455,10 +455,10 @@ Partial Class frm_sect_comp
             Case "metre"
                 scaleFactor = 0.001
             Case "inch"
-                ' For example, a 200 mm flange width becomes 200 × 0.039215688 ≈ 7.84 here.
-                scaleFactor = 0.039215688
+                ' For example, a 200 mm flange width becomes 200 × 0.039370079 ≈ 7.87 here.
+                scaleFactor = 0.039370079
             Case "foot"
-                scaleFactor = 0.0032786885
+                scaleFactor = 0.0032808399
         End Select
 
         Select Case mS.Shape
