@@ -248,7 +248,7 @@ Private Sub PlotSlabBMP()
 
     'scale and center drawing
     'Get the scaling and offset parameters
-    GetPlottingScale(picPlotPiles.Width, 0.15, True, Scale, xoff, yoff)
+    GetPlottingScale(picSlabPlot.Width, 0.15, True, Scale, xoff, yoff)
     'Rebase to the scale and center
     g.TranslateTransform(xoff, yoff)
 
