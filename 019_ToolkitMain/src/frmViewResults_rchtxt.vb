@@ -175,6 +175,7 @@ Public Class frmViewResults_rchtxt
 
     Private Sub m_MruList_OpenFile(file_name As String) Handles m_MruList.OpenFile
         If FileExists(file_name) = True Then
+            If mIsDirty Then SaveChangesQuery()
             Try
                 txtResults.LoadFile(file_name, RichTextBoxStreamType.RichText)
             Catch
