@@ -196,6 +196,43 @@ Public Class ToolTests
         main.Close()
     End Sub
 
+    ''' <summary>UB 203x133x25 taken in inches: its three plates give A = 2 x 133.2 x 7.8 +
+    ''' 5.7 x 187.6 = 3147.24 mm2 = 3147.24 / 25.4^2 = 4.88 in2, and Ixx = 22,981,000 mm4 /
+    ''' 25.4^4 = 55.21 in4.</summary>
+    <Fact>
+    Public Sub ComplexSectionOfAStandardSectionInInches()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frm_sect_comp
+        ShowTool(f)
+        f.cmd_std_sect.PerformClick()
+        f.cboUnits.SelectedIndex = f.cboUnits.Items.IndexOf("inch")
+        f.lst_sections.SelectedIndex = f.lst_sections.Items.IndexOf("UB 203x133x25")
+        Assert.Equal("4.88", f.lbl_out_0.Text)
+        Assert.Equal("55.21", f.lbl_out_1.Text)
+        f.Close()
+        main.Close()
+    End Sub
+
+    ''' <summary>Text saved from the editor, more typed, then the saved file picked from the recent
+    ''' files: the editor asks whether to save the typed text before the file replaces it.</summary>
+    <Fact>
+    Public Sub EditorAsksToSaveTypedTextBeforeOpeningARecentFile()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frmViewResults_rchtxt
+        ShowTool(f)
+        f.txtResults.Text = "saved text"
+        Dim recent = TempFile("recent.txt")
+        Ui.WithFile(f.dlgFileSave, recent, Sub() f.mnuSaveAs.PerformClick())
+        f.txtResults.Text = "typed"
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtResults, {New KeyEventArgs(Keys.D)})
+        Dim item = f.mnuRecentFiles.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text.Contains("tk019_recent.txt"))
+        Dim asked = Ui.Dismissing(Sub() item.PerformClick(), DialogResult.No)
+        Assert.Contains(asked.Texts, Function(t) t.Contains("save changes"))
+        Assert.Equal("saved text", f.txtResults.Text.Trim())
+        f.Close()
+        main.Close()
+    End Sub
+
     ''' <summary>1 ft = 0.0003048 km, shown in the scientific form the inch and yard rows use;
     ''' 100 ton/ft2 (long tons, 2240 lb) = 224,000 psf = 1,555.556 psi = 1.556 ksi.</summary>
     <Fact>

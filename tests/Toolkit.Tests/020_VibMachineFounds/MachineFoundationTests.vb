@@ -176,6 +176,39 @@ Namespace VibMachineFoundation
             End Try
         End Sub
 
+        ''' <summary>A 10 x 10 slab with a corner at the origin: its plot is scaled and centred in the
+        ''' slab's own picture, so the square's two sides sit the same distance in from its edges.</summary>
+        <Fact>
+        Public Sub SlabPlotIsCentredInItsPicture()
+            Dim f = Start()
+            Try
+                f.tabMain.SelectedTab = f._tabMain_TabPage2
+                f.optSlabDims_0.Checked = True            ' Length, then Coordinates, as a user picks it
+                f.optSlabDims_1.Checked = True
+                Dim xy = {f.txtSlabCoord_0, f.txtSlabCoord_1, f.txtSlabCoord_2, f.txtSlabCoord_3,
+                          f.txtSlabCoord_4, f.txtSlabCoord_5, f.txtSlabCoord_6, f.txtSlabCoord_7}
+                Dim values = {"0", "0", "10", "0", "10", "10", "0", "10"}
+                For i = 0 To 7
+                    xy(i).Text = values(i)
+                Next
+                Pump()
+                f.cmdSlabPlot.PerformClick()
+                Dim bmp = CType(f.picSlabPlot.Image, Bitmap)
+                ' the square's sides: the columns drawn dark over most of the square's height
+                Dim sides As New List(Of Integer)
+                For x = 0 To bmp.Width - 1
+                    Dim dark = 0
+                    For y = 0 To bmp.Height - 1
+                        If bmp.GetPixel(x, y).R < 160 Then dark += 1
+                    Next
+                    If dark > bmp.Width / 4 Then sides.Add(x)
+                Next
+                Assert.InRange((sides.Min() + sides.Max()) / 2 - bmp.Width / 2, -1, 1)
+            Finally
+                f.Close()
+            End Try
+        End Sub
+
         <Fact>
         Public Sub UnitsHelpAndDefinitions()
             Dim f = Start()
