@@ -163,14 +163,15 @@ Partial Friend Class frm2DResults
                     End If
                 End If
             Else 'globally defined loads are at the same angle as defined locally
-                ' A local X load gives nothing in this routine. For a local Y load, w1c and w2c
-                ' keep val1 and val2, and there is no axial part.
+                ' A local X load is wholly axial: P and Pe take val1 and val2, and there is no
+                ' transverse part. For a local Y load, w1c and w2c keep val1 and val2, and there is
+                ' no axial part.
                 If .X_Y = "X" Then
                     w1c = 0
                     w2c = 0
                     'Uniformly varrying w limits are both 0 for linear varrying w
-                    P = w1c
-                    Pe = w2c
+                    P = .val1
+                    Pe = .val2
                 Else
                     P = 0
                     Pe = 0
