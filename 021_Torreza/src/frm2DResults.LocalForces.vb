@@ -136,13 +136,13 @@ Partial Friend Class frm2DResults
             If .G_L = "G" Then
                 If .X_Y = "X" Then
                     ' Both factors are Ly/P2, one signed and one not, so the result keeps the sign
-                    ' of Ly. Example Lx=3, Ly=4, P2=5: w1c = -val1*0.64, and P = w1c*0.8*0.6.
+                    ' of Ly. Example Lx=3, Ly=4, P2=5: w1c = -val1*0.64, and P = val1*0.8*0.6.
                     w1c = -w1c * (Ly / P2) * System.Math.Abs(Ly / P2)
                     w2c = -w2c * (Ly / P2) * System.Math.Abs(Ly / P2)
 
                     'Above g_z,max ignored and replaced as hinged for the moment definition
-                    P = w1c * System.Math.Abs(Ly / P2) * (Lx / P2)
-                    Pe = w2c * System.Math.Abs(Ly / P2) * (Lx / P2)
+                    P = .val1 * System.Math.Abs(Ly / P2) * (Lx / P2)
+                    Pe = .val2 * System.Math.Abs(Ly / P2) * (Lx / P2)
                 Else
                     ' Lx/Abs(Lx) is the sign of Lx, so a vertical member would give 0/0. Instead
                     ' it takes no load from a global Y load.
@@ -152,8 +152,8 @@ Partial Friend Class frm2DResults
                         w2c = w2c * Lx / System.Math.Abs(Lx) * System.Math.Pow((Lx / P2), 2)
 
                         'Above g_z,max ignored and replaced as hinged for the moment definition
-                        P = w1c * System.Math.Abs(Lx / P2) * Ly / P2
-                        Pe = w2c * System.Math.Abs(Lx / P2) * Ly / P2
+                        P = .val1 * System.Math.Abs(Lx / P2) * Ly / P2
+                        Pe = .val2 * System.Math.Abs(Lx / P2) * Ly / P2
 
                     Else
                         w1c = 0
