@@ -145,7 +145,7 @@ Partial Friend Class frm2DResults
                     Pe = .val2 * System.Math.Abs(Ly / P2) * (Lx / P2)
                 Else
                     ' Lx/Abs(Lx) is the sign of Lx, so a vertical member would give 0/0. Instead
-                    ' it takes no load from a global Y load.
+                    ' it takes a global Y load wholly along its axis, as the analysis does.
                     If Lx <> 0 Then
 
                         w1c = w1c * Lx / System.Math.Abs(Lx) * System.Math.Pow((Lx / P2), 2)
@@ -158,8 +158,8 @@ Partial Friend Class frm2DResults
                     Else
                         w1c = 0
                         w2c = 0
-                        P = 0
-                        Pe = 0
+                        P = .val1 * Ly / P2
+                        Pe = .val2 * Ly / P2
                     End If
                 End If
             Else 'globally defined loads are at the same angle as defined locally
