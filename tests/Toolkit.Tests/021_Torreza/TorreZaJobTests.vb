@@ -541,6 +541,40 @@ Public Class TorreZaJobTests
         Next
     End Sub
 
+    ''' <summary>The portal, no self weight, its right column raised to 11 m so the beam climbs 6 m
+    ''' over 8 m (10 m long, cos 0.8, sin 0.6), with 10 kN/m down the left column (local X), on the beam
+    ''' and on the right column (global Y): the left column's axial force changes by 50 kN, the beam's
+    ''' by 10 * 0.8 * 0.6 * 10 = 48 kN, the right column's by 110 kN, and each ends at the analysis's
+    ''' end force.</summary>
+    <Fact>
+    Public Sub LoadsAlongTheColumnsAndASlopingBeamChangeTheirAxialForce()
+        Dim path = Frame2DUi.WritePortalFile()
+        mFile = path
+        Dim lines = IO.File.ReadAllLines(path).ToList()
+        Dim k = lines.FindIndex(Function(t) t.Trim() = "Nodes") + 3
+        lines(k) = lines(k).Replace("5.000", "11.000")
+        lines.Insert(1, "SW  FALSE     7850      1         1")
+        lines.Add("    Member loads")
+        lines.Add("1          U     LX     -10       0         -10       5")
+        lines.Add("2          U     GY     -10       0         -10       10")
+        lines.Add("3          U     GY     -10       0         -10       11")
+        IO.File.WriteAllLines(path, lines)
+        Dim f = OpenRecentFile(path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Ui.Dismissing(Sub() Torreza.My.MyProject.Forms.frm2DLoading.cmd_analyse.PerformClick())
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        r.txt_memb.Text = "2"
+        Ui.Dismissing(Sub() r.cmd_member_plot.PerformClick())
+        Dim n = mod2D.g2DNpts
+        Assert.Equal(50.0, Math.Abs(mod2D.gAxial_plot(1, 0) - mod2D.gAxial_plot(1, n)), 3)
+        Assert.Equal(-mod2D.gAxial(1, 2), mod2D.gAxial_plot(1, n), 3)
+        Assert.Equal(48.0, Math.Abs(mod2D.gAxial_plot(2, 0) - mod2D.gAxial_plot(2, n)), 3)
+        Assert.Equal(-mod2D.gAxial(2, 2), mod2D.gAxial_plot(2, n), 3)
+        Assert.Equal(110.0, Math.Abs(mod2D.gAxial_plot(3, 0) - mod2D.gAxial_plot(3, n)), 3)
+        Assert.Equal(-mod2D.gAxial(3, 2), mod2D.gAxial_plot(3, n), 3)
+    End Sub
+
     ''' <summary>The results screen's go-to-screen and view-properties handlers act on the item
     ''' chosen: Members lists the member properties, Loading shows the loading screen.</summary>
     <Fact>
