@@ -269,9 +269,11 @@ Partial Friend Class frmMain
         End Get
         Set(value As cSectionProperties)
             mS = value
-            ' Any unit other than "mm" is passed through the "in_mm" conversion before the check
-            ' runs.
-            If mS.Units <> "mm" Then
+            ' A section in metres is passed through the "m_mm" conversion and any other unit
+            ' than "mm" through the "in_mm" conversion before the check runs.
+            If mS.Units = "m" Then
+                Call mS.ConvertUnits("m_mm")
+            ElseIf mS.Units <> "mm" Then
                 Call mS.ConvertUnits("in_mm")
             End If
             Call PassInputData()
