@@ -84,7 +84,7 @@ Partial Friend Class frmMain
         Dim sDefault As String
         sDefault = "British"
 
-        S = GetSetting("BSEN_19907", "Sectionfile", "datafile", sDefault)
+        S = GetSetting("BSEN_19902", "Sectionfile", "datafile", sDefault)
 
         ' The placeholder text stored by the section-file picker is not a real file, so it falls
         ' back to the built-in "British" set.
