@@ -68,4 +68,22 @@ Public Class FileTests19902
         s.Close()
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub ChosenSectionFileIsTheOneTheNextStartShows()
+        Dim f = MemberCheckTests19902.OpenMain()
+        f.Combo_sect.Text = "European"
+        Ui.Pump()
+        f.Close()
+        Ui.Pump()
+        f = MemberCheckTests19902.OpenMain()
+        Dim shown = f.Combo_sect.Text
+        ' The other tests start from the British sections.
+        f.Combo_sect.Text = "British"
+        Ui.Pump()
+        f.Close()
+        Ui.Pump()
+        Assert.Equal("European", shown)
+    End Sub
+
 End Class
