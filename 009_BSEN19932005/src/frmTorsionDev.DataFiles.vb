@@ -346,12 +346,12 @@ Partial Public Class frmTorsionDev
         End If
 
         ' FileRead decides on the file layout from this first line: "***" marks a user-entered Fy,
-        ' and "v1" means a grade index and a Cmz line follow.
+        ' saved in place of the grade index, and "v1" means a grade index and a Cmz line follow.
         PrintLine(iFile, cEC3ver)
 
         ' The lines below must stay in the order FileRead reads them: section file, two section
-        ' lines, grade index, C1, C2, Lb, Cmz, load case, torque, alpha L, span, then X, M and V
-        ' for each grid row.
+        ' lines, grade index or user Fy, C1, C2, Lb, Cmz, load case, torque, alpha L, span, then X,
+        ' M and V for each grid row.
         PrintLine(iFile, cboSectionFile.Text)
         With mS
             PrintLine(iFile, .UserDescription)
@@ -359,7 +359,11 @@ Partial Public Class frmTorsionDev
 
         End With
 
-        PrintLine(iFile, lstSteelGrade.SelectedIndex)
+        If mIsUserFy Then
+            PrintLine(iFile, mFy)
+        Else
+            PrintLine(iFile, lstSteelGrade.SelectedIndex)
+        End If
 
         PrintLine(iFile, mC1LTB)
         PrintLine(iFile, mC2LTB)
@@ -407,7 +411,8 @@ Partial Public Class frmTorsionDev
         Try
 
         strEC3ver = LineInput(iFile)
-        ' Files without "v1" hold Fy as text where the grade index would be, and have no Cmz line.
+        ' Files without "v1" or with "***" hold Fy as text where the grade index would be. Files
+        ' without "v1" have no Cmz line.
         If InStr(strEC3ver, "***") > 0 Then
             IsUserFy = True
         End If
@@ -428,8 +433,10 @@ Partial Public Class frmTorsionDev
         Di = cboSections.Items.IndexOf(sectionTitle)
         cboSections.SelectedIndex = Di
 
-        If isv1Code Then
+        If isv1Code And Not IsUserFy Then
             lstSteelGrade.SelectedIndex = LineInput(iFile).Trim
+            ' An unchanged index raises no SelectedIndexChanged, so a user Fy still set is dropped here.
+            If mIsUserFy Then lstSteelGrade_SelectedIndexChanged(lstSteelGrade, New System.EventArgs)
         Else
             lbl_Fy.Text = LineInput(iFile).Trim
         End If
@@ -440,9 +447,9 @@ Partial Public Class frmTorsionDev
         If isv1Code Then
             txtInput_Cmz.Text = LineInput(iFile)
         End If
-        ' With a user Fy the value comes from the current mFy and is not read from the file.
+        ' A user Fy is the value read from the file into lbl_Fy.
         If IsUserFy Then
-            txt_Fy.Text = mFy
+            txt_Fy.Text = lbl_Fy.Text
             lblGrade.Text = ""
         ElseIf isv1Code = False Then  'old v0 codes
             mFy = Val(lbl_Fy.Text)
