@@ -1231,6 +1231,9 @@ Friend Class cCSA_S16_09
                 AddCalcDetails("I or [  (13.5) Mrx-x = " & Format(mMrx, "0.00") & "   = " & Format(mMrx * mcvM, "0.00 "))
             Else
                 Sec_13_6_xx(Mp_xx, My_xx)    '13.6 laterally unsupported
+                ' 14.3.4 Mr' = Mr times the web factor. At Lb = 0, fnc_13_5_I has already reduced
+                ' a class 4 web by 13.5 (c) (ii).
+                mMrx = mMrx * mMrx_factor
             End If
 
 
