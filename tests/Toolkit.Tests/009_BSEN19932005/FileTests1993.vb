@@ -114,4 +114,39 @@ Public Class FileTests1993
         b.Close()
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' Torsion jobs saved with a grade and with Fy typed in as 300, opened in a fresh torsion screen:
+    ''' the typed Fy comes back, and the grade job opened after it takes its grade's Fy again.
+    ''' </summary>
+    <Fact>
+    Public Sub TorsionJobKeepsItsTypedFy()
+        Dim f = MemberCheckTests1993.OpenMain()
+        f.mnuTorsionToSCIP385.PerformClick()
+        Ui.Pump()
+        Dim t = Application.OpenForms.OfType(Of BS_EN_1993_2005.frmTorsionDev)().Last()
+        t.cboSections.SelectedIndex = 3
+        t.lstSteelGrade.SelectedIndex = 0
+        Ui.Pump()
+        Dim gradeFy = t.lbl_Fy.Text
+        Dim gradeFile = Ui.FileIn("tk009_torsion_grade.dat")
+        Ui.WithFile(t.dlgSave, gradeFile, Sub() t.mnuSave.PerformClick())
+        t.txt_Fy.Text = "300"
+        Ui.Pump()
+        Dim userFile = Ui.FileIn("tk009_torsion_fy.dat")
+        Ui.WithFile(t.dlgSave, userFile, Sub() t.mnuSave.PerformClick())
+        t.Close()
+
+        f.mnuTorsionToSCIP385.PerformClick()
+        Ui.Pump()
+        t = Application.OpenForms.OfType(Of BS_EN_1993_2005.frmTorsionDev)().Last()
+        Ui.WithFile(t.dlgOpen, userFile, Sub() t.mnuOpen.PerformClick())
+        Assert.Equal(300.0, Val(t.txt_Fy.Text))
+        Assert.Equal(300.0, Val(t.lbl_Fy.Text))
+        Ui.WithFile(t.dlgOpen, gradeFile, Sub() t.mnuOpen.PerformClick())
+        Assert.Equal(gradeFy, t.lbl_Fy.Text)
+        Assert.Equal("", t.txt_Fy.Text)
+        t.Close()
+        f.Close()
+    End Sub
 End Class
