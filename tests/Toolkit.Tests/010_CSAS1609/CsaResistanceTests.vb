@@ -83,5 +83,39 @@ Namespace CsaS1609
                 f.Close()
             End Try
         End Sub
+
+        ''' <summary>
+        ''' A 1200 deep girder with a 6 mm web, 3 m unbraced: under 2000 kNm its web exceeds the
+        ''' 14.3.4 limit and the details give Mr' = Mr [factor]; Mrx shown is Mrx under 100 kNm (no
+        ''' reduction, same 13.6 Mr) times that factor.
+        ''' </summary>
+        <Fact>
+        Public Sub SlenderWebGirderUnbracedTakesTheWebReduction()
+            Dim f = CsaMemberTests.Start()
+            Try
+                Dim fname = Ui.FileIn("tk010_girder6.dat")
+                IO.File.WriteAllLines(fname, {"W1200X300G      1200.0 300.0  6.0 20.0"})
+                Ui.WithFile(f.dlgOpen, fname, Sub() f.Combo_sect.Text = "Your data file")
+                Pump()
+                f.lstSections.SelectedIndex = 0
+                Pump()
+                CsaMemberTests.Loads(f, "3000", "0", "100")
+                Dim mr = Val(f.lbl_Mx_dat.Text.Replace(",", ""))
+                CsaMemberTests.Loads(f, "3000", "0", "2000")
+                Dim reduced = Val(f.lbl_Mx_dat.Text.Replace(",", ""))
+                f.cmdMoreData.PerformClick()
+                Pump()
+                Dim cd = Application.OpenForms.OfType(Of CSA_S16_09.frmCodeData)().Last()
+                Dim m = System.Text.RegularExpressions.Regex.Match(cd.txtData.Text, "Mr' = Mr \[ ([0-9.]+) \]")
+                cd.Close()
+                Assert.True(m.Success)
+                Assert.True(Val(m.Groups(1).Value) < 1)
+                Assert.Equal(Val(m.Groups(1).Value), reduced / mr, 2)
+            Finally
+                f.Combo_sect.Text = "American"
+                Pump()
+                f.Close()
+            End Try
+        End Sub
     End Class
 End Namespace
