@@ -465,7 +465,7 @@ Partial Friend Class frm2DResults
             .DrawImage(Me.pic_plots.Image, rect)
         End With
     End Sub
-    Private Sub cmdMemberDescr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdMemberDescr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdMemberDescr_0.Click, cmdMemberDescr_1.Click
         Dim index As Short = Array.IndexOf(New Object() {cmdMemberDescr_0, cmdMemberDescr_1}, eventSender)
         Dim mChecked As Boolean
         Select Case index
