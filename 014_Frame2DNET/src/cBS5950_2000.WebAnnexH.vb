@@ -49,9 +49,9 @@ Partial Friend Class cBS5950_2000
 
                     '\\\ HOLLOW SECTIONS
                 Case "[]" 'See H.3.4
-                    ' Scales mMxx by 10^6 and divides by EffZyy to give a stress that is added to
+                    ' Scales mMxx by 10^6 and divides by EffZxx to give a stress that is added to
                     ' mfax.
-                    Mxx = mMxx * 1000000.0# / mS.EffZyy
+                    Mxx = mMxx * 1000000.0# / mS.EffZxx
                     fcw = (mfax + Mxx) * mS.tweb * (mS.Depth - 2 * mS.Tflange) '/// See H.3.4
                     If (mfax + Mxx) >= 0 Then
                         Call fncAnnexH_3_4_1(Mw, fcw, alpha_v, mcElements("3").ClassMajor)
