@@ -43,7 +43,7 @@ Partial Friend Class cBS5950_2000
                 ''In other sections (e.g. rectangular structural hollow sections) the axial 
                 ''compression from the member should be taken to be 0 and axial tension should be taken from the tension member
                 Dim fa, EffAg
-                fa = mMxx * 1000000 / mS.EffZyy
+                fa = mMxx * 1000000 / mS.EffZxx
                 zw = (mfax + fa) * mS.tweb * (mS.Depth - 2 * mS.Tflange)
                 If mfax + fa >= 0 Then
                     ' No Abs is needed here because this branch already requires the combined
