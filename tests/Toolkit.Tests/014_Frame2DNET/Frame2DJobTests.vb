@@ -357,4 +357,46 @@ Public Class Frame2DJobTests
         Next
         Assert.True(checked > 0, report)
     End Sub
+
+    ''' <summary>The portal file with every member a welded 400 x 100 box of 5 mm plate, pushed
+    ''' sideways by 80 kN and loaded down by 200 kN on each column top, BS 5950 checked: the webs
+    ''' (d/t = 390 / 5 = 78) are slender in shear, so Annex H.3 checks them. The first (H.3.4.1) ratio
+    ''' of member 1's base, in the calculation details, is Mw / Mcw + Fcw / Pcw, with Mw = fbx * 195 /
+    ''' 200 * 5 * 390^2 / 6, Mcw = 120 / 78 * 5 / 6 * 390^2 * 275 = 53625000, Pcw = 40 / 78 * 5 * 390 *
+    ''' 275 = 275000 and Fcw = (P / A + Mx / Zxx) * 5 * 390: the major-axis moment over the major-axis
+    ''' modulus Zxx = 442204 mm3 (A = 4900 mm2).</summary>
+    <Fact>
+    Public Sub HollowSectionWebCheckTakesTheMajorAxisModulus()
+        Dim path = Frame2DUi.WritePortalFile()
+        Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), "4        0.4       0.1       0.005     0.005", t)).ToList()
+        lines.InsertRange(lines.FindIndex(Function(t) t.Trim() = "* node") + 1, {"2             FX   80", "2             FY   -200", "3             FY   -200"})
+        IO.File.WriteAllLines(path, lines)
+        SaveSetting("EngineersToolkit", "Wave_lastfiles", "FileName1", path)
+        Dim f = Frame2D_NET.My.MyProject.Forms.frm2DStructure
+        Frame2DUi.StartNew(f)
+        Frame2DUi.OpenRecent(f.mnuFileM, path)
+        Ui.Dismissing(Sub() f.cmd_to_geometry.PerformClick())
+        Ui.Dismissing(Sub() Frame2D_NET.My.MyProject.Forms.frm2DGeometry.cmd_to_loading.PerformClick())
+        Ui.Dismissing(Sub() Frame2D_NET.My.MyProject.Forms.frm2DLoading.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Ui.Dismissing(Sub() Frame2D_NET.My.MyProject.Forms.frm2DResults.cmdCodeCheck.PerformClick())
+        Dim c = Frame2D_NET.My.MyProject.Forms.frmCodeCheckIn
+        c.lstCodeToUse.SelectedIndex = 2
+        Ui.Pump()
+        Dim details As New IO.StringWriter
+        Dim listener As New TextWriterTraceListener(details)
+        Trace.Listeners.Add(listener)
+        Try
+            Ui.Dismissing(Sub() c.cmd_code_check.PerformClick())
+        Finally
+            Trace.Listeners.Remove(listener)
+        End Try
+        Dim report = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
+        Dim base = Text.RegularExpressions.Regex.Match(report, "Section 0\s+P = (-?[\d.]+)\s+Mx = (-?[\d.]+)")
+        Dim p = CDbl(Val(base.Groups(1).Value)), mx = CDbl(Val(base.Groups(2).Value))
+        Dim fbx = mx * 1000000.0 / 442204
+        Dim expected = fbx * 195 / 200 * 5 * 390 ^ 2 / 6 / 53625000 + (p * 1000 / 4900 + fbx) * 5 * 390 / 275000
+        Dim ratio = Text.RegularExpressions.Regex.Match(details.ToString(), "first eq = (-?[\d.]+)").Groups(1).Value
+        Assert.NotEqual("", ratio)
+        Assert.Equal(expected, CDbl(Val(ratio)), 1)
+    End Sub
 End Class
