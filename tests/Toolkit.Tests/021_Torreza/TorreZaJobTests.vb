@@ -624,4 +624,60 @@ Public Class TorreZaJobTests
         ed.Dispose()
         Assert.Contains(asked.Texts, Function(t) t.Contains("save changes"))
     End Sub
+
+    ''' <summary>Results screen, member description font box: a font height typed and Cancel
+    ''' pressed closes the box and keeps the height it had (15); typed again and Done pressed, the box
+    ''' closes and takes it.</summary>
+    <Fact>
+    Public Sub FontBoxCancelClosesItAndKeepsTheHeight()
+        Dim l = WaveLoaded()
+        Ui.Dismissing(Sub() l.cmd_analyse.PerformClick(), DialogResult.Yes)
+        Dim r = Torreza.My.MyProject.Forms.frm2DResults
+        Dim height = Function() CInt(GetType(frm2DResults).GetField("mFontHeight", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(r))
+        r.mnuMemberDescrFont.PerformClick()
+        Ui.Pump()
+        r.txtFontInput_1.Text = "30"
+        r.cmdMemberDescr_1.PerformClick()
+        Ui.Pump()
+        Assert.False(r.fraMemberDescr.Visible)
+        Assert.Equal(15, height())
+        r.mnuMemberDescrFont.PerformClick()
+        Ui.Pump()
+        r.cmdMemberDescr_0.PerformClick()
+        Ui.Pump()
+        Assert.False(r.fraMemberDescr.Visible)
+        Assert.Equal(30, height())
+    End Sub
+
+    ''' <summary>The portal with every member a 400 x 100 box of 5 mm plate, pushed sideways by 80 kN
+    ''' and loaded down by 200 kN on each column top, with its wave, BS 5950 checked: the webs (d/t =
+    ''' 390 / 5 = 78) are slender in shear, so Annex H.3 checks them. The first (H.3.4.1) ratio of
+    ''' member 1's base, in the calculation details, is Mw / Mcw + Fcw / Pcw, with Mw = fbx * 195 / 200
+    ''' * 5 * 390^2 / 6, Mcw = 120 / 78 * 5 / 6 * 390^2 * 275 = 53625000, Pcw = 40 / 78 * 5 * 390 * 275
+    ''' = 275000 and Fcw = (P / A + Mx / Zxx) * 5 * 390: the major-axis moment over the major-axis
+    ''' modulus Zxx = 442204 mm3 (A = 4900 mm2).</summary>
+    <Fact>
+    Public Sub HollowSectionWebCheckTakesTheMajorAxisModulus()
+        Dim path = Frame2DUi.WritePortalFile()
+        mFile = path
+        Dim lines = IO.File.ReadAllLines(path).Select(Function(t) If(t.StartsWith("0        0.2032"), "4        0.4       0.1       0.005     0.005", t)).ToList()
+        lines.InsertRange(lines.FindIndex(Function(t) t.Trim() = "* node") + 1, {"2             FX   80", "2             FY   -200", "3             FY   -200"})
+        IO.File.WriteAllLines(path, lines)
+        Dim details As New IO.StringWriter
+        Dim listener As New TextWriterTraceListener(details)
+        Trace.Listeners.Add(listener)
+        Try
+            CodeCheckFile(path, 2)
+        Finally
+            Trace.Listeners.Remove(listener)
+        End Try
+        Dim report = IO.File.ReadAllText(mod_2D_mainW.gs_SaveDir & "codefull.txt")
+        Dim base = Text.RegularExpressions.Regex.Match(report, "Section 0\s+P = (-?[\d.]+)\s+Mx = (-?[\d.]+)")
+        Dim p = CDbl(Val(base.Groups(1).Value)), mx = CDbl(Val(base.Groups(2).Value))
+        Dim fbx = mx * 1000000.0 / 442204
+        Dim expected = fbx * 195 / 200 * 5 * 390 ^ 2 / 6 / 53625000 + (p * 1000 / 4900 + fbx) * 5 * 390 / 275000
+        Dim ratio = Text.RegularExpressions.Regex.Match(details.ToString(), "first eq = (-?[\d.]+)").Groups(1).Value
+        Assert.NotEqual("", ratio)
+        Assert.Equal(expected, CDbl(Val(ratio)), 1)
+    End Sub
 End Class
