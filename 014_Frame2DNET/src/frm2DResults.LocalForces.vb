@@ -238,18 +238,18 @@ Partial Friend Class frm2DResults
 				Wa = (-Wa * (Ly / L2)) * (System.Math.Abs(Ly / L2))
 				Wb = (-Wb * (Ly / L2)) * (System.Math.Abs(Ly / L2))
 			Else
-				' A vertical member (Lx = 0) takes no global Y distributed load, which also keeps
-				' |Lx| out of the divisor.
+				' A vertical member (Lx = 0) takes a global Y distributed load wholly along its axis, as
+				' the analysis does, which also keeps |Lx| out of the divisor.
 				If Lx <> 0 Then
 					Wxa = Wa * System.Math.Abs(Lx / L2) * Ly / L2
 					Wxb = Wb * System.Math.Abs(Lx / L2) * Ly / L2
 					Wa = (Wa * Lx / System.Math.Abs(Lx)) * System.Math.Pow(Lx / L2, 2)
 					Wb = (Wb * Lx / System.Math.Abs(Lx)) * System.Math.Pow(Lx / L2, 2)
 				Else
+					Wxa = Wa * Ly / L2
+					Wxb = Wb * Ly / L2
 					Wa = 0
 					Wb = 0
-					Wxa = 0
-					Wxb = 0
 				End If
 			End If
 		Else
