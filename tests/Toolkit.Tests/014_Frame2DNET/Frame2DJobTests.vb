@@ -399,4 +399,17 @@ Public Class Frame2DJobTests
         Assert.NotEqual("", ratio)
         Assert.Equal(expected, CDbl(Val(ratio)), 1)
     End Sub
+
+    ''' <summary>A UDL of 10 kN/m down (global Y) on the left column, which is vertical: the load runs
+    ''' along its axis, so its axial force changes by 10 kN/m * 5 m = 50 kN from base to top, and at
+    ''' the top it is the force the analysis gives that end.</summary>
+    <Fact>
+    Public Sub GravityLoadOnAColumnChangesItsAxialForce()
+        Dim r = Analysed("1", "G", "Y", "5")
+        r.txt_memb.Text = "1"
+        Ui.Dismissing(Sub() r.cmd_member_plot.PerformClick())
+        Dim n = mod2D.g2DNpts
+        Assert.Equal(50.0, Math.Abs(mod2D.gAxial_plot(1, 0) - mod2D.gAxial_plot(1, n)), 3)
+        Assert.Equal(-mod2D.gAxial(1, 2), mod2D.gAxial_plot(1, n), 3)
+    End Sub
 End Class
