@@ -30,6 +30,7 @@ Partial Friend Class frmBatchAnalysis
         Dim i As Short
         Dim c As Short
         Dim oLoad As cBatchAnalysisLoad
+        Dim seenIDs As New Collection
 
         Call DisplayListError(lstErrors, "CLEAR")
 
@@ -76,6 +77,11 @@ Partial Friend Class frmBatchAnalysis
             If Len(oLoad.LoadID) = 0 Then
                 DisplayListError(lstErrors, "Row " & oLoad.Row_i & ". Load ID not specified")
                 HaveError = True
+            ElseIf seenIDs.Contains(UCase$(Trim$(oLoad.LoadID))) Then
+                DisplayListError(lstErrors, "Row " & oLoad.Row_i & ". Load ID is repeated")
+                HaveError = True
+            Else
+                seenIDs.Add(oLoad.LoadID, UCase$(Trim$(oLoad.LoadID)))
             End If
 
             ' A row needs axial, minor moment or w1 to be non-zero; w2 alone does not count as a
@@ -386,8 +392,8 @@ Partial Friend Class frmBatchAnalysis
 
             End If
 
-            ' The key is the trimmed upper-case ID, so IDs differing only in case or spaces
-            ' collide, and Collection.Add raises on a duplicate key.
+            ' The key is the trimmed upper-case ID; CheckBasicLoads rejects IDs that differ only
+            ' in case or spaces, so each key is new here.
             mcolBasicLoads.Add(oLoad, UCase$(Trim$(oLoad.LoadID)))
 
         Next i
