@@ -760,6 +760,10 @@ Friend Class cAiscWSDUnits
 
         mQsx = 1
         mQsy = 1
+        mflgCX = False : mflgNCX = False : mflgSLX = False
+        mwebCX = False : mwebNCX = False : mwebSLX = False
+        mflgCY = False : mflgNCY = False : mflgSLY = False
+        mwebCY = False : mwebNCY = False : mwebSLY = False
         AddCalcDetails("Compactness about major axis")
 
         With mS
@@ -890,6 +894,7 @@ Friend Class cAiscWSDUnits
         'pure compression, uniform wall thickness
         mQsx = 1
         mQa = 1
+        mflgCX = False : mflgNCX = False : mflgSLX = False
         ' e.g. Fy=36: compact up to D/t 91.7, and an error beyond 361.1.
         If mS.Depth / mS.tweb <= 3300 / mFy Then
             mflgCX = True
