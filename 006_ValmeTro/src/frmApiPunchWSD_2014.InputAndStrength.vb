@@ -618,60 +618,60 @@ Partial Friend Class frmApiPunchWSD_2014
         '
         'unless there are bending loads in the brace, then the values are those given for fax
         '
+        '
+        'brace axial load, moments etc
+        '
+        If mBraceMip <> 0 Or mBraceMop <> 0 Then
+            'bending stress in brace
+            C1_fax = 0.2
+            C2_fax = 0
+            C3_fax = 0.4
+            '
+        ElseIf mBraceAx <> 0 Then
+            'axially loaded brace only
+            Select Case mJointType
+                Case "K"
+                    C1_fax = 0.2
+                    C2_fax = 0.2
+                    C3_fax = 0.3
+                Case "T/Y"
+                    C1_fax = 0.3
+                    C2_fax = 0
+                    C3_fax = 0.8
+                Case "X"
+                    If mBeta <= 0.9 Then
+                        C1_fax = 0.2
+                        C2_fax = 0
+                        C3_fax = 0.5
+                    ElseIf mBeta = 1 Then
+                        'no detail for beta = 1
+                        C1_fax = -0.2
+                        C2_fax = 0
+                        'no detail for beta = 1
+                        C3_fax = 0.2
+                    Else
+                        C1_fax = LinearInterp(0.9, 0.2, 1.0, -0.2, mBeta)
+                        C2_fax = 0
+                        C3_fax = LinearInterp(0.9, 0.5, 1.0, 0.2, mBeta)
+                    End If
+                Case Else
+                    C1_fax = 0.2
+                    C2_fax = 0
+                    C3_fax = 0.4
+            End Select
+            '
+        Else
+            'no brace load for bending or load or axial load, but presumably a chord load
+            C1_fax = 0.2
+            C2_fax = 0.2
+            C3_fax = 0.4
+            AddCalcDetails("No brace loads, let C1 = 0.2   C2 = 0.2  C3 = 0.4 ")
+            '
+        End If
+        'output details
+        AddCalcDetails("Joint type  = " & mJointType)
+        AddCalcDetails("C1  = " & C1_fax & "    C2 = " & C2_fax & "   C3 = " & C3_fax)
         If mUserSetA = False Then
-            '
-            'brace axial load, moments etc
-            '
-            If mBraceMip <> 0 Or mBraceMop <> 0 Then
-                'bending stress in brace
-                C1_fax = 0.2
-                C2_fax = 0
-                C3_fax = 0.4
-                '
-            ElseIf mBraceAx <> 0 Then
-                'axially loaded brace only
-                Select Case mJointType
-                    Case "K"
-                        C1_fax = 0.2
-                        C2_fax = 0.2
-                        C3_fax = 0.3
-                    Case "T/Y"
-                        C1_fax = 0.3
-                        C2_fax = 0
-                        C3_fax = 0.8
-                    Case "X"
-                        If mBeta <= 0.9 Then
-                            C1_fax = 0.2
-                            C2_fax = 0
-                            C3_fax = 0.5
-                        ElseIf mBeta = 1 Then
-                            'no detail for beta = 1
-                            C1_fax = -0.2
-                            C2_fax = 0
-                            'no detail for beta = 1
-                            C3_fax = 0.2
-                        Else
-                            C1_fax = LinearInterp(0.9, 0.2, 1.0, -0.2, mBeta)
-                            C2_fax = 0
-                            C3_fax = LinearInterp(0.9, 0.5, 1.0, 0.2, mBeta)
-                        End If
-                    Case Else
-                        C1_fax = 0.2
-                        C2_fax = 0
-                        C3_fax = 0.4
-                End Select
-                '
-            Else
-                'no brace load for bending or load or axial load, but presumably a chord load
-                C1_fax = 0.2
-                C2_fax = 0.2
-                C3_fax = 0.4
-                AddCalcDetails("No brace loads, let C1 = 0.2   C2 = 0.2  C3 = 0.4 ")
-                '
-            End If
-            'output details
-            AddCalcDetails("Joint type  = " & mJointType)
-            AddCalcDetails("C1  = " & C1_fax & "    C2 = " & C2_fax & "   C3 = " & C3_fax)
             'compute chord stress A, assuming not bother with chord Az
             term_chord_mom = Sqrt(mChordMip ^ 2 + mChordMop ^ 2)
             mChord_A = (mSF_ASF * mChordAx / mChordPy) ^ 2 + ((mSF_ASF * term_chord_mom) / mChordMp) ^ 2
@@ -688,6 +688,10 @@ Partial Friend Class frmApiPunchWSD_2014
             mChord_A = temp
             AddCalcDetails("A = set by user " & Format(temp, "0.000"))
         End If
+        ' One set of C1, C2, C3 serves the joint here, so axial and moment Qf are the same.
+        mQfax = 1 + C1_fax * (mSF_ASF * -1 * mChordAx / mChordPy) - C2_fax * (mSF_ASF * mChordMip / mChordMp) - C3_fax * mChord_A ^ 2
+        mQfmom = mQfax
+        AddCalcDetails("Qf = " & Format(mQfax, "0.000"))
 
         If mHaveChordCan Then
             AddCalcDetails("Qf calculated using chord can properties")
