@@ -321,6 +321,27 @@ Namespace ValmeTroApi
             End Try
         End Sub
 
+        ''' <summary>Batch: two basic loads whose IDs differ only in case and a trailing space are
+        ''' refused with a message, and the loads are not applied.</summary>
+        <Fact>
+        Public Sub BatchRepeatedLoadIdIsReportedNotRaised()
+            Dim f = Start()
+            Try
+                Pick(f, "W8X31")
+                f.cmdBatchAnalysis.PerformClick()
+                Ui.Pump()
+                Dim b = Opened(Of frmBatchAnalysis)()
+                b.txt_span.Text = "6"
+                b.grdLoads.Rows.Add("L1", "dead", "0", "0", "U", "10", "0", "", "6")
+                b.grdLoads.Rows.Add("l1 ", "live", "0", "0", "U", "5", "0", "", "6")
+                Ui.Dismissing(Sub() b.cmdSaveBasicLoads.PerformClick())
+                Assert.Contains("Row 2. Load ID is repeated", b.lstErrors.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
+                Assert.Equal(0, b.lstBasicLoads.Items.Count)
+            Finally
+                CloseAll(f)
+            End Try
+        End Sub
+
         ''' <summary>Batch: a combination whose first load is an axial-only row (type U, w1 0)
         ''' still applies the UDL 10 kN/m on 6 m after it: M = 10 x 36 / 8 = 45 kNm.</summary>
         <Fact>
