@@ -497,7 +497,12 @@ End Sub
     Private Sub cmdPilesrowDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPiles_1.Click
         '	Delete a row from Piles coordinates grid
         For Each mrow As DataGridViewRow In gridPiles.SelectedRows
-            gridPiles.Rows.Remove(mrow)
+            ' Same skip-on-failure rule as the mass grid.
+            Try
+                gridPiles.Rows.Remove(mrow)
+            Catch ex As Exception
+                Continue For
+            End Try
         Next mrow
 
         ' The flag is cleared only once no rows remain. Deleting some rows leaves it set.
@@ -623,9 +628,7 @@ End Sub
     End Sub
     Private Sub cmdPrintResultsDisplay_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintResultsDisplay_0.Click
         My.Computer.Clipboard.Clear()
-        ' The text is offered only in RTF format, so paste targets read txtResults.Text as RTF
-        ' markup.
-        My.Computer.Clipboard.SetText(txtResults.Text, TextDataFormat.Rtf)
+        My.Computer.Clipboard.SetText(txtResults.Text)
     End Sub
     Private Sub cmdPrintResultsDisplay_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintResultsDisplay_2.Click
 
