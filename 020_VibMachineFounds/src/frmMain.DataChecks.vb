@@ -329,7 +329,7 @@ Partial Friend Class frmMain
         ' Whatever the user had on the clipboard is lost here. SetText throws if the results text
         ' is empty.
         My.Computer.Clipboard.Clear()
-        My.Computer.Clipboard.SetText(txtResults.Text, System.Windows.Forms.TextDataFormat.Rtf)
+        My.Computer.Clipboard.SetText(txtResults.Text)
         mobjWord.selection.Paste()
 
     End Sub
