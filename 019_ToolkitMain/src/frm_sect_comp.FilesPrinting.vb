@@ -4,18 +4,19 @@ Partial Class frm_sect_comp
     ''' <summary>
     ''' Reads the file written by elements_save: a count line, then eight lines per element in a
     ''' fixed order (number, type, Lr/diameter, Ls/thickness, theta, xo, yo, beta). Both routines
-    ''' must keep the same order.
+    ''' must keep the same order. Returns False when the file could not be read.
     ''' </summary>
-    Private Sub elements_restore(ByVal fname As String)
+    Private Function elements_restore(ByVal fname As String) As Boolean
         Dim iElement As Short
         dim ID as short
         Dim dat As String
+        Dim cOld As Collection = mcElements
 
         ID = FreeFile()
 
-            ' From here on a failed open, a failed read or a failed Add does not stop the routine.
-            ' Execution continues with the next statement.
-            On Error Resume Next
+            ' From here on a failed open, a failed read, a failed Add (a repeated element number)
+            ' or an element number the arrays cannot hold goes to FileError below.
+            On Error GoTo FileError
 
         FileOpen(ID, fname, OpenMode.Input)
 
@@ -25,7 +26,9 @@ Partial Class frm_sect_comp
         mElementCount = Val(dat)
         If mElementCount <= 0 Then
             MsgBox("No elements in file", MsgBoxStyle.Exclamation, "File error")
-            Exit Sub
+            FileClose(ID)
+            mElementCount = mcElements.Count
+            Exit Function
         End If
         mcElements = New collection
         Do
@@ -64,8 +67,18 @@ Partial Class frm_sect_comp
         LoadgrdElementsFromCollection() 'Display the data just entered
         BuildArrayFromCollection()
         RecalculateAll()
+        Return True
 
-    End Sub
+FileError:
+        ' The file is closed and the elements held before it was opened are shown again.
+        FileClose(ID)
+        MsgBox("Cannot read " & fname & vbCrLf & Err.Description, MsgBoxStyle.Exclamation, "File error")
+        mcElements = cOld
+        LoadgrdElementsFromCollection()
+        BuildArrayFromCollection()
+        RecalculateAll()
+        Return False
+    End Function
 
     Private Sub DebugPrintCollection()
 
@@ -75,13 +88,16 @@ Partial Class frm_sect_comp
         Next
     End Sub
 
-    Private Sub elements_save(ByVal fname As String)
+    ''' <summary>
+    ''' Returns False, after saying so, when the file could not be written.
+    ''' </summary>
+    Private Function elements_save(ByVal fname As String) As Boolean
         Dim ID As Short
         Dim elem As New cElementSectC
 
         ID = FreeFile()
 
-        On Error Resume Next
+        On Error GoTo FileError
 
         FileOpen(ID, fname, OpenMode.Output)
 
@@ -101,19 +117,22 @@ Partial Class frm_sect_comp
         Next
 
         FileClose(ID)
+        Return True
 
-
-    End Sub
+FileError:
+        FileClose(ID)
+        MsgBox("Cannot save " & fname & vbCrLf & Err.Description, MsgBoxStyle.Exclamation, "File error")
+        Return False
+    End Function
     Private Sub m_MruList_OpenFile(ByVal file_name As String) Handles m_MruList.OpenFile
         OpenFile(file_name)
     End Sub
 
     ''' <summary>
-    ''' The file name is added to the recent-files list only after elements_restore returns.
+    ''' The file name is added to the recent-files list only once elements_restore has read it.
     ''' </summary>
     Private Sub OpenFile(ByVal file_name As String)
-        elements_restore(file_name)
-        m_MruList.Add(file_name)
+        If elements_restore(file_name) Then m_MruList.Add(file_name)
     End Sub
 
     Private Sub lst_sections_SelectedIndexChanged(
