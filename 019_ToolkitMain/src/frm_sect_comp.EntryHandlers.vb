@@ -38,8 +38,7 @@ Partial Friend Class frm_sect_comp
             .Title = "Save section elements file"
             .Filter = "All files (*.*)|*.*"
             If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                elements_save(.FileName)
-                m_MruList.Add(.FileName)
+                If elements_save(.FileName) Then m_MruList.Add(.FileName)
             End If
         End With
     End Sub
