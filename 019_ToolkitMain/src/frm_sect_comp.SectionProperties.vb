@@ -496,7 +496,9 @@ Partial Friend Class frm_sect_comp
     Private Sub cmdDeleteElement_Click() Handles cmdDeleteElement.Click
         Dim I As Short
 
-        ' Grid rows are 0-based and the collection is 1-based, hence the +1 below.
+        ' The element deleted is the one in the grid row the user has selected. Grid rows are
+        ' 0-based and the collection is 1-based, hence the +1 below.
+        mgrdElements_row = If(grdElements.CurrentRow Is Nothing, -1, grdElements.CurrentRow.Index)
         If mcElements.Count = 0 Or IsNothing(mgrdElements_row) Or mgrdElements_row < 0 Then
             Beep()
             Exit Sub
@@ -505,6 +507,7 @@ Partial Friend Class frm_sect_comp
         ' With the last element gone, no recalculation is run; calc_sect_props would divide by a
         ' zero total area.
         If mcElements.Count = 1 Then
+            mElementCount = 0
             mcElements = New Collection
             Me.grdElements.Rows.Clear()
             Me.pic_sect.Image = Nothing
