@@ -269,4 +269,69 @@ Public Class ToolTests
         f.Close()
         main.Close()
     End Sub
+
+    ''' <summary>A complex section with one 50 x 5 rectangle (A = 250) on screen.</summary>
+    Private Shared Function ComplexSectionOfOneRectangle() As ToolkitMain.frm_sect_comp
+        Dim f As New ToolkitMain.frm_sect_comp
+        ShowTool(f)
+        f.txt_rect_0.Text = "50" : f.txt_rect_1.Text = "5" : f.txt_rect_2.Text = "0"
+        f.txt_rect_3.Text = "0" : f.txt_rect_4.Text = "0"
+        Ui.Dismissing(Sub() f.cmd_elem_0.PerformClick())
+        Assert.Equal("250.0", f.lbl_out_0.Text)
+        Return f
+    End Function
+
+    Private Shared Function IsRecentFile(f As ToolkitMain.frm_sect_comp, fname As String) As Boolean
+        Return f.mnuFileM.DropDownItems.Cast(Of ToolStripItem)().Any(Function(i) i.Text.Contains(IO.Path.GetFileName(fname)))
+    End Function
+
+    ''' <summary>A file whose two elements are both numbered 1, and one cut off inside its second
+    ''' element: each is refused with a message, the section on screen stays as it was, and
+    ''' neither file joins the recent files.</summary>
+    <Fact>
+    Public Sub ComplexSectionFileThatCannotBeReadLeavesTheSectionAsItWas()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f = ComplexSectionOfOneRectangle()
+        Dim element = Function(n As String) n & vbLf & "R" & vbLf & "100" & vbLf & "10" & vbLf & "0" & vbLf & "0" & vbLf & "0" & vbLf & "0" & vbLf
+        For Each body In {"2" & vbLf & element("1") & element("1"), "2" & vbLf & element("1") & "2" & vbLf & "R" & vbLf & "100" & vbLf}
+            Dim fname = TempFile("bad" & Guid.NewGuid().ToString("N") & ".dat")
+            IO.File.WriteAllText(fname, body)
+            Dim asked = Ui.WithFile(f.dlgOpen, fname, Sub() f.cmd_DataRestore.PerformClick())
+            IO.File.Delete(fname)
+            Assert.Contains(asked.Texts, Function(t) t.StartsWith("File error: Cannot read"))
+            Assert.Equal(1, f.grdElements.RowCount)
+            Assert.Equal("250.0", f.lbl_out_0.Text)
+            Assert.False(IsRecentFile(f, fname))
+        Next
+        f.Close()
+        main.Close()
+    End Sub
+
+    ''' <summary>Saving into a folder that takes no new files says that the section was not
+    ''' saved, and the name does not join the recent files.</summary>
+    <Fact>
+    Public Sub ComplexSectionThatCannotBeSavedSaysSo()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f = ComplexSectionOfOneRectangle()
+        Dim fname = "/proc/tk019_section" & Guid.NewGuid().ToString("N") & ".dat"
+        Dim asked = Ui.WithFile(f.dlgSave, fname, Sub() f.cmd_DataSave.PerformClick())
+        Assert.Contains(asked.Texts, Function(t) t.StartsWith("File error: Cannot save"))
+        Assert.False(IsRecentFile(f, fname))
+        f.Close()
+        main.Close()
+    End Sub
+
+    ''' <summary>With its only element deleted the section has nothing to print.</summary>
+    <Fact>
+    Public Sub ComplexSectionWithItsLastElementDeletedHasNothingToPrint()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f = ComplexSectionOfOneRectangle()
+        Ui.Dismissing(Sub() f.cmdDeleteElement.PerformClick())
+        Assert.Equal(0, f.grdElements.RowCount)
+        Dim asked = Ui.Dismissing(Sub() f.mnuPrint.PerformClick(), DialogResult.Cancel)
+        Assert.Empty(asked.Texts)
+        Assert.Equal("Insufficient input data", f.lbl_error.Text)
+        f.Close()
+        main.Close()
+    End Sub
 End Class
