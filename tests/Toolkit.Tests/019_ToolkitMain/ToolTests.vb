@@ -334,4 +334,22 @@ Public Class ToolTests
         f.Close()
         main.Close()
     End Sub
+
+    ''' <summary>Of two rectangles, the second (80 x 5 at y = 100) picked in the grid and
+    ''' deleted: the first (50 x 5, A = 250) is the one that stays.</summary>
+    <Fact>
+    Public Sub ComplexSectionDeletesTheElementPickedInTheGrid()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f = ComplexSectionOfOneRectangle()
+        f.txt_rect_0.Text = "80" : f.txt_rect_4.Text = "100"
+        Ui.Dismissing(Sub() f.cmd_elem_0.PerformClick())
+        Assert.Equal(2, f.grdElements.RowCount)
+        f.grdElements.CurrentCell = f.grdElements.Rows(1).Cells(2)
+        Ui.Dismissing(Sub() f.cmdDeleteElement.PerformClick())
+        Assert.Equal(1, f.grdElements.RowCount)
+        Assert.Equal("50.00", CStr(f.grdElements.Rows(0).Cells(2).Value))
+        Assert.Equal("250.0", f.lbl_out_0.Text)
+        f.Close()
+        main.Close()
+    End Sub
 End Class
