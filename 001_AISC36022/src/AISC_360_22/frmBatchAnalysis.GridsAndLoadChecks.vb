@@ -200,6 +200,7 @@ Partial Friend Class frmBatchAnalysis
 		Dim i As Short
 		Dim j As Short
 		Dim current As cBatchAnalysisLoad
+		Dim seenIDs As New Collection
 
 		DisplayListError(lstErrors, "CLEAR")
 		If grdLoads.RowCount = 0 Then
@@ -234,6 +235,11 @@ Partial Friend Class frmBatchAnalysis
 				If Len(current.LoadID) = 0 Then
 					DisplayListError(lstErrors, "Row " & current.Row_i & ". Load ID not specified")
 					HaveError = True
+				ElseIf seenIDs.Contains(current.LoadID.Trim.ToUpper) Then
+					DisplayListError(lstErrors, "Row " & current.Row_i & ". Load ID is repeated")
+					HaveError = True
+				Else
+					seenIDs.Add(current.LoadID, current.LoadID.Trim.ToUpper)
 				End If
 				' A row needs at least one nonzero value among axial, Myy and P/M/w1. Non-numeric
 				' text also reads as 0.
