@@ -202,6 +202,10 @@ Public Class AiscBeamTests
             Assert.Equal(2, b.grdResults.Rows.Cast(Of DataGridViewRow)().Count(Function(x) Not x.IsNewRow))
             Assert.Equal("12.50", CStr(b.grdResults.Rows(0).Cells(2).Value))
             Assert.Equal("25.00", CStr(b.grdResults.Rows(1).Cells(2).Value))
+            ' An ID typed again in another case and spacing is reported, not raised.
+            b.grdLoads.Rows(1).Cells(0).Value = "d "
+            AiscMemberTests.Press(b.cmdSaveBasicLoads)
+            Assert.Contains("Row 2. Load ID is repeated", b.lstErrors.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
         Finally
             AiscMemberTests.CloseAll()
         End Try
