@@ -221,9 +221,9 @@ Public Class frmViewResults_rchtxt
             .Filter = "RTF Files|*.rtf|Text Files|*.txt|All files|*.*"
 
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' Only a name ending in lowercase ".rtf" is saved as rich text. Every other name
+                ' Only a name ending in ".rtf" (any case) is saved as rich text. Every other name
                 ' is written as plain text and its formatting is dropped.
-                If .FileName.Trim.Substring(.FileName.Length - 4, 4) = ".rtf" Then
+                If .FileName.Trim.Substring(.FileName.Length - 4, 4).ToLower = ".rtf" Then
                     txtResults.SaveFile(.FileName, RichTextBoxStreamType.RichText)
                 Else
                     txtResults.SaveFile(.FileName, RichTextBoxStreamType.PlainText)
@@ -250,7 +250,7 @@ Public Class frmViewResults_rchtxt
 
                 ' .rtf saves as rich text. .txt saves as plain text unless there are format
                 ' changes and the user agrees to switch. Any other extension saves as plain text.
-                If FI.Extension = ".rtf" Then
+                If FI.Extension.ToLower = ".rtf" Then
                     txtResults.SaveFile(mFileName, RichTextBoxStreamType.RichText)
                 ElseIf FI.Extension = ".txt" Then
                     If mIsFormatDirty Then
@@ -301,7 +301,8 @@ Public Class frmViewResults_rchtxt
         Dim pd As New Printing.PrintDocument()
         pd.PrintController = New Printing.StandardPrintController
         ' Only the plain text is printed, so fonts and styles are lost. PrintText consumes this
-        ' string page by page, which is why it is refilled on every call.
+        ' string page by page and refills it after the last page, so the preview's own print
+        ' button prints the whole text again.
         mStringToPrint = Me.txtResults.Text
         If PrintDialog1.ShowDialog = DialogResult.OK Then
             pd.PrinterSettings.PrinterName = PrintDialog1.PrinterSettings.PrinterName
@@ -372,6 +373,7 @@ Public Class frmViewResults_rchtxt
             e.HasMorePages = True
         Else
             e.HasMorePages = False
+            mStringToPrint = Me.txtResults.Text
         End If
     End Sub
 
@@ -528,10 +530,10 @@ Public Class frmViewResults_rchtxt
 
 
     ''' <summary>
-    ''' This runs on MouseEnter, so just moving the pointer onto the box reapplies the chosen font
-    ''' to the selection and marks the document dirty.
+    ''' Not wired to MouseEnter, so just moving the pointer onto the box leaves the selection and
+    ''' the dirty flags as they are.
     ''' </summary>
-    Private Sub cboFont_MouseHover(sender As Object, e As EventArgs) Handles cboFont.MouseEnter
+    Private Sub cboFont_MouseHover(sender As Object, e As EventArgs)
         ChangeFontSelectedText()
     End Sub
 
@@ -546,7 +548,7 @@ Public Class frmViewResults_rchtxt
     End Sub
 
 
-    Private Sub cboFontSize_MouseHover(sender As Object, e As EventArgs) Handles cboFontSize.MouseEnter
+    Private Sub cboFontSize_MouseHover(sender As Object, e As EventArgs)
         ChangeFontSelectedText()
     End Sub
 
@@ -564,6 +566,8 @@ Public Class frmViewResults_rchtxt
     Private Sub mnuFontM_Click(sender As Object, e As EventArgs) Handles mnuFontM.Click
         If FontDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtResults.SelectionFont = FontDlg.Font
+            mIsDirty = True
+            mIsFormatDirty = True
         End If
     End Sub
 
@@ -670,8 +674,10 @@ Public Class frmViewResults_rchtxt
         If txtResults.SelectionFont IsNot Nothing Then
 
             ' The offset is in pixels below the baseline and replaces any earlier offset rather
-            ' than adding to it. The font size stays the same, and the dirty flags are not set.
+            ' than adding to it. The font size stays the same.
             txtResults.SelectionCharOffset = -6
+            mIsDirty = True
+            mIsFormatDirty = True
 
         End If
     End Sub
@@ -684,6 +690,8 @@ Public Class frmViewResults_rchtxt
             ' A positive offset raises the text 6 pixels. Applying subscript afterwards replaces
             ' it rather than cancelling it out.
             txtResults.SelectionCharOffset = 6
+            mIsDirty = True
+            mIsFormatDirty = True
         End If
     End Sub
 
