@@ -230,8 +230,8 @@ Public Class frmViewResults_rchtxt
             .Filter = "RTF Files|*.rtf|Text Files|*.txt|All files|*.*"
 
             If .ShowDialog = DialogResult.OK Then
-                ' The comparison is case-sensitive, so "a.RTF" is written as plain text.
-                If .FileName.Trim.Substring(.FileName.Length - 4, 4) = ".rtf" Then
+                ' The comparison ignores case, so "a.RTF" is written as rich text too.
+                If .FileName.Trim.Substring(.FileName.Length - 4, 4).ToLower = ".rtf" Then
 
                     txtResults.SaveFile(.FileName, _
                     RichTextBoxStreamType.RichText)
@@ -262,9 +262,9 @@ Public Class frmViewResults_rchtxt
                 fInfo = New IO.FileInfo(mFileName)
                 Dim response As Integer
 
-                ' The comparison includes the dot and is case-sensitive, so only a lower-case
-                ' ".rtf" extension is saved as rich text.
-                If fInfo.Extension = ".rtf" Then
+                ' The comparison includes the dot and ignores case, so ".rtf" and ".RTF" are saved
+                ' as rich text.
+                If fInfo.Extension.ToLower = ".rtf" Then
 
                     txtResults.SaveFile(mFileName, _
                         RichTextBoxStreamType.RichText)
@@ -335,8 +335,8 @@ Public Class frmViewResults_rchtxt
         ' controller shows.
         prtDoc.PrintController = New System.Drawing.Printing.StandardPrintController()
 
-        ' Snapshot of the plain text only. PrintText consumes it page by page, so it is reset here
-        ' on every call; a preview followed by a print each start from the full text.
+        ' Snapshot of the plain text only. PrintText consumes it page by page and refills it after
+        ' the last page, so a print from the preview's own button starts from the full text too.
         mStringToPrint = txtResults.Text
 
         ' Cancelling the printer dialog leaves before the handler is attached, so nothing is
@@ -406,6 +406,7 @@ Public Class frmViewResults_rchtxt
         Else
             'there are no more iChars to print
             e.HasMorePages = False
+            mStringToPrint = txtResults.Text
         End If
 
     End Sub
@@ -562,10 +563,10 @@ Public Class frmViewResults_rchtxt
     End Sub
 
     ''' <summary>
-    ''' Merely moving the mouse over the box applies its current font and size to the selection and
-    ''' marks the document dirty.
+    ''' Not wired to MouseEnter, so merely moving the mouse over the box leaves the selection and
+    ''' the dirty flags as they are.
     ''' </summary>
-    Private Sub cboFont_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFont.MouseEnter
+    Private Sub cboFont_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ChangeFontSelectedText()
 
@@ -581,7 +582,7 @@ Public Class frmViewResults_rchtxt
         ChangeFontSelectedText()
     End Sub
 
-    Private Sub cboFontSize_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFontSize.MouseEnter
+    Private Sub cboFontSize_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ChangeFontSelectedText()
     End Sub
@@ -599,6 +600,8 @@ Public Class frmViewResults_rchtxt
     Private Sub mnuFontM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFontM.Click
         If (FontDlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             txtResults.SelectionFont = FontDlg.Font
+            mIsDirty = True
+            mIsFormatDirty = True
         End If
 
     End Sub
@@ -662,6 +665,9 @@ Public Class frmViewResults_rchtxt
             txtResults.SelectionFont = New Font( _
                currentFont.FontFamily, currentFont.Size, newFontStyle)
 
+            mIsDirty = True
+            mIsFormatDirty = True
+
         End If
 
     End Sub
@@ -672,6 +678,8 @@ Public Class frmViewResults_rchtxt
             ' SelectionCharOffset is in pixels; negative lowers the text and positive raises it,
             ' while the font size stays as it is.
             txtResults.SelectionCharOffset = -6
+            mIsDirty = True
+            mIsFormatDirty = True
 
         End If
 
@@ -681,6 +689,8 @@ Public Class frmViewResults_rchtxt
         If Not txtResults.SelectionFont Is Nothing Then
 
             txtResults.SelectionCharOffset = 6
+            mIsDirty = True
+            mIsFormatDirty = True
 
         End If
 
