@@ -352,4 +352,102 @@ Public Class ToolTests
         f.Close()
         main.Close()
     End Sub
+
+    ''' <summary>Print preview (printer dialog OK), the preview's Print once the preview has drawn
+    ''' its pages, then the preview closed; returns the number of pages that Print ran.</summary>
+    Friend Shared Function PagesPrintedFromPreview(preview As ToolStripItem) As Integer
+        Dim pages = -1
+        Ui.Dismissing(Function()
+                          preview.PerformClick()
+                          Return Nothing
+                      End Function, DialogResult.OK,
+                      Function(w)
+                          Dim pp = TryCast(w, PrintPreviewDialog)
+                          If pp Is Nothing Then Return DialogResult.OK
+                          If pages < 0 Then
+                              pages = 0
+                              Dim c = pp.PrintPreviewControl
+                              c.DrawToBitmap(New Bitmap(c.Width, c.Height), New Rectangle(0, 0, c.Width, c.Height))
+                              AddHandler pp.Document.PrintPage, Sub() pages += 1
+                              ' Mono's Print button only writes to the console; a preview's Print button
+                              ' prints the preview's document, as here.
+                              pp.Document.Print()
+                              pp.Close()
+                          End If
+                          Return DialogResult.None
+                      End Function)
+        Return pages
+    End Function
+
+    ''' <summary>A results text of several pages previewed, then printed from the preview: every
+    ''' page is printed, not only what the preview left over.</summary>
+    <Fact>
+    Public Sub EditorPrintsAllPagesFromThePrintPreview()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frmViewResults_rchtxt
+        ShowTool(f)
+        f.txtResults.Text = "first" & String.Concat(Enumerable.Range(1, 200).Select(Function(i) vbCrLf & "line " & i))
+        ' 201 lines of 8.25 pt type do not fit on one sheet.
+        Assert.InRange(PagesPrintedFromPreview(f.mnuPrintPreview), 2, 20)
+        f.Dispose()
+        main.Close()
+    End Sub
+
+    ''' <summary>A bold word and a plain one selected together, then the mouse moved over the font
+    ''' name and size boxes: the word stays bold.</summary>
+    <Fact>
+    Public Sub EditorLeavesTheSelectionAloneWhenTheMouseCrossesTheFontBoxes()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frmViewResults_rchtxt
+        ShowTool(f)
+        f.txtResults.Text = "bold plain"
+        f.txtResults.Select(0, 4)
+        f.btnBold.PerformClick()
+        f.txtResults.SelectAll()
+        Dim enter = GetType(ToolStripItem).GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        enter.Invoke(f.cboFont, {EventArgs.Empty})
+        enter.Invoke(f.cboFontSize, {EventArgs.Empty})
+        f.txtResults.Select(0, 4)
+        Assert.True(f.txtResults.SelectionFont.Bold)
+        Ui.Dismissing(Sub() f.Close(), DialogResult.No)
+        main.Close()
+    End Sub
+
+    ''' <summary>A bold word saved as "....RTF", then saved again: both times the file is rich text.</summary>
+    <Fact>
+    Public Sub EditorSavesAnUpperCaseRtfNameAsRichText()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frmViewResults_rchtxt
+        ShowTool(f)
+        f.txtResults.Text = "bold plain"
+        f.txtResults.Select(0, 4)
+        f.btnBold.PerformClick()
+        Dim fname = TempFile("upper.RTF")
+        Ui.WithFile(f.dlgFileSave, fname, Sub() f.mnuSaveAs.PerformClick())
+        Assert.StartsWith("{\rtf", IO.File.ReadAllText(fname))
+        f.txtResults.Select(5, 5)
+        f.btnBold.PerformClick()
+        IO.File.Delete(fname)
+        Ui.Dismissing(Sub() f.mnuSave.PerformClick())
+        Assert.StartsWith("{\rtf", IO.File.ReadAllText(fname))
+        f.Close()
+        main.Close()
+    End Sub
+
+    ''' <summary>Only a superscript, or only a font from the font dialog, then the editor closed: it
+    ''' asks whether to save the change.</summary>
+    <Fact>
+    Public Sub EditorAsksToSaveASuperscriptOrAFontDialogChange()
+        Dim main = LauncherTests.StartLauncher()
+        For Each change In {"superscript", "font"}
+            Dim f As New ToolkitMain.frmViewResults_rchtxt
+            ShowTool(f)
+            f.txtResults.Text = "x2"
+            f.txtResults.Select(1, 1)
+            If change = "font" Then Ui.Dismissing(Sub() f.mnuFontM.PerformClick()) Else f.btnSuperscript.PerformClick()
+            Dim asked = Ui.Dismissing(Sub() f.Close(), DialogResult.No)
+            Assert.Contains(asked.Texts, Function(t) t.Contains("save changes"))
+        Next
+        main.Close()
+    End Sub
 End Class
