@@ -680,4 +680,83 @@ Public Class TorreZaJobTests
         Assert.NotEqual("", ratio)
         Assert.Equal(expected, CDbl(Val(ratio)), 1)
     End Sub
+
+    ''' <summary>The text editor, a text of several pages previewed, then printed from the
+    ''' preview: every page is printed, not only what the preview left over.</summary>
+    <Fact>
+    Public Sub EditorPrintsAllPagesFromThePrintPreview()
+        Dim ed As New Torreza.frmViewResults_rchtxt
+        ed.Show()
+        Ui.Pump()
+        ed.txtResults.Text = "first" & String.Concat(Enumerable.Range(1, 200).Select(Function(i) vbCrLf & "line " & i))
+        Dim pages = ToolTests.PagesPrintedFromPreview(ed.mnuPrintPreview)
+        ed.Dispose()
+        ' 201 lines of 8.25 pt type do not fit on one sheet.
+        Assert.InRange(pages, 2, 20)
+    End Sub
+
+    ''' <summary>The text editor, a bold word and a plain one selected, then the mouse moved over
+    ''' the font name and size boxes: the word stays bold and closing asks nothing.</summary>
+    <Fact>
+    Public Sub EditorLeavesTheSelectionAloneWhenTheMouseCrossesTheFontBoxes()
+        Dim ed As New Torreza.frmViewResults_rchtxt
+        ed.Show()
+        Ui.Pump()
+        ed.txtResults.Text = "bold plain"
+        ed.txtResults.Select(0, 4)
+        ed.btnBold.PerformClick()
+        Ui.WithFile(ed.dlgFileSave, Ui.FileIn("hover.rtf"), Sub() ed.mnuSaveAs.PerformClick())
+        ed.txtResults.SelectAll()
+        Dim enter = GetType(ToolStripItem).GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        enter.Invoke(ed.cboFont, {EventArgs.Empty})
+        enter.Invoke(ed.cboFontSize, {EventArgs.Empty})
+        ed.txtResults.Select(0, 4)
+        Dim bold = ed.txtResults.SelectionFont.Bold
+        Dim asked = Ui.Dismissing(Sub() ed.Close(), DialogResult.No)
+        Assert.True(bold)
+        Assert.Empty(asked.Texts)
+    End Sub
+
+    ''' <summary>The text editor, a bold word saved as "....RTF", then saved again: both times the
+    ''' file is rich text.</summary>
+    <Fact>
+    Public Sub EditorSavesAnUpperCaseRtfNameAsRichText()
+        Dim ed As New Torreza.frmViewResults_rchtxt
+        ed.Show()
+        Ui.Pump()
+        ed.txtResults.Text = "bold plain"
+        ed.txtResults.Select(0, 4)
+        ed.btnBold.PerformClick()
+        Dim fname = Ui.FileIn("upper.RTF")
+        Ui.WithFile(ed.dlgFileSave, fname, Sub() ed.mnuSaveAs.PerformClick())
+        Dim first = IO.File.ReadAllText(fname)
+        ed.txtResults.Select(5, 5)
+        ed.btnBold.PerformClick()
+        IO.File.Delete(fname)
+        Ui.Dismissing(Sub() ed.mnuSave.PerformClick())
+        Dim second = IO.File.ReadAllText(fname)
+        ed.Dispose()
+        Assert.StartsWith("{\rtf", first)
+        Assert.StartsWith("{\rtf", second)
+    End Sub
+
+    ''' <summary>The text editor, only an underline, a subscript or a font from the font dialog,
+    ''' then closed: it asks whether to save the change.</summary>
+    <Fact>
+    Public Sub EditorAsksToSaveAnUnderlineSubscriptOrFontDialogChange()
+        For Each change In {"underline", "subscript", "font"}
+            Dim ed As New Torreza.frmViewResults_rchtxt
+            ed.Show()
+            Ui.Pump()
+            ed.txtResults.Text = "x2"
+            ed.txtResults.Select(1, 1)
+            Select Case change
+                Case "underline" : ed.btnUnderline.PerformClick()
+                Case "subscript" : ed.btnSubscript.PerformClick()
+                Case Else : Ui.Dismissing(Sub() ed.mnuFontM.PerformClick())
+            End Select
+            Dim asked = Ui.Dismissing(Sub() ed.Close(), DialogResult.No)
+            Assert.True(asked.Texts.Any(Function(t) t.Contains("save changes")), change & " asked nothing")
+        Next
+    End Sub
 End Class
