@@ -419,9 +419,10 @@ Partial Class frmAISCwebCrushing
             writer.WriteLine(chkCBWend.Checked)
             writer.WriteLine(chkCBW.Checked)
 
-            ' The root radius (for ho in J10-6 and J10-7) comes last, so the lines above keep their
-            ' places.
+            ' The root radius (for ho in J10-6 and J10-7) and the web sidesway restraint come last,
+            ' so the lines above keep their places.
             writer.WriteLine(mS.radius)
+            writer.WriteLine(chkWSBrestrained.Checked)
         End Using
 
 
@@ -505,6 +506,8 @@ Partial Class frmAISCwebCrushing
             chkCBW.Checked = reader.ReadLine
 
             mS.radius = ParseSavedNumber(reader.ReadLine)
+            ' A file saved without the restraint line reopens with the box unticked.
+            chkWSBrestrained.Checked = (reader.ReadLine = "True")
         End Using
 
         'Recalculate
