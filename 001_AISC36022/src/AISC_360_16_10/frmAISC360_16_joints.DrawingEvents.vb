@@ -584,7 +584,8 @@ Partial Public Class frmAISC360_16_joints
         e.Graphics.DrawString("Inter-action ratios", F10, Brushes.Black, x1, y)
         y = y + k
         ' Select Case True takes the first flag that is set, so the case order matters if more
-        ' than one is true. A 2KT joint prints no rows.
+        ' than one is true. A 2KT joint prints no rows, but its brace 1 ratio and two vertical
+        ' checks go into the verdict.
         Select Case True
             Case mIs_TY Or mIs_X
                 If mIsCHS Then
@@ -685,6 +686,7 @@ Partial Public Class frmAISC360_16_joints
                     e.Graphics.DrawString(mIR(N1, 1).ToString("0.00"), F14, Brushes.Black, x5, y)
                 End If
             Case mIs_2KT
+                B = mIR(1, 1) : C = mIR(1, 4) : D = mIR(1, 5)
             Case Else
                 MsgBox("Fall through, Print_Output, IRs")
         End Select
