@@ -211,8 +211,9 @@ Partial Public Class frmAISC360_22_joints
 
                 End If
 
-            ' No rows are printed here and all three ratios stay 0, so the summary reports O.K.
+            ' No rows are printed here; the verdict takes brace 1's ratio and the two vertical checks.
             Case mIs_2KT
+                ir_brace_1 = mIR(1, 1) : ir_brace_2 = mIR(1, 4) : ir_brace_3 = mIR(1, 5)
 
             Case Else
                 MsgBox("Fall through, Print_Output, IRs")
