@@ -275,14 +275,14 @@ Friend Class cStiffnessAnalysis ' FEA solver for structural analysis
                 z = EFR(J)
                 For M = J To 6
                     If EFR(M) = 0 Then Continue For
-                    ' This is the band column of entry (J, M). It is valid only while EFR(M) >=
-                    ' EFR(J), which holds when a member's second node is numbered above its first,
-                    ' because equation numbers rise with node number. Example: nodes 1 to 5 all
-                    ' free, a member from node 2 to 5 gives 15 - 4 + 1 = 12.
-                    DD = EFR(M) - z + 1
+                    ' This is the band column of entry (J, M), taken in the row of the lower
+                    ' equation number so that a member numbered either way round fits the band.
+                    ' Example: nodes 1 to 5 all free, a member from node 2 to 5 (or 5 to 2) gives
+                    ' 15 - 4 + 1 = 12.
+                    DD = Math.Abs(EFR(M) - z) + 1
                     ' JY ends as the widest band over all members and sets the elimination width.
                     If DD > JY Then JY = DD
-                    GSM(z, DD) += EST(J, M) ' assemble global stiffness matrix
+                    GSM(Math.Min(z, EFR(M)), DD) += EST(J, M) ' assemble global stiffness matrix
                 Next
             Next
 
