@@ -389,10 +389,10 @@ Friend Class cStiffnessAnalysis
                 If EFR(M) <> 0 Then 'ignore where EFR is zero i.e. a 0 freedom
                     For N = M To 6
                         If EFR(N) <> 0 Then
-                            ' The band column SFR is at least 1 only while EFR(N) >= EFR(M). That
-                            ' holds when a member's first node has a lower number than its second.
+                            ' The entry goes in the row of the lower equation number, so a member
+                            ' numbered either way round fits the band.
                             ' Example: equation numbers 4 and 7 go to QX(4,4).
-                            I = EFR(M) : SFR = EFR(N) - I + 1
+                            I = Math.Min(EFR(M), EFR(N)) : SFR = Math.Abs(EFR(N) - EFR(M)) + 1
                             If SFR > TI Then TI = SFR
                             QX(I, SFR) = QX(I, SFR) + EST(M, N)
                         End If
