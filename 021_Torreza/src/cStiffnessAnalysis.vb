@@ -390,8 +390,8 @@ Friend Class cStiffnessAnalysis
                         If EFR(j) <> 0 Then
                             ' r is reused here as the global row number, so the member length it
                             ' held is lost. Later passes reload it from MB(m, 6).
-                            r = EFR(i)
-                            q = EFR(j) - r + 1
+                            r = Math.Min(EFR(i), EFR(j))
+                            q = Math.Abs(EFR(j) - EFR(i)) + 1
                             If q > halfBand Then
                                 halfBand = q
                             End If
