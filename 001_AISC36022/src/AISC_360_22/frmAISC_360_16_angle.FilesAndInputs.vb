@@ -64,6 +64,7 @@ Partial Public Class frmAISC_360_16_angle
         PrintLine(a, mE5_case)
         PrintLine(a, Val(mE5_IsShortlegConnection))
         PrintLine(a, mFy)
+        PrintLine(a, mF10_LTBcase)
 
         FileClose(a)
 
@@ -184,6 +185,13 @@ Partial Public Class frmAISC_360_16_angle
             chkE5_shortleg.Checked = True
         Else
             chkE5_shortleg.Checked = False
+        End If
+        ' The F10 restraint case comes last; a file saved before it was stored ends at fy.
+        If Not EOF(a) Then
+            mystr = LineInput(a)  '' F10_LTBcase
+            optF10_Rest_C.Checked = (Val(mystr) = 0)
+            optF10_Rest_M.Checked = (Val(mystr) = 1)
+            optF10_Rest_N.Checked = (Val(mystr) = 2)
         End If
 
         ' A user section is rebuilt from the saved dimensions and run through cmdRun_Click. A
