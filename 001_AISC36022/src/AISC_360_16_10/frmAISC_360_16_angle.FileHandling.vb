@@ -241,6 +241,7 @@ Partial Public Class frmAISC_360_16_angle
         PrintLine(fnum, Val(mE5_IsShortlegConnection))
 
         PrintLine(fnum, mFy)
+        PrintLine(fnum, mF10_LTBcase)
 
         FileClose(fnum)
     End Sub
@@ -330,8 +331,8 @@ Partial Public Class frmAISC_360_16_angle
         mE5_IsShortlegConnection = Val(line)
 
         line = LineInput(fnum)
-        ' Fy comes last. Setting txtFy.Text raises txtFy_TextChanged when the value differs, and
-        ' that handler sets mIsUserFy to True and shows "n.a." as the grade.
+        ' Fy comes before the F10 case. Setting txtFy.Text raises txtFy_TextChanged when the value
+        ' differs, and that handler sets mIsUserFy to True and shows "n.a." as the grade.
         mFy = line
         txtFy.Text = mFy
 
@@ -344,6 +345,14 @@ Partial Public Class frmAISC_360_16_angle
         End Select
 
         chkE5_shortleg.Checked = mE5_IsShortlegConnection
+
+        ' The F10 restraint case comes last; a file saved before it was stored ends at Fy.
+        If Not EOF(fnum) Then
+            line = LineInput(fnum)
+            optF10_Rest_C.Checked = (Val(line) = 0)
+            optF10_Rest_M.Checked = (Val(line) = 1)
+            optF10_Rest_N.Checked = (Val(line) = 2)
+        End If
 
         ' A user section is recalculated from the typed section data; a library section is
         ' restored by its two saved indexes instead.
