@@ -95,6 +95,34 @@ Public Class AiscToolsTests
     End Sub
 
     ''' <summary>
+    ''' A web local loads design saved with the compression flange restrained (J10-6) reopens
+    ''' restrained, with the same J10-6 capacity, after the box was unticked.
+    ''' </summary>
+    <Fact>
+    Public Sub WebSideswayRestraintIsKeptWhenTheDesignIsReopened()
+        Dim f = AiscMemberTests.StartForm()
+        Dim file = Ui.FileIn("aisc360_web_restrained.txt")
+        Try
+            AiscMemberTests.PickSection(f, "W8X31")
+            f.mnuWebCrippling.PerformClick()
+            Dim w = AiscMemberTests.Opened(Of AISC_360_22.frmAISCwebCrushing)()
+            w.chkWSBrestrained.Checked = True
+            w.txtUnbracedL.Text = "60"
+            w.txtFBForce.Text = "10"
+            w.txtMua_WSB.Text = "0"
+            Dim saved = w.lblWSB2.Text
+            Ui.WithFile(w.dlgFileSave, file, Sub() w.mnuFileSaveInputData.PerformClick())
+            w.chkWSBrestrained.Checked = False
+            Ui.WithFile(w.dlgFileOpen, file, Sub() w.mnuFileOpenInputData.PerformClick())
+            Assert.True(w.chkWSBrestrained.Checked)
+            Assert.Equal("Web capacity (J10-6) =", w.lblWSB1.Text)
+            Assert.Equal(saved, w.lblWSB2.Text)
+        Finally
+            AiscMemberTests.CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Tee 250 x 200 mm, flange 12, stem 10, Fy 345 MPa: the shear ratio is Vr/Vc, so 100 kN
     ''' passes and ten times that fails with ten times the ratio.
     ''' </summary>
