@@ -1526,10 +1526,9 @@ Friend Class cAISC2022
                 ' Round HSS strength is the same about any axis.
                 mMny = mMnx
             Case "T"
-                ' Tees get only a major-axis strength here. Chapt_H sets the y capacity to 1.0 for
-                ' tees before dividing by it.
-                F9_(Mx_YLD)
+                F9_(Mx_YLD, MnyY)
                 mMnx = Mx_YLD
+                mMny = MnyY
             Case Else
         End Select
         If mIsLRFD Then
@@ -1549,13 +1548,10 @@ Friend Class cAISC2022
         cs = cc1 & Format$(mMnx_cap * mcvM, "0.00") & vbCrLf
         AddCalcDetails(cs)
 
-        If mS.Shape <> "T" Then
-            cs = "Mny = " & Format$(mMny * mcvM, "0.00")
-            AddCalcDetails(cs)
-            cs = cc_1 & Format$(mMny_cap * mcvM, "0.00") & vbCrLf
-            AddCalcDetails(cs)
-
-        End If
+        cs = "Mny = " & Format$(mMny * mcvM, "0.00")
+        AddCalcDetails(cs)
+        cs = cc_1 & Format$(mMny_cap * mcvM, "0.00") & vbCrLf
+        AddCalcDetails(cs)
 
     End Sub
     Private Sub F2_(ByRef lMnxY As Double, ByRef lMnxLTB As Double)
@@ -2462,11 +2458,11 @@ Friend Class cAISC2022
     ''' <summary>
     ''' F9 tees. Each applicable limit state goes into obj_col as a description and value pair, and
     ''' the smallest value wins. A value of -1 marks a limit state as not applicable and keeps it
-    ''' out.
+    ''' out. The flange bent about y-y gets F6 with the half-flange b/t of F9.3.
     ''' </summary>
-    Private Sub F9_(ByRef lMn_xx As Double)
+    Private Sub F9_(ByRef lMn_xx As Double, ByRef lMn_yy As Double)
 
-        'Tee sections bent about the major axis x-x.
+        'Tee sections bent about the major axis x-x, and about y-y.
 
         Dim Mp_F9_1 As Double
         Dim MnLTB_F9, MnxFLB_F9, MnxSTB_F9 As Double
@@ -2578,6 +2574,16 @@ Friend Class cAISC2022
             obj9.Value = MnxFLB_F9
             obj_col.Add(obj9)
 
+        End If
+        'y-y: F6-1 yield, F6-2 and F6-3 flange local buckling
+        lMn_yy = Min(mFy * mS.Syy, 1.6 * mFy * mS.Zyy)
+        mChaptF_eqnY = "(F6-1)"
+        If lambda_F9_3 > mrF9_3 Then
+            lMn_yy = 20300 / lambda_F9_3 ^ 2 * mS.Zyy
+            mChaptF_eqnY = "(F6-3)"
+        ElseIf lambda_F9_3 > lambdaR_F9_3 Then
+            lMn_yy = lMn_yy - (lMn_yy - 0.7 * mFy * mS.Zyy) * (lambda_F9_3 - lambdaR_F9_3) / (mrF9_3 - lambdaR_F9_3)
+            mChaptF_eqnY = "(F6-2)"
         End If
         'Part 4. Stem local buckling
         Dim Fcr_F9_4, a_lambda_F9_4, lambda_pw_F9_4 As Double
@@ -3202,10 +3208,6 @@ Friend Class cAISC2022
         Dim cs As String
         cs = "Chapter H"
         AddCalcDetails(cs)
-        ' Chapt_F leaves Mny unset for tees. A capacity of 1.0 keeps the y-ratio division defined.
-        If mS.Shape = "T" Then
-            mMny_cap = 1.0
-        End If
 
 
         If mS.Shape = "[]" Or mS.Shape = "O" Then
