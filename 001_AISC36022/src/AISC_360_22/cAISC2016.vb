@@ -1559,10 +1559,9 @@ Friend Class cAISC2016
                 ' A round section has no weak axis, so Mny equals Mnx.
                 mMny = mMnx
             Case "T"           'Tee Bent in plane of stem
-                ' Tees are checked about x-x only, and mMny is not set here. The y-y report lines
-                ' are skipped for them.
-                F9_(lMnxY)
+                F9_(lMnxY, lMny)
                 mMnx = lMnxY
+                mMny = lMny
         End Select
         '**************** Now calc safety/resistance factors
 
@@ -1584,12 +1583,10 @@ Friend Class cAISC2016
         AddCalcDetails(s)
         s = eqn_used_x & Format(mMnx_cap * mcvM, "0.00") & vbNewLine
         AddCalcDetails(s)
-        If mS.Shape <> "T" Then
-            s = "Mny = " & Format(mMny * mcvM, "0.00")
-            AddCalcDetails(s)
-            s = eqn_used_y & Format(mMny_cap * mcvM, "0.00") & vbNewLine
-            AddCalcDetails(s)
-        End If
+        s = "Mny = " & Format(mMny * mcvM, "0.00")
+        AddCalcDetails(s)
+        s = eqn_used_y & Format(mMny_cap * mcvM, "0.00") & vbNewLine
+        AddCalcDetails(s)
 
     End Sub
 
@@ -2452,7 +2449,7 @@ Friend Class cAISC2016
         mChaptF_eqnY = mChaptF_eqn      'same equation wrt xx and yy bending
     End Sub
 
-    Private Sub F9_(ByRef lMn_xx As Double)
+    Private Sub F9_(ByRef lMn_xx As Double, ByRef lMn_yy As Double)
         Dim Mn_lb As Double, Mn_sLB As Double
 
         Dim Flb As cLimitStatePair, i, jn As Integer, Ltb As cLimitStatePair
@@ -2556,6 +2553,16 @@ Friend Class cAISC2016
             Flb.Description = "F9.3 FLB "
             Flb.Value = Mn_lb
             sp.Add(Flb)
+        End If
+        'y-y: the flange bent about y-y, F6-1 yield, F6-2 and F6-3 flange local buckling
+        lMn_yy = Math.Min(mFy * mS.Syy, 1.6 * mFy * mS.Zyy)
+        mChaptF_eqnY = "(F6-1)"
+        If t_bf_FLB_9 > lamr_f9 Then
+            lMn_yy = 20010 / t_bf_FLB_9 ^ 2 * mS.Zyy
+            mChaptF_eqnY = "(F6-3)"
+        ElseIf t_bf_FLB_9 > lamp_f9 Then
+            lMn_yy = lMn_yy - (lMn_yy - 0.7 * mFy * mS.Zyy) * (t_bf_FLB_9 - lamp_f9) / (lamr_f9 - lamp_f9)
+            mChaptF_eqnY = "(F6-2)"
         End If
 
         Dim m9 As Double
@@ -3145,9 +3152,6 @@ Friend Class cAISC2016
         s = "Chapter H"
         AddCalcDetails(s)
 
-        ' Chapt_F gives tees no minor-axis capacity. A value of 1 keeps the My/Mcy term in H1 from
-        ' dividing by zero.
-        If mS.Shape = "T" Then mMny_cap = 1
         If mS.Shape = "[]" Or mS.Shape = "O" Then
             ' Only box and round HSS with a nonzero Mz go to the torsion check. Zero torque on
             ' them, and every other shape, uses H1 alone.
