@@ -1531,8 +1531,9 @@ Namespace AISC_360_16_10
                     mMnx = Math.Min(Mcr, McrLB)
                     mMny = mMnx
                 Case "T"
-                    F9_(Y)
+                    F9_(Y, BndYyld)
                     mMnx = Y
+                    mMny = BndYyld
             End Select
             Dim s1 As String, s2 As String
             If mIsLRFD Then
@@ -1549,10 +1550,8 @@ Namespace AISC_360_16_10
 
             AddCalcDetails(vbCrLf & "Mnx = " & Format(mMnx * mcvM, "0.00"))
             AddCalcDetails(s1 & Format(mMnx_cap * mcvM, "0.00") & vbCrLf)
-            If mS.Shape <> "T" Then
-                AddCalcDetails("Mny = " & Format(mMny * mcvM, "0.00"))
-                AddCalcDetails(s2 & Format(mMny_cap * mcvM, "0.00") & vbCrLf)
-            End If
+            AddCalcDetails("Mny = " & Format(mMny * mcvM, "0.00"))
+            AddCalcDetails(s2 & Format(mMny_cap * mcvM, "0.00") & vbCrLf)
 
 
         End Sub
@@ -2398,7 +2397,7 @@ Namespace AISC_360_16_10
             mChaptF_eqnY = mChaptF_eqn
         End Sub
 
-        Private Sub F9_(ByRef lMn_xx As Double)
+        Private Sub F9_(ByRef lMn_xx As Double, ByRef lMn_yy As Double)
             Dim lLimitStates As New Collection
 
             '----------------------------------
@@ -2512,6 +2511,16 @@ Namespace AISC_360_16_10
                 sp.Description = "F9.3 FLB "
                 sp.Value = Mn_FLB_mx
                 lLimitStates.Add(sp)
+            End If
+            'y-y: the flange bent about y-y, F6-1 yield, F6-2 and F6-3 flange local buckling
+            lMn_yy = Math.Min(mFy * mS.Syy, 1.6 * mFy * mS.Zyy)
+            mChaptF_eqnY = "(F6-1)"
+            If htf_tf > Lambda_rf_i Then
+                lMn_yy = 20010 / htf_tf ^ 2 * mS.Zyy
+                mChaptF_eqnY = "(F6-3)"
+            ElseIf htf_tf > Lambda_pf_i Then
+                lMn_yy = lMn_yy - (lMn_yy - 0.7 * mFy * mS.Zyy) * (htf_tf - Lambda_pf_i) / (Lambda_rf_i - Lambda_pf_i)
+                mChaptF_eqnY = "(F6-2)"
             End If
 
             'WLB
@@ -3088,11 +3097,6 @@ Namespace AISC_360_16_10
             '-------------------------------
             AddCalcDetails("Chapter H")
             '-------------------------------
-            If mS.Shape = "T" Then
-                ' No y-y capacity is computed for a tee. A cap of 1 keeps the H1 division finite,
-                ' so IR3 becomes Mry itself (times 8/9 in H1-1a).
-                mMny_cap = 1
-            End If
             If mS.Shape = "[]" Or mS.Shape = "O" Then
                 ' Only a nonzero Mz sends a box or pipe to H3. Zero torque goes straight to H1,
                 ' with torsion not checked.
