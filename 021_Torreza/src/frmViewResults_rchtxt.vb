@@ -36,9 +36,10 @@ Public Class frmViewResults_rchtxt
     End Property
 
     Private Sub frmViewResults_rchtxt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Either flag prompts. The close is not cancelled, so answering No discards the changes.
+        ' Either flag prompts. Answering No discards the changes; a Save As cancelled or a failed
+        ' save keeps the form open.
         If mIsDirty Or mIsFormatDirty Then
-            SaveChangesQuery()
+            If Not SaveChangesQuery() Then e.Cancel = True
         End If
     End Sub
 
@@ -105,7 +106,7 @@ Public Class frmViewResults_rchtxt
         Return hmsg
     End Function
 
-    Private Sub SaveChangesQuery()
+    Private Function SaveChangesQuery() As Boolean
 
         Dim msg As String = "Do you want to save changes you made to this document?"
         Dim style As MessageBoxButtons = MessageBoxButtons.YesNo
@@ -114,16 +115,19 @@ Public Class frmViewResults_rchtxt
         response = MessageBox.Show(msg, "Editor", style, MessageBoxIcon.Exclamation)
 
 
-        ' 6 is the value of DialogResult.Yes. On No nothing is saved and the caller carries on.
+        ' 6 is the value of DialogResult.Yes. On No nothing is saved and the caller carries on; on
+        ' Yes it carries on only when the save left nothing unsaved.
         If response = 6 Then
             SaveFile()
+            Return Not (mIsDirty Or mIsFormatDirty)
         End If
+        Return True
 
-    End Sub
+    End Function
 
     Private Sub NewFile()
         If mIsDirty Then
-            SaveChangesQuery()
+            If Not SaveChangesQuery() Then Exit Sub
         End If
         txtResults.Text = ""
         Me.Text = ""
@@ -136,7 +140,7 @@ Public Class frmViewResults_rchtxt
 
         'open a file
         If mIsDirty Then
-            SaveChangesQuery()
+            If Not SaveChangesQuery() Then Exit Sub
         End If
         With dlgFileOpen
             .FileName = ""
@@ -174,7 +178,7 @@ Public Class frmViewResults_rchtxt
 
     Private Sub m_MruList_OpenFile(ByVal file_name As String) Handles m_MruList.OpenFile
         If mIsDirty Then
-            SaveChangesQuery()
+            If Not SaveChangesQuery() Then Exit Sub
         End If
         If FileExists(file_name) Then
 
