@@ -234,21 +234,26 @@ Public Class frmViewResults_rchtxt
             .Filter = "RTF Files|*.rtf|Text Files|*.txt|All files|*.*"
 
             If .ShowDialog = DialogResult.OK Then
-                ' The comparison ignores case, so "a.RTF" is written as rich text too.
-                If .FileName.Trim.Substring(.FileName.Length - 4, 4).ToLower = ".rtf" Then
+                Try
+                    ' The comparison ignores case, so "a.RTF" is written as rich text too.
+                    If .FileName.Trim.Substring(.FileName.Length - 4, 4).ToLower = ".rtf" Then
 
-                    txtResults.SaveFile(.FileName, _
-                    RichTextBoxStreamType.RichText)
-                Else
-                    txtResults.SaveFile(.FileName, _
-                             RichTextBoxStreamType.PlainText)
+                        txtResults.SaveFile(.FileName, _
+                        RichTextBoxStreamType.RichText)
+                    Else
+                        txtResults.SaveFile(.FileName, _
+                                 RichTextBoxStreamType.PlainText)
 
-                End If
-                mFileName = .FileName
-                Me.Text = mFileName
-                mIsDirty = False
-                mIsFormatDirty = False
-                m_MruList.Add(.FileName)
+                    End If
+                    mFileName = .FileName
+                    Me.Text = mFileName
+                    mIsDirty = False
+                    mIsFormatDirty = False
+                    m_MruList.Add(.FileName)
+
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Information)
+                End Try
 
             End If
         End With
