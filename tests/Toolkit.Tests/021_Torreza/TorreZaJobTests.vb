@@ -759,4 +759,46 @@ Public Class TorreZaJobTests
             Assert.True(asked.Texts.Any(Function(t) t.Contains("save changes")), change & " asked nothing")
         Next
     End Sub
+
+    ''' <summary>The text editor, a new document typed in and closed, Yes answered and the Save As
+    ''' dialog cancelled: the editor stays open with the text.</summary>
+    <Fact>
+    Public Sub EditorStaysOpenWhenTheSaveAsOnClosingIsCancelled()
+        Dim ed As New Torreza.frmViewResults_rchtxt
+        ed.Show()
+        Ui.Pump()
+        ed.txtResults.Text = "typed"
+        ed.btnBold.PerformClick()
+        ed.dlgFileSave.FileName = Ui.FileIn("never.rtf")
+        Dim seen As Date = Nothing
+        Ui.Dismissing(Function()
+                          ed.Close()
+                          Return Nothing
+                      End Function, DialogResult.OK,
+                      Function(f)
+                          If f.GetType().Name = "MessageBoxForm" Then Return DialogResult.Yes
+                          If seen = Nothing Then seen = Now
+                          Return If((Now - seen).TotalSeconds > 1, DialogResult.Cancel, DialogResult.None)
+                      End Function)
+        Dim open = Not ed.IsDisposed AndAlso ed.Visible
+        Dim text = If(ed.IsDisposed, "", ed.txtResults.Text)
+        ed.Dispose()
+        Assert.True(open)
+        Assert.Equal("typed", text)
+    End Sub
+
+    ''' <summary>The text editor, a document saved as a file that cannot be written: a message
+    ''' says why, and closing still asks to save the changes.</summary>
+    <Fact>
+    Public Sub EditorSaveAsThatCannotWriteShowsWhyAndKeepsTheChanges()
+        Dim ed As New Torreza.frmViewResults_rchtxt
+        ed.Show()
+        Ui.Pump()
+        ed.txtResults.Text = "typed"
+        ed.btnBold.PerformClick()
+        Dim saved = Ui.WithFile(ed.dlgFileSave, "/proc/x.rtf", Sub() ed.mnuSaveAs.PerformClick())
+        Dim asked = Ui.Dismissing(Sub() ed.Close(), DialogResult.No)
+        Assert.Contains(saved.Texts, Function(t) t.Contains("/proc/x.rtf"))
+        Assert.Contains(asked.Texts, Function(t) t.Contains("save changes"))
+    End Sub
 End Class
