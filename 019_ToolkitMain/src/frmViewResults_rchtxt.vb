@@ -55,9 +55,9 @@ Public Class frmViewResults_rchtxt
 
 
     Private Sub frmViewResults_rchtxt_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is never cancelled here. Whether the user answers No, cancels Save As, or the
-        ' save fails, the form still closes.
-        If mIsDirty Or mIsFormatDirty Then SaveChangesQuery()
+        ' Answering No closes the form. Answering Yes keeps it open when Save As is cancelled or
+        ' the save fails.
+        If mIsDirty Or mIsFormatDirty Then e.Cancel = Not SaveChangesQuery()
     End Sub
 
 
@@ -116,7 +116,7 @@ Public Class frmViewResults_rchtxt
     End Function
 
 
-    Private Sub SaveChangesQuery()
+    Private Function SaveChangesQuery() As Boolean
         Dim msg As String
         Dim result As Integer
 
@@ -125,13 +125,17 @@ Public Class frmViewResults_rchtxt
             MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         If result = DialogResult.Yes Then
             Call SaveFile()
+            Return Not (mIsDirty Or mIsFormatDirty)
         End If
-    End Sub
+        Return True
+    End Function
 
 
     Private Sub NewFile()
         'If the file is dirty, offer to save it.
-        If mIsDirty Then SaveChangesQuery()
+        If mIsDirty Then
+            If Not SaveChangesQuery() Then Exit Sub
+        End If
         txtResults.Text = ""
         Me.Text = ""
         mFileName = ""
@@ -140,7 +144,9 @@ Public Class frmViewResults_rchtxt
 
 
     Private Sub OpenFile()
-        If mIsDirty Then SaveChangesQuery()
+        If mIsDirty Then
+            If Not SaveChangesQuery() Then Exit Sub
+        End If
 
         With dlgFileOpen
             .FileName = ""
@@ -175,7 +181,9 @@ Public Class frmViewResults_rchtxt
 
     Private Sub m_MruList_OpenFile(file_name As String) Handles m_MruList.OpenFile
         If FileExists(file_name) = True Then
-            If mIsDirty Then SaveChangesQuery()
+            If mIsDirty Then
+                If Not SaveChangesQuery() Then Exit Sub
+            End If
             Try
                 txtResults.LoadFile(file_name, RichTextBoxStreamType.RichText)
             Catch
