@@ -229,18 +229,22 @@ Public Class frmViewResults_rchtxt
             .Filter = "RTF Files|*.rtf|Text Files|*.txt|All files|*.*"
 
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' Only a name ending in ".rtf" (any case) is saved as rich text. Every other name
-                ' is written as plain text and its formatting is dropped.
-                If .FileName.Trim.Substring(.FileName.Length - 4, 4).ToLower = ".rtf" Then
-                    txtResults.SaveFile(.FileName, RichTextBoxStreamType.RichText)
-                Else
-                    txtResults.SaveFile(.FileName, RichTextBoxStreamType.PlainText)
-                End If
-                mFileName = .FileName
-                Me.Text = mFileName
-                mIsDirty = False
-                mIsFormatDirty = False
-                m_MruList.Add(.FileName)
+                Try
+                    ' Only a name ending in ".rtf" (any case) is saved as rich text. Every other name
+                    ' is written as plain text and its formatting is dropped.
+                    If .FileName.Trim.Substring(.FileName.Length - 4, 4).ToLower = ".rtf" Then
+                        txtResults.SaveFile(.FileName, RichTextBoxStreamType.RichText)
+                    Else
+                        txtResults.SaveFile(.FileName, RichTextBoxStreamType.PlainText)
+                    End If
+                    mFileName = .FileName
+                    Me.Text = mFileName
+                    mIsDirty = False
+                    mIsFormatDirty = False
+                    m_MruList.Add(.FileName)
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Information)
+                End Try
             End If
         End With
     End Sub
