@@ -450,4 +450,43 @@ Public Class ToolTests
         Next
         main.Close()
     End Sub
+
+    ''' <summary>A changed document never saved, then closed: Yes to saving, then the Save As
+    ''' cancelled keeps the editor open with its text.</summary>
+    <Fact>
+    Public Sub EditorStaysOpenWhenTheSaveAsOnClosingIsCancelled()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frmViewResults_rchtxt
+        ShowTool(f)
+        f.txtResults.Text = "unsaved work"
+        f.txtResults.Select(0, 8)
+        f.btnBold.PerformClick()
+        Dim asked = Ui.Dismissing(Function()
+                                      f.Close()
+                                      Return Nothing
+                                  End Function, DialogResult.Yes,
+                                  Function(w) If(w.GetType().Name = "MessageBoxForm", DialogResult.Yes, DialogResult.Cancel))
+        Assert.Contains(asked.Texts, Function(t) t.Contains("save changes"))
+        Assert.True(f.Visible)
+        Assert.Equal("unsaved work", f.txtResults.Text.Trim())
+        Ui.Dismissing(Sub() f.Close(), DialogResult.No)
+        main.Close()
+    End Sub
+
+    ''' <summary>Save As to a place that cannot be written: a message, and the document is still
+    ''' changed, so closing asks to save it.</summary>
+    <Fact>
+    Public Sub EditorSaveAsThatCannotWriteShowsAMessage()
+        Dim main = LauncherTests.StartLauncher()
+        Dim f As New ToolkitMain.frmViewResults_rchtxt
+        ShowTool(f)
+        f.txtResults.Text = "unsaved work"
+        f.txtResults.Select(0, 8)
+        f.btnBold.PerformClick()
+        Dim asked = Ui.WithFile(f.dlgFileSave, "/proc/x.rtf", Sub() f.mnuSaveAs.PerformClick())
+        Assert.Contains(asked.Texts, Function(t) t.Contains("/proc/x.rtf"))
+        asked = Ui.Dismissing(Sub() f.Close(), DialogResult.No)
+        Assert.Contains(asked.Texts, Function(t) t.Contains("save changes"))
+        main.Close()
+    End Sub
 End Class
